@@ -1,0 +1,10 @@
+namespace Calleza
+{
+    public enum ActionKind
+    {
+        None,
+        Start,
+        Update,
+        Finish
+    }
+}

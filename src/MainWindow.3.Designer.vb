@@ -1,0 +1,76 @@
+Namespace Calleza
+Partial Class MainWindow
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents MW_BTN_SIM_L As ImageButton
+    Friend WithEvents MW_BTN_SIM_UP As ImageButton
+    Friend WithEvents MW_BTN_SIM_R As ImageButton
+    Friend WithEvents MW_BTN_SIM_Rotate As ImageButton
+    Friend WithEvents MW_BTN_SIM_OK As ImageButton
+    Friend WithEvents MW_BTN_SIM_Slower As ImageButton
+    Friend WithEvents MW_BTN_SIM_Faster As ImageButton
+    Friend WithEvents MW_BTN_SIM_Play As ImageButton
+    Friend WithEvents MW_UD_Text_Depth As SteppedNumberBox
+    Friend WithEvents OperationButtonsPanel As PanelControl
+    Friend WithEvents MW_PNL_Objekteigenschaften As PanelControl
+    Friend WithEvents MW_LBL_Fasenwerkzeug As InfoLabel
+    Friend WithEvents MW_LBL_Schlichtwerkzeug As InfoLabel
+    Friend WithEvents MW_LBL_Tab_Height As InfoLabel
+    Friend WithEvents MW_LBL_Carve_Width As InfoLabel
+    Friend WithEvents MW_LBL_Start_Depth As InfoLabel
+    Friend WithEvents MW_LBL_Order As InfoLabel
+    Friend WithEvents MW_LBL_Pocket_Strategy As InfoLabel
+    Friend WithEvents MW_LBL_Fasenbreite As InfoLabel
+    Friend WithEvents MW_LBL_Allowance As InfoLabel
+    Friend WithEvents MW_LBL_Tab_Length As InfoLabel
+    Friend WithEvents MW_LBL_Depth As InfoLabel
+    Friend WithEvents MW_LBL_Räumwerkzeug As InfoLabel
+    Friend WithEvents MW_PNL_Move As PanelControl
+    Friend WithEvents MW_pic_T_Move_A As PictureControl
+    Friend WithEvents MW_pic_T_Move_Y As PictureControl
+    Friend WithEvents MW_pic_T_Move_X As PictureControl
+    Friend WithEvents MW_PNL_Scale As PanelControl
+    Friend WithEvents MW_LBL_T_Scale_Faktor As InfoLabel
+    Friend WithEvents MW_LBL_T_Scale_Height As InfoLabel
+    Friend WithEvents MW_LBL_T_Scale_Width As InfoLabel
+    Friend WithEvents MW_PNL_Tile As PanelControl
+    Friend WithEvents MW_UD_T_Tile_AA As SteppedNumberBox
+    Friend WithEvents MW_PIC_T_Tile_R As PictureControl
+    Friend WithEvents MW_PIC_T_Tile_Y As PictureControl
+    Friend WithEvents MW_PIC_T_Tile_X As PictureControl
+    Friend WithEvents MW_PIC_T_Stamp_Angle As PictureControl
+    Friend WithEvents MW_PNL_Stamp As PanelControl
+    Friend WithEvents MW_PIC_Grid As PictureControl
+    Friend WithEvents MW_PIC_Arbeitsbereich As PictureControl
+    Friend WithEvents LuPanel As PanelControl
+    Friend WithEvents Lu1Panel As PanelControl
+    Friend WithEvents MW_LBL_Parametersatz As InfoLabel
+    Friend WithEvents MW_PNL_Text_Btns As PanelControl
+    Friend WithEvents MW_PNL_Text As PanelControl
+    Friend WithEvents MW_LBL_Text_Depth As InfoLabel
+    Friend WithEvents MW_LBL_Text_Size As InfoLabel
+    Friend WithEvents MW_LBL_Text_Font As InfoLabel
+    Friend WithEvents MW_PNL_SIM As PanelControl
+    Friend WithEvents MW_LST_Räumwerkzeug As DropDown
+    Friend WithEvents WerkzeuglisteToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MW_MNU_Tools_Setup2 As MenuItemControl
+    Friend WithEvents NpPanel As PanelControl
+    Friend WithEvents MW_LBL_NP_Margin As InfoLabel
+    Friend WithEvents MW_UD_NP_Margin As SteppedNumberBox
+    Friend WithEvents MW_BTN_NP_Center As ImageButton
+    Friend WithEvents MW_MNU_Zoom_In As MenuItemControl
+    Friend WithEvents MW_MNU_Zoom_Out As MenuItemControl
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents STDOpenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents STDSaveToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MW_MNU_Tools_Def_Open As MenuItemControl
+    Friend WithEvents MW_MNU_Tools_Def_Save As MenuItemControl
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TabmarkToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MW_MNU_Tabs_Mark As MenuItemControl
+    Friend WithEvents MWMNUDXFEditToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MW_MNU_DXF_Edit As MenuItemControl
+    Friend WithEvents MW_CHK_T_Grid_Align As ImageCheckBox
+End Class
+End Namespace

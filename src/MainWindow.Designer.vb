@@ -1,0 +1,77 @@
+Namespace Calleza
+Partial Class MainWindow
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents MW_Menu As System.Windows.Forms.MenuStrip
+    Friend WithEvents MW_MNU_File As Calleza.MenuItemControl
+    Friend WithEvents MW_MNU_OPEN As Calleza.MenuItemControl
+    Friend WithEvents MW_MNU_Save_Project As Calleza.MenuItemControl
+    Friend WithEvents MW_MNU_Save_CNC As Calleza.MenuItemControl
+    Friend WithEvents MW_MNU_View As Calleza.MenuItemControl
+    Friend WithEvents MW_MNU_Save_Project_as As Calleza.MenuItemControl
+    Friend WithEvents MW_MNU_Setup As Calleza.MenuItemControl
+    Friend WithEvents MW_MNU_Auto As Calleza.MenuItemControl
+    Friend WithEvents MW_MNU_Auto_Tabs As Calleza.MenuItemControl
+    Friend WithEvents MW_MNU_Auto_Overcut As Calleza.MenuItemControl
+    Friend WithEvents MW_MNU_Auto_Objects As Calleza.MenuItemControl
+    Friend WithEvents MW_BTN_AM_Engraving As Calleza.MainWindow.ToolButton
+    Friend WithEvents MW_BTN_AM_T_Selektieren As Calleza.MainWindow.ToolButton
+    Friend WithEvents MW_BTN_AM_Part As Calleza.MainWindow.ToolButton
+    Friend WithEvents MW_BTN_AM_Hole As Calleza.MainWindow.ToolButton
+    Friend WithEvents MW_BTN_Preview As Calleza.MainWindow.ToolButton
+    Friend WithEvents MW_BTN_AM_Zero As Calleza.MainWindow.ToolButton
+    Friend WithEvents MW_BTN_AM_Text As Calleza.MainWindow.ToolButton
+    Friend WithEvents MW_BTN_AM_Circular_Pocket As Calleza.MainWindow.ToolButton
+    Friend WithEvents MW_BTN_AM_Drill As Calleza.MainWindow.ToolButton
+    Friend WithEvents MW_BTN_GM_Left As Calleza.MainWindow.ToolButton
+    Friend WithEvents MW_BTN_GM_Right As Calleza.MainWindow.ToolButton
+    Friend WithEvents MW_BTN_GM_Direct As Calleza.MainWindow.ToolButton
+    Friend WithEvents MW_BTN_OM_Auto As Calleza.MainWindow.ToolButton
+    Friend WithEvents MW_BTN_OM_Manual As Calleza.MainWindow.ToolButton
+    Friend WithEvents MW_BTN_Complete As Calleza.MainWindow.ToolButton
+    Friend WithEvents MW_BTN_PS_Center As Calleza.MainWindow.ToolButton
+    Friend WithEvents MW_BTN_PS_Intersection As Calleza.MainWindow.ToolButton
+    Friend WithEvents MW_BTN_PS_Auto As Calleza.MainWindow.ToolButton
+    Friend WithEvents MW_MNU_Controller As Calleza.MenuItemControl
+    Friend WithEvents MW_MNU_Machine As Calleza.MenuItemControl
+    Friend WithEvents MW_BTN_AM_Carve As Calleza.MainWindow.ToolButton
+    Friend WithEvents MW_BTN_AM_Thread As Calleza.MainWindow.ToolButton
+    Friend WithEvents MW_BTN_AM_T_Move As Calleza.MainWindow.ToolButton
+    Friend WithEvents MW_BTN_AM_T_Scale As Calleza.MainWindow.ToolButton
+    Friend WithEvents MW_BTN_AM_Grp_Drill As Calleza.MainWindow.ToolButton
+    Friend WithEvents MW_BTN_AM_Grp_T_Selektieren As Calleza.MainWindow.ToolButton
+    Friend WithEvents MW_BTN_AM_T_Tile As Calleza.MainWindow.ToolButton
+    Friend WithEvents MW_BTN_AM_T_Stamp As Calleza.MainWindow.ToolButton
+    Friend WithEvents MW_BTN_AM_T_Flip As Calleza.MainWindow.ToolButton
+    Friend WithEvents MW_MNU_Edit As Calleza.MenuItemControl
+    Friend WithEvents MW_MNU_Copy As Calleza.MenuItemControl
+    Friend WithEvents MW_MNU_Paste As Calleza.MenuItemControl
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MW_MNU_Delete As Calleza.MenuItemControl
+    Friend WithEvents DeleteGroupSeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MW_MNU_Group As Calleza.MenuItemControl
+    Friend WithEvents MW_MNU_Ungroup As Calleza.MenuItemControl
+    Friend WithEvents UngroupOrderSeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MW_MNU_Order As Calleza.MenuItemControl
+    Friend WithEvents MW_BTN_AM_STL_Deselect As Calleza.MainWindow.ToolButton
+    Friend WithEvents MW_BTN_AM_STL_Select As Calleza.MainWindow.ToolButton
+    Friend WithEvents MW_BTN_STL_OK As Calleza.MainWindow.ToolButton
+    Friend WithEvents MW_MNU_Update As Calleza.MenuItemControl
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MW_MNU_Items_Hide As Calleza.MenuItemControl
+    Friend WithEvents MW_MNU_Items_Show As Calleza.MenuItemControl
+    Friend WithEvents MW_MNU_Basic_Setup As Calleza.MenuItemControl
+    Friend WithEvents MW_MNU_PP_Setup As Calleza.MenuItemControl
+    Friend WithEvents MW_MNU_CNC_Setup As Calleza.MenuItemControl
+    Friend WithEvents MW_UD_T_Move_A As Calleza.MainWindow.NumericBox
+    Friend WithEvents MW_UD_T_Move_Y As Calleza.MainWindow.NumericBox
+    Friend WithEvents MW_UD_T_Move_X As Calleza.MainWindow.NumericBox
+    Friend WithEvents MW_UD_T_Tile_AY As Calleza.MainWindow.NumericBox
+    Friend WithEvents MW_UD_T_Tile_AX As Calleza.MainWindow.NumericBox
+    Friend WithEvents MW_UD_T_Scale_Faktor As Calleza.MainWindow.NumericBox
+    Friend WithEvents MW_CHK_T_Tile_Einzeln As Calleza.ImageCheckBox
+    Friend WithEvents MW_BTN_T_Tile_Confirm As Calleza.MainWindow.ToolButton
+    Friend WithEvents MW_UD_T_Tile_Y As Calleza.MainWindow.NumericBox
+    Friend WithEvents MW_UD_T_Tile_X As Calleza.MainWindow.NumericBox
+End Class
+End Namespace

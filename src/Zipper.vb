@@ -1,0 +1,50 @@
+Imports System.IO.Compression
+
+Namespace Calleza
+Public Module Zipper
+
+    Public Config_Files As String() = {AppPaths.Files.Config_File_1, AppPaths.Files.Config_File_2, AppPaths.Files.Config_File_3, AppPaths.Files.Config_File_4, AppPaths.Files.Config_File_5, AppPaths.Files.Config_File_6, AppPaths.Files.Tools_Def(False)}
+
+    Public Sub Zip_Settings()
+        Dim FI As FileFormat = FileFormat.ZIP
+        Dim D As String = ""
+        If DLG_Save(FI, D, "Einstellungen Calleza V13", "zip", Nothing) Then
+            Dim Archive As ZipArchive = ZipFile.Open(D_Save.FileName, ZipArchiveMode.Create)
+            For Each S As String In Config_Files
+                If File_Exists(S) Then
+                    Archive.CreateEntryFromFile(S, File_Name_Ext(S))
+                End If
+            Next
+            Archive.Dispose()
+            Archive = Nothing
+        End If
+    End Sub
+
+    Public Sub UNZip_Settings()
+        Dim FI As FileFormat = FileFormat.ZIP
+        Dim D As String = ""
+        If DLG_Open(FI, D, "", Nothing, False) Then
+            Dim Archive As ZipArchive = ZipFile.OpenRead(D_Open.FileName)
+            Dim R As Boolean = False
+            For Each e As ZipArchiveEntry In Archive.Entries
+                If Config_Files.Any(Function(x)
+                                        Return File_Name_Ext(x) = e.Name
+                                    End Function) Then
+                    File_Delete(AppPaths.Folders.Pfad_Einstellungen & e.Name)
+                    e.ExtractToFile(AppPaths.Folders.Pfad_Einstellungen & e.Name)
+                    R = True
+                End If
+            Next
+            Archive.Dispose()
+            If R Then
+                Dont_Save = True
+                Msg("MSG_Setup_Restore_Restart", Nothing, True)
+            Else
+                Msg("MSG_Setup_Restore_Fail", Nothing, True)
+            End If
+            Archive = Nothing
+        End If
+    End Sub
+
+End Module
+End Namespace

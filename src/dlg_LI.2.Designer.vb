@@ -1,0 +1,340 @@
+Namespace Calleza
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class dlg_LI
+    Inherits _DLG
+
+    'Form überschreibt den Löschvorgang, um die Komponentenliste zu bereinigen.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Wird vom Windows Form-Designer benötigt.
+
+    'Hinwement: Die folgende Prozedur ist für den Windows Form-Designer erforderlich.
+    'Das Bearbeiten ist mit dem Windows Form-Designer möglich.  
+    'Das Bearbeiten mit dem Code-Editor ist nicht möglich.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.BTN_OK = New _BTN()
+        Me.EDT_Mail = New _EDT()
+        Me.LST_Overview = New _LST()
+        Me.BTN_Enable = New _BTN()
+        Me.BTN_Disable = New _BTN()
+        Me.LBL_ID = New _LBL()
+        Me.LBL_Mail = New _LBL()
+        Me.LBL_ID_Wert = New _LBL()
+        Me.LBL_Status_Wert = New _LBL()
+        Me.LBL_Users_Wert = New _LBL()
+        Me.LBL_Status = New _LBL()
+        Me.LBL_Users = New _LBL()
+        Me.LBL_Name_Wert = New _LBL()
+        Me.LBL_Name = New _LBL()
+        Me.LBL_Updates = New _LBL()
+        Me.LBL_Updates_Wert = New _LBL()
+        CType(Me.BTN_OK, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.BTN_Enable, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.BTN_Disable, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'BTN_OK
+        '
+        Me.BTN_OK._Pic = "yes"
+        Me.BTN_OK.Align = _ALI.C
+        Me.BTN_OK.CT = "OK"
+        Me.BTN_OK.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
+        Me.BTN_OK.Location = New System.Drawing.Point(0, 250)
+        Me.BTN_OK.LYO = "X=1;Y=11;L=3"
+        Me.BTN_OK.Name = "BTN_OK"
+        Me.BTN_OK.Size = New System.Drawing.Size(200, 30)
+        Me.BTN_OK.ST = "OK"
+        Me.BTN_OK.SZ = New System.Drawing.Size(200, 30)
+        Me.BTN_OK.TabIndex = 0
+        Me.BTN_OK.TabStop = False
+        Me.BTN_OK.Tag = ""
+        '
+        'EDT_Mail
+        '
+        Me.EDT_Mail.BackColor = System.Drawing.Color.White
+        Me.EDT_Mail.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.EDT_Mail.CT = ""
+        Me.EDT_Mail.Font = New System.Drawing.Font("Segoe UI", 10.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel)
+        Me.EDT_Mail.ForeColor = System.Drawing.Color.Black
+        Me.EDT_Mail.Linecount = 1
+        Me.EDT_Mail.Location = New System.Drawing.Point(50, 170)
+        Me.EDT_Mail.LYO = "X=2;Y=8;L=2"
+        Me.EDT_Mail.Name = "EDT_Mail"
+        Me.EDT_Mail.OPS = ""
+        Me.EDT_Mail.Size = New System.Drawing.Size(150, 21)
+        Me.EDT_Mail.ST = "LI_EDT_Mail"
+        Me.EDT_Mail.SZ = New System.Drawing.Size(150, 20)
+        Me.EDT_Mail.TabIndex = 0
+        Me.EDT_Mail.Tag = ""
+        '
+        'LST_Overview
+        '
+        Me.LST_Overview.BackColor = System.Drawing.Color.White
+        Me.LST_Overview.CT = "Overview"
+        Me.LST_Overview.ForeColor = System.Drawing.Color.Black
+        Me.LST_Overview.Has_Header = False
+        Me.LST_Overview.Leftalign = False
+        Me.LST_Overview.Linecount = 12
+        Me.LST_Overview.Location = New System.Drawing.Point(0, 150)
+        Me.LST_Overview.LYO = "X=1;Y=7;L=3"
+        Me.LST_Overview.Name = "LST_Overview"
+        Me.LST_Overview.OPS = ""
+        Me.LST_Overview.Size = New System.Drawing.Size(200, 20)
+        Me.LST_Overview.ST = "LI_LST_Overview"
+        Me.LST_Overview.SZ = New System.Drawing.Size(400, 20)
+        Me.LST_Overview.TabIndex = 0
+        Me.LST_Overview.Tag = ""
+        '
+        'BTN_Enable
+        '
+        Me.BTN_Enable._Pic = "play"
+        Me.BTN_Enable.Align = _ALI.C
+        Me.BTN_Enable.CT = "Enable"
+        Me.BTN_Enable.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
+        Me.BTN_Enable.Location = New System.Drawing.Point(0, 190)
+        Me.BTN_Enable.LYO = "X=1;Y=9;L=3"
+        Me.BTN_Enable.Name = "BTN_Enable"
+        Me.BTN_Enable.Size = New System.Drawing.Size(200, 30)
+        Me.BTN_Enable.ST = "LI_BTN_Enable"
+        Me.BTN_Enable.SZ = New System.Drawing.Size(200, 30)
+        Me.BTN_Enable.TabIndex = 0
+        Me.BTN_Enable.TabStop = False
+        Me.BTN_Enable.Tag = ""
+        '
+        'BTN_Disable
+        '
+        Me.BTN_Disable._Pic = "pause"
+        Me.BTN_Disable.Align = _ALI.C
+        Me.BTN_Disable.CT = "Disable"
+        Me.BTN_Disable.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
+        Me.BTN_Disable.Location = New System.Drawing.Point(0, 220)
+        Me.BTN_Disable.LYO = "X=1;Y=10;L=3"
+        Me.BTN_Disable.Name = "BTN_Disable"
+        Me.BTN_Disable.Size = New System.Drawing.Size(200, 30)
+        Me.BTN_Disable.ST = "LI_BTN_Disable"
+        Me.BTN_Disable.SZ = New System.Drawing.Size(200, 30)
+        Me.BTN_Disable.TabIndex = 0
+        Me.BTN_Disable.TabStop = False
+        Me.BTN_Disable.Tag = ""
+        '
+        'LBL_ID
+        '
+        Me.LBL_ID.CT = ""
+        Me.LBL_ID.Font = New System.Drawing.Font("Segoe UI", 21.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
+        Me.LBL_ID.ForeColor = System.Drawing.Color.Black
+        Me.LBL_ID.Location = New System.Drawing.Point(0, 0)
+        Me.LBL_ID.LYO = "X=1;Y=1;L=2;Scale=1.5"
+        Me.LBL_ID.Name = "LBL_ID"
+        Me.LBL_ID.Size = New System.Drawing.Size(100, 30)
+        Me.LBL_ID.ST = "LI_LBL_ID"
+        Me.LBL_ID.SZ = New System.Drawing.Size(100, 20)
+        Me.LBL_ID.TabIndex = 0
+        Me.LBL_ID.Tag = ""
+        Me.LBL_ID.Text = "ID dieses Computers:"
+        Me.LBL_ID.TextAlign = System.Drawing.ContentAlignment.TopRight
+        '
+        'LBL_Mail
+        '
+        Me.LBL_Mail.BackColor = System.Drawing.Color.White
+        Me.LBL_Mail.CT = ""
+        Me.LBL_Mail.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
+        Me.LBL_Mail.ForeColor = System.Drawing.Color.Black
+        Me.LBL_Mail.Location = New System.Drawing.Point(0, 170)
+        Me.LBL_Mail.LYO = "X=1;Y=8"
+        Me.LBL_Mail.Name = "LBL_Mail"
+        Me.LBL_Mail.Size = New System.Drawing.Size(50, 20)
+        Me.LBL_Mail.ST = "LI_EDT_Mail"
+        Me.LBL_Mail.SZ = New System.Drawing.Size(50, 20)
+        Me.LBL_Mail.TabIndex = 2
+        Me.LBL_Mail.Tag = ""
+        Me.LBL_Mail.Text = "Email:"
+        Me.LBL_Mail.TextAlign = System.Drawing.ContentAlignment.TopRight
+        '
+        'LBL_ID_Wert
+        '
+        Me.LBL_ID_Wert.CT = ""
+        Me.LBL_ID_Wert.Font = New System.Drawing.Font("Segoe UI", 21.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
+        Me.LBL_ID_Wert.ForeColor = System.Drawing.Color.Black
+        Me.LBL_ID_Wert.Location = New System.Drawing.Point(100, 0)
+        Me.LBL_ID_Wert.LYO = "X=3;Y=1;Scale=1.5"
+        Me.LBL_ID_Wert.Name = "LBL_ID_Wert"
+        Me.LBL_ID_Wert.Size = New System.Drawing.Size(100, 30)
+        Me.LBL_ID_Wert.ST = ""
+        Me.LBL_ID_Wert.SZ = New System.Drawing.Size(100, 20)
+        Me.LBL_ID_Wert.TabIndex = 3
+        Me.LBL_ID_Wert.Tag = ""
+        Me.LBL_ID_Wert.Text = "Computer Identifikationsnummer:"
+        '
+        'LBL_Status_Wert
+        '
+        Me.LBL_Status_Wert.CT = ""
+        Me.LBL_Status_Wert.Font = New System.Drawing.Font("Segoe UI", 21.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
+        Me.LBL_Status_Wert.ForeColor = System.Drawing.Color.Black
+        Me.LBL_Status_Wert.Location = New System.Drawing.Point(100, 60)
+        Me.LBL_Status_Wert.LYO = "X=3;Y=3;Scale=1.5"
+        Me.LBL_Status_Wert.Name = "LBL_Status_Wert"
+        Me.LBL_Status_Wert.Size = New System.Drawing.Size(100, 30)
+        Me.LBL_Status_Wert.ST = ""
+        Me.LBL_Status_Wert.SZ = New System.Drawing.Size(100, 20)
+        Me.LBL_Status_Wert.TabIndex = 4
+        Me.LBL_Status_Wert.Tag = ""
+        Me.LBL_Status_Wert.Text = "Lizenz auf diesem Computer:"
+        '
+        'LBL_Users_Wert
+        '
+        Me.LBL_Users_Wert.CT = ""
+        Me.LBL_Users_Wert.Font = New System.Drawing.Font("Segoe UI", 21.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
+        Me.LBL_Users_Wert.ForeColor = System.Drawing.Color.Black
+        Me.LBL_Users_Wert.Location = New System.Drawing.Point(100, 90)
+        Me.LBL_Users_Wert.LYO = "X=3;Y=4;Scale=1.5"
+        Me.LBL_Users_Wert.Name = "LBL_Users_Wert"
+        Me.LBL_Users_Wert.Size = New System.Drawing.Size(100, 30)
+        Me.LBL_Users_Wert.ST = ""
+        Me.LBL_Users_Wert.SZ = New System.Drawing.Size(100, 20)
+        Me.LBL_Users_Wert.TabIndex = 5
+        Me.LBL_Users_Wert.Tag = ""
+        Me.LBL_Users_Wert.Text = "Genutzte Lizenzen:"
+        '
+        'LBL_Status
+        '
+        Me.LBL_Status.CT = ""
+        Me.LBL_Status.Font = New System.Drawing.Font("Segoe UI", 21.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
+        Me.LBL_Status.ForeColor = System.Drawing.Color.Black
+        Me.LBL_Status.Location = New System.Drawing.Point(0, 60)
+        Me.LBL_Status.LYO = "X=1;Y=3;L=2;Scale=1.5"
+        Me.LBL_Status.Name = "LBL_Status"
+        Me.LBL_Status.Size = New System.Drawing.Size(100, 30)
+        Me.LBL_Status.ST = "LI_LBL_Status"
+        Me.LBL_Status.SZ = New System.Drawing.Size(100, 20)
+        Me.LBL_Status.TabIndex = 6
+        Me.LBL_Status.Tag = ""
+        Me.LBL_Status.Text = "Lizenz auf diesem Computer:"
+        Me.LBL_Status.TextAlign = System.Drawing.ContentAlignment.TopRight
+        '
+        'LBL_Users
+        '
+        Me.LBL_Users.CT = ""
+        Me.LBL_Users.Font = New System.Drawing.Font("Segoe UI", 21.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
+        Me.LBL_Users.ForeColor = System.Drawing.Color.Black
+        Me.LBL_Users.Location = New System.Drawing.Point(0, 90)
+        Me.LBL_Users.LYO = "X=1;Y=4;L=2;Scale=1.5"
+        Me.LBL_Users.Name = "LBL_Users"
+        Me.LBL_Users.Size = New System.Drawing.Size(100, 30)
+        Me.LBL_Users.ST = "LI_LBL_Users"
+        Me.LBL_Users.SZ = New System.Drawing.Size(100, 20)
+        Me.LBL_Users.TabIndex = 7
+        Me.LBL_Users.Tag = ""
+        Me.LBL_Users.Text = "Aktuell genutzte Lizenzen:"
+        Me.LBL_Users.TextAlign = System.Drawing.ContentAlignment.TopRight
+        '
+        'LBL_Name_Wert
+        '
+        Me.LBL_Name_Wert.CT = ""
+        Me.LBL_Name_Wert.Font = New System.Drawing.Font("Segoe UI", 21.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
+        Me.LBL_Name_Wert.ForeColor = System.Drawing.Color.Black
+        Me.LBL_Name_Wert.Location = New System.Drawing.Point(100, 30)
+        Me.LBL_Name_Wert.LYO = "X=3;Y=2;Scale=1.5"
+        Me.LBL_Name_Wert.Name = "LBL_Name_Wert"
+        Me.LBL_Name_Wert.Size = New System.Drawing.Size(100, 30)
+        Me.LBL_Name_Wert.ST = ""
+        Me.LBL_Name_Wert.SZ = New System.Drawing.Size(100, 20)
+        Me.LBL_Name_Wert.TabIndex = 10
+        Me.LBL_Name_Wert.Tag = ""
+        Me.LBL_Name_Wert.Text = "Computer Identifikationsnummer:"
+        '
+        'LBL_Name
+        '
+        Me.LBL_Name.CT = ""
+        Me.LBL_Name.Font = New System.Drawing.Font("Segoe UI", 21.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
+        Me.LBL_Name.ForeColor = System.Drawing.Color.Black
+        Me.LBL_Name.Location = New System.Drawing.Point(0, 30)
+        Me.LBL_Name.LYO = "X=1;Y=2;L=2;Scale=1.5"
+        Me.LBL_Name.Name = "LBL_Name"
+        Me.LBL_Name.Size = New System.Drawing.Size(100, 30)
+        Me.LBL_Name.ST = "LI_LBL_Name"
+        Me.LBL_Name.SZ = New System.Drawing.Size(100, 20)
+        Me.LBL_Name.TabIndex = 9
+        Me.LBL_Name.Tag = ""
+        Me.LBL_Name.Text = "Name dieses Computers:"
+        Me.LBL_Name.TextAlign = System.Drawing.ContentAlignment.TopRight
+        '
+        'LBL_Updates
+        '
+        Me.LBL_Updates.CT = ""
+        Me.LBL_Updates.Font = New System.Drawing.Font("Segoe UI", 21.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
+        Me.LBL_Updates.ForeColor = System.Drawing.Color.Black
+        Me.LBL_Updates.Location = New System.Drawing.Point(0, 120)
+        Me.LBL_Updates.LYO = "X=1;Y=5;L=2;Scale=1.5"
+        Me.LBL_Updates.Name = "LBL_Updates"
+        Me.LBL_Updates.Size = New System.Drawing.Size(100, 30)
+        Me.LBL_Updates.ST = "LI_LBL_Updates"
+        Me.LBL_Updates.SZ = New System.Drawing.Size(100, 20)
+        Me.LBL_Updates.TabIndex = 12
+        Me.LBL_Updates.Tag = ""
+        Me.LBL_Updates.Text = "Kostenlose Updates bis:"
+        Me.LBL_Updates.TextAlign = System.Drawing.ContentAlignment.TopRight
+        '
+        'LBL_Updates_Wert
+        '
+        Me.LBL_Updates_Wert.CT = ""
+        Me.LBL_Updates_Wert.Font = New System.Drawing.Font("Segoe UI", 21.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
+        Me.LBL_Updates_Wert.ForeColor = System.Drawing.Color.Black
+        Me.LBL_Updates_Wert.Location = New System.Drawing.Point(100, 120)
+        Me.LBL_Updates_Wert.LYO = "X=3;Y=5;Scale=1.5"
+        Me.LBL_Updates_Wert.Name = "LBL_Updates_Wert"
+        Me.LBL_Updates_Wert.Size = New System.Drawing.Size(100, 30)
+        Me.LBL_Updates_Wert.ST = ""
+        Me.LBL_Updates_Wert.SZ = New System.Drawing.Size(100, 20)
+        Me.LBL_Updates_Wert.TabIndex = 11
+        Me.LBL_Updates_Wert.Tag = ""
+        Me.LBL_Updates_Wert.Text = "Genutzte Lizenzen:"
+        '
+        'dlg_LI
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 17.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(201, 280)
+        Me.Controls.Add(Me.LBL_Updates)
+        Me.Controls.Add(Me.LBL_Updates_Wert)
+        Me.Controls.Add(Me.LBL_Name_Wert)
+        Me.Controls.Add(Me.LBL_Name)
+        Me.Controls.Add(Me.LBL_Mail)
+        Me.Controls.Add(Me.EDT_Mail)
+        Me.Controls.Add(Me.LBL_Users)
+        Me.Controls.Add(Me.LBL_Status)
+        Me.Controls.Add(Me.LBL_Users_Wert)
+        Me.Controls.Add(Me.LBL_Status_Wert)
+        Me.Controls.Add(Me.LBL_ID_Wert)
+        Me.Controls.Add(Me.LBL_ID)
+        Me.Controls.Add(Me.BTN_Disable)
+        Me.Controls.Add(Me.BTN_Enable)
+        Me.Controls.Add(Me.LST_Overview)
+        Me.Controls.Add(Me.BTN_OK)
+        Me.Name = "dlg_LI"
+        Me.ST = "dlg_LI"
+        Me.Text = "dlg_reg"
+        Me.TopMost = True
+        CType(Me.BTN_OK, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.BTN_Enable, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.BTN_Disable, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+
+    End Sub
+
+    Friend WithEvents LBL_ID_Wert As _LBL
+    Friend WithEvents LBL_Status_Wert As _LBL
+    Friend WithEvents LBL_Users_Wert As _LBL
+    Friend WithEvents LBL_Name_Wert As _LBL
+    Friend WithEvents LBL_Updates_Wert As _LBL
+End Class
+End Namespace
