@@ -131,7 +131,7 @@ Module Arbeitsmodusmodul
         End Select
 
         'Ja Oky!
-        If OM = OperationMode.Auto Then Automatik.Preview(Maus.Q)
+        If OM = OperationMode.Auto Then Automatik.Preview(Maus.End)
         mw.MW_Anzeige.Focus()
 
     End Sub

@@ -294,7 +294,7 @@ End Class
 Module Gehrung
     Public Sub Gehrung_Neu(ByVal AB As Boolean)
         Dim O As MachiningItem
-        PS.Mausklick(Maus.Q)
+        PS.Mausklick(Maus.End)
         If PS.Eingerastet Then
             O = New MachiningItem(SelectionKind.Gehrung, New Contour2(PS.Gerade), False, 0, False, False, "", Double.MinValue, "")
             ' The dialog opens before the duplicate check.

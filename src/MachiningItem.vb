@@ -573,7 +573,7 @@ Weiter:
     ' only affects the first calculation.
     If Typ = SelectionKind.Carve Then Carve_Breite = OffsetContour.P_Max.R * 2
     ' Laser tools with a lead-in get a connection point at the mouse position on creation.
-    If T_Laser(ToolRough) AndAlso T_Lead_In(ToolRough) > 0 AndAlso IsInArray(Typ, SelectionKind.Part, SelectionKind.Hole) Then Add_Anbindung(Maus.Q, T_Lead_In(ToolRough))
+    If T_Laser(ToolRough) AndAlso T_Lead_In(ToolRough) > 0 AndAlso IsInArray(Typ, SelectionKind.Part, SelectionKind.Hole) Then Add_Anbindung(Maus.End, T_Lead_In(ToolRough))
   End Sub
 
   Public Sub New(F As BinaryFile, Optional SET_SEL As Boolean = True, Optional Quick As Boolean = False)

@@ -112,13 +112,13 @@ Partial Public Class MainWindow
 
         If Cursor = Cursors.Default Then
             If SM = SelectionSource.DRW OrElse KEY_P(Keys.O, True, False) Then
-                DXF.Select_Nearest(Maus.P)
+                DXF.Select_Nearest(Maus.Start)
             ElseIf SM = SelectionSource.LAYER OrElse KEY_P(Keys.L, True, False) Then
-                DXF.Select_Layer(Maus.P)
+                DXF.Select_Layer(Maus.Start)
             ElseIf SM = SelectionSource.FILE OrElse KEY_P(Keys.F, True, False) OrElse KEY_P(Keys.D, True, False) Then
-                DXF.Select_File(Maus.P)
+                DXF.Select_File(Maus.Start)
             Else
-                OBJ.Select_Nearest(Maus.P)
+                OBJ.Select_Nearest(Maus.Start)
             End If
 
             If Any_Selected() Then
@@ -147,17 +147,17 @@ Partial Public Class MainWindow
         ' The undo step is added before any branch, even when only a new selection is made.
         UNDO_ADD(UndoType.OBJ, "T_Ref")
         If OBJ.Any_Selected() Then
-            OBJ.Set_Referenzpunkt(PS.P)
+            OBJ.Set_Referenzpunkt(PS.SnapPoint)
             AM_Start(AM_Last)
             Exit Sub
         End If
         If DXF.Any_Selected() Then
-            Transform.P_Ref_DRW = PS.P
+            Transform.P_Ref_DRW = PS.SnapPoint
             AM_Start(AM_Last)
             Exit Sub
         End If
 
-        OBJ.Select_Nearest(Maus.P)
+        OBJ.Select_Nearest(Maus.Start)
         Get_P_Ref()
         PS.Modus = SnapMode.Auto
         Update_MW(RenderQuality.Overlay)
@@ -174,24 +174,24 @@ Partial Public Class MainWindow
 
 
         If Cursor = Cursor_Rotate Then
-            Dim DA As Double = Winkel(P_Ref, Maus.Q) - Winkel(P_Ref, Maus.P)
+            Dim DA As Double = Winkel(P_Ref, Maus.End) - Winkel(P_Ref, Maus.Start)
             If MW_CHK_T_Grid_Align.Checked Then DA = Runden(DA, 15)
             T_Shift(Da:=DA)
-            ' Maus.P only advances when a step was applied. With grid align, small rotations then
+            ' Maus.Start only advances when a step was applied. With grid align, small rotations then
             ' add up until rounding to 15 gives a nonzero step, instead of being lost on every
             ' move.
-            If DA Then Maus.P = Maus.Q
+            If DA Then Maus.Start = Maus.End
             Exit Sub
         End If
 
-        Dim DX = Maus.Q.X - Maus.P.X
-        Dim DY = Maus.Q.Y - Maus.P.Y
+        Dim DX = Maus.End.X - Maus.Start.X
+        Dim DY = Maus.End.Y - Maus.Start.Y
 
-        ' Within 30 screen units of the reference point, the delta comes from the snap point PS.P,
+        ' Within 30 screen units of the reference point, the delta comes from the snap point PS.SnapPoint,
         ' so the reference point lands exactly on it.
-        If SCR_Dist(Distance2D(P_Ref, Maus.Q)) < 30 Then
-            DX = PS.P.X - P_Ref.X
-            DY = PS.P.Y - P_Ref.Y
+        If SCR_Dist(Distance2D(P_Ref, Maus.End)) < 30 Then
+            DX = PS.SnapPoint.X - P_Ref.X
+            DY = PS.SnapPoint.Y - P_Ref.Y
 
         ElseIf MW_CHK_T_Grid_Align.Checked Then
             ' A grid value of 0 falls back to rounding with step 1.
@@ -221,21 +221,21 @@ Partial Public Class MainWindow
             T_Shift(Dx:=DX, Dy:=DY)
         End If
 
-        ' Maus.P advances by the applied delta, not to Maus.Q. The part cut off by grid rounding
+        ' Maus.Start advances by the applied delta, not to Maus.End. The part cut off by grid rounding
         ' carries over into the next move.
-        Maus.P.X += DX
-        Maus.P.Y += DY
+        Maus.Start.X += DX
+        Maus.Start.Y += DY
     End Sub
 
     Private Sub T_Scale_Mouse_L_Move()
         ' The scale factor is the ratio of the new distance to the old one. For example, F = 10
         ' and N = 12 gives 1.2, and F = 0 gives 1, which avoids a division by zero.
-        Dim F = Distance2D(P_Ref, Maus.P) ' Abstand zum bezugspunkt wird als fakto für Skalierung ausgewertet
-        Dim N = Distance2D(P_Ref, Maus.Q)
+        Dim F = Distance2D(P_Ref, Maus.Start) ' Abstand zum bezugspunkt wird als fakto für Skalierung ausgewertet
+        Dim N = Distance2D(P_Ref, Maus.End)
 
         T_Scale(SelectDouble(F > 0, N / F, 1), Nothing)
 
-        Maus.P = Maus.Q
+        Maus.Start = Maus.End
     End Sub
 
     Private Sub T_Tile_Mouse_L_Move()
@@ -244,7 +244,7 @@ Partial Public Class MainWindow
 
         ' The axis whose mouse distance to the minimum corner is smaller has its tile count
         ' changed.
-        If Math.Abs(Maus.Q.X - V.X) < Math.Abs(Maus.Q.Y - V.Y) Then
+        If Math.Abs(Maus.End.X - V.X) < Math.Abs(Maus.End.Y - V.Y) Then
             MW_UD_T_Tile_Y.Value += Delta(Maus).Y
         Else
             MW_UD_T_Tile_X.Value += Delta(Maus).X
@@ -252,7 +252,7 @@ Partial Public Class MainWindow
 
         T_Tile(True)
 
-        Maus.P = Maus.Q
+        Maus.Start = Maus.End
     End Sub
 
     Public Sub TS_CLR()

@@ -61,8 +61,8 @@ Partial Public Class MainWindow
                         If TransformMode = ToolMode.Edit Then
                             ' -1 means no text line is near the pointer, so text editing ends.
                             ' Cursor_Repaint belongs to the Then branch only.
-                            If Get_Nearest_Cursorline(Maus.P) <> -1 Then TXT.Set_Cursor(Get_Nearest_Cursorline(Maus.P), False) : Cursor_Repaint() Else Text_Beenden(True, False)
-                            If Cursor = Cursor_Move_XY Then PS.Modus = SnapMode.Auto : Maus.P = Maus.Q
+                            If Get_Nearest_Cursorline(Maus.Start) <> -1 Then TXT.Set_Cursor(Get_Nearest_Cursorline(Maus.Start), False) : Cursor_Repaint() Else Text_Beenden(True, False)
+                            If Cursor = Cursor_Move_XY Then PS.Modus = SnapMode.Auto : Maus.Start = Maus.End
                         End If
                     Case MachiningOperation.T_Move, MachiningOperation.T_Flip, MachiningOperation.T_Scale
                         T_Move_Flip_Scale_Mouse_Down()
@@ -86,12 +86,12 @@ Partial Public Class MainWindow
                 If Sim_Pos >= Gcode.Prog_Length Then Sim_Pos = 0 : Complete_Simrepaint(RenderQuality.Complete)
                 ' Setting P to Q after each step makes the next move add only the new drag
                 ' distance.
-                Maus.P = Maus.Q : Neuzeichnen(RenderQuality.Normal, "")
+                Maus.Start = Maus.End : Neuzeichnen(RenderQuality.Normal, "")
             Else
                 ' A vertical drag turns about the first axis and a horizontal drag about the
                 ' second. Dividing by 3 scales the turn down, so a 30-unit drag gives 10.
-                Gcode.Rotate((Maus.P.Y - Maus.Q.Y) / 3, (Maus.P.X - Maus.Q.X) / 3, 0, True)
-                Maus.P = Maus.Q : Neuzeichnen(RenderQuality.Normal, "")
+                Gcode.Rotate((Maus.Start.Y - Maus.End.Y) / 3, (Maus.Start.X - Maus.End.X) / 3, 0, True)
+                Maus.Start = Maus.End : Neuzeichnen(RenderQuality.Normal, "")
             End If
         End If
 
@@ -120,11 +120,11 @@ Partial Public Class MainWindow
         ' A click only counts when Maus_Bewegt(5) is false, so a drag never places or selects
         ' anything.
         If Not Maus_Bewegt(5) Then
-            If PS.Mausklick(Maus.Q) Then
+            If PS.Mausklick(Maus.End) Then
                 Select Case CurrentMode
                     ' The order decides which target wins: drawing entity (O), then layer (L),
                     ' then file (F or D), else machining object.
-                    Case MachiningOperation.Selektieren : If SM = SelectionSource.DRW OrElse KEY_P(Keys.O, True, False) Then DXF.Select_Nearest(Maus.P) Else If SM = SelectionSource.LAYER OrElse KEY_P(Keys.L, True, False) Then DXF.Select_Layer(Maus.P) Else If SM = SelectionSource.FILE OrElse KEY_P(Keys.F, True, False) OrElse KEY_P(Keys.D, True, False) Then DXF.Select_File(Maus.P) Else OBJ.Select_Nearest(Maus.P)
+                    Case MachiningOperation.Selektieren : If SM = SelectionSource.DRW OrElse KEY_P(Keys.O, True, False) Then DXF.Select_Nearest(Maus.Start) Else If SM = SelectionSource.LAYER OrElse KEY_P(Keys.L, True, False) Then DXF.Select_Layer(Maus.Start) Else If SM = SelectionSource.FILE OrElse KEY_P(Keys.F, True, False) OrElse KEY_P(Keys.D, True, False) Then DXF.Select_File(Maus.Start) Else OBJ.Select_Nearest(Maus.Start)
                         Update_MW(RenderQuality.Overlay)
                     Case MachiningOperation.Part, MachiningOperation.Hole, MachiningOperation.Engraving, MachiningOperation.STL_Select, MachiningOperation.STL_Deselect
                         OBJ.Click(True) : Update_MW(RenderQuality.Overlay)
@@ -135,7 +135,7 @@ Partial Public Class MainWindow
                         ' only follows Fertig. The first click (step 0) does not call it.
                         If Arbeitsschritt = 0 Then OBJ.Click(True) Else OBJ.Fertig(Vorschau, Konturtyp, True) : Update_MW(RenderQuality.Overlay)
                         Automatik.Last_Auto_Startindex = -1
-                        Automatik.Automatik(DXF, Maus.Q, False, -1)
+                        Automatik.Automatik(DXF, Maus.End, False, -1)
                         ' Leaving here skips the final Neuzeichnen. Carve relies on Automatik to
                         ' show its result.
                         Exit Sub
@@ -151,10 +151,10 @@ Partial Public Class MainWindow
                         Lead_In_Maus_Up()
                     Case MachiningOperation.Overcut
                         For Each LI In OBJ.SEL_Items
-                            LI.Add_Freifräsung(Maus.P, False)
+                            LI.Add_Freifräsung(Maus.Start, False)
                         Next
                     Case MachiningOperation.Order
-                        OBJ.Set_Order(Maus.P)
+                        OBJ.Set_Order(Maus.Start)
                     Case MachiningOperation.T_Stamp, MachiningOperation.Paste
                         T_Stamp_Maus_Up()
                     Case MachiningOperation.T_Tile
@@ -173,16 +173,16 @@ Partial Public Class MainWindow
     Private Sub Text_Maus_L_Move()
         If TransformMode = ToolMode.Edit Then
             If Cursor = Cursor_Move_XY Then
-                Dim P As _Punkt.Point4D = PS.P - TXT.Referenzpunkt
+                Dim P As _Punkt.Point4D = PS.SnapPoint - TXT.Referenzpunkt
 
                 TXT.K_Base.Shift_Me(P)
                 TXT.K.Shift_Me(P)
                 TXT.Update(True)
-                Maus.P = PS.P
+                Maus.Start = PS.SnapPoint
 
                 Neuzeichnen(RenderQuality.Overlay, "")
             Else
-                Dim III = Get_Nearest_Cursorline(Maus.Q)
+                Dim III = Get_Nearest_Cursorline(Maus.End)
                 If III <> -1 Then
                     ' The selection grows towards the pointer. Both lines can fire in one move
                     ' when III lies between Sel_ST and Sel_EN.
@@ -195,7 +195,7 @@ Partial Public Class MainWindow
     End Sub
     Private Sub T_Stamp_Maus_Up()
         If Transform.Schritt = 0 Then
-            OBJ.Select_Nearest(Maus.P)
+            OBJ.Select_Nearest(Maus.Start)
             T_Tile_Stamp_Auswahlprüfung()
         Else
             T_Stamp(False)
@@ -213,13 +213,13 @@ Partial Public Class MainWindow
     End Sub
     Private Sub T_Tile_Maus_Up()
         If Transform.Schritt = 0 Then
-            OBJ.Select_Nearest(Maus.P)
+            OBJ.Select_Nearest(Maus.Start)
             T_Tile_Stamp_Auswahlprüfung()
         Else
             If T_Tile_Modus = TileMode.Tile_R AndAlso Arbeitsschritt = 0 Then
                 ' Tile_R needs a second click. It fixes the reference point and turns snapping off
                 ' for the rest of the tiling.
-                Transform.P_Ref = PS.P : PS.Modus = SnapMode.None : Arbeitsschritt = 1
+                Transform.P_Ref = PS.SnapPoint : PS.Modus = SnapMode.None : Arbeitsschritt = 1
                 Update_MW(RenderQuality.Overlay)
                 T_Tile(True)
             End If
@@ -235,16 +235,16 @@ Partial Public Class MainWindow
         ' the approach point and returns to step 0.
         Select Case Arbeitsschritt
             Case 0
-                Anfahrpunktobjekt = OBJ.Nearest_Item(PS.P, True, True, True, False).Item
+                Anfahrpunktobjekt = OBJ.Nearest_Item(PS.SnapPoint, True, True, True, False).Item
                 If Anfahrpunktobjekt IsNot Nothing AndAlso Anfahrpunktobjekt.Startpunkt_Möglich Then
-                    Anfahrpunktobjekt.Modify_Anbindung(True, False, True, True, PS.P)
+                    Anfahrpunktobjekt.Modify_Anbindung(True, False, True, True, PS.SnapPoint)
                     Arbeitsschritt = 1 : PS.Modus = SnapMode.Auto
                 End If
             ' Step 1 is reached only when step 0 found an item that allows a start point, so
             ' Anfahrpunktobjekt is set here.
             Case 1
                 UNDO_ADD(M_UNDO.UndoType.OBJ, "Mouse LEAD IN")
-                Anfahrpunktobjekt.Anfahrpunkt = New Contour2(PS.P)
+                Anfahrpunktobjekt.Anfahrpunkt = New Contour2(PS.SnapPoint)
                 Anfahrpunktobjekt.Modify_Anbindung(False, True, False, False, Nothing)
                 Arbeitsschritt = 0 : PS.Modus = SnapMode.Toolpath
                 ' Of the pockets, only the Peel strategy is recalculated here.
@@ -253,12 +253,12 @@ Partial Public Class MainWindow
         End Select
     End Sub
     Private Sub Nullpunkt_Maus_Up()
-        If PS.Eingerastet Then Nullpunkt = PS.P Else Nullpunkt = Maus.P
+        If PS.Eingerastet Then Nullpunkt = PS.SnapPoint Else Nullpunkt = Maus.Start
         MW_UD_NP_Margin.Value = Double.MinValue
     End Sub
     Private Sub Tab_Start_Maus_Up(Tab As Boolean)
         Dim LI As MachiningItem
-        LI = OBJ.Nearest_Item(PS.P, True, True, True, False).Item
+        LI = OBJ.Nearest_Item(PS.SnapPoint, True, True, True, False).Item
 
         If LI IsNot Nothing Then
             Dim D As Double, Li2 As MachiningItem
@@ -267,9 +267,9 @@ Partial Public Class MainWindow
             ' changed. The nearest item only supplies that tool.
             D = T_D(LI.ToolRough)
             For Each Li2 In OBJ.SEL_Items
-                If Li2.Abstand(PS.P, Double.MaxValue) < D Then
-                    If Tab Then If Li2.Selected AndAlso Li2.Anbindbar Then Li2.Modify_Anbindung(False, False, False, True, PS.P)
-                    If Not Tab Then If Li2.Selected AndAlso Li2.Startpunkt_Möglich Then Li2.Modify_Anbindung(True, False, True, True, PS.P)
+                If Li2.Abstand(PS.SnapPoint, Double.MaxValue) < D Then
+                    If Tab Then If Li2.Selected AndAlso Li2.Anbindbar Then Li2.Modify_Anbindung(False, False, False, True, PS.SnapPoint)
+                    If Not Tab Then If Li2.Selected AndAlso Li2.Startpunkt_Möglich Then Li2.Modify_Anbindung(True, False, True, True, PS.SnapPoint)
                 End If
             Next
         End If
@@ -279,10 +279,10 @@ Partial Public Class MainWindow
         If Not IsNotInArray(PM, New [Enum]() {ProcessingMode.DXF, ProcessingMode.SIM}) Then
             modul_paint.Screen.Measure = True
             If CurrentMode = MachiningOperation.Selektieren Then
-                PS.Modus = SnapMode.Auto : PS.Maus_Move(Maus.P)
+                PS.Modus = SnapMode.Auto : PS.Maus_Move(Maus.Start)
                 ' The measure start snaps when it lies within 20 screen units of the snap point.
-                If SCR_Dist(Maus.P, PS.P) < 20 Then Maus.P = PS.P
-                Maus.Q = Maus.P
+                If SCR_Dist(Maus.Start, PS.SnapPoint) < 20 Then Maus.Start = PS.SnapPoint
+                Maus.End = Maus.Start
             End If
             Measure_Area = OBJ.Get_Dimensions(OBJ.Any_Selected)
             ' When Get_Dimensions returns an empty area, the outer area from Get_Bereich is
@@ -293,7 +293,7 @@ Partial Public Class MainWindow
     End Sub
     Private Sub Move_M()
         If Not IsNotInArray(PM, New [Enum]() {ProcessingMode.DXF, ProcessingMode.SIM}) Then
-            If CurrentMode = MachiningOperation.Selektieren AndAlso SCR_Dist(Maus.Q, PS.P) < 20 Then Maus.Q = PS.P
+            If CurrentMode = MachiningOperation.Selektieren AndAlso SCR_Dist(Maus.End, PS.SnapPoint) < 20 Then Maus.End = PS.SnapPoint
             Neuzeichnen(RenderQuality.Overlay, "")
         End If
     End Sub
@@ -303,20 +303,20 @@ Partial Public Class MainWindow
         If Not IsNotInArray(CurrentMode, New [Enum]() {MachiningOperation.Selektieren, MachiningOperation.None}) Then PS.Modus = SnapMode.None : Neuzeichnen(RenderQuality.Overlay, "")
     End Sub
     Private Sub Move_None()
-        If PM = ProcessingMode.STL_PREVIEW Then If Not STL Is Nothing Then STL.Maus_Move(Maus.Q)
+        If PM = ProcessingMode.STL_PREVIEW Then If Not STL Is Nothing Then STL.Maus_Move(Maus.End)
         If Not IsInArray(PM, New [Enum]() {ProcessingMode.DXF, ProcessingMode.STL_FREI}) Then Exit Sub
         Select Case CurrentMode
             Case MachiningOperation.Selektieren, MachiningOperation.Order
                 ' SetIfDifferent means items are re-highlighted only when the hovered candidate
                 ' changes. Exactly one item carries the highlight.
-                If Mehrfachauswahl.Multiselect_Items.Count > 1 AndAlso SetIfDifferent(Mehrfachauswahl.Multiselect_Last_Highlight, Mehrfachauswahl.Get_Multiselect_Item(Maus.Q).Item_Index) Then
+                If Mehrfachauswahl.Multiselect_Items.Count > 1 AndAlso SetIfDifferent(Mehrfachauswahl.Multiselect_Last_Highlight, Mehrfachauswahl.Get_Multiselect_Item(Maus.End).Item_Index) Then
                     For Each ITM As SelectableItem In Mehrfachauswahl.Multiselect_Items
                         ITM.Item.Highlight = ITM.Item_Index = Mehrfachauswahl.Multiselect_Last_Highlight
                     Next
                     Neuzeichnen(RenderQuality.Normal, "")
 
                 Else
-                    OBJ.Preview_Nearest(Maus.Q)
+                    OBJ.Preview_Nearest(Maus.End)
                 End If
                 Exit Sub
             Case MachiningOperation.T_Move, MachiningOperation.T_Scale, MachiningOperation.T_Flip : Transform.Check_Mausaktion() : Exit Sub
@@ -333,13 +333,13 @@ Partial Public Class MainWindow
         If CurrentMode = MachiningOperation.Carve AndAlso Arbeitsschritt = 1 Then Carve_Mousemove() : Exit Sub
         If TransformMode <> ToolMode.Edit Then
             If OM = OperationMode.Manual Then OBJ.Linienvorschau()
-            If OM = OperationMode.Auto Then Automatik.Preview(Maus.Q)
+            If OM = OperationMode.Auto Then Automatik.Preview(Maus.End)
         End If
         If TransformMode = ToolMode.Edit AndAlso TXT IsNot Nothing Then
             Dim tc As Cursor = Cursors.Default
             ' Within 15 screen units of the text reference point, the cursor offers moving the
             ' text.
-            If SCR_Dist(Distance2D(TXT.Referenzpunkt, Maus.Q)) < 15 Then tc = Cursor_Move_XY
+            If SCR_Dist(Distance2D(TXT.Referenzpunkt, Maus.End)) < 15 Then tc = Cursor_Move_XY
             If Cursor <> tc Then Cursor = tc
         End If
     End Sub
@@ -350,8 +350,8 @@ Partial Public Class MainWindow
             Else
                 ' The pan offset is kept in screen units, so both points are converted before
                 ' taking the difference.
-                modul_paint.Screen.Shift += New _Punkt.Point4D(WorldXToScreenFloat(Maus.P.X) - WorldXToScreenFloat(Maus.Q.X), WorldYToScreenFloat(Maus.P.Y) - WorldYToScreenFloat(Maus.Q.Y), 0, 0)
-                Maus.P = Maus.Q
+                modul_paint.Screen.Shift += New _Punkt.Point4D(WorldXToScreenFloat(Maus.Start.X) - WorldXToScreenFloat(Maus.End.X), WorldYToScreenFloat(Maus.Start.Y) - WorldYToScreenFloat(Maus.End.Y), 0, 0)
+                Maus.Start = Maus.End
             End If
             Suggest_Repaint(True)
         End If
@@ -360,13 +360,13 @@ Partial Public Class MainWindow
         Dim LI As MachiningItem
 
         If Not Maus_Bewegt(5) Then
-            If CurrentMode = MachiningOperation.Selektieren Then DXF.Select_Nearest(Maus.P)
+            If CurrentMode = MachiningOperation.Selektieren Then DXF.Select_Nearest(Maus.Start)
             If IsInArray(CurrentMode, New [Enum]() {MachiningOperation.Part, MachiningOperation.Hole, MachiningOperation.Engraving, MachiningOperation.Carve, MachiningOperation.Text, MachiningOperation.STL_Select, MachiningOperation.STL_Deselect}) Then If OM = OperationMode.Manual Then OBJ.Click(False)
             If CurrentMode = MachiningOperation.Carve AndAlso OM = OperationMode.Auto Then OBJ.Click(False)
             If CurrentMode = MachiningOperation.Gehrung Then Gehrung.Gehrung_Neu(False)
             If CurrentMode = MachiningOperation.Overcut Then
                 For Each LI In OBJ.SEL_Items
-                    LI.Add_Freifräsung(Maus.P, True)
+                    LI.Add_Freifräsung(Maus.Start, True)
                 Next
             End If
         End If

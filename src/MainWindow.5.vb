@@ -182,8 +182,8 @@ Partial Public Class MainWindow
 
         ' With Winkel = 30 and Z = 15 the stamp is placed at 45. The DXF copy gets the negated
         ' angle.
-        OBJ.Stamp(PS.P, TMP, Winkel + Z)
-        DXF.Tile(1, 1, PS.P.X - P_Ref.X, PS.P.Y - P_Ref.Y, -Winkel - Z)
+        OBJ.Stamp(PS.SnapPoint, TMP, Winkel + Z)
+        DXF.Tile(1, 1, PS.SnapPoint.X - P_Ref.X, PS.SnapPoint.Y - P_Ref.Y, -Winkel - Z)
 
         ' Winkel adds up only on a real stamp. Preview calls leave it unchanged, so the next stamp
         ' continues from the last one placed.

@@ -158,11 +158,11 @@ Public Class Transform
         If Any_Selected() Then
             Select Case CurrentMode
                 Case MachiningOperation.T_Move
-                    Dim LineNR = Rahmen.Nearest_Line(Maus.Q, False)
-                    If SCR_Dist(OBJ.Nearest_Item(Maus.Q, False, True, True, False).Abstand) < 15 OrElse SCR_Dist(DXF.Abstand_Closest_Selected_Line(Maus.Q)) < 15 Then
+                    Dim LineNR = Rahmen.Nearest_Line(Maus.End, False)
+                    If SCR_Dist(OBJ.Nearest_Item(Maus.End, False, True, True, False).Abstand) < 15 OrElse SCR_Dist(DXF.Abstand_Closest_Selected_Line(Maus.End)) < 15 Then
                         C = Cursor_Move_XY
                     End If
-                    If SCR_Dist(_Linie.A2D(LineNR, Maus.Q)) < 15 Then
+                    If SCR_Dist(_Linie.A2D(LineNR, Maus.End)) < 15 Then
                         ' A mostly vertical edge gives the X cursor and a mostly horizontal edge
                         ' gives the Y cursor.
                         If Math.Abs(_Linie.DX(LineNR)) < Math.Abs(_Linie.DY(LineNR)) Then
@@ -172,13 +172,13 @@ Public Class Transform
                         End If
                     End If
 
-                    If SCR_Dist(Maus.Q, Rahmen.Nearest_P(Maus.Q)) < 15 Then C = Cursor_Rotate
+                    If SCR_Dist(Maus.End, Rahmen.Nearest_P(Maus.End)) < 15 Then C = Cursor_Rotate
 
-                    If SCR_Dist(Maus.Q, P_Ref) < 25 Then C = Cursor_Move_XY
+                    If SCR_Dist(Maus.End, P_Ref) < 25 Then C = Cursor_Move_XY
 
                 Case MachiningOperation.T_Flip
-                    Dim dx = SCR_Dist_ABS(P_Ref.X - Maus.Q.X)
-                    Dim dy = SCR_Dist_ABS(P_Ref.Y - Maus.Q.Y)
+                    Dim dx = SCR_Dist_ABS(P_Ref.X - Maus.End.X)
+                    Dim dy = SCR_Dist_ABS(P_Ref.Y - Maus.End.Y)
 
                     ' Being near the vertical axis (small dx) gives the X cursor.
                     If Min(dx, dy) < 15 Then

@@ -169,11 +169,11 @@ Module Umrechnungen
 #Region "Umrechnungen_006_Klick_Tolerenz"
 
     Function Maus_Dist(P As _Punkt.Point4D) As Double
-        Return _Punkt.Distance2D(P, Maus.Q) * modul_paint.Screen.Z
+        Return _Punkt.Distance2D(P, Maus.End) * modul_paint.Screen.Z
     End Function
 
     Function Maus_Close(P As _Punkt.Point4D) As Boolean
-        Return _Punkt.Distance2D(P, Maus.Q) * modul_paint.Screen.Z < 25
+        Return _Punkt.Distance2D(P, Maus.End) * modul_paint.Screen.Z < 25
     End Function
 
 #End Region

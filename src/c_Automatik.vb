@@ -23,7 +23,7 @@ Public Class c_Automatik
 				If Vorschau.Count > 0 Then
 					OBJ.Fertig(Vorschau, Konturtyp, True)
 				Else
-					OBJ.Fertig(New Contour2(PS.P), Konturtyp, True)
+					OBJ.Fertig(New Contour2(PS.SnapPoint), Konturtyp, True)
 				End If
 			End If
 			If TransformMode = ToolMode.Border Then

@@ -29,7 +29,7 @@ Public Class c_Punktsammler
                 Neuzeichnen(RenderQuality.Normal, "")
                 ' Re-runs the snap at the last mouse position, so the new mode's preview appears
                 ' without waiting for the next mouse move.
-                If PS <> SnapMode.None Then Maus_Move(Maus.Q)
+                If PS <> SnapMode.None Then Maus_Move(Maus.End)
             End If
         End Set
     End Property

@@ -6,10 +6,10 @@ Public Module m_Carve
 
     Public Sub Carve_Mousemove()
         Dim MH As Direction = Carvemode
-        If SCR_Dist(Vorschau.Abstand(Maus.Q, Double.MaxValue)) < 10 Then
+        If SCR_Dist(Vorschau.Abstand(Maus.End, Double.MaxValue)) < 10 Then
             Carvemode = Direction.Both
         Else
-            Carvemode = SelectEnum(Vorschau.Punkt_Links(Maus.Q), Direction.Left, Direction.Right)
+            Carvemode = SelectEnum(Vorschau.Punkt_Links(Maus.End), Direction.Left, Direction.Right)
         End If
         If Carvemode <> MH Then
             Neuzeichnen(RenderQuality.Overlay, "")

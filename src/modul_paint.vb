@@ -331,7 +331,7 @@ Module modul_paint
     End If
     ' In manual mode a dotted rubber band runs from the last point to the current point.
     If OM = OperationMode.Manual AndAlso Not PS.Zwischenschritt AndAlso PS.Modus <> Nothing Then
-      Draw_L(G, TK.Last, PS.P, Pen_Thick_Dotted_Blau, False)
+      Draw_L(G, TK.Last, PS.SnapPoint, Pen_Thick_Dotted_Blau, False)
     End If
   End Sub
 
