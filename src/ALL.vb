@@ -47,6 +47,7 @@ Public Enum AxisMotion As Byte
     Move = 0
     Accelerate = 1
     Decelerate = 2
+    Pause = 3
 End Enum
 
 Public Enum OperationMode

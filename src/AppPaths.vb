@@ -3,11 +3,21 @@ Module AppPaths
     Public CMDL_Open_Setup As Boolean = False
     Public CMDL_Open_File As String = ""
     Public Profile As String = ""
+    ''' <summary>Stored with the CAM state; a value holding a path separator is dropped.</summary>
+    Public Update_Type As String = ""
+    ''' <summary>Shown instead of a text that grew to exactly 10003 characters.</summary>
+    Public Clicken As String = ""
     Public Class Dirs
         Public Shared CommonDataDir As String = "", ProfileDir As String = "", AppDataDir As String = "", StartupDir As String = ""
         Public Shared SubDir1 As String = "", SubDir2 As String = "", SubDir3 As String = "", ImageDir As String = ""
         Public Shared SubDir4 As String = "", SubDir5 As String = "", SubDir6 As String = "", SubDir7 As String = ""
         Public Shared TempDir As String = "", SubDir8 As String = ""
+        Public Shared Templates As String = "", Data As String = "", Fonts As String = "", Kundenbilder As String = ""
+        Public Shared Snapshot_Dir As String = "", Tools_Snapshots As String = "", Temp_Images As String = "", Languages As String = "", Hardware As String = ""
+        ''' <summary>
+        ''' The last folders used in the project and CNC file dialogs (the dialogs set them).
+        ''' </summary>
+        Public Shared Workingdir As String = "", CNC_Workingdir As String = ""
         ''' <summary>
         ''' Runs once, on first use of Dirs. Files' initialisers read Dirs, so this always completes
         ''' before any file path is built.
@@ -48,6 +58,18 @@ Module AppPaths
             SubDir7 = Dir_Create(AppDataDir & Str_Gen.Decode({303, 640, 795, 864, 132, 166, 366, 428, 429})) & Str_Gen.Decode({306})
             TempDir = Dir_Create(AppDataDir & Str_Gen.Decode({303, 558, 864})) & Str_Gen.Decode({306})
             SubDir8 = Dir_Create(AppDataDir & Str_Gen.Decode({364, 511, 692, 795, 817, 232})) & Str_Gen.Decode({306})
+            Templates = Dir_Create(AppDataDir & "Templates") & Str_Gen.Decode({306})
+            Data = Dir_Create(AppDataDir & "Backups") & Str_Gen.Decode({306})
+            Fonts = Dir_Create(AppDataDir & "Fonts") & Str_Gen.Decode({306})
+            Kundenbilder = Dir_Create(AppDataDir & "Pictures") & Str_Gen.Decode({306})
+            Languages = Dir_Create(AppDataDir & "Languages") & Str_Gen.Decode({306})
+            ' Undo snapshots and the item snapshots they name, cleared with them. Tool snapshots
+            ' are never cleared: a tool keeps its snapshot name while unchanged.
+            Snapshot_Dir = Dir_Create(TempDir & "Undo") & Str_Gen.Decode({306})
+            Tools_Snapshots = Dir_Create(TempDir & "Tools") & Str_Gen.Decode({306})
+            Temp_Images = Dir_Create(TempDir & "Images") & Str_Gen.Decode({306})
+            ' Shipped with the program: programmer presets, avrdude and its helpers.
+            Hardware = Dir_Create(StartupDir & "Hardware") & Str_Gen.Decode({306})
         End Sub
     End Class
     ''' <summary>
@@ -76,6 +98,28 @@ Module AppPaths
         Public Shared Path19 As String = AppPaths.Dirs.ProfileDir & Str_Gen.Decode({75, 102, 343, 378, 607, 811, 815, 855, 200, 771, 815, 860, 937, 118, 391, 640, 993, 314, 322, 692, 872, 970, 972, 1013, 97, 378, 479, 811, 815, 836, 939, 968, 132})
         Public Shared Path20 As String = AppPaths.Dirs.SubDir6 & Str_Gen.Decode({56, 378, 972, 145, 272, 443, 641, 799, 832, 972})
         Public Shared Path21 As String = AppPaths.Dirs.ProfileDir & Str_Gen.Decode({533, 623, 795, 112, 345, 404, 923, 939, 968, 132})
+        ' The first six are the settings files Zipper exports and restores together.
+        Public Shared CAM_Path As String = Dirs.ProfileDir & "CAM_Setup.txt"
+        Public Shared Tool As String = Dirs.ProfileDir & "CAM_State.txt"
+        Public Shared PP_Path As String = Dirs.ProfileDir & "PP.txt"
+        Public Shared CNC_Working As String = Dirs.ProfileDir & "CNC_Setup.txt"
+        Public Shared CNC_Current_Settings As String = Dirs.ProfileDir & "CNC_State.txt"
+        Public Shared Origin As String = Dirs.ProfileDir & "CNC_Origin.txt"
+        Public Shared Profile_File As String = Dirs.ProfileDir & "CNC_Open.txt"
+        Public Shared Tools_File As String = Dirs.ProfileDir & "Tools.e12t"
+        Public Shared HW_Defaults As String = Dirs.ProfileDir & "HW_Defaults.txt"
+        Public Shared HW_Settings As String = Dirs.ProfileDir & "HW_Settings.txt"
+        Public Shared M328_Backup As String = Dirs.AppDataDir & "M328_Backup.bin"
+        Public Shared M2560_Backup As String = Dirs.AppDataDir & "M2560_Backup.bin"
+        Public Shared Clipboard_File As String = Dirs.TempDir & "Clipboard.e12"
+        Public Shared DXF_Edit_File As String = Dirs.TempDir & "Edit.dxf"
+        Public Shared CNC_Temp As String = Dirs.TempDir & "CNC_Program.nc"
+        Public Shared Config_TMP As String = Dirs.TempDir & "CNC_Setup.tmp"
+        Public Shared Temp_JPG As String = Dirs.Temp_Images & "Image.jpg"
+        Public Shared Temp_PNG As String = Dirs.Temp_Images & "Image.png"
+        Public Shared AVRDude As String = Dirs.Hardware & "avrdude.exe"
+        Public Shared EEProm As String = Dirs.Hardware & "EEProm.hex"
+        Public Shared Bezugsquellen As String = Dirs.Hardware & "Bezugsquellen.txt"
         Public Shared ExeLocation As String = System.Reflection.Assembly.GetExecutingAssembly.Location
         Public Shared TempCounter As Integer = 0
         Public Shared Function ModeDir() As Object
@@ -83,11 +127,11 @@ Module AppPaths
             Return AppPaths.Dirs.ProfileDir & Str_Gen.Decode({439, 628, 857, 30, 443, 872, 886, 916, 200}) & SelectText(Version.CNC_Mode, Str_Gen.Decode({439, 972, 166}), Str_Gen.Decode({439, 443, 467})) & Str_Gen.Decode({215, 334, 872, 118})
         End Function
         Public Shared Function Tools_Def(Optional Force_Remote As Boolean = False) As String
-            ' AndAlso binds tighter than OrElse. Force_Remote returns the c_TLS.Path location even
+            ' AndAlso binds tighter than OrElse. Force_Remote returns the c_Tools.Path location even
             ' when that path is empty or missing. Otherwise that location is used only if it
             ' exists.
-            If Force_Remote OrElse c_TLS.Path <> "" AndAlso Dir_Exists(c_TLS.Path) Then
-                Return Set_Last_Char(c_TLS.Path, CChar(Str_Gen.Decode({306}))) & Str_Gen.Decode({303, 497, 563, 872, 916, 26, 377, 851, 986, 57, 143, 272, 366})
+            If Force_Remote OrElse c_Tools.Path <> "" AndAlso Dir_Exists(c_Tools.Path) Then
+                Return Set_Last_Char(c_Tools.Path, CChar(Str_Gen.Decode({306}))) & Str_Gen.Decode({303, 497, 563, 872, 916, 26, 377, 851, 986, 57, 143, 272, 366})
             Else
                 Return AppPaths.Dirs.ProfileDir & Str_Gen.Decode({303, 497, 563, 872, 916, 26, 377, 851, 986, 57, 143, 272, 366})
             End If

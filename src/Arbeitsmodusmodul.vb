@@ -20,8 +20,8 @@ Module Arbeitsmodusmodul
    'Sicheren Arbeitsmodus herstellen
     Sub Enter_Safe_State()
         ' Passing through None forces the old mode to finish and reset even when Selektieren is
-        ' already active. This only happens in DXF_CAM.
-        If PM = ProcessingMode.DXF_CAM Then AM_Start(MachiningOperation.None) : AM_Start(MachiningOperation.Selektieren)
+        ' already active. This only happens in DXF mode.
+        If PM = ProcessingMode.DXF Then AM_Start(MachiningOperation.None) : AM_Start(MachiningOperation.Selektieren)
     End Sub
 
     'Neuen Arbeitsmodus starten
@@ -46,7 +46,7 @@ Module Arbeitsmodusmodul
         If IsInArray(PM, ProcessingMode.STL_FREI) Then AM_Start_STL()
         ' Both start routines read CurrentMode, so they must run after it is assigned.
         ' AM_Abschluss runs before that because it treats CurrentMode as the old mode.
-        If PM = ProcessingMode.DXF_CAM Then AM_Start_DXF()
+        If PM = ProcessingMode.DXF Then AM_Start_DXF()
 
         'Runde Sache!
         mw.Update_MW(RenderQuality.Overlay)
@@ -82,7 +82,7 @@ Module Arbeitsmodusmodul
             Case = MachiningOperation.Hole : SetContourSettings(SelectionKind.Hole, OperationMode.Auto, SnapMode.None, Direction.None)
             Case = MachiningOperation.Engraving : SetContourSettings(SelectionKind.Engraving, OperationMode.Auto, SnapMode.None, Direction.Direct)
             ' An unsuitable tool only triggers a message; the mode still starts.
-            Case = MachiningOperation.Carve : SetContourSettings(SelectionKind.Carve, OperationMode.Auto, SnapMode.None, Direction.None) : If Invalid_Carvetool(TLS.Tool) <> "" Then mb("MSG_Carve_Tool_Unsuitable", {TLS.Tool}, True)
+            Case = MachiningOperation.Carve : SetContourSettings(SelectionKind.Carve, OperationMode.Auto, SnapMode.None, Direction.None) : If Invalid_Carvetool(TLS.Tool) <> "" Then Dialogs.Show_Message("MSG_Carve_Tool_Unsuitable", {TLS.Tool}, True)
 
             'Erzeugung Bohrer
             Case = MachiningOperation.Drill : SetContourSettings(SelectionKind.Drill, OperationMode.None, SnapMode.Auto, Direction.None)

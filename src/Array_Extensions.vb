@@ -20,23 +20,6 @@ Module Array_Extensions
         ReDim A(SX)
         For X As Int32 = 0 To SX : ReDim A(X)(SY) : Next : End Sub
 
-    ''' <summary>
-    ''' Row 0's length is used for every row, so the array must be rectangular. An empty array
-    ''' returns Int16.MaxValue.
-    ''' </summary>
-    <Runtime.CompilerServices.Extension> Function Min(ByRef A()() As Int16) As Int16
-        Min = Int16.MaxValue
-        For X As Int32 = 0 To UBound(A) : For Y As Int32 = 0 To UBound(A(0)) : If A(X)(Y) < Min Then Min = A(X)(Y)
-            Next Y : Next : End Function
-
-    ''' <summary>
-    ''' The same rectangular rule applies. An empty array returns Int16.MinValue.
-    ''' </summary>
-    <Runtime.CompilerServices.Extension> Function Max(ByRef A()() As Int16) As Int16
-        Max = Int16.MinValue
-        For X As Int32 = 0 To UBound(A) : For Y As Int32 = 0 To UBound(A(0)) : If A(X)(Y) > Max Then Max = A(X)(Y)
-            Next Y : Next : End Function
-
     <Runtime.CompilerServices.Extension> Sub Init(ByRef A() As Int32, Optional V As Int32 = 0)
         For I As Int32 = 0 To UBound(A) : A(I) = V : Next : End Sub
     ''' <summary>
@@ -218,5 +201,17 @@ CN:     Next
         For I As Int32 = 0 To CNT(B) : If I + O > CNT(A) OrElse A(I + O) <> B(I) Then Return False
         Next : Return True : End Function
 
+
+    ''' <summary>
+    ''' Returns the last valid index, or -1 for an empty list, for use as a For upper bound.
+    ''' </summary>
+    <Runtime.CompilerServices.Extension> Public Function CNT(Of T)(ByVal L As List(Of T)) As Integer
+        CNT = L.Count - 1
+    End Function
+
+    <Runtime.CompilerServices.Extension> Public Function CNT(ByVal S As String) As Integer
+        ' Returns -1 for "", so "0 To CNT" loops run zero times.
+        Return S.Length - 1
+    End Function
 End Module
 End Namespace

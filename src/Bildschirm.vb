@@ -32,13 +32,13 @@ Module Bildschirm
         ' Bounds count only if over 200 wide and high and, shrunk by 100 per side, fit one screen;
         ' 1000×800 at 50,50 tests 150,150,800,600.
         If XP.Z > 200 AndAlso XP.R > 200 Then
-            For Each XS In Screen.AllScreens : OK.SetIfTrue(XS.Bounds.Contains(New Rectangle(XP.X + 100, XP.Y + 100, XP.Z - 200, XP.R - 200)), True) : Next
+            For Each XS In System.Windows.Forms.Screen.AllScreens : OK.SetIfTrue(XS.Bounds.Contains(New Rectangle(XP.X + 100, XP.Y + 100, XP.Z - 200, XP.R - 200)), True) : Next
 
         End If
 
         ' Otherwise use the primary working area less a 20 px margin.
         If Not OK Then
-            Dim XSA = Screen.PrimaryScreen.WorkingArea
+            Dim XSA = System.Windows.Forms.Screen.PrimaryScreen.WorkingArea
             F.Location = New Point(XSA.Location.X + 20, XSA.Location.Y + 20)
             F.Size = New Size(XSA.Width - 40, XSA.Height - 40)
             Exit Sub

@@ -1,5 +1,4 @@
 Imports System.Drawing.Imaging
-Imports System.Drawing.Bitmap
 Imports System.Runtime.InteropServices
 
 Namespace Calleza

@@ -105,15 +105,15 @@ Module Bitmapfunktionen
     Public Function JPG_PNG(ByRef BMP As Bitmap) As String
         If BMP Is Nothing Then Return ""
         ' Old files are deleted first, so sizes from an earlier call cannot be compared.
-        File_Delete(AppPaths.Temp.JPG)
-        File_Delete(AppPaths.Temp.PNG)
+        File_Delete(AppPaths.Files.Temp_JPG)
+        File_Delete(AppPaths.Files.Temp_PNG)
         Try
-            BMP.Save(AppPaths.Temp.JPG, Imaging.ImageFormat.Jpeg)
-            BMP.Save(AppPaths.Temp.PNG, Imaging.ImageFormat.Png)
+            BMP.Save(AppPaths.Files.Temp_JPG, Imaging.ImageFormat.Jpeg)
+            BMP.Save(AppPaths.Files.Temp_PNG, Imaging.ImageFormat.Png)
             ' JPEG is chosen only when the PNG is more than 1.5 times larger. Example: JPG 100 KB
             ' against PNG 160 KB gives JPG; against PNG 140 KB it gives PNG.
-            If File_Size(AppPaths.Temp.JPG) * 1.5 < File_Size(AppPaths.Temp.PNG) Then Return AppPaths.Temp.JPG
-            Return AppPaths.Temp.PNG
+            If File_Size(AppPaths.Files.Temp_JPG) * 1.5 < File_Size(AppPaths.Files.Temp_PNG) Then Return AppPaths.Files.Temp_JPG
+            Return AppPaths.Files.Temp_PNG
         Catch ex As Exception
 
         End Try

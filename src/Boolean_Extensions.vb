@@ -11,7 +11,7 @@ Module Boolean_Extensions
 ''' Returns the value B had before the call and always leaves it False, so a set flag is consumed by
 ''' the first reader only.
 ''' </summary>
-Public Function ReadAndReset(ByRef B As Boolean) As Boolean
+<Runtime.CompilerServices.Extension> Public Function ReadAndReset(ByRef B As Boolean) As Boolean
 
     ReadAndReset = B
     B = False
@@ -22,7 +22,7 @@ End Function
 ''' Returns True only if B was False, then sets it, so only the first call after a reset reports
 ''' True.
 ''' </summary>
-Public Function ReadInverseAndSet(ByRef B As Boolean) As Boolean
+<Runtime.CompilerServices.Extension> Public Function ReadInverseAndSet(ByRef B As Boolean) As Boolean
 
     ReadInverseAndSet = Not B
     B = True
@@ -30,7 +30,7 @@ Public Function ReadInverseAndSet(ByRef B As Boolean) As Boolean
 End Function
 
 
-Public Function ReadAndSet(ByRef B As Boolean) As Boolean
+<Runtime.CompilerServices.Extension> Public Function ReadAndSet(ByRef B As Boolean) As Boolean
 
     ReadAndSet = B
     B = True
@@ -45,30 +45,10 @@ Public Function ReadInverseAndReset(ByRef B As Boolean) As Boolean
 End Function
 
 ''' <summary>
-''' Returns True only when B actually changed; an equal V leaves B untouched and returns False.
-''' </summary>
-Public Function SetIfDifferent(ByRef B As Boolean, ByVal V As Boolean)
-
-    If B = V Then SetIfDifferent = False : Exit Function
-
-    B = V
-    SetIfDifferent = True
-
-End Function
-
-''' <summary>
-''' Returns the new value of B, not the old one.
-''' </summary>
-Public Function Toggle(ByRef B As Boolean) As Boolean
-    Toggle = Not B
-    B = Toggle
-End Function
-
-''' <summary>
 ''' When B is False, A is left unchanged. With the default V, a True condition latches A to True and
 ''' a later False condition cannot clear it.
 ''' </summary>
-Public Sub SetIfTrue(ByRef A As Boolean, ByVal B As Boolean, Optional ByVal V As Boolean = True)
+<Runtime.CompilerServices.Extension> Public Sub SetIfTrue(ByRef A As Boolean, ByVal B As Boolean, Optional ByVal V As Boolean = True)
 
     If B Then A = V
 
@@ -81,19 +61,19 @@ Public Sub SetIfFalse(ByRef A As Boolean, ByVal B As Boolean, ByVal V As Boolean
 End Sub
 
 
-Public Function SelectBitmap(ByVal A As Boolean, ByVal T As Bitmap, ByVal F As Bitmap) As Bitmap
+<Runtime.CompilerServices.Extension> Public Function SelectBitmap(ByVal A As Boolean, ByVal T As Bitmap, ByVal F As Bitmap) As Bitmap
 
     If A Then Return T Else Return F
 
 End Function
 
-Public Function SelectColor(ByVal B As Boolean, ByVal T As Color, ByVal F As Color) As Color
+<Runtime.CompilerServices.Extension> Public Function SelectColor(ByVal B As Boolean, ByVal T As Color, ByVal F As Color) As Color
 
     If B Then Return T Else Return F
 
 End Function
 
-Public Function SelectPen(ByVal B As Boolean, ByVal T As Pen, ByVal F As Pen) As Pen
+<Runtime.CompilerServices.Extension> Public Function SelectPen(ByVal B As Boolean, ByVal T As Pen, ByVal F As Pen) As Pen
 
     If B Then Return T Else Return F
 
@@ -107,7 +87,7 @@ Public Function SelectPoint(ByVal B As Boolean, ByVal T As _Punkt.Point4D, ByVal
 End Function
 
 
-Public Function SelectBrush(ByVal A As Boolean, ByVal T As Brush, ByVal F As Brush) As Brush
+<Runtime.CompilerServices.Extension> Public Function SelectBrush(ByVal A As Boolean, ByVal T As Brush, ByVal F As Brush) As Brush
 
     If A Then Return T Else Return F
 
@@ -117,7 +97,7 @@ End Function
 ''' <summary>
 ''' The defaults turn a condition into 1 or 0, so results can be summed or multiplied.
 ''' </summary>
-Public Function SelectDouble(ByVal B As Boolean, Optional ByVal T As Double = 1, Optional ByVal F As Double = 0) As Double
+<Runtime.CompilerServices.Extension> Public Function SelectDouble(ByVal B As Boolean, Optional ByVal T As Double = 1, Optional ByVal F As Double = 0) As Double
 
     If B Then Return T Else Return F
 
@@ -126,19 +106,19 @@ End Function
 ''' <summary>
 ''' Gives a sign factor: 1 for True, -1 for False.
 ''' </summary>
-Public Function Pos_Neg(ByVal B As Boolean) As Double
+<Runtime.CompilerServices.Extension> Public Function Pos_Neg(ByVal B As Boolean) As Double
 
     If B Then Return 1 Else Return -1
 
 End Function
 
-Public Function SelectInt(ByVal B As Boolean, Optional ByVal T As Integer = 1, Optional ByVal F As Integer = 0) As Integer
+<Runtime.CompilerServices.Extension> Public Function SelectInt(ByVal B As Boolean, Optional ByVal T As Integer = 1, Optional ByVal F As Integer = 0) As Integer
 
     If B Then Return T Else Return F
 
 End Function
 
-Public Function SelectByte(ByVal B As Boolean, Optional ByVal T As Byte = 1, Optional ByVal F As Byte = 0) As Byte
+<Runtime.CompilerServices.Extension> Public Function SelectByte(ByVal B As Boolean, Optional ByVal T As Byte = 1, Optional ByVal F As Byte = 0) As Byte
 
     If B Then Return T Else Return F
 
@@ -150,7 +130,7 @@ Public Function SelectEnum(ByVal B As Boolean, ByVal T As [Enum], ByVal F As [En
 
 End Function
 
-Public Function SelectText(ByVal B As Boolean, Optional ByVal T As String = "yes", Optional ByVal F As String = "no") As String
+<Runtime.CompilerServices.Extension> Public Function SelectText(ByVal B As Boolean, Optional ByVal T As String = "yes", Optional ByVal F As String = "no") As String
 
     If B Then Return T Else Return F
 
@@ -167,7 +147,7 @@ End Function
 ''' STR_IO writes this letter. On read, To_B has to accept it again, so changing these letters
 ''' affects stored settings text.
 ''' </summary>
-Public Function YesNoLetter(ByVal B As Boolean) As String
+<Runtime.CompilerServices.Extension> Public Function YesNoLetter(ByVal B As Boolean) As String
 
     If B Then Return "Y" Else Return "N"
 End Function

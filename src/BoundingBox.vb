@@ -338,10 +338,10 @@ Namespace Calleza
         ''' Either endpoint inside is enough. Rejection uses the segment's own bounding box.
         ''' </summary>
         Public Function Inside_or_Touching(B As PathSegment) As Boolean
-            If Inside(B.P_First()) Then
+            If Inside(B.P_First) Then
                 Return True
             End If
-            If Inside(B.P_Last()) Then
+            If Inside(B.P_Last) Then
                 Return True
             End If
 

@@ -10,7 +10,7 @@ Module Byte_Extensions
 ''' <summary>
 ''' Both bounds are inclusive.
 ''' </summary>
-Public Function In_Range(ByVal V As Byte, ByVal A As Byte, ByVal B As Byte) As Boolean
+<Runtime.CompilerServices.Extension> Public Function In_Range(ByVal V As Byte, ByVal A As Byte, ByVal B As Byte) As Boolean
     Return V >= A AndAlso V <= B
 End Function
 
@@ -41,12 +41,12 @@ Function CLR_Bit(ByRef B As Byte, ByVal Bit As Byte) As Byte
 End Function
 
 
-Function W_Bit(ByRef B As Byte, ByVal Bit As Byte, ByVal V As Boolean) As Byte
+<Runtime.CompilerServices.Extension> Function W_Bit(ByRef B As Byte, ByVal Bit As Byte, ByVal V As Boolean) As Byte
 
     If V Then Return SET_Bit(B, Bit) Else Return CLR_Bit(B, Bit)
 End Function
 
-Function TestBit(ByVal B As Byte, ByVal Bit As Byte) As Boolean
+<Runtime.CompilerServices.Extension> Function TestBit(ByVal B As Byte, ByVal Bit As Byte) As Boolean
     Return (B And Konstanten.B_8(Bit)) <> 0
 End Function
 
@@ -190,7 +190,7 @@ Public Function Sub_Array(ByVal B() As Byte, Optional ByVal ST As Integer = 0, O
 End Function
 
 
-Public Function Translate(ByVal B As Byte, ByVal A() As Integer, ByVal S() As String) As String
+<Runtime.CompilerServices.Extension> Public Function Translate(ByVal B As Byte, ByVal A() As Integer, ByVal S() As String) As String
 
     Return IntHelper.Translate(CInt(B), A, S, "")
 

@@ -42,7 +42,7 @@ Public Class c_Setting
         If R AndAlso Typ <> "" Then If ReadString("Type") <> Typ Then Invalid = True
         ' Write mode always stores Version, which Version() reads back, and Type when one is
         ' given.
-        If IsWriting Then Values("Version") = Calleza.Version.Current
+        If IsWriting Then Values("Version") = Calleza.Version.Number
         If IsWriting AndAlso Typ <> "" Then Values("Type") = Typ
     End Sub
     ''' <summary>
@@ -252,7 +252,7 @@ Public Class c_Setting
     Public Function CheckType(T As String) As Boolean
         Dim T_R As String = T
         SyncString(T_R, "Setting type")
-        If T_R <> "" AndAlso Strings.Ungleich(T_R, T) Then Messages.Show("MSG_Wrong_Setting_Type", {Datei}, True) : Return False
+        If T_R <> "" AndAlso Strings.Ungleich(T_R, T) Then Dialogs.Show_Message("MSG_Wrong_Setting_Type", {Datei}, True) : Return False
         Return True
     End Function
 
@@ -358,7 +358,7 @@ Public Class c_Setting
         If Contains_Key(K) Then Return CUInt(Strings.ParseUInt64(ReadString(K))) Else Return UInt32.MaxValue
     End Function
     Public Sub SyncPoint(ByRef P As _Punkt.Point4D, K As String, Optional Min As Double = -Double.MaxValue, Optional Max As Double = Double.MaxValue)
-        For Z As Axis = Axis.AxisX To Axis.Z
+        For Z As Axis = Axis.AxisX To Axis.AxisZ
             SyncDouble(P(Z), K & " " & Z.ToString(), , Min, Max)
         Next
     End Sub
@@ -366,7 +366,7 @@ Public Class c_Setting
         Dim S As String = ""
         If IsWriting Then
             For IND As Int32 = 0 To P.Count - 1
-                For Z As Axis = Axis.AxisX To Axis.Z
+                For Z As Axis = Axis.AxisX To Axis.AxisZ
                     S &= To_Str.FormatOrDefault(P(IND)(Z), "G17") & ";"
                 Next
             Next

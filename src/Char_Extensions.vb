@@ -5,7 +5,7 @@ Imports System.Drawing.Text
 Namespace Calleza
 Module Char_Extensions
 
-Public Function Is_Operator(ByVal C As Char) As Boolean
+<Runtime.CompilerServices.Extension> Public Function Is_Operator(ByVal C As Char) As Boolean
     Return ContainsChar(C, {"*"c, "/"c, "+"c, "-"c})
 End Function
 
@@ -13,7 +13,7 @@ End Function
 ''' Tests a single character that may occur in a number. Signs count, and both "." and "," are
 ''' accepted as decimal separators.
 ''' </summary>
-Public Function Is_Number(ByVal C As Char) As Boolean
+<Runtime.CompilerServices.Extension> Public Function Is_Number(ByVal C As Char) As Boolean
     Return ContainsChar(C, {"0"c, "1"c, "2"c, "3"c, "4"c, "5"c, "6"c, "7"c, "8"c, "9"c, "."c, ","c, "+"c, "-"c})
 End Function
 
@@ -32,12 +32,8 @@ Public Function ContainsChar(ByVal C As Char, ByVal L() As Char) As Boolean
     Next
 End Function
 
-Public Function Is_None_Of(ByVal C As Char, ByVal L() As Char) As Boolean
+<Runtime.CompilerServices.Extension> Public Function Is_None_Of(ByVal C As Char, ByVal ParamArray L() As Char) As Boolean
     Return Not ContainsChar(C, L)
-End Function
-
-Public Function I_Range(ByVal C As Char, ByVal MN As Char, ByVal MX As Char) As Boolean
-    Return C >= MN AndAlso C <= MX
 End Function
 
 ''' <summary>
@@ -46,10 +42,6 @@ End Function
 ''' </summary>
 Public Function ToLetterIndex(ByVal C As Char) As Byte
     Return CByte(Asc(C) - Asc("A"))
-End Function
-
-Public Function Quote(ByVal C As Char) As String
-    Return """" & C & """"
 End Function
 
 End Module

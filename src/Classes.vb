@@ -22,7 +22,7 @@ Public Class c_Averager
             End If
         End If
         SUM += I
-        IntHelper.SetIfLower(Minimum, CInt(I)) : IntHelper.SetIfHigher(Maximum, CInt(I))
+        Double_Extensions.SetIfLower(Minimum, CInt(I)) : IntHelper.SetIfHigher(Maximum, CInt(I))
         T_SUM += T : SampleCount += 1
     End Sub
 

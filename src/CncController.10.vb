@@ -23,12 +23,12 @@ Partial Public Class CncController
                             Loop Until Millisekunden(T) > 200
                         Else
                             'bewegen
-                            If Not Lock(ControlMessage.Key) Then Exit Sub
+                            If Not Lock(ControlMessage.Tastatur) Then Exit Sub
                             Man_Motion_Start(False, V)
                             ' Keys are re-read each pass until no direction key is held.
                             Do Until Null(V)
                                 ' Max maps a -1 single-step level read mid-motion to level 0.
-                                Man_Motion_Update(V, VEC_L(V * KeyboardMap.F(Max(F, 0)) * Fmax / 10000))
+                                Man_Motion_Update(V, VEC_L(V * KeyboardMap.FeedLevels(Max(F, 0)) * Fmax / 10000))
                                 K = m_Tastatur.Get_Hotkey(False, False)
                                 V = KB_Dir(K) : F = KB_Feed(K)
                             Loop
@@ -61,10 +61,10 @@ Partial Public Class CncController
                     If H.Hotkey = "CNC_START" AndAlso H.Pressed Then m_Tastatur.EscapePressed = True : Exit Sub
                     ' Feed override steps +0.25/-0.5 within 0..100, and spindle override ±1 within
                     ' 0..200; both apply only when the handwheel is not driving them.
-                    If Not Handwheel.F_EN AndAlso H.Hotkey = "F_UP" Then FeedOverride = Clamp(FeedOverride + 0.25, 0, 100)
-                    If Not Handwheel.F_EN AndAlso H.Hotkey = "F_DN" Then FeedOverride = Clamp(FeedOverride - 0.5, 0, 100)
-                    If Not Handwheel.S_EN AndAlso H.Hotkey = "S_UP" Then SpeedOverride = Clamp(SpeedOverride + 1, 0, 200)
-                    If Not Handwheel.S_EN AndAlso H.Hotkey = "S_DN" Then SpeedOverride = Clamp(SpeedOverride - 1, 0, 200)
+                    If Not Handwheel.FeedKnobEnabled AndAlso H.Hotkey = "F_UP" Then FeedOverride = Clamp(FeedOverride + 0.25, 0, 100)
+                    If Not Handwheel.FeedKnobEnabled AndAlso H.Hotkey = "F_DN" Then FeedOverride = Clamp(FeedOverride - 0.5, 0, 100)
+                    If Not Handwheel.SpindleKnobEnabled AndAlso H.Hotkey = "S_UP" Then SpeedOverride = Clamp(SpeedOverride + 1, 0, 200)
+                    If Not Handwheel.SpindleKnobEnabled AndAlso H.Hotkey = "S_DN" Then SpeedOverride = Clamp(SpeedOverride - 1, 0, 200)
                 Else
                     If H.Hotkey = "CNC_START" AndAlso H.Time > 500 Then _KB_Suppress_ID = H.Id : Req_Prog_Start = True 'Hier kann nicht pressed als Bedingung stehen (!)
                     If H.Hotkey = "KB_EN" AndAlso H.Pressed Then Debugging.Write("KB", "", "", "", "", "", "", "", "", "", "", "") : CNC_WND.Tastatur(Not KB_Active, True) : CNC_WND.ActiveControl = Nothing
@@ -72,7 +72,7 @@ Partial Public Class CncController
                     If H.Hotkey = "SPINDLE_START" Then If (SPINDLE_ON AndAlso H.Pressed) OrElse (Not SPINDLE_ON AndAlso H.Time > 500) Then _KB_Suppress_ID = H.Id : Spindle_SET(Not SPINDLE_ON, -1, False, True, False)
                     If H.Hotkey = "WLS" AndAlso H.Time > 500 Then _KB_Suppress_ID = H.Id : ToolSetter.Tool_Measure(False, True, False, False)
                     ' Unlock runs only if Out_TGL was obtained.
-                    If H.Pressed AndAlso H.Hotkey(0) = "O" AndAlso IntHelper.I_Range(N, 0, 15) AndAlso Lock(ControlMessage.Out_TGL) Then Toggle_Output(N, False) : Unlock()
+                    If H.Pressed AndAlso H.Hotkey(0) = "O" AndAlso IntHelper.I_Range(N, 0, 15) AndAlso Lock(ControlMessage.Output) Then Toggle_Output(N, False) : Unlock()
                     If H.Hotkey = "ANHALTEN" Then Stoppen(True)
                 End If
 
@@ -129,7 +129,7 @@ Partial Public Class CncController
     ''' successful Identify, and USB is closed afterwards either way.
     ''' </summary>
     Public Sub Auto_Port()
-        If Firmware.Calleza_Original() AndAlso Lock(ControlMessage.VG_EN) Then
+        If Firmware.Calleza_Original() AndAlso Lock(ControlMessage.Autoport) Then
             'VON HINTEN PROBIEREN, USB-EINSTECKREIHENFOLGE!
             For Each S In SerialPort.GetPortNames.Reverse
                 ' A failing port is skipped so the scan goes on.
@@ -281,7 +281,7 @@ Partial Public Class CncController
             Trägheit = (New _Punkt.Point4D(100) - Inertia) * 0.01 * Fmax
             Dim Text = Read_Textdatei_Lines(D, TextEncoding.UTF8, False, False, False, False, False, ChrW(0))
 
-            For Each N In Text
+            For Each N As String In Text
                 Zeile = New c_Code_Line(N, Zeile.Spindle_On, J_Index + 1, Zeile.Tool)
                 With Zeile 'DIESER BEREICH RUF UPDATE_LINE AUF, DAHER MUSS MAN HIER EIBE LITTLE BIT AUFPASSEN BEIM AUFTEILEN VON MEHREREN SACHEN IN PROGRAMMCODE
                     If J_Index < 100 AndAlso Enthält(N, "LASERGRAVUR") Then Lasermode = True
@@ -330,7 +330,7 @@ Partial Public Class CncController
 
 
                     'PFAD DEFINIEREN
-                    If Double_Extensions.I_Range(G, 0, 3) Then
+                    If IntHelper.I_Range(G, 0, 3) Then
                         Old_G23_Dir = G
                         If ABS_XYZ Then 'ABS/INC
                             Ablage3d = New _Punkt.Point4D(ReadCodeValue(.CMD, "X", Ablage3d.X, Old_Einheiten), ReadCodeValue(.CMD, "Y", Ablage3d.Y, Old_Einheiten) _
@@ -385,7 +385,7 @@ Partial Public Class CncController
                                 If Ablage3d_Rel.Z < 0 Then .Picture = GCodeCommand.G03_Up
                                 If Ablage3d_Rel.Z > 0 Then .Picture = GCodeCommand.G03_Down
                         End Select
-                    ElseIf Double_Extensions.I_Range(G, 0, 3) Then
+                    ElseIf IntHelper.I_Range(G, 0, 3) Then
                         .Picture = GCodeCommand.GXX
                     End If
 
@@ -409,19 +409,19 @@ Partial Public Class CncController
         Loop
 
         If NcLines.Count >= 2 Then
-            If Invalid_CMDS <> "" Then MessageDialog.Show_Info("MSG_CNC_Prog_Invalid_Commands", {Invalid_CMDS}, True)
+            If Invalid_CMDS <> "" Then Dialogs.Show_Message("MSG_CNC_Prog_Invalid_Commands", {Invalid_CMDS}, True)
             ' The Else covers the whole condition: with no angle, or when rotation is declined,
             ' the program is recalculated and the angle cleared.
-            If Last_Angle <> 0 AndAlso MessageDialog.Ask("MSG_Turn_CNC_Prog", {D2S(Last_Angle, Unit2.Float_4, "", True, -1, False, False, "")}) Then Mirror_Rotate(0, 0, Last_Angle) Else Recalc() : Last_Angle = 0
+            If Last_Angle <> 0 AndAlso Dialogs.Ask_Yes_No("MSG_Turn_CNC_Prog", {D2S(Last_Angle, Unit2.Float_4, "", True, -1, False, False, "")}) Then Mirror_Rotate(0, 0, Last_Angle) Else Recalc() : Last_Angle = 0
         End If
 
 
         'CNC_WND-update
         CNC_WND.Set_Caption(D, Ü("CNC_Program_Runtime", Zeit_Str(Estimate)))
-        If Last_File = D AndAlso D <> AppPaths.Files.Temp_Program Then
+        If Last_File = D AndAlso D <> AppPaths.Files.CNC_Temp Then
             ' Resume is offered only for the same non-temporary file and only if the saved line
             ' lies inside it.
-            If Last_Line > 0 AndAlso Last_Line < J_Index AndAlso MessageDialog.Ask("MSG_Prog_Resume", {CStr(Last_Line + 1)}) Then Aktuelle_Zeile = Last_Line
+            If Last_Line > 0 AndAlso Last_Line < J_Index AndAlso Dialogs.Ask_Yes_No("MSG_Prog_Resume", {CStr(Last_Line + 1)}) Then Aktuelle_Zeile = Last_Line
         End If
         ToolChanger.Analyze_Toolchanges()
         Last_File = D

@@ -2,7 +2,6 @@ Namespace Calleza
 Partial Public Class CncController
     'get current position in mm, according to machine coordinates
     Public Pos As _Punkt.Point4D
-    Private Const Ramp_Jump_Near As Double = 0.1
     Public SpeedOverride As Double
 
     Public LevelStartPoint As _Punkt.Point4D
@@ -23,7 +22,7 @@ Partial Public Class CncController
             C = LevelCrosswise
         End If
 
-        If Lock(ControlMessage.SurfaceControl) Then
+        If Lock(ControlMessage.Leveling) Then
             With CNC_WND
                 'Buttons Aktivieren
                 .CNC_BTN_LVL_LP.Aktiv = False
@@ -93,7 +92,7 @@ Partial Public Class CncController
                     If EscapePressed AndAlso Not State.E Then
                         Unlock()
                         EscapePressed = False
-                        Lock(ControlMessage.SurfaceControl)
+                        Lock(ControlMessage.Leveling)
                     End If
                     MoveRelativeMm(1, Axis.AxisZ)
 
@@ -172,7 +171,7 @@ Partial Public Class CncController
                 If ALT AndAlso (Not An) Then OUT_OFF_TIME(I) = Now 'Startdelay
 
                 If Firmware.LPT_Adapter Then
-                    Dim L1 As Byte = Lpt.LPT_OUTPUT(I)
+                    Dim L1 As Integer = Lpt.LPT_OUTPUT(I)
                     If Lpt.Pin_OK(L1) Then IO_Bit(Lpt.Port_Register(L1, PortRegister.OUT), Lpt.PIN(L1), An)
                 End If
 
@@ -224,7 +223,7 @@ Partial Public Class CncController
         If Me.Is_Schleppmesser Then An = False
 
         If An = False OrElse Can_Start_Spindle() Then 'Lockzeit abwarten
-            If L = False OrElse Lock(ControlMessage.Spindle) Then
+            If L = False OrElse Lock(ControlMessage.Spindel) Then
                 Dim ALT As Boolean = SPINDLE_ON 'vorhergehenden wert speichern
 
                 SPINDLE_ON = An
@@ -386,7 +385,6 @@ Partial Public Class CncController
 
 #Region "TESTBOARD"
     Public EEProm() As Byte
-    Public SerialNumber As String
     Public EepromCheckStatus As String
     Public FW_Version As Integer
     Private Checksum As Byte
@@ -399,7 +397,7 @@ Partial Public Class CncController
         If Firmware.DB64 Then
             EepromCheckStatus = "[br]No Data![]"
             USB.Read(CMD.Get_EEProm, 512)
-            EEProm = Copy(USB.B, 0, 512)
+            EEProm = Array_Extensions.Copy(USB.B, 0, 512)
             If EEProm_Checksum(510) Then
                 Select Case USB.B(0)
                     Case 1
@@ -528,7 +526,7 @@ Partial Public Class CncController
         CHK = CHK Mod 256
 
         If Read Then
-            Dim T1 As String = TO_HEX(EEProm, 510, 511)
+            Dim T1 As String = Byte_Extensions.TO_HEX(EEProm, 510, 511)
             Dim T2 As String = Format(CHKA, "X2") & Format(CHK, "X2")
             EepromCheckStatus = SelectText(T1 = T2, "[b][green]OK...[]", "[br]Checksum wrong![]")
             Debugging.Write("Checksum: " & T1 & " vs " & T2 & ": " & SelectText(T1 = T2, "OK", "WRONG!"))

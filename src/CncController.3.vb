@@ -8,7 +8,6 @@ Partial Public Class CncController
   Public FW_Buffer() As Byte
   Private Bootloader_ID As String
   Public Enabled As Boolean
-  Public Fmax As _Punkt.Point4D
   Public Mms As SprayProgramSettings
   Public REF As c_REF_S
   Public KeyboardMap As KeyboardMouseSettings
@@ -286,10 +285,10 @@ Partial Public Class CncController
     ' Settling time after switching the channel; the 50 samples below are then averaged.
     DoEvents_Sleep(150)
     With Sensors.Averagers(CH)
-      .Clear()
+      .Clear(0)
       For i = 0 To 49
         TST_GS()
-        .Add(USB.U16(25 + CH * 2))
+        .Add(USB.U16(25 + CH * 2), 0, 0)
       Next
       .Calc()
     End With
@@ -478,7 +477,7 @@ Partial Public Class CncController
     ' The checksum is placed at 0x1FE before the image is sent.
     Stoppen(False) : EEProm_Checksum(&H1FE) : TB_Item("Updating EEProm configuration")
 
-    Lock(ControlMessage.Run)
+    Lock(ControlMessage.Bootloader)
 
     If Not BL_Init() Then GoTo err
     ' The EEProm image becomes page 0 of the bootloader transfer.
@@ -548,9 +547,10 @@ nl:
       ' the other allowance is used.
       While N < NcLines.Count AndAlso S <= Ramp_Jump_Far * Ramp_Length
         NCCP = NcLines(N)
-        For Each E In {Axis.AxisX, Axis.Y, Axis.Z}
-          ' Lowers speed in 5 % steps until every axis feed jump fits the allowance.
-          While Math.Abs(NCC.F_Axis(E) * Speed - NCCP.F_Axis(E) * Speed) >= (Jump_Allowance(E, S > Ramp_Jump_Near * Ramp_Length, NCC.F_Axis(E) * Speed))
+        For Each E In {Axis.AxisX, Axis.AxisY, Axis.AxisZ}
+          ' Lowers speed in 5 % steps until every axis feed jump fits the allowance or the speed
+          ' reaches zero (an allowance of 0 or less, at or above Fmax, is never met).
+          While Speed > 0 AndAlso Math.Abs(NCC.F_Axis(E) * Speed - NCCP.F_Axis(E) * Speed) >= (Jump_Allowance(E, S > Ramp_Jump_Near * Ramp_Length, NCC.F_Axis(E) * Speed))
             Speed -= 0.05
           End While
         Next

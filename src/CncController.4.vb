@@ -31,7 +31,7 @@ Namespace Calleza
         Public MISC As c_MISC_S
         Public BootloaderSettings As BootloaderSettings
         Public Oversampling As Integer
-        Public Trail As Contour2 : Private Const Ramp_Jump_Near As Double = 0.1
+        Public Trail As Contour2
         Public NC_Save As List(Of NcCommand)
 
 
@@ -49,7 +49,7 @@ Namespace Calleza
                 If Enabled Then CNC_WND.CNC_BTN_Setup.Blink(False) Else CNC_WND.CNC_BTN_Setup.Blink(True) : CNC_MSG("Disabled", Nothing, ResetState.Init, False, 0) : Exit Sub
 
                 Do
-                    If Not USB.Init(Port, Firmware.Baud) OrElse Not Lock(ControlMessage.Init) Then Exit Sub
+                    If Not USB.Init(Port, Firmware.Baud) OrElse Not Lock(ControlMessage.Identify) Then Exit Sub
 
                     If Identify() Then
                         Reset_Lock_Times()
@@ -164,7 +164,7 @@ Namespace Calleza
         End Function
 
         Public Function Get_HW_SN() As String
-            USB.Read(CMD.Read_SN, c_Ramp_Zusatzeinträge, Nothing, 0.5, False) : Return USB.B.TO_HEX(0, 9, "")
+            USB.Read(CMD.Read_SN, c_Ramp_Zusatzeinträge, Nothing, 0.5, False) : Return Byte_Extensions.TO_HEX(USB.B, 0, 9, "")
         End Function
 
         Private Sub Get_Config()
@@ -390,7 +390,7 @@ Namespace Calleza
             For I = 0 To ProbePoints.Count - 2 : J = I + 1
                 ' This picks the pair whose probe directions are most alike, taking each pair
                 ' once, and removes both points. At least two points are needed.
-                For N = J To ProbePoints.Count - 1 : If AssignIfLower(_Punkt.Distance2D(_Punkt.E_Vec(ProbePoints(I).Second), _Punkt.E_Vec(ProbePoints(N).Second)), Y) Then IJ = ProbePoints(I) : XY = ProbePoints(N)
+                For N As Integer = J To ProbePoints.Count - 1 : If AssignIfLower(_Punkt.Distance2D(_Punkt.E_Vec(ProbePoints(I).Second), _Punkt.E_Vec(ProbePoints(N).Second)), Y) Then IJ = ProbePoints(I) : XY = ProbePoints(N)
                 Next
             Next : ProbePoints.Remove(IJ) : ProbePoints.Remove(XY)
             PR_Get_Kante.L = PR_L_Offset(D, IJ.First, XY.First, IJ.Second) : PR_Get_Kante.D = IJ.Second
@@ -412,7 +412,7 @@ Namespace Calleza
         Public Sub Schleppmesser(Rotationshöhe As Double)
             If Not IS_Prog_Loaded(True) Then Exit Sub
             Is_Schleppmesser = True
-            DK_OFFS = T_OVR("MSG_Drag_Offset", DK_OFFS, Unit2.Length, 0, 100, Nothing)
+            DK_OFFS = Dialogs.Ask_Number("MSG_Drag_Offset", DK_OFFS, Unit2.Length, 0, 100, Nothing)
             ' The first call saves the untouched program. Later calls rebuild from that copy, so
             ' offsets never accumulate.
             If NC_Save Is Nothing Then NC_Save = Lists.Copy(NcLines)
@@ -438,7 +438,7 @@ Namespace Calleza
                                 ' swivel is then filled with points in steps of 1 from the old
                                 ' direction to the new one.
                                 Dim Y As _Punkt.Point4D = P : RaiseToMinimum(Y.Z, -Rotationshöhe)
-                                For Each Angle In mathematik.Verteilen(Winkel(Dir), Winkel(Dir) + Z, 1, False, True) : Add_NC_Line(New NcCommand(_Punkt.Winkel_Abstand(Y, Angle, DK_OFFS), .Item(I))) : Next
+                                For Each Angle As Double In mathematik.Verteilen(Winkel(Dir), Winkel(Dir) + Z, 1, False, True) : Add_NC_Line(New NcCommand(_Punkt.Winkel_Abstand(Y, Angle, DK_OFFS), .Item(I))) : Next
                                 ' After a raised swivel, the knife returns to P's depth facing the
                                 ' new direction.
                                 If Y.Z <> P.Z Then Add_NC_Line(New NcCommand(_Punkt.Winkel_Abstand(P, Winkel(Dir) + Z, DK_OFFS), .Item(I)))
@@ -447,7 +447,7 @@ Namespace Calleza
                         End If
                     End If
                 Next : Calc_Decelerations() : CNC_WND.CNC_Anzeige.Reset_Ansicht()
-                If Jump Then T_M("MSG_Drag_Ramp_Detected", Nothing, True)
+                If Jump Then Dialogs.Show_Message("MSG_Drag_Ramp_Detected", Nothing, True)
             End With
         End Sub
 

@@ -1,7 +1,6 @@
 Namespace Calleza
 Partial Class CncController
 
-    Public BoardId$ 'Benennung
 
     Private Sequence%
     Private _shown1600StepsNote As Boolean
@@ -14,7 +13,6 @@ Partial Class CncController
     Public Port$ 'COM-Port
 
 
-    Public Dist_Rev As Point4D
     Public Step_INV As Boolean
     Public Balance_MSG As Boolean
 
@@ -256,7 +254,7 @@ Partial Class CncController
         If Not Ramp_Create(False) Then Return False
 
         ' The imbalance message appears only with Balance_MSG set and a worst factor of 4 or more.
-        If Balance_MSG AndAlso Worst_Achsfaktor >= 4 Then MSG("MSG_CNC_Imbalanced", {CStr(Math.Round(Worst_Achsfaktor, 2)),
+        If Balance_MSG AndAlso Worst_Achsfaktor >= 4 Then Dialogs.Show_Message("MSG_CNC_Imbalanced", {CStr(Math.Round(Worst_Achsfaktor, 2)),
              D2S(Dist_Rev(Axis.AxisX), Length_Calleza, "", True, -1, False, False, "") & " / " & Step_Rev(Axis.AxisX), D2S(Step_Res(0), Unit2.µm, "", True, -1, False, False, ""), CStr(Math.Round(Achsfaktor(Axis.AxisX), 2)),
              D2S(Dist_Rev(Axis.AxisY), Length_Calleza, "", True, -1, False, False, "") & " / " & Step_Rev(Axis.AxisY), D2S(Step_Res(1), Unit2.µm, "", True, -1, False, False, ""), CStr(Math.Round(Achsfaktor(Axis.AxisY), 2)),
              D2S(Dist_Rev(Axis.AxisZ), Length_Calleza, "", True, -1, False, False, "") & " / " & Step_Rev(Axis.AxisZ), D2S(Step_Res(2), Unit2.µm, "", True, -1, False, False, ""), CStr(Math.Round(Achsfaktor(Axis.AxisZ), 2))}, True)
@@ -266,7 +264,7 @@ Partial Class CncController
         ' With HI1/LO1 of 4 or more the 1600-steps note is skipped. A zero Dist_Rev makes the
         ' ratio infinite, which also skips it.
         If HI1 / LO1 < 4 Then
-            If (Step_Rev(Axis.AxisX) > 1600 OrElse Step_Rev(Axis.AxisY) > 1600 OrElse Step_Rev(Axis.AxisZ) > 1600) AndAlso _shown1600StepsNote.ReadInverseAndSet Then MSG("MSG_CNC_1600_Steps", Nothing, True)
+            If (Step_Rev(Axis.AxisX) > 1600 OrElse Step_Rev(Axis.AxisY) > 1600 OrElse Step_Rev(Axis.AxisZ) > 1600) AndAlso _shown1600StepsNote.ReadInverseAndSet Then Dialogs.Show_Message("MSG_CNC_1600_Steps", Nothing, True)
         End If
         Return True
     End Function
@@ -347,9 +345,9 @@ Partial Class CncController
     Public Sub Controller_Restore()
         Stoppen(True)
 
-        If Not File_Exists(Controller_Backupfile) Then MSG("MSG_CNC_No_Backup", Nothing, True) : Exit Sub
+        If Not File_Exists(Controller_Backupfile) Then Dialogs.Show_Message("MSG_CNC_No_Backup", Nothing, True) : Exit Sub
         ' Once Lock succeeds, every exit path calls Unlock.
-        If Not Lock(ControlMessage.Update) Then Exit Sub
+        If Not Lock(ControlMessage.Bootloader) Then Exit Sub
         If Not BL_Init() Then Unlock() : Exit Sub
         Send_Bin_File(Controller_Backupfile)
         BL_Close()
@@ -375,7 +373,7 @@ Partial Class CncController
         Stoppen(True)
         CNC_MSG_CLR("", ResetState.All)
 
-        If Not Lock(ControlMessage.Update) Then Return False
+        If Not Lock(ControlMessage.Bootloader) Then Return False
         ' A backup is made only when no backup file exists yet, before the first upload.
         If Not File_Exists(Controller_Backupfile) AndAlso Not Controller_Backup() Then Unlock() : Return False
         If Not BL_Check_Settings() OrElse Not BL_Init() OrElse Not Send_Hex_File() Then Unlock() : Return False
@@ -408,17 +406,17 @@ Partial Class CncController
         If State_T.Sekunden > 0.5 Then Debugging.Write("Watchdog!", "", "", "", "", "", "", "", "", "", "", "")
         ' After more than 0.5 s without state, byte &H12 is sent, but only if the Watchdog lock is
         ' obtained.
-        If State_T.Sekunden > 0.5 AndAlso Lock(ControlMessage.Manual, ControlMessage.Watchdog) Then USB.Send(CByte(&H12)) : Unlock(ControlMessage.Watchdog)
+        If State_T.Sekunden > 0.5 AndAlso Lock(ControlMessage.Statustimer, ControlMessage.Watchdog) Then USB.Send(CByte(&H12)) : Unlock(ControlMessage.Watchdog)
     End Sub
     Private Sub T_State_T(sender As Object, e As EventArgs) Handles T_State.Tick
         If _Shutdown Then Exit Sub
         ' Inactive or busy: leave without stopping, so the timer keeps ticking.
-        If Not Active OrElse Not Modus(ControlMessage.Nichts) Then Exit Sub
+        If Not Active OrElse Not Modus(ControlMessage.Frei) Then Exit Sub
         ' The timer is stopped during the tick so ticks cannot overlap. It is restarted even when
         ' Lock fails.
         T_State.Stop()
 
-        If Lock(ControlMessage.Manual) Then
+        If Lock(ControlMessage.Statustimer) Then
             ' The port E input register is read only while the setup dialog is open on DB64
             ' firmware.
             If Globale_Variablen.CNC_Setup_DLG_Open AndAlso Firmware.DB64 Then Config(UInteger.MaxValue, False) : ENCODER_AB = IO_R(AvrRegisters.PRT_REG("E", PortRegister.INP))

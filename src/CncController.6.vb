@@ -30,7 +30,6 @@ Partial Public Class CncController
     Public No_LIM_MSG, No_SNS_MSG As Boolean
     Public Last_LIM As Integer
 
-    Const Ramp_Jump_Near As Double = 0.1
     Public CNC_Fred_Running As Boolean
     Public Last_F_ADC_Value As Long
     Public Last_S_ADC_Value As Long
@@ -50,8 +49,8 @@ Partial Public Class CncController
             .Free = USB.B(1) + USB.B(2) * 256
             .E_Byte = USB.B(3)
             .INP = USB.U32(6, 2)
-            .F_MAN = USB.B(0).IsBitSet(0)
-            .F_CNC = USB.B(0).IsBitSet(1)
+            .F_MAN = USB.B(0).TestBit(0)
+            .F_CNC = USB.B(0).TestBit(1)
             For I = 0 To 4 : .ADC(I) = USB.U16(10 + I * 2) : Next
             ' When not Active, only raw values are read. No buttons, errors or knobs are handled.
             If Not Active Then Return State
@@ -122,7 +121,7 @@ Partial Public Class CncController
                     For x = 0 To Firmware.INP_CNT - 1
                         If I.IsBitClear(x) Then
                             Select Case Inputs.InputTypes(x)
-                                Case InputType.LIM, InputType.LIM_Max, InputType.LIM_Min
+                                Case InputType.Limit, InputType.Limit_YL, InputType.Limit_YR
                                     .E_LIM = True : Last_LIM = x
                                     ' E_LIM and Last_LIM are still set and the spindle still
                                     ' stops. Only the message and the escape are skipped.
@@ -130,12 +129,12 @@ Partial Public Class CncController
                                     CNC_MSG("Limit_Input_Triggered", New String() {Inputs.Name(x), To_Hotkey(Get_Value(m_Tastatur.Hotkeys, "OVR"))}, ResetState.Lock, False, 0)
                                     EscapePressed = True
 
-                                Case InputType.SNS, InputType.Probe
+                                Case InputType.Probe, InputType.Probe_TLS
                                     ' While probing, a sensor hit is expected, so only the flag is
                                     ' set.
                                     .E_SNS = True : If Not No_SNS_MSG AndAlso ProbeKind = ToolpathMode.None Then CNC_MSG("SNS_Triggered", New String() {Inputs.Name(x), To_Hotkey(Get_Value(m_Tastatur.Hotkeys, "OVR"))}, ResetState.Lock, False, 0) : EscapePressed = True
 
-                                Case InputType.ERR : .E_ERR = True : EscapePressed = True : CNC_MSG("Error_Input_Triggered", New String() {Inputs.Name(x), To_Hotkey(Get_Value(m_Tastatur.Hotkeys, "OVR"))}, ResetState.Lock, False, 0)
+                                Case InputType.Fault : .E_ERR = True : EscapePressed = True : CNC_MSG("Error_Input_Triggered", New String() {Inputs.Name(x), To_Hotkey(Get_Value(m_Tastatur.Hotkeys, "OVR"))}, ResetState.Lock, False, 0)
 
                             End Select
                         End If
@@ -188,8 +187,8 @@ Partial Public Class CncController
             .Free = USB.B(1)
             .E_Byte = USB.B(2)
             .INP = USB.U32(5, 4)
-            .F_MAN = USB.B(0).IsBitSet(0)
-            .F_CNC = USB.B(0).IsBitSet(1)
+            .F_MAN = USB.B(0).TestBit(0)
+            .F_CNC = USB.B(0).TestBit(1)
             For I = 0 To 4 : .ADC(I) = USB.U16(9 + I * 2) : Next
 
             If Not Active Then Return State
@@ -258,15 +257,15 @@ Partial Public Class CncController
                         If I.IsBitClear(x) Then
                             Select Case Inputs.InputTypes(x)
 
-                                Case InputType.LIM, InputType.LIM_Max, InputType.LIM_Min
+                                Case InputType.Limit, InputType.Limit_YL, InputType.Limit_YR
                                     .E_LIM = True : Last_LIM = x
                                     If No_LIM_MSG Then Continue For
                                     CNC_MSG("Limit_Input_Triggered", New String() {Inputs.Name(x), To_Hotkey(Get_Value(m_Tastatur.Hotkeys, "OVR"))}, ResetState.Lock, False, 0)
                                     EscapePressed = True
 
-                                Case InputType.SNS, InputType.Probe : .E_SNS = True : If Not No_SNS_MSG AndAlso ProbeKind = ToolpathMode.None Then CNC_MSG("SNS_Triggered", New String() {Inputs.Name(x), To_Hotkey(Get_Value(m_Tastatur.Hotkeys, "OVR"))}, ResetState.Lock, False, 0) : EscapePressed = True
+                                Case InputType.Probe, InputType.Probe_TLS : .E_SNS = True : If Not No_SNS_MSG AndAlso ProbeKind = ToolpathMode.None Then CNC_MSG("SNS_Triggered", New String() {Inputs.Name(x), To_Hotkey(Get_Value(m_Tastatur.Hotkeys, "OVR"))}, ResetState.Lock, False, 0) : EscapePressed = True
 
-                                Case InputType.ERR : .E_ERR = True : EscapePressed = True : CNC_MSG("Error_Input_Triggered", New String() {Inputs.Name(x), To_Hotkey(Get_Value(m_Tastatur.Hotkeys, "OVR"))}, ResetState.Lock, False, 0)
+                                Case InputType.Fault : .E_ERR = True : EscapePressed = True : CNC_MSG("Error_Input_Triggered", New String() {Inputs.Name(x), To_Hotkey(Get_Value(m_Tastatur.Hotkeys, "OVR"))}, ResetState.Lock, False, 0)
 
                             End Select
                         End If

@@ -6,11 +6,11 @@ Partial Public Class CncController
         ' contact, Y contact, then angle contact or made-up point.
         ProbePoints.Clear()
         If SNS_Available() Then
-            If Lock(ControlMessage.Autozeroing) Then
+            If Lock(ControlMessage.Autozero) Then
                 If SPINDLE_ON Then Spindle_SET(False, -1, True, False, True)
                 Dim Back_Off As Double = 2
                 Dim Probe_X As Double = TP.Probe_Dist
-                Dim Probe_F As Double = TP.F
+                Dim Probe_F As Double = TP.FeedRate
 
                 No_SNS_MSG = True
                 No_Softlimits = True
@@ -108,7 +108,7 @@ Partial Public Class CncController
                                                                                 ' radius, becomes G1. Their intersection D is the
                                                                                 ' new origin in current coordinates.
                                                                                 Dim o As New Segment2(offsetberechnung.Offset_2P(ProbePoints(2).First, ProbePoints(1).First, TP.Margin.Y + R, +1), offsetberechnung.Offset_2P(ProbePoints(1).First, ProbePoints(2).First, TP.Margin.Y + R, -1))
-                                                                                Dim senkr = Senkrechte(o, ProbePoints(0).First)
+                                                                                Dim senkr = _Linie.Senkrechte(o, ProbePoints(0).First)
                                                                                 Dim G1 As New Segment2(offsetberechnung.Offset_2P(senkr.Start, senkr.[End], TP.Margin.X + R, +1), offsetberechnung.Offset_2P(senkr.[End], senkr.Start, TP.Margin.X + R, -1))
 
                                                                                 Dim D As Point4D = Geradenschnitt_Alt(o, G1)
@@ -165,7 +165,7 @@ EX:
     Function Add_CMD(ByVal CMD As String) As Boolean
         If Not Active Then Return False
         If Not Modus(ControlMessage.CMD_Active) Then
-            If Not Lock(ControlMessage.CMD) Then Return False
+            If Not Lock(ControlMessage.Kommandointerpreter) Then Return False
         End If
 
         ' Reset here so that an earlier escape does not cancel the newly queued command at once.
@@ -178,7 +178,7 @@ EX:
             CMD_Last = CMD
         End If
 
-        If Modus(ControlMessage.CMD) Then Unlock()
+        If Modus(ControlMessage.Kommandointerpreter) Then Unlock()
         Return True
     End Function
 
@@ -423,7 +423,7 @@ EX:
 
     Public Sub Add_Macro(ByVal Pressed As Boolean, ByVal Nr As Integer, Optional Action_Owner As InputSource = InputSource.Free)
         With Macros
-            If Modus(ControlMessage.HR) Then HR_Stop_Request = True
+            If Modus(ControlMessage.Handrad) Then HR_Stop_Request = True
 
             If Pressed Then
                 .Action_Owner(Nr) = Action_Owner
@@ -452,7 +452,7 @@ EX:
     Private Sub Add_Macro(ByVal S As String)
         ' Cleared so that an empty Add_CMD cannot repeat a command from before the macro.
         CMD_Last = ""
-        If Not Modus(ControlMessage.HR) Then CNC_WND.CNC_Anzeige.Focus()
+        If Not Modus(ControlMessage.Handrad) Then CNC_WND.CNC_Anzeige.Focus()
 
         For Each Entry As String In Split_Str(S, vbCrLf, False, False, False)
             CMD_Queue.Enqueue(Entry)
@@ -682,22 +682,22 @@ EX:
 
                     'Übergabe der Senken
                     Lpt.IO(S)
-                    FmSettings.IO(S)
-                    Inputs.IO(S)
-                    Sensors.IO(S)
-                    OutputSettings.IO(S)
-                    Mms.IO(S)
-                    REF.IO(S)
+                    FmSettings.Serialize(S)
+                    Inputs.SyncSettings(S)
+                    Sensors.Serialize(S)
+                    OutputSettings.SyncSettings(S)
+                    Mms.SyncSettings(S)
+                    REF.SyncSettings(S)
                     ToolChanger.IO(S)
-                    ToolSetter.IO(S)
+                    ToolSetter.SyncSettings(S)
 
-                    TP.IO(S)
-                    KeyboardMap.IO(S)
-                    GpioConfig.IO(S)
-                    Handwheel.IO(S)
-                    WC.IO(S)
+                    TP.Serialize(S)
+                    KeyboardMap.SyncSettings(S)
+                    GpioConfig.SyncSettings(S)
+                    Handwheel.SyncSettings(S)
+                    WC.Serialize(S)
                     Macros.SyncSettings(S)
-                    MISC.IO(S)
+                    MISC.SyncSettings(S)
 
 
                     BootloaderSettings.IO(S)

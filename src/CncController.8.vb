@@ -31,13 +31,13 @@ Partial Public Class CncController
     Function Get_Abs_Pos_M() As _Punkt.Point4D
         ' Double.MinValue in every coordinate means no valid position, and callers must check for
         ' it.
-        If Not Active Then Messages.Show("MSG_CNC_Controller_Disabled", Nothing, True) : Return New _Punkt.Point4D(Double.MinValue)
-        If Not REF.Homed Then Messages.Show("MSG_CNC_Not_Homed", Nothing, True) : Return New _Punkt.Point4D(Double.MinValue)
+        If Not Active Then Dialogs.Show_Message("MSG_CNC_Controller_Disabled", Nothing, True) : Return New _Punkt.Point4D(Double.MinValue)
+        If Not REF.Homed Then Dialogs.Show_Message("MSG_CNC_Not_Homed", Nothing, True) : Return New _Punkt.Point4D(Double.MinValue)
         Dim P As _Punkt.Point4D = Abs_Pos.MillimeterValue
         ' With limits enabled, X to Z are clamped to 0 up to the axis limit.
-        If REF.LIM_EN Then
+        If REF.TravelLimitEnabled Then
             For A As Axis = Axis.AxisX To Axis.AxisZ
-                ClampInPlace(P(A), 0, REF.LIM(A))
+                ClampInPlace(P(A), 0, REF.TravelLimit(A))
             Next
         End If
         Return P
@@ -119,7 +119,7 @@ Partial Public Class CncController
                 ' Stores the current origin for Restore_Origin, never twice in a row.
                 If NPL.Count = 0 OrElse NPL.Last <> Abs Then
                     NPL.Add(Abs)
-                    Globale_Variablen.CncMachine.OS_State(AppPaths.States.Origin, False)
+                    Globale_Variablen.CncMachine.OS_State(AppPaths.Files.Origin, False)
                 End If
                 Restzeit = 0
                 .Update_Playbuttons(True)
@@ -187,11 +187,11 @@ Partial Public Class CncController
 
                 'Abfahren der initialen Distanz
                 Dim N As _Punkt.Point4D = NcLines(Start - 1).Position
-                ' Approach order: lift Z to Bereich.MA.Z if lower, travel in X/Y, then lower Z.
+                ' Approach order: lift Z to Bereich.MaxPoint.Z if lower, travel in X/Y, then lower Z.
                 ' Escape or an error state is checked between each move.
                 If Pos.X <> MM2S(N.X, Axis.AxisX) OrElse Pos.Y <> MM2S(N.Y, Axis.AxisY) Then
                     If m_Tastatur.EscapePressed OrElse State.E Then GoTo Prog_End
-                    If S2MM(CInt(Pos.Z), Axis.AxisZ) < Bereich.MA.Z Then Call MoveAbsolute(Bereich.MA.Z, Axis.AxisZ)
+                    If S2MM(CInt(Pos.Z), Axis.AxisZ) < Bereich.MaxPoint.Z Then Call MoveAbsolute(Bereich.MaxPoint.Z, Axis.AxisZ)
                     If m_Tastatur.EscapePressed OrElse State.E Then GoTo Prog_End
                     Call MoveAbsolute(N.X, N.Y)
                 End If
@@ -371,28 +371,28 @@ Prog_End:
     End Sub
     Function SNS_Available() As Boolean
         If State.E_SNS Then Return False
-        If Inputs.Typ.Contains(InputType.Probe) Then Return True
+        If Inputs.InputTypes.Contains(InputType.Probe) Then Return True
         CNC_MSG("SNS_NA", Nothing, ResetState.Lock, False, 0)
     End Function
 
     Function TLS_Available() As Boolean
         If State.E_SNS Then Return False
-        If Inputs.Typ.Contains(InputType.Probe) OrElse Inputs.Typ.Contains(InputType.Probe_TLS) Then Return True
+        If Inputs.InputTypes.Contains(InputType.Probe) OrElse Inputs.InputTypes.Contains(InputType.Probe_TLS) Then Return True
         CNC_MSG("SNS_NA", Nothing, ResetState.Lock, False, 0)
     End Function
     Function LIM_Available() As Boolean
-        Return Inputs.Typ.Contains(InputType.Limit)
+        Return Inputs.InputTypes.Contains(InputType.Limit)
     End Function
     Function LIM_YLR_Available() As Boolean
-        Return Inputs.Typ.Contains(InputType.Limit_YL) AndAlso Inputs.Typ.Contains(InputType.Limit_YR)
+        Return Inputs.InputTypes.Contains(InputType.Limit_YL) AndAlso Inputs.InputTypes.Contains(InputType.Limit_YR)
     End Function
     Function Input_Function_Available(Typ As InputType) As Boolean
         Return Input_Function_Input(Typ) <> -1
     End Function
     Function Input_Function_Input(Typ As InputType) As Integer
         ' Returns the first input with this type, or -1.
-        For I As Integer = 0 To Inputs.Typ.CNT
-            If Inputs.Typ(I) = Typ Then Return I
+        For I As Integer = 0 To Inputs.InputTypes.CNT
+            If Inputs.InputTypes(I) = Typ Then Return I
         Next
         Return -1
     End Function
@@ -404,7 +404,7 @@ Prog_End:
         Dim Ret As UInt32 = 0
         For I As Byte = 0 To 31
             Ret.SetBit(I, (I >= Firmware.INP_CNT) OrElse
-                          Enum_Extensions.IsNotInArray(Inputs.Typ(I), New [Enum]() {InputType.Limit, InputType.Limit_YL, InputType.Limit_YR,
+                          Enum_Extensions.IsNotInArray(Inputs.InputTypes(I), New [Enum]() {InputType.Limit, InputType.Limit_YL, InputType.Limit_YR,
                                         InputType.Probe, InputType.Probe_TLS, InputType.Fault}))
         Next
         Return Ret
@@ -414,11 +414,11 @@ Prog_End:
         ' The override key masks everything except fault inputs.
         If Lim_OVR_Pressed() Then
             For I As Byte = 0 To 31
-                Ret.SetBit(I, Inputs.Typ(I) <> InputType.Fault)
+                Ret.SetBit(I, Inputs.InputTypes(I) <> InputType.Fault)
             Next
         End If
         For I As Byte = 0 To 31
-            Ret.SetBit(I, Inputs.Typ(I) = InputType.Probe_TLS AndAlso ToolSetter.Active = ToolAutoMode.Measurement)
+            Ret.SetBit(I, Inputs.InputTypes(I) = InputType.Probe_TLS AndAlso ToolSetter.Active = ToolAutoMode.Measurement)
         Next
         Return Ret
     End Function
@@ -426,11 +426,11 @@ Prog_End:
         Dim Ret As UInt32 = Pin_Mask_Base()
         ' Only adds ignored bits, never removes the base ones.
         For I As Byte = 0 To 31
-            If IgnoreLimit AndAlso Enum_Extensions.IsInArray(Inputs.Typ(I), New [Enum]() {InputType.Limit, InputType.Limit_YL, InputType.Limit_YR}) Then Ret.SetBit(I, True)
-            If IgnoreSensor AndAlso Enum_Extensions.IsInArray(Inputs.Typ(I), New [Enum]() {InputType.Probe, InputType.Probe_TLS}) Then Ret.SetBit(I, True)
-            If Inputs.Typ(I) = InputType.Probe_TLS AndAlso ((ToolSetter.Active = ToolAutoMode.Manual AndAlso Command = ControlMessage.Programm) OrElse (ToolSetter.Active = ToolAutoMode.Measurement AndAlso IgnoreToolSensor)) Then Ret.SetBit(I, True)
-            If IgnoreLimitYL AndAlso Inputs.Typ(I) = InputType.Limit_YL Then Ret.SetBit(I, True)
-            If IgnoreLimitYR AndAlso Inputs.Typ(I) = InputType.Limit_YR Then Ret.SetBit(I, True)
+            If IgnoreLimit AndAlso Enum_Extensions.IsInArray(Inputs.InputTypes(I), New [Enum]() {InputType.Limit, InputType.Limit_YL, InputType.Limit_YR}) Then Ret.SetBit(I, True)
+            If IgnoreSensor AndAlso Enum_Extensions.IsInArray(Inputs.InputTypes(I), New [Enum]() {InputType.Probe, InputType.Probe_TLS}) Then Ret.SetBit(I, True)
+            If Inputs.InputTypes(I) = InputType.Probe_TLS AndAlso ((ToolSetter.Active = ToolAutoMode.Manual AndAlso Command = ControlMessage.Programm) OrElse (ToolSetter.Active = ToolAutoMode.Measurement AndAlso IgnoreToolSensor)) Then Ret.SetBit(I, True)
+            If IgnoreLimitYL AndAlso Inputs.InputTypes(I) = InputType.Limit_YL Then Ret.SetBit(I, True)
+            If IgnoreLimitYR AndAlso Inputs.InputTypes(I) = InputType.Limit_YR Then Ret.SetBit(I, True)
         Next
         Return Ret
     End Function
@@ -500,14 +500,12 @@ Prog_End:
         MoveAbsolute(P.X, P.Y, Z, F, IG_LIM, IG_SNS, INV_IN)
     End Sub
     Sub MoveAbsolute(D As Double, A As Axis, Optional F As Double = -1, Optional IG_LIM As Boolean = False, Optional IG_SNS As Boolean = False, Optional INV_IN As Integer = -1)
-        With New _Punkt.Point4D(Double.MinValue)
-            .Achse(A) = D : MoveAbsolute(.X, .Y, .Z, F, IG_LIM, IG_SNS, INV_IN)
-        End With
+        Dim P As New _Punkt.Point4D(Double.MinValue)
+        P.Achse(A) = D : MoveAbsolute(P.X, P.Y, P.Z, F, IG_LIM, IG_SNS, INV_IN)
     End Sub
     Sub MoveAbsoluteSteps(D As Double, A As Axis, Optional F As Double = -1, Optional IG_LIM As Boolean = False, Optional IG_SNS As Boolean = False, Optional INV_IN As Integer = -1)
-        With New _Punkt.Point4D(Integer.MinValue)
-            .Achse(A) = D : MoveAbsoluteSteps(.X, .Y, .Z, F, IG_LIM, IG_SNS, INV_IN)
-        End With
+        Dim P As New _Punkt.Point4D(Integer.MinValue)
+        P.Achse(A) = D : MoveAbsoluteSteps(P.X, P.Y, P.Z, F, IG_LIM, IG_SNS, INV_IN)
     End Sub
     ''' <summary>
     ''' Double.MinValue and Integer.MinValue mark an axis that does not move. These overloads work
@@ -524,9 +522,8 @@ Prog_End:
             SelectInt(Z = Integer.MinValue, 0, Z - Pos.Z), F, IG_LIM, IG_SNS, INV_IN, False, False, True)
     End Sub
     Sub MoveAbsoluteMm(D As Double, A As Axis, Optional F As Double = -1, Optional IG_LIM As Boolean = False, Optional IG_SNS As Boolean = False, Optional INV_IN As Integer = -1, Optional IG_LIM_YL As Boolean = False, Optional IG_LIM_YR As Boolean = False, Optional IG_TLS As Boolean = True)
-        With New _Punkt.Point4D(Double.MinValue)
-            .Achse(A) = D : MoveAbsoluteMm(.X, .Y, .Z, F, IG_LIM, IG_SNS, INV_IN, IG_LIM_YL, IG_LIM_YR, IG_TLS)
-        End With
+        Dim P As New _Punkt.Point4D(Double.MinValue)
+        P.Achse(A) = D : MoveAbsoluteMm(P.X, P.Y, P.Z, F, IG_LIM, IG_SNS, INV_IN, IG_LIM_YL, IG_LIM_YR, IG_TLS)
     End Sub
     Sub MoveAbsoluteMm(Optional X As Double = Double.MinValue, Optional Y As Double = Double.MinValue, Optional Z As Double = Double.MinValue, Optional F As Double = -1, Optional IG_LIM As Boolean = False, Optional IG_SNS As Boolean = False, Optional INV_IN As Integer = -1, Optional IG_LIM_YL As Boolean = False, Optional IG_LIM_YR As Boolean = False, Optional IG_TLS As Boolean = True)
         MoveToStepsMm(SelectInt(X = Double.MinValue, Integer.MinValue, MM2S(X, Axis.AxisX)),

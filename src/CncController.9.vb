@@ -212,7 +212,7 @@ Partial Public Class CncController
             ' are only updated afterwards.
             P = Int(Man_Motion_Sum(A) / 256)
             Man_Motion_Sum(A) += RX_Steps * Man_Motion_Add(A)
-            Pos(A) += (Int(Man_Motion_Sum(A) / 256) - P) * Sign(Man_Motion_Dir(A))
+            Pos(A) += (Int(Man_Motion_Sum(A) / 256) - P) * mathematik.Sign(Man_Motion_Dir(A))
 
             'Spindeln Periodenlängen (Restanteil)
             Man_Motion_Add(A) = Addierwert(D(A), VEC_L(D * Achsfaktor))
@@ -271,7 +271,7 @@ Partial Public Class CncController
     End Function
 
     Public Function Trail_Axis_Sign(A As Axis) As Double
-        Return Sign(Trail_Dir(0.5)(A))
+        Return mathematik.Sign(Trail_Dir(0.5)(A))
     End Function
 
 #End Region
@@ -282,7 +282,6 @@ Partial Public Class CncController
     Private Hz_2_Ramp As Int32()
 
     Private Trägheit As _Punkt.Point4D
-    Private Const Ramp_Jump_Near As Double = 0.1
 
     Private Function StepMicroseconds() As Double
         Return 1 / FeedToHz(Ramp_Maxfeed, Axis.AxisA) * 1000 * 1000
@@ -361,7 +360,7 @@ Partial Public Class CncController
                            "kHz"})
             Next
 
-            Localized_Messages.Show_Message("CNC_MSG_FStep_Max", Values.ToArray, True)
+            Dialogs.Show_Message("CNC_MSG_FStep_Max", Values.ToArray, True)
             Return False
 
         End If
@@ -564,7 +563,7 @@ Partial Public Class CncController
                 If FeedOverride <> 100 Then Zeitmesslauf = False
 
                 If F_Measurement_OVR <> -1 Then
-                    If KEY_P(Keys.Return, True, False) OrElse IsBitClear(State.HR_INP, 11) OrElse Input_Triggered(InputType.OK) Then
+                    If KEY_P(Keys.Return, True, False) OrElse UInt32Extensions.IsBitClear(State.HR_INP, 11) OrElse Input_Triggered(InputType.OK) Then
                         F_Current = Min(F_Current + 1, 100)
                     Else
                         F_Current = Max(F_Current - 3, F_Measurement_OVR)
@@ -572,7 +571,7 @@ Partial Public Class CncController
                 ElseIf F_Current = -1 OrElse Math.Abs(F_Current - FeedOverride) <= 1 Then
                     F_Current = FeedOverride
                 Else
-                    F_Current -= Sign(F_Current - FeedOverride)
+                    F_Current -= mathematik.Sign(F_Current - FeedOverride)
                 End If
 
                 Dim Timer_Value As HexCodec.ByteSplitter = Hz2Timer(FeedToHz(Feed * Oversampling * (F_Current / 100), Axis.AxisA))
@@ -636,7 +635,7 @@ Partial Public Class CncController
         Rest = USB.B(0)
         If Rest <> 0 OrElse Finished <> 0 Then
             For A As Axis = Axis.AxisX To Axis.AxisZ
-                Pos(A) += Int(Addierwert(Buffer(Finished).Delta(A), Buffer(Finished).Length) * (Buffer(Finished).Length * Oversampling - Rest + 1) / 256) * Sign(Buffer(Finished).Delta(A))
+                Pos(A) += Int(Addierwert(Buffer(Finished).Delta(A), Buffer(Finished).Length) * (Buffer(Finished).Length * Oversampling - Rest + 1) / 256) * mathematik.Sign(Buffer(Finished).Delta(A))
             Next
         End If
 

@@ -12,7 +12,7 @@ Partial Public Class CncController
 		S = Bis_One_Of(S, {";"c}, False).Remove_Double_Spaces.Remove_Space_Around("=").Trim
 
 		' A line with unbalanced brackets is rejected before anything runs.
-		If S.Enthält_offene_Klammern Then MSG("MSG_CMD_OPEN_BRACKETS", {S}, False) : Return False
+		If S.Enthält_offene_Klammern Then Dialogs.Show_Message("MSG_CMD_OPEN_BRACKETS", {S}, False) : Return False
 		' An empty line, including a comment-only line, counts as success.
 		If S = "" Then Return True
 
@@ -29,7 +29,7 @@ Partial Public Class CncController
 			' This branch returns before Insert_Vars runs, so the variable name on the left is
 			' used literally. An empty name is rejected.
 			Dim VarName As String = Zwischen(S, "<", ">=", 0, 0)
-			If VarName = "" Then MSG("CMD_EXEC_CMD_INVALID", {S}, False) : Return False
+			If VarName = "" Then Dialogs.Show_Message("CMD_EXEC_CMD_INVALID", {S}, False) : Return False
 
 			Math_Vars(VarName) = Matheval(S.Remove("<" & VarName & ">="), Unit2.None, 0, False)
 
@@ -186,15 +186,15 @@ Partial Public Class CncController
 
 					'----------------------------------------------------------------------------------------------------------------
 				Case "LV", "LF" : Call MoveAbsoluteMm(0, 0, Double.MinValue, Feed, False, False, -1, False, False, True)
-				Case "RV", "RF" : Call MoveAbsoluteMm(REF.LIM.X, 0, Double.MinValue, Feed, False, False, -1, False, False, True)
-				Case "LH", "LB" : Call MoveAbsoluteMm(0, REF.LIM.Y, Double.MinValue, Feed, False, False, -1, False, False, True)
-				Case "RH", "RB" : Call MoveAbsoluteMm(REF.LIM.X, REF.LIM.Y, Double.MinValue, Feed, False, False, -1, False, False, True)
-				Case "LVO", "LFU" : Call MoveAbsoluteMm(0, 0, REF.LIM.Z, Feed, False, False, -1, False, False, True)
-				Case "RVO", "RFU" : Call MoveAbsoluteMm(REF.LIM.X, 0, REF.LIM.Z, Feed, False, False, -1, False, False, True)
-				Case "LHO", "LBU" : Call MoveAbsoluteMm(0, REF.LIM.Y, REF.LIM.Z, Feed, False, False, -1, False, False, True)
-				Case "RHO", "RBU" : Call MoveAbsoluteMm(REF.LIM.X, REF.LIM.Y, REF.LIM.Z, Feed, False, False, -1, False, False, True)
+				Case "RV", "RF" : Call MoveAbsoluteMm(REF.TravelLimit.X, 0, Double.MinValue, Feed, False, False, -1, False, False, True)
+				Case "LH", "LB" : Call MoveAbsoluteMm(0, REF.TravelLimit.Y, Double.MinValue, Feed, False, False, -1, False, False, True)
+				Case "RH", "RB" : Call MoveAbsoluteMm(REF.TravelLimit.X, REF.TravelLimit.Y, Double.MinValue, Feed, False, False, -1, False, False, True)
+				Case "LVO", "LFU" : Call MoveAbsoluteMm(0, 0, REF.TravelLimit.Z, Feed, False, False, -1, False, False, True)
+				Case "RVO", "RFU" : Call MoveAbsoluteMm(REF.TravelLimit.X, 0, REF.TravelLimit.Z, Feed, False, False, -1, False, False, True)
+				Case "LHO", "LBU" : Call MoveAbsoluteMm(0, REF.TravelLimit.Y, REF.TravelLimit.Z, Feed, False, False, -1, False, False, True)
+				Case "RHO", "RBU" : Call MoveAbsoluteMm(REF.TravelLimit.X, REF.TravelLimit.Y, REF.TravelLimit.Z, Feed, False, False, -1, False, False, True)
 				' This moves Z to its top limit minus |value|; the sign of the value is ignored.
-				Case "ZMAX" : Call MoveAbsoluteMm(REF.LIM.Z - Math.Abs(CVS.Length), Axis.AxisZ, -1, False, False, -1, False, False, True)
+				Case "ZMAX" : Call MoveAbsoluteMm(REF.TravelLimit.Z - Math.Abs(CVS.Length), Axis.AxisZ, -1, False, False, -1, False, False, True)
 
 					'----------------------------------------------------------------------------------------------------------------
 				Case "F" : Feed = CVS.Feed
@@ -240,8 +240,8 @@ Partial Public Class CncController
 				Case "WLM", "TLM" : ToolSetter.Tool_Measure(False, True, False, False)
 
 					'----------------------------------------------------------------------------------------------------------------
-				Case "WLSPOS", "TLSPOS" : If IsDefined(ToolSetter.Pos) Then Goto_Abs_Pos(ToolSetter.Pos, "GOTO_TLS", 0, Nothing, 0.01)
-				Case "WWPOS", "TCPOS" : If IsDefined(ToolChanger.Pos_Man) Then Goto_Abs_Pos(ToolChanger.Pos_Man, "TC_Pos", 0, Nothing, 0.01)
+				Case "WLSPOS", "TLSPOS" : If _Punkt.IsDefined(ToolSetter.Pos) Then Goto_Abs_Pos(ToolSetter.Pos, "GOTO_TLS", 0, Nothing, 0.01)
+				Case "WWPOS", "TCPOS" : If _Punkt.IsDefined(ToolChanger.Pos_Man) Then Goto_Abs_Pos(ToolChanger.Pos_Man, "TC_Pos", 0, Nothing, 0.01)
 
 					'----------------------------------------------------------------------------------------------------------------
 				Case "RUN"

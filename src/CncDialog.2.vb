@@ -199,8 +199,8 @@ Partial Public Class CncDialog
                 Case "F" : .Feed = Matheval(e.TXT, Unit2.Feed, 0, False)
 
                 Case "Feed Override" ' Feedrate
-                    ' With Handwheel.F_EN set the slider value is ignored.
-                    If .Handwheel.F_EN Then
+                    ' With Handwheel.FeedKnobEnabled set the slider value is ignored.
+                    If .Handwheel.FeedKnobEnabled Then
                         ' Nix
                     Else
                         .FeedOverride = e.Value
@@ -225,7 +225,7 @@ Partial Public Class CncDialog
 
                     ' Pressing again while levelling runs cancels it through EscapePressed and
                     ' clears the LP button.
-                    If .Modus(ControlMessage.Level) Then
+                    If .Modus(ControlMessage.Leveling) Then
                         CNC_BTN_LVL_LP.Aktiv = False
                         EscapePressed = True
                     Else
@@ -242,7 +242,7 @@ Partial Public Class CncDialog
                     End If
 
                 Case "LVL C"
-                    If .Modus(ControlMessage.Level) Then
+                    If .Modus(ControlMessage.Leveling) Then
                         CNC_BTN_LVL_LP.Aktiv = False
                         EscapePressed = True
                     Else
@@ -261,13 +261,13 @@ Partial Public Class CncDialog
                 Case "LVL LP" : CNC_BTN_LVL_LP.Aktiv.Toggle()
                 Case "Open"
 
-                    If Not DLG_Open(FileFormat.CNC, AppPaths.Folders.Cnc, "", Nothing, False) Then Exit Sub
+                    If Not DLG_Open(FileFormat.CNC, AppPaths.Dirs.CNC_Workingdir, "", Nothing, False) Then Exit Sub
                     .Open(D_Open.FileName) : Hauptlayout()
 
                 Case "Play"
 
                     ' While proofing, Play stops the program instead of starting it.
-                    If .Modus(ControlMessage.Proof) Then Tastatur(True, False) : .Prog_Stop() : Exit Sub
+                    If .Modus(ControlMessage.Simulieren_Jetzt) Then Tastatur(True, False) : .Prog_Stop() : Exit Sub
 
                     If IsLeftButton(e.Button) Then
                         ' Only a left click requests a start.
@@ -283,7 +283,7 @@ Partial Public Class CncDialog
                 Case "Schleppmesser" : .Schleppmesser(10)
 
                 Case "Speed Override" ' Spindle
-                    If .Handwheel.S_EN Then
+                    If .Handwheel.SpindleKnobEnabled Then
                         ' Nix
                     Else
                         .SpeedOverride = e.Value
@@ -462,7 +462,7 @@ Partial Public Class CncDialog
         ' A command from the on-screen keyboard is sent only when the input is confirmed.
         CNC_EDT_CMD.Text = "" : Tip_Hide(False)
 
-        If CncMachine.KeyboardMap.T_EN AndAlso CncMachine.KeyboardMap.T_Active Then
+        If CncMachine.KeyboardMap.TouchEnabled AndAlso CncMachine.KeyboardMap.T_Active Then
 
             dlg_keyboard.Anzeigen(Me, True, False)
 

@@ -156,14 +156,14 @@ Partial Class CncDialog
         Me.CNC_BTN_Play.PicSpec = "Play;Pause"
         Me.CNC_BTN_Play.Align = Calleza.Alignment.C
         Me.CNC_BTN_Play.BackColor = System.Drawing.Color.LightSteelBlue
-        Me.CNC_BTN_Play.CT = "Play"
+        Me.CNC_BTN_Play.ConfigText = "Play"
         Me.CNC_BTN_Play.Font = New System.Drawing.Font("Segoe UI", 30.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CNC_BTN_Play.Location = New System.Drawing.Point(636, 565)
-        Me.CNC_BTN_Play.LYO = "SCALE=2"
+        Me.CNC_BTN_Play.LayoutKey = "SCALE=2"
         Me.CNC_BTN_Play.Name = "CNC_BTN_Play"
         Me.CNC_BTN_Play.Size = New System.Drawing.Size(390, 60)
-        Me.CNC_BTN_Play.ST = "CNC_BTN_Play"
-        Me.CNC_BTN_Play.SZ = New System.Drawing.Size(390, 60)
+        Me.CNC_BTN_Play.SourceText = "CNC_BTN_Play"
+        Me.CNC_BTN_Play.NominalSize = New System.Drawing.Size(390, 60)
         Me.CNC_BTN_Play.TabIndex = 0
         Me.CNC_BTN_Play.TabStop = False
         Me.CNC_BTN_Play.Tag = ""
@@ -308,13 +308,13 @@ Partial Class CncDialog
         '
         Me.CNC_PIC_MM.BackColor = System.Drawing.Color.LightSteelBlue
         Me.CNC_PIC_MM.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Center
-        Me.CNC_PIC_MM.CT = ""
+        Me.CNC_PIC_MM.ConfigText = ""
         Me.CNC_PIC_MM.Location = New System.Drawing.Point(300, 0)
-        Me.CNC_PIC_MM.LYO = ""
+        Me.CNC_PIC_MM.LayoutKey = ""
         Me.CNC_PIC_MM.Name = "CNC_PIC_MM"
         Me.CNC_PIC_MM.Size = New System.Drawing.Size(20, 20)
-        Me.CNC_PIC_MM.ST = ""
-        Me.CNC_PIC_MM.SZ = New System.Drawing.Size(1, 1)
+        Me.CNC_PIC_MM.SourceText = ""
+        Me.CNC_PIC_MM.NominalSize = New System.Drawing.Size(1, 1)
         Me.CNC_PIC_MM.TabIndex = 0
         Me.CNC_PIC_MM.TabStop = False
         Me.CNC_PIC_MM.Visible = False
@@ -322,13 +322,13 @@ Partial Class CncDialog
         'CNC_LST_Code
         '
         Me.CNC_LST_Code.BackColor = System.Drawing.Color.White
-        Me.CNC_LST_Code.CT = "GCode"
+        Me.CNC_LST_Code.ConfigText = "GCode"
         Me.CNC_LST_Code.Location = New System.Drawing.Point(612, 0)
-        Me.CNC_LST_Code.LYO = ""
+        Me.CNC_LST_Code.LayoutKey = ""
         Me.CNC_LST_Code.Name = "CNC_LST_Code"
         Me.CNC_LST_Code.Size = New System.Drawing.Size(390, 50)
-        Me.CNC_LST_Code.ST = "CNC_LST_Code"
-        Me.CNC_LST_Code.SZ = New System.Drawing.Size(390, 50)
+        Me.CNC_LST_Code.SourceText = "CNC_LST_Code"
+        Me.CNC_LST_Code.NominalSize = New System.Drawing.Size(390, 50)
         Me.CNC_LST_Code.TabIndex = 0
         Me.CNC_LST_Code.Visible = False
         '
@@ -347,14 +347,14 @@ Partial Class CncDialog
         Me.CNC_BTN_Open.PicSpec = "Fileopen"
         Me.CNC_BTN_Open.Align = Calleza.Alignment.C
         Me.CNC_BTN_Open.BackColor = System.Drawing.Color.LightSteelBlue
-        Me.CNC_BTN_Open.CT = "Open"
+        Me.CNC_BTN_Open.ConfigText = "Open"
         Me.CNC_BTN_Open.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CNC_BTN_Open.Location = New System.Drawing.Point(1035, 0)
-        Me.CNC_BTN_Open.LYO = ""
+        Me.CNC_BTN_Open.LayoutKey = ""
         Me.CNC_BTN_Open.Name = "CNC_BTN_Open"
         Me.CNC_BTN_Open.Size = New System.Drawing.Size(60, 60)
-        Me.CNC_BTN_Open.ST = "CNC_BTN_Open"
-        Me.CNC_BTN_Open.SZ = New System.Drawing.Size(60, 60)
+        Me.CNC_BTN_Open.SourceText = "CNC_BTN_Open"
+        Me.CNC_BTN_Open.NominalSize = New System.Drawing.Size(60, 60)
         Me.CNC_BTN_Open.TabIndex = 0
         Me.CNC_BTN_Open.TabStop = False
         Me.CNC_BTN_Open.Tag = ""
@@ -365,14 +365,14 @@ Partial Class CncDialog
         Me.CNC_BTN_AT.PicSpec = "Antasten"
         Me.CNC_BTN_AT.Align = Calleza.Alignment.C
         Me.CNC_BTN_AT.BackColor = System.Drawing.Color.LightSteelBlue
-        Me.CNC_BTN_AT.CT = "AT"
+        Me.CNC_BTN_AT.ConfigText = "AT"
         Me.CNC_BTN_AT.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CNC_BTN_AT.Location = New System.Drawing.Point(1035, 60)
-        Me.CNC_BTN_AT.LYO = ""
+        Me.CNC_BTN_AT.LayoutKey = ""
         Me.CNC_BTN_AT.Name = "CNC_BTN_AT"
         Me.CNC_BTN_AT.Size = New System.Drawing.Size(60, 60)
-        Me.CNC_BTN_AT.ST = "CNC_BTN_AT"
-        Me.CNC_BTN_AT.SZ = New System.Drawing.Size(60, 60)
+        Me.CNC_BTN_AT.SourceText = "CNC_BTN_AT"
+        Me.CNC_BTN_AT.NominalSize = New System.Drawing.Size(60, 60)
         Me.CNC_BTN_AT.TabIndex = 0
         Me.CNC_BTN_AT.TabStop = False
         Me.CNC_BTN_AT.Tag = ""
@@ -383,14 +383,14 @@ Partial Class CncDialog
         Me.CNC_BTN_Längensensor.PicSpec = "Toolsensor"
         Me.CNC_BTN_Längensensor.Align = Calleza.Alignment.C
         Me.CNC_BTN_Längensensor.BackColor = System.Drawing.Color.LightSteelBlue
-        Me.CNC_BTN_Längensensor.CT = "Tool Measure"
+        Me.CNC_BTN_Längensensor.ConfigText = "Tool Measure"
         Me.CNC_BTN_Längensensor.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CNC_BTN_Längensensor.Location = New System.Drawing.Point(1035, 300)
-        Me.CNC_BTN_Längensensor.LYO = ""
+        Me.CNC_BTN_Längensensor.LayoutKey = ""
         Me.CNC_BTN_Längensensor.Name = "CNC_BTN_Längensensor"
         Me.CNC_BTN_Längensensor.Size = New System.Drawing.Size(60, 60)
-        Me.CNC_BTN_Längensensor.ST = "CNC_BTN_Längensensor"
-        Me.CNC_BTN_Längensensor.SZ = New System.Drawing.Size(60, 60)
+        Me.CNC_BTN_Längensensor.SourceText = "CNC_BTN_Längensensor"
+        Me.CNC_BTN_Längensensor.NominalSize = New System.Drawing.Size(60, 60)
         Me.CNC_BTN_Längensensor.TabIndex = 0
         Me.CNC_BTN_Längensensor.TabStop = False
         Me.CNC_BTN_Längensensor.Tag = ""
@@ -401,14 +401,14 @@ Partial Class CncDialog
         Me.CNC_BTN_Surfacescan.PicSpec = "img_surfacescan"
         Me.CNC_BTN_Surfacescan.Align = Calleza.Alignment.C
         Me.CNC_BTN_Surfacescan.BackColor = System.Drawing.Color.LightSteelBlue
-        Me.CNC_BTN_Surfacescan.CT = "Surfacescan"
+        Me.CNC_BTN_Surfacescan.ConfigText = "Surfacescan"
         Me.CNC_BTN_Surfacescan.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CNC_BTN_Surfacescan.Location = New System.Drawing.Point(1035, 360)
-        Me.CNC_BTN_Surfacescan.LYO = ""
+        Me.CNC_BTN_Surfacescan.LayoutKey = ""
         Me.CNC_BTN_Surfacescan.Name = "CNC_BTN_Surfacescan"
         Me.CNC_BTN_Surfacescan.Size = New System.Drawing.Size(60, 60)
-        Me.CNC_BTN_Surfacescan.ST = "CNC_BTN_Surfacescan"
-        Me.CNC_BTN_Surfacescan.SZ = New System.Drawing.Size(60, 60)
+        Me.CNC_BTN_Surfacescan.SourceText = "CNC_BTN_Surfacescan"
+        Me.CNC_BTN_Surfacescan.NominalSize = New System.Drawing.Size(60, 60)
         Me.CNC_BTN_Surfacescan.TabIndex = 0
         Me.CNC_BTN_Surfacescan.TabStop = False
         Me.CNC_BTN_Surfacescan.Tag = ""
@@ -419,14 +419,14 @@ Partial Class CncDialog
         Me.CNC_BTN_Schleppmesser.PicSpec = "img_dragknife"
         Me.CNC_BTN_Schleppmesser.Align = Calleza.Alignment.C
         Me.CNC_BTN_Schleppmesser.BackColor = System.Drawing.Color.LightSteelBlue
-        Me.CNC_BTN_Schleppmesser.CT = "Schleppmesser"
+        Me.CNC_BTN_Schleppmesser.ConfigText = "Schleppmesser"
         Me.CNC_BTN_Schleppmesser.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CNC_BTN_Schleppmesser.Location = New System.Drawing.Point(1035, 240)
-        Me.CNC_BTN_Schleppmesser.LYO = ""
+        Me.CNC_BTN_Schleppmesser.LayoutKey = ""
         Me.CNC_BTN_Schleppmesser.Name = "CNC_BTN_Schleppmesser"
         Me.CNC_BTN_Schleppmesser.Size = New System.Drawing.Size(60, 60)
-        Me.CNC_BTN_Schleppmesser.ST = "CNC_BTN_Schleppmesser"
-        Me.CNC_BTN_Schleppmesser.SZ = New System.Drawing.Size(60, 60)
+        Me.CNC_BTN_Schleppmesser.SourceText = "CNC_BTN_Schleppmesser"
+        Me.CNC_BTN_Schleppmesser.NominalSize = New System.Drawing.Size(60, 60)
         Me.CNC_BTN_Schleppmesser.TabIndex = 0
         Me.CNC_BTN_Schleppmesser.TabStop = False
         Me.CNC_BTN_Schleppmesser.Tag = ""
@@ -437,14 +437,14 @@ Partial Class CncDialog
         Me.CNC_BTN_Home.PicSpec = "img_home"
         Me.CNC_BTN_Home.Align = Calleza.Alignment.C
         Me.CNC_BTN_Home.BackColor = System.Drawing.Color.LightSteelBlue
-        Me.CNC_BTN_Home.CT = "Home"
+        Me.CNC_BTN_Home.ConfigText = "Home"
         Me.CNC_BTN_Home.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CNC_BTN_Home.Location = New System.Drawing.Point(1035, 420)
-        Me.CNC_BTN_Home.LYO = ""
+        Me.CNC_BTN_Home.LayoutKey = ""
         Me.CNC_BTN_Home.Name = "CNC_BTN_Home"
         Me.CNC_BTN_Home.Size = New System.Drawing.Size(60, 60)
-        Me.CNC_BTN_Home.ST = "CNC_BTN_Home"
-        Me.CNC_BTN_Home.SZ = New System.Drawing.Size(60, 60)
+        Me.CNC_BTN_Home.SourceText = "CNC_BTN_Home"
+        Me.CNC_BTN_Home.NominalSize = New System.Drawing.Size(60, 60)
         Me.CNC_BTN_Home.TabIndex = 0
         Me.CNC_BTN_Home.TabStop = False
         Me.CNC_BTN_Home.Tag = ""
@@ -455,14 +455,14 @@ Partial Class CncDialog
         Me.CNC_BTN_Keyboard.PicSpec = "img_tastatur"
         Me.CNC_BTN_Keyboard.Align = Calleza.Alignment.C
         Me.CNC_BTN_Keyboard.BackColor = System.Drawing.Color.LightSteelBlue
-        Me.CNC_BTN_Keyboard.CT = "Keyboard"
+        Me.CNC_BTN_Keyboard.ConfigText = "Keyboard"
         Me.CNC_BTN_Keyboard.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CNC_BTN_Keyboard.Location = New System.Drawing.Point(1035, 660)
-        Me.CNC_BTN_Keyboard.LYO = ""
+        Me.CNC_BTN_Keyboard.LayoutKey = ""
         Me.CNC_BTN_Keyboard.Name = "CNC_BTN_Keyboard"
         Me.CNC_BTN_Keyboard.Size = New System.Drawing.Size(60, 60)
-        Me.CNC_BTN_Keyboard.ST = "CNC_BTN_Keyboard"
-        Me.CNC_BTN_Keyboard.SZ = New System.Drawing.Size(60, 60)
+        Me.CNC_BTN_Keyboard.SourceText = "CNC_BTN_Keyboard"
+        Me.CNC_BTN_Keyboard.NominalSize = New System.Drawing.Size(60, 60)
         Me.CNC_BTN_Keyboard.TabIndex = 0
         Me.CNC_BTN_Keyboard.TabStop = False
         Me.CNC_BTN_Keyboard.Tag = ""
@@ -473,14 +473,14 @@ Partial Class CncDialog
         Me.CNC_BTN_Spindle.PicSpec = "img_spindle"
         Me.CNC_BTN_Spindle.Align = Calleza.Alignment.C
         Me.CNC_BTN_Spindle.BackColor = System.Drawing.Color.LightSteelBlue
-        Me.CNC_BTN_Spindle.CT = "Spindle"
+        Me.CNC_BTN_Spindle.ConfigText = "Spindle"
         Me.CNC_BTN_Spindle.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CNC_BTN_Spindle.Location = New System.Drawing.Point(0, 340)
-        Me.CNC_BTN_Spindle.LYO = ""
+        Me.CNC_BTN_Spindle.LayoutKey = ""
         Me.CNC_BTN_Spindle.Name = "CNC_BTN_Spindle"
         Me.CNC_BTN_Spindle.Size = New System.Drawing.Size(60, 60)
-        Me.CNC_BTN_Spindle.ST = "CNC_BTN_Spindle"
-        Me.CNC_BTN_Spindle.SZ = New System.Drawing.Size(60, 60)
+        Me.CNC_BTN_Spindle.SourceText = "CNC_BTN_Spindle"
+        Me.CNC_BTN_Spindle.NominalSize = New System.Drawing.Size(60, 60)
         Me.CNC_BTN_Spindle.TabIndex = 0
         Me.CNC_BTN_Spindle.TabStop = False
         Me.CNC_BTN_Spindle.Tag = ""
@@ -509,14 +509,14 @@ Partial Class CncDialog
         Me.CNC_BTN_CNC.PicSpec = "img_arrow"
         Me.CNC_BTN_CNC.Align = Calleza.Alignment.C
         Me.CNC_BTN_CNC.BackColor = System.Drawing.Color.LightSteelBlue
-        Me.CNC_BTN_CNC.CT = "CNC"
+        Me.CNC_BTN_CNC.ConfigText = "CNC"
         Me.CNC_BTN_CNC.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CNC_BTN_CNC.Location = New System.Drawing.Point(1035, 720)
-        Me.CNC_BTN_CNC.LYO = ""
+        Me.CNC_BTN_CNC.LayoutKey = ""
         Me.CNC_BTN_CNC.Name = "CNC_BTN_CNC"
         Me.CNC_BTN_CNC.Size = New System.Drawing.Size(60, 60)
-        Me.CNC_BTN_CNC.ST = "CNC_BTN_CNC"
-        Me.CNC_BTN_CNC.SZ = New System.Drawing.Size(60, 60)
+        Me.CNC_BTN_CNC.SourceText = "CNC_BTN_CNC"
+        Me.CNC_BTN_CNC.NominalSize = New System.Drawing.Size(60, 60)
         Me.CNC_BTN_CNC.TabIndex = 0
         Me.CNC_BTN_CNC.TabStop = False
         Me.CNC_BTN_CNC.Tag = ""
@@ -525,16 +525,16 @@ Partial Class CncDialog
         'CNC_SLD_F
         '
         Me.CNC_SLD_F.BackColor = System.Drawing.Color.LightSteelBlue
-        Me.CNC_SLD_F.CT = "Feed Override"
+        Me.CNC_SLD_F.ConfigText = "Feed Override"
         Me.CNC_SLD_F.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CNC_SLD_F.Location = New System.Drawing.Point(0, 260)
-        Me.CNC_SLD_F.LYO = "SCALE=4"
+        Me.CNC_SLD_F.LayoutKey = "SCALE=4"
         Me.CNC_SLD_F.Max = 100.0R
         Me.CNC_SLD_F.Min = 0.0R
         Me.CNC_SLD_F.Name = "CNC_SLD_F"
         Me.CNC_SLD_F.Size = New System.Drawing.Size(285, 20)
-        Me.CNC_SLD_F.ST = "CNC_SLD_F"
-        Me.CNC_SLD_F.SZ = New System.Drawing.Size(285, 20)
+        Me.CNC_SLD_F.SourceText = "CNC_SLD_F"
+        Me.CNC_SLD_F.NominalSize = New System.Drawing.Size(285, 20)
         Me.CNC_SLD_F.TabIndex = 0
         Me.CNC_SLD_F.TabStop = False
         Me.CNC_SLD_F.Tag = ""
@@ -543,16 +543,16 @@ Partial Class CncDialog
         'CNC_SLD_S
         '
         Me.CNC_SLD_S.BackColor = System.Drawing.Color.LightSteelBlue
-        Me.CNC_SLD_S.CT = "Speed Override"
+        Me.CNC_SLD_S.ConfigText = "Speed Override"
         Me.CNC_SLD_S.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CNC_SLD_S.Location = New System.Drawing.Point(0, 280)
-        Me.CNC_SLD_S.LYO = "SCALE=4"
+        Me.CNC_SLD_S.LayoutKey = "SCALE=4"
         Me.CNC_SLD_S.Max = 200.0R
         Me.CNC_SLD_S.Min = 0.0R
         Me.CNC_SLD_S.Name = "CNC_SLD_S"
         Me.CNC_SLD_S.Size = New System.Drawing.Size(210, 20)
-        Me.CNC_SLD_S.ST = "CNC_SLD_S"
-        Me.CNC_SLD_S.SZ = New System.Drawing.Size(210, 20)
+        Me.CNC_SLD_S.SourceText = "CNC_SLD_S"
+        Me.CNC_SLD_S.NominalSize = New System.Drawing.Size(210, 20)
         Me.CNC_SLD_S.TabIndex = 0
         Me.CNC_SLD_S.TabStop = False
         Me.CNC_SLD_S.Tag = ""
@@ -678,23 +678,23 @@ Partial Class CncDialog
         '
         Me.CNC_UD_Tasttiefe.Auto = False
         Me.CNC_UD_Tasttiefe.BackColor = System.Drawing.Color.LightSteelBlue
-        Me.CNC_UD_Tasttiefe.CT = ""
+        Me.CNC_UD_Tasttiefe.ConfigText = ""
         Me.CNC_UD_Tasttiefe.Custom_Format = ""
         Me.CNC_UD_Tasttiefe.DefaultValue = 3.0R
         Me.CNC_UD_Tasttiefe.Font = New System.Drawing.Font("Segoe UI", 13.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel)
         Me.CNC_UD_Tasttiefe.Inc = -1.0R
         Me.CNC_UD_Tasttiefe.Location = New System.Drawing.Point(60, 80)
-        Me.CNC_UD_Tasttiefe.LYO = "X=2;Y=4;Fixed_W"
+        Me.CNC_UD_Tasttiefe.LayoutKey = "X=2;Y=4;Fixed_W"
         Me.CNC_UD_Tasttiefe.Margin = New System.Windows.Forms.Padding(5)
         Me.CNC_UD_Tasttiefe.Max = 100.0R
         Me.CNC_UD_Tasttiefe.Min = 0.0R
         Me.CNC_UD_Tasttiefe.Name = "CNC_UD_Tasttiefe"
         Me.CNC_UD_Tasttiefe.Options = "Touchable"
         Me.CNC_UD_Tasttiefe.Size = New System.Drawing.Size(100, 20)
-        Me.CNC_UD_Tasttiefe.ST = "CNC_UD_Tasttiefe"
+        Me.CNC_UD_Tasttiefe.SourceText = "CNC_UD_Tasttiefe"
         Me.CNC_UD_Tasttiefe.Stellen = -1
         Me.CNC_UD_Tasttiefe.Steps = True
-        Me.CNC_UD_Tasttiefe.SZ = New System.Drawing.Size(100, 20)
+        Me.CNC_UD_Tasttiefe.NominalSize = New System.Drawing.Size(100, 20)
         Me.CNC_UD_Tasttiefe.TabIndex = 1302
         Me.CNC_UD_Tasttiefe.Tag = ""
         Me.CNC_UD_Tasttiefe.Unit = Calleza.Unit2.Length
@@ -705,14 +705,14 @@ Partial Class CncDialog
         Me.CNC_BTN_AT_P.PicSpec = "Plus"
         Me.CNC_BTN_AT_P.Align = Calleza.Alignment.C
         Me.CNC_BTN_AT_P.BackColor = System.Drawing.Color.LightSteelBlue
-        Me.CNC_BTN_AT_P.CT = "AT_P"
+        Me.CNC_BTN_AT_P.ConfigText = "AT_P"
         Me.CNC_BTN_AT_P.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CNC_BTN_AT_P.Location = New System.Drawing.Point(0, 140)
-        Me.CNC_BTN_AT_P.LYO = "X=1;Y=7;L=2"
+        Me.CNC_BTN_AT_P.LayoutKey = "X=1;Y=7;L=2"
         Me.CNC_BTN_AT_P.Name = "CNC_BTN_AT_P"
         Me.CNC_BTN_AT_P.Size = New System.Drawing.Size(160, 60)
-        Me.CNC_BTN_AT_P.ST = "CNC_BTN_AT_P"
-        Me.CNC_BTN_AT_P.SZ = New System.Drawing.Size(160, 60)
+        Me.CNC_BTN_AT_P.SourceText = "CNC_BTN_AT_P"
+        Me.CNC_BTN_AT_P.NominalSize = New System.Drawing.Size(160, 60)
         Me.CNC_BTN_AT_P.TabIndex = 0
         Me.CNC_BTN_AT_P.TabStop = False
         Me.CNC_BTN_AT_P.Tag = ""
@@ -722,23 +722,23 @@ Partial Class CncDialog
         '
         Me.CNC_UD_AT_H.Auto = False
         Me.CNC_UD_AT_H.BackColor = System.Drawing.Color.LightSteelBlue
-        Me.CNC_UD_AT_H.CT = ""
+        Me.CNC_UD_AT_H.ConfigText = ""
         Me.CNC_UD_AT_H.Custom_Format = ""
         Me.CNC_UD_AT_H.DefaultValue = 0.0R
         Me.CNC_UD_AT_H.Font = New System.Drawing.Font("Segoe UI", 13.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel)
         Me.CNC_UD_AT_H.Inc = -1.0R
         Me.CNC_UD_AT_H.Location = New System.Drawing.Point(60, 60)
-        Me.CNC_UD_AT_H.LYO = "X=2;Y=3;Fixed_W"
+        Me.CNC_UD_AT_H.LayoutKey = "X=2;Y=3;Fixed_W"
         Me.CNC_UD_AT_H.Margin = New System.Windows.Forms.Padding(5)
         Me.CNC_UD_AT_H.Max = 100.0R
         Me.CNC_UD_AT_H.Min = 0.0R
         Me.CNC_UD_AT_H.Name = "CNC_UD_AT_H"
         Me.CNC_UD_AT_H.Options = "Touchable"
         Me.CNC_UD_AT_H.Size = New System.Drawing.Size(100, 20)
-        Me.CNC_UD_AT_H.ST = "CNC_UD_AT_H"
+        Me.CNC_UD_AT_H.SourceText = "CNC_UD_AT_H"
         Me.CNC_UD_AT_H.Stellen = -1
         Me.CNC_UD_AT_H.Steps = True
-        Me.CNC_UD_AT_H.SZ = New System.Drawing.Size(100, 20)
+        Me.CNC_UD_AT_H.NominalSize = New System.Drawing.Size(100, 20)
         Me.CNC_UD_AT_H.TabIndex = 1301
         Me.CNC_UD_AT_H.Tag = ""
         Me.CNC_UD_AT_H.Unit = Calleza.Unit2.Length
@@ -748,23 +748,23 @@ Partial Class CncDialog
         '
         Me.CNC_UD_AT_D.Auto = False
         Me.CNC_UD_AT_D.BackColor = System.Drawing.Color.LightSteelBlue
-        Me.CNC_UD_AT_D.CT = ""
+        Me.CNC_UD_AT_D.ConfigText = ""
         Me.CNC_UD_AT_D.Custom_Format = ""
         Me.CNC_UD_AT_D.DefaultValue = 3.0R
         Me.CNC_UD_AT_D.Font = New System.Drawing.Font("Segoe UI", 13.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel)
         Me.CNC_UD_AT_D.Inc = -1.0R
         Me.CNC_UD_AT_D.Location = New System.Drawing.Point(60, 40)
-        Me.CNC_UD_AT_D.LYO = "X=2;Y=2;Fixed_W"
+        Me.CNC_UD_AT_D.LayoutKey = "X=2;Y=2;Fixed_W"
         Me.CNC_UD_AT_D.Margin = New System.Windows.Forms.Padding(5)
         Me.CNC_UD_AT_D.Max = 100.0R
         Me.CNC_UD_AT_D.Min = 0.0R
         Me.CNC_UD_AT_D.Name = "CNC_UD_AT_D"
         Me.CNC_UD_AT_D.Options = "Touchable"
         Me.CNC_UD_AT_D.Size = New System.Drawing.Size(100, 20)
-        Me.CNC_UD_AT_D.ST = "CNC_UD_AT_D"
+        Me.CNC_UD_AT_D.SourceText = "CNC_UD_AT_D"
         Me.CNC_UD_AT_D.Stellen = -1
         Me.CNC_UD_AT_D.Steps = True
-        Me.CNC_UD_AT_D.SZ = New System.Drawing.Size(100, 20)
+        Me.CNC_UD_AT_D.NominalSize = New System.Drawing.Size(100, 20)
         Me.CNC_UD_AT_D.TabIndex = 1300
         Me.CNC_UD_AT_D.Tag = ""
         Me.CNC_UD_AT_D.Unit = Calleza.Unit2.Length
@@ -775,14 +775,14 @@ Partial Class CncDialog
         Me.CNC_BTN_AT_Z.PicSpec = "Antasten_Z"
         Me.CNC_BTN_AT_Z.Align = Calleza.Alignment.C
         Me.CNC_BTN_AT_Z.BackColor = System.Drawing.Color.LightSkyBlue
-        Me.CNC_BTN_AT_Z.CT = "AT_Z"
+        Me.CNC_BTN_AT_Z.ConfigText = "AT_Z"
         Me.CNC_BTN_AT_Z.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CNC_BTN_AT_Z.Location = New System.Drawing.Point(60, 60)
-        Me.CNC_BTN_AT_Z.LYO = "X=2;Y=2"
+        Me.CNC_BTN_AT_Z.LayoutKey = "X=2;Y=2"
         Me.CNC_BTN_AT_Z.Name = "CNC_BTN_AT_Z"
         Me.CNC_BTN_AT_Z.Size = New System.Drawing.Size(60, 60)
-        Me.CNC_BTN_AT_Z.ST = "CNC_BTN_AT_Z"
-        Me.CNC_BTN_AT_Z.SZ = New System.Drawing.Size(60, 60)
+        Me.CNC_BTN_AT_Z.SourceText = "CNC_BTN_AT_Z"
+        Me.CNC_BTN_AT_Z.NominalSize = New System.Drawing.Size(60, 60)
         Me.CNC_BTN_AT_Z.TabIndex = 0
         Me.CNC_BTN_AT_Z.TabStop = False
         Me.CNC_BTN_AT_Z.Tag = ""
@@ -793,14 +793,14 @@ Partial Class CncDialog
         Me.CNC_BTN_AT_Y1.PicSpec = "Antasten_Y1"
         Me.CNC_BTN_AT_Y1.Align = Calleza.Alignment.C
         Me.CNC_BTN_AT_Y1.BackColor = System.Drawing.Color.LightSkyBlue
-        Me.CNC_BTN_AT_Y1.CT = "AT_XY;1;-1"
+        Me.CNC_BTN_AT_Y1.ConfigText = "AT_XY;1;-1"
         Me.CNC_BTN_AT_Y1.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CNC_BTN_AT_Y1.Location = New System.Drawing.Point(60, 120)
-        Me.CNC_BTN_AT_Y1.LYO = "X=2;Y=3"
+        Me.CNC_BTN_AT_Y1.LayoutKey = "X=2;Y=3"
         Me.CNC_BTN_AT_Y1.Name = "CNC_BTN_AT_Y1"
         Me.CNC_BTN_AT_Y1.Size = New System.Drawing.Size(60, 60)
-        Me.CNC_BTN_AT_Y1.ST = "CNC_BTN_AT_Y1"
-        Me.CNC_BTN_AT_Y1.SZ = New System.Drawing.Size(60, 60)
+        Me.CNC_BTN_AT_Y1.SourceText = "CNC_BTN_AT_Y1"
+        Me.CNC_BTN_AT_Y1.NominalSize = New System.Drawing.Size(60, 60)
         Me.CNC_BTN_AT_Y1.TabIndex = 0
         Me.CNC_BTN_AT_Y1.TabStop = False
         Me.CNC_BTN_AT_Y1.Tag = ""
@@ -811,14 +811,14 @@ Partial Class CncDialog
         Me.CNC_BTN_AT_Y2.PicSpec = "Antasten_Y2"
         Me.CNC_BTN_AT_Y2.Align = Calleza.Alignment.C
         Me.CNC_BTN_AT_Y2.BackColor = System.Drawing.Color.LightSkyBlue
-        Me.CNC_BTN_AT_Y2.CT = "AT_XY;1;1"
+        Me.CNC_BTN_AT_Y2.ConfigText = "AT_XY;1;1"
         Me.CNC_BTN_AT_Y2.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CNC_BTN_AT_Y2.Location = New System.Drawing.Point(60, 0)
-        Me.CNC_BTN_AT_Y2.LYO = "X=2;Y=1"
+        Me.CNC_BTN_AT_Y2.LayoutKey = "X=2;Y=1"
         Me.CNC_BTN_AT_Y2.Name = "CNC_BTN_AT_Y2"
         Me.CNC_BTN_AT_Y2.Size = New System.Drawing.Size(60, 60)
-        Me.CNC_BTN_AT_Y2.ST = "CNC_BTN_AT_Y2"
-        Me.CNC_BTN_AT_Y2.SZ = New System.Drawing.Size(60, 60)
+        Me.CNC_BTN_AT_Y2.SourceText = "CNC_BTN_AT_Y2"
+        Me.CNC_BTN_AT_Y2.NominalSize = New System.Drawing.Size(60, 60)
         Me.CNC_BTN_AT_Y2.TabIndex = 0
         Me.CNC_BTN_AT_Y2.TabStop = False
         Me.CNC_BTN_AT_Y2.Tag = ""
@@ -829,14 +829,14 @@ Partial Class CncDialog
         Me.CNC_BTN_AT_X2.PicSpec = "Antasten_X2"
         Me.CNC_BTN_AT_X2.Align = Calleza.Alignment.C
         Me.CNC_BTN_AT_X2.BackColor = System.Drawing.Color.LightSkyBlue
-        Me.CNC_BTN_AT_X2.CT = "AT_XY;0;1"
+        Me.CNC_BTN_AT_X2.ConfigText = "AT_XY;0;1"
         Me.CNC_BTN_AT_X2.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CNC_BTN_AT_X2.Location = New System.Drawing.Point(120, 60)
-        Me.CNC_BTN_AT_X2.LYO = "X=3;Y=2"
+        Me.CNC_BTN_AT_X2.LayoutKey = "X=3;Y=2"
         Me.CNC_BTN_AT_X2.Name = "CNC_BTN_AT_X2"
         Me.CNC_BTN_AT_X2.Size = New System.Drawing.Size(60, 60)
-        Me.CNC_BTN_AT_X2.ST = "CNC_BTN_AT_X2"
-        Me.CNC_BTN_AT_X2.SZ = New System.Drawing.Size(60, 60)
+        Me.CNC_BTN_AT_X2.SourceText = "CNC_BTN_AT_X2"
+        Me.CNC_BTN_AT_X2.NominalSize = New System.Drawing.Size(60, 60)
         Me.CNC_BTN_AT_X2.TabIndex = 0
         Me.CNC_BTN_AT_X2.TabStop = False
         Me.CNC_BTN_AT_X2.Tag = ""
@@ -847,14 +847,14 @@ Partial Class CncDialog
         Me.CNC_BTN_AT_X1.PicSpec = "Antasten_X1"
         Me.CNC_BTN_AT_X1.Align = Calleza.Alignment.C
         Me.CNC_BTN_AT_X1.BackColor = System.Drawing.Color.LightSkyBlue
-        Me.CNC_BTN_AT_X1.CT = "AT_XY;0;-1"
+        Me.CNC_BTN_AT_X1.ConfigText = "AT_XY;0;-1"
         Me.CNC_BTN_AT_X1.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CNC_BTN_AT_X1.Location = New System.Drawing.Point(0, 60)
-        Me.CNC_BTN_AT_X1.LYO = "X=1;Y=2"
+        Me.CNC_BTN_AT_X1.LayoutKey = "X=1;Y=2"
         Me.CNC_BTN_AT_X1.Name = "CNC_BTN_AT_X1"
         Me.CNC_BTN_AT_X1.Size = New System.Drawing.Size(60, 60)
-        Me.CNC_BTN_AT_X1.ST = "CNC_BTN_AT_X1"
-        Me.CNC_BTN_AT_X1.SZ = New System.Drawing.Size(60, 60)
+        Me.CNC_BTN_AT_X1.SourceText = "CNC_BTN_AT_X1"
+        Me.CNC_BTN_AT_X1.NominalSize = New System.Drawing.Size(60, 60)
         Me.CNC_BTN_AT_X1.TabIndex = 0
         Me.CNC_BTN_AT_X1.TabStop = False
         Me.CNC_BTN_AT_X1.Tag = ""
@@ -863,15 +863,15 @@ Partial Class CncDialog
         'CNC_CT_AT_Info
         '
         Me.CNC_CT_AT_Info.BackColor = System.Drawing.Color.LightSteelBlue
-        Me.CNC_CT_AT_Info.CT = ""
+        Me.CNC_CT_AT_Info.ConfigText = ""
         Me.CNC_CT_AT_Info.Font = New System.Drawing.Font("Segoe UI", 13.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel)
         Me.CNC_CT_AT_Info.Location = New System.Drawing.Point(0, 380)
-        Me.CNC_CT_AT_Info.LYO = "X=1;Y=11;L=2"
+        Me.CNC_CT_AT_Info.LayoutKey = "X=1;Y=11;L=2"
         Me.CNC_CT_AT_Info.Name = "CNC_CT_AT_Info"
         Me.CNC_CT_AT_Info.Scrollbars = False
         Me.CNC_CT_AT_Info.Size = New System.Drawing.Size(160, 100)
-        Me.CNC_CT_AT_Info.ST = ""
-        Me.CNC_CT_AT_Info.SZ = New System.Drawing.Size(800, 500)
+        Me.CNC_CT_AT_Info.SourceText = ""
+        Me.CNC_CT_AT_Info.NominalSize = New System.Drawing.Size(800, 500)
         Me.CNC_CT_AT_Info.T_Refresh = Nothing
         Me.CNC_CT_AT_Info.TabIndex = 0
         Me.CNC_CT_AT_Info.Tag = ""
@@ -882,14 +882,14 @@ Partial Class CncDialog
         Me.CNC_BTN_Webcam.PicSpec = "img_cam"
         Me.CNC_BTN_Webcam.Align = Calleza.Alignment.C
         Me.CNC_BTN_Webcam.BackColor = System.Drawing.Color.LightSteelBlue
-        Me.CNC_BTN_Webcam.CT = "Webcam"
+        Me.CNC_BTN_Webcam.ConfigText = "Webcam"
         Me.CNC_BTN_Webcam.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CNC_BTN_Webcam.Location = New System.Drawing.Point(1035, 480)
-        Me.CNC_BTN_Webcam.LYO = ""
+        Me.CNC_BTN_Webcam.LayoutKey = ""
         Me.CNC_BTN_Webcam.Name = "CNC_BTN_Webcam"
         Me.CNC_BTN_Webcam.Size = New System.Drawing.Size(60, 60)
-        Me.CNC_BTN_Webcam.ST = "CNC_BTN_Webcam"
-        Me.CNC_BTN_Webcam.SZ = New System.Drawing.Size(60, 60)
+        Me.CNC_BTN_Webcam.SourceText = "CNC_BTN_Webcam"
+        Me.CNC_BTN_Webcam.NominalSize = New System.Drawing.Size(60, 60)
         Me.CNC_BTN_Webcam.TabIndex = 0
         Me.CNC_BTN_Webcam.TabStop = False
         Me.CNC_BTN_Webcam.Tag = ""
@@ -900,14 +900,14 @@ Partial Class CncDialog
         Me.CNC_BTN_AT_XYZ.PicSpec = "AT_XYZ"
         Me.CNC_BTN_AT_XYZ.Align = Calleza.Alignment.C
         Me.CNC_BTN_AT_XYZ.BackColor = System.Drawing.Color.LightSteelBlue
-        Me.CNC_BTN_AT_XYZ.CT = "AT_XYZ"
+        Me.CNC_BTN_AT_XYZ.ConfigText = "AT_XYZ"
         Me.CNC_BTN_AT_XYZ.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CNC_BTN_AT_XYZ.Location = New System.Drawing.Point(972, 72)
-        Me.CNC_BTN_AT_XYZ.LYO = ""
+        Me.CNC_BTN_AT_XYZ.LayoutKey = ""
         Me.CNC_BTN_AT_XYZ.Name = "CNC_BTN_AT_XYZ"
         Me.CNC_BTN_AT_XYZ.Size = New System.Drawing.Size(60, 60)
-        Me.CNC_BTN_AT_XYZ.ST = "CNC_BTN_AT_XYZ"
-        Me.CNC_BTN_AT_XYZ.SZ = New System.Drawing.Size(60, 60)
+        Me.CNC_BTN_AT_XYZ.SourceText = "CNC_BTN_AT_XYZ"
+        Me.CNC_BTN_AT_XYZ.NominalSize = New System.Drawing.Size(60, 60)
         Me.CNC_BTN_AT_XYZ.TabIndex = 0
         Me.CNC_BTN_AT_XYZ.TabStop = False
         Me.CNC_BTN_AT_XYZ.Tag = ""
@@ -918,14 +918,14 @@ Partial Class CncDialog
         Me.CNC_BTN_AT_EA.PicSpec = "AT_EA"
         Me.CNC_BTN_AT_EA.Align = Calleza.Alignment.C
         Me.CNC_BTN_AT_EA.BackColor = System.Drawing.Color.LightSteelBlue
-        Me.CNC_BTN_AT_EA.CT = "AT_EA"
+        Me.CNC_BTN_AT_EA.ConfigText = "AT_EA"
         Me.CNC_BTN_AT_EA.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CNC_BTN_AT_EA.Location = New System.Drawing.Point(972, 132)
-        Me.CNC_BTN_AT_EA.LYO = ""
+        Me.CNC_BTN_AT_EA.LayoutKey = ""
         Me.CNC_BTN_AT_EA.Name = "CNC_BTN_AT_EA"
         Me.CNC_BTN_AT_EA.Size = New System.Drawing.Size(60, 60)
-        Me.CNC_BTN_AT_EA.ST = "CNC_BTN_AT_EA"
-        Me.CNC_BTN_AT_EA.SZ = New System.Drawing.Size(60, 60)
+        Me.CNC_BTN_AT_EA.SourceText = "CNC_BTN_AT_EA"
+        Me.CNC_BTN_AT_EA.NominalSize = New System.Drawing.Size(60, 60)
         Me.CNC_BTN_AT_EA.TabIndex = 0
         Me.CNC_BTN_AT_EA.TabStop = False
         Me.CNC_BTN_AT_EA.Tag = ""
@@ -936,14 +936,14 @@ Partial Class CncDialog
         Me.CNC_BTN_AT_CR.PicSpec = "Antasten_Rechteckmitte_Button"
         Me.CNC_BTN_AT_CR.Align = Calleza.Alignment.C
         Me.CNC_BTN_AT_CR.BackColor = System.Drawing.Color.LightSteelBlue
-        Me.CNC_BTN_AT_CR.CT = "AT_CR"
+        Me.CNC_BTN_AT_CR.ConfigText = "AT_CR"
         Me.CNC_BTN_AT_CR.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CNC_BTN_AT_CR.Location = New System.Drawing.Point(972, 252)
-        Me.CNC_BTN_AT_CR.LYO = ""
+        Me.CNC_BTN_AT_CR.LayoutKey = ""
         Me.CNC_BTN_AT_CR.Name = "CNC_BTN_AT_CR"
         Me.CNC_BTN_AT_CR.Size = New System.Drawing.Size(60, 60)
-        Me.CNC_BTN_AT_CR.ST = "CNC_BTN_AT_CR"
-        Me.CNC_BTN_AT_CR.SZ = New System.Drawing.Size(60, 60)
+        Me.CNC_BTN_AT_CR.SourceText = "CNC_BTN_AT_CR"
+        Me.CNC_BTN_AT_CR.NominalSize = New System.Drawing.Size(60, 60)
         Me.CNC_BTN_AT_CR.TabIndex = 0
         Me.CNC_BTN_AT_CR.TabStop = False
         Me.CNC_BTN_AT_CR.Tag = ""
@@ -954,14 +954,14 @@ Partial Class CncDialog
         Me.CNC_BTN_AT_CRA.PicSpec = "AT_CRA"
         Me.CNC_BTN_AT_CRA.Align = Calleza.Alignment.C
         Me.CNC_BTN_AT_CRA.BackColor = System.Drawing.Color.LightSteelBlue
-        Me.CNC_BTN_AT_CRA.CT = "AT_CRA"
+        Me.CNC_BTN_AT_CRA.ConfigText = "AT_CRA"
         Me.CNC_BTN_AT_CRA.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CNC_BTN_AT_CRA.Location = New System.Drawing.Point(972, 312)
-        Me.CNC_BTN_AT_CRA.LYO = ""
+        Me.CNC_BTN_AT_CRA.LayoutKey = ""
         Me.CNC_BTN_AT_CRA.Name = "CNC_BTN_AT_CRA"
         Me.CNC_BTN_AT_CRA.Size = New System.Drawing.Size(60, 60)
-        Me.CNC_BTN_AT_CRA.ST = "CNC_BTN_AT_CRA"
-        Me.CNC_BTN_AT_CRA.SZ = New System.Drawing.Size(60, 60)
+        Me.CNC_BTN_AT_CRA.SourceText = "CNC_BTN_AT_CRA"
+        Me.CNC_BTN_AT_CRA.NominalSize = New System.Drawing.Size(60, 60)
         Me.CNC_BTN_AT_CRA.TabIndex = 0
         Me.CNC_BTN_AT_CRA.TabStop = False
         Me.CNC_BTN_AT_CRA.Tag = ""
@@ -972,14 +972,14 @@ Partial Class CncDialog
         Me.CNC_BTN_AT_CC.PicSpec = "Antasten_Kreismitte_Button"
         Me.CNC_BTN_AT_CC.Align = Calleza.Alignment.C
         Me.CNC_BTN_AT_CC.BackColor = System.Drawing.Color.LightSteelBlue
-        Me.CNC_BTN_AT_CC.CT = "AT_CC"
+        Me.CNC_BTN_AT_CC.ConfigText = "AT_CC"
         Me.CNC_BTN_AT_CC.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CNC_BTN_AT_CC.Location = New System.Drawing.Point(972, 372)
-        Me.CNC_BTN_AT_CC.LYO = ""
+        Me.CNC_BTN_AT_CC.LayoutKey = ""
         Me.CNC_BTN_AT_CC.Name = "CNC_BTN_AT_CC"
         Me.CNC_BTN_AT_CC.Size = New System.Drawing.Size(60, 60)
-        Me.CNC_BTN_AT_CC.ST = "CNC_BTN_AT_CC"
-        Me.CNC_BTN_AT_CC.SZ = New System.Drawing.Size(60, 60)
+        Me.CNC_BTN_AT_CC.SourceText = "CNC_BTN_AT_CC"
+        Me.CNC_BTN_AT_CC.NominalSize = New System.Drawing.Size(60, 60)
         Me.CNC_BTN_AT_CC.TabIndex = 0
         Me.CNC_BTN_AT_CC.TabStop = False
         Me.CNC_BTN_AT_CC.Tag = ""
@@ -990,14 +990,14 @@ Partial Class CncDialog
         Me.CNC_BTN_AT_Auto.PicSpec = "Tastplatte_Button"
         Me.CNC_BTN_AT_Auto.Align = Calleza.Alignment.C
         Me.CNC_BTN_AT_Auto.BackColor = System.Drawing.Color.LightSteelBlue
-        Me.CNC_BTN_AT_Auto.CT = "AT_Auto"
+        Me.CNC_BTN_AT_Auto.ConfigText = "AT_Auto"
         Me.CNC_BTN_AT_Auto.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CNC_BTN_AT_Auto.Location = New System.Drawing.Point(972, 492)
-        Me.CNC_BTN_AT_Auto.LYO = ""
+        Me.CNC_BTN_AT_Auto.LayoutKey = ""
         Me.CNC_BTN_AT_Auto.Name = "CNC_BTN_AT_Auto"
         Me.CNC_BTN_AT_Auto.Size = New System.Drawing.Size(60, 60)
-        Me.CNC_BTN_AT_Auto.ST = "CNC_BTN_AT_Auto"
-        Me.CNC_BTN_AT_Auto.SZ = New System.Drawing.Size(60, 60)
+        Me.CNC_BTN_AT_Auto.SourceText = "CNC_BTN_AT_Auto"
+        Me.CNC_BTN_AT_Auto.NominalSize = New System.Drawing.Size(60, 60)
         Me.CNC_BTN_AT_Auto.TabIndex = 0
         Me.CNC_BTN_AT_Auto.TabStop = False
         Me.CNC_BTN_AT_Auto.Tag = ""
@@ -1008,14 +1008,14 @@ Partial Class CncDialog
         Me.CNC_BTN_Autotouch_XYZ.PicSpec = "Autoantasten_XYZ"
         Me.CNC_BTN_Autotouch_XYZ.Align = Calleza.Alignment.C
         Me.CNC_BTN_Autotouch_XYZ.BackColor = System.Drawing.Color.LightSteelBlue
-        Me.CNC_BTN_Autotouch_XYZ.CT = "Autotouch XYZ"
+        Me.CNC_BTN_Autotouch_XYZ.ConfigText = "Autotouch XYZ"
         Me.CNC_BTN_Autotouch_XYZ.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CNC_BTN_Autotouch_XYZ.Location = New System.Drawing.Point(0, 200)
-        Me.CNC_BTN_Autotouch_XYZ.LYO = "X=1;Y=8;L=2"
+        Me.CNC_BTN_Autotouch_XYZ.LayoutKey = "X=1;Y=8;L=2"
         Me.CNC_BTN_Autotouch_XYZ.Name = "CNC_BTN_Autotouch_XYZ"
         Me.CNC_BTN_Autotouch_XYZ.Size = New System.Drawing.Size(160, 60)
-        Me.CNC_BTN_Autotouch_XYZ.ST = "CNC_BTN_Autotouch_XYZ"
-        Me.CNC_BTN_Autotouch_XYZ.SZ = New System.Drawing.Size(160, 60)
+        Me.CNC_BTN_Autotouch_XYZ.SourceText = "CNC_BTN_Autotouch_XYZ"
+        Me.CNC_BTN_Autotouch_XYZ.NominalSize = New System.Drawing.Size(160, 60)
         Me.CNC_BTN_Autotouch_XYZ.TabIndex = 0
         Me.CNC_BTN_Autotouch_XYZ.TabStop = False
         Me.CNC_BTN_Autotouch_XYZ.Tag = ""
@@ -1026,14 +1026,14 @@ Partial Class CncDialog
         Me.CNC_BTN_Autotouch_XYZA.PicSpec = "Autoantasten_XYZA"
         Me.CNC_BTN_Autotouch_XYZA.Align = Calleza.Alignment.C
         Me.CNC_BTN_Autotouch_XYZA.BackColor = System.Drawing.Color.LightSteelBlue
-        Me.CNC_BTN_Autotouch_XYZA.CT = "Autotouch XYZA"
+        Me.CNC_BTN_Autotouch_XYZA.ConfigText = "Autotouch XYZA"
         Me.CNC_BTN_Autotouch_XYZA.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CNC_BTN_Autotouch_XYZA.Location = New System.Drawing.Point(0, 260)
-        Me.CNC_BTN_Autotouch_XYZA.LYO = "X=1;Y=9;L=2"
+        Me.CNC_BTN_Autotouch_XYZA.LayoutKey = "X=1;Y=9;L=2"
         Me.CNC_BTN_Autotouch_XYZA.Name = "CNC_BTN_Autotouch_XYZA"
         Me.CNC_BTN_Autotouch_XYZA.Size = New System.Drawing.Size(160, 60)
-        Me.CNC_BTN_Autotouch_XYZA.ST = "CNC_BTN_Autotouch_XYZA"
-        Me.CNC_BTN_Autotouch_XYZA.SZ = New System.Drawing.Size(160, 60)
+        Me.CNC_BTN_Autotouch_XYZA.SourceText = "CNC_BTN_Autotouch_XYZA"
+        Me.CNC_BTN_Autotouch_XYZA.NominalSize = New System.Drawing.Size(160, 60)
         Me.CNC_BTN_Autotouch_XYZA.TabIndex = 0
         Me.CNC_BTN_Autotouch_XYZA.TabStop = False
         Me.CNC_BTN_Autotouch_XYZA.Tag = ""
@@ -1043,23 +1043,23 @@ Partial Class CncDialog
         '
         Me.CNC_UD_Grid.Auto = False
         Me.CNC_UD_Grid.BackColor = System.Drawing.Color.LightSteelBlue
-        Me.CNC_UD_Grid.CT = "Scan_Gridchange"
+        Me.CNC_UD_Grid.ConfigText = "Scan_Gridchange"
         Me.CNC_UD_Grid.Custom_Format = ""
         Me.CNC_UD_Grid.DefaultValue = 10.0R
         Me.CNC_UD_Grid.Font = New System.Drawing.Font("Segoe UI", 13.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel)
         Me.CNC_UD_Grid.Inc = -1.0R
         Me.CNC_UD_Grid.Location = New System.Drawing.Point(60, 100)
-        Me.CNC_UD_Grid.LYO = "X=2;Y=5;Fixed_W"
+        Me.CNC_UD_Grid.LayoutKey = "X=2;Y=5;Fixed_W"
         Me.CNC_UD_Grid.Margin = New System.Windows.Forms.Padding(5)
         Me.CNC_UD_Grid.Max = 100.0R
         Me.CNC_UD_Grid.Min = 0.1R
         Me.CNC_UD_Grid.Name = "CNC_UD_Grid"
         Me.CNC_UD_Grid.Options = "Touchable"
         Me.CNC_UD_Grid.Size = New System.Drawing.Size(100, 20)
-        Me.CNC_UD_Grid.ST = "CNC_UD_Grid"
+        Me.CNC_UD_Grid.SourceText = "CNC_UD_Grid"
         Me.CNC_UD_Grid.Stellen = -1
         Me.CNC_UD_Grid.Steps = True
-        Me.CNC_UD_Grid.SZ = New System.Drawing.Size(100, 20)
+        Me.CNC_UD_Grid.NominalSize = New System.Drawing.Size(100, 20)
         Me.CNC_UD_Grid.TabIndex = 1303
         Me.CNC_UD_Grid.Tag = ""
         Me.CNC_UD_Grid.Unit = Calleza.Unit2.Length
@@ -1069,23 +1069,23 @@ Partial Class CncDialog
         '
         Me.CNC_UD_Retract.Auto = False
         Me.CNC_UD_Retract.BackColor = System.Drawing.Color.LightSteelBlue
-        Me.CNC_UD_Retract.CT = ""
+        Me.CNC_UD_Retract.ConfigText = ""
         Me.CNC_UD_Retract.Custom_Format = ""
         Me.CNC_UD_Retract.DefaultValue = 2.0R
         Me.CNC_UD_Retract.Font = New System.Drawing.Font("Segoe UI", 13.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel)
         Me.CNC_UD_Retract.Inc = -1.0R
         Me.CNC_UD_Retract.Location = New System.Drawing.Point(60, 120)
-        Me.CNC_UD_Retract.LYO = "X=2;Y=6;Fixed_W"
+        Me.CNC_UD_Retract.LayoutKey = "X=2;Y=6;Fixed_W"
         Me.CNC_UD_Retract.Margin = New System.Windows.Forms.Padding(5)
         Me.CNC_UD_Retract.Max = 100.0R
         Me.CNC_UD_Retract.Min = 0.1R
         Me.CNC_UD_Retract.Name = "CNC_UD_Retract"
         Me.CNC_UD_Retract.Options = "Touchable"
         Me.CNC_UD_Retract.Size = New System.Drawing.Size(100, 20)
-        Me.CNC_UD_Retract.ST = "CNC_UD_Retract"
+        Me.CNC_UD_Retract.SourceText = "CNC_UD_Retract"
         Me.CNC_UD_Retract.Stellen = -1
         Me.CNC_UD_Retract.Steps = True
-        Me.CNC_UD_Retract.SZ = New System.Drawing.Size(100, 20)
+        Me.CNC_UD_Retract.NominalSize = New System.Drawing.Size(100, 20)
         Me.CNC_UD_Retract.TabIndex = 1304
         Me.CNC_UD_Retract.Tag = ""
         Me.CNC_UD_Retract.Unit = Calleza.Unit2.Length
@@ -1096,14 +1096,14 @@ Partial Class CncDialog
         Me.CNC_BTN_Scan.PicSpec = "Surfacescan"
         Me.CNC_BTN_Scan.Align = Calleza.Alignment.C
         Me.CNC_BTN_Scan.BackColor = System.Drawing.Color.LightSteelBlue
-        Me.CNC_BTN_Scan.CT = "Scan"
+        Me.CNC_BTN_Scan.ConfigText = "Scan"
         Me.CNC_BTN_Scan.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CNC_BTN_Scan.Location = New System.Drawing.Point(0, 320)
-        Me.CNC_BTN_Scan.LYO = "X=1;Y=10;L=2"
+        Me.CNC_BTN_Scan.LayoutKey = "X=1;Y=10;L=2"
         Me.CNC_BTN_Scan.Name = "CNC_BTN_Scan"
         Me.CNC_BTN_Scan.Size = New System.Drawing.Size(160, 60)
-        Me.CNC_BTN_Scan.ST = "CNC_BTN_Scan"
-        Me.CNC_BTN_Scan.SZ = New System.Drawing.Size(160, 60)
+        Me.CNC_BTN_Scan.SourceText = "CNC_BTN_Scan"
+        Me.CNC_BTN_Scan.NominalSize = New System.Drawing.Size(160, 60)
         Me.CNC_BTN_Scan.TabIndex = 0
         Me.CNC_BTN_Scan.TabStop = False
         Me.CNC_BTN_Scan.Tag = ""
@@ -1114,14 +1114,14 @@ Partial Class CncDialog
         Me.CNC_BTN_TLM.PicSpec = "Tool_Library"
         Me.CNC_BTN_TLM.Align = Calleza.Alignment.C
         Me.CNC_BTN_TLM.BackColor = System.Drawing.Color.LightSteelBlue
-        Me.CNC_BTN_TLM.CT = "TLM"
+        Me.CNC_BTN_TLM.ConfigText = "TLM"
         Me.CNC_BTN_TLM.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CNC_BTN_TLM.Location = New System.Drawing.Point(1035, 120)
-        Me.CNC_BTN_TLM.LYO = ""
+        Me.CNC_BTN_TLM.LayoutKey = ""
         Me.CNC_BTN_TLM.Name = "CNC_BTN_TLM"
         Me.CNC_BTN_TLM.Size = New System.Drawing.Size(60, 60)
-        Me.CNC_BTN_TLM.ST = "CNC_BTN_TLM"
-        Me.CNC_BTN_TLM.SZ = New System.Drawing.Size(60, 60)
+        Me.CNC_BTN_TLM.SourceText = "CNC_BTN_TLM"
+        Me.CNC_BTN_TLM.NominalSize = New System.Drawing.Size(60, 60)
         Me.CNC_BTN_TLM.TabIndex = 0
         Me.CNC_BTN_TLM.TabStop = False
         Me.CNC_BTN_TLM.Tag = ""
@@ -1131,23 +1131,23 @@ Partial Class CncDialog
         '
         Me.LevelXUpDown.Auto = False
         Me.LevelXUpDown.BackColor = System.Drawing.Color.LightSteelBlue
-        Me.LevelXUpDown.CT = ""
+        Me.LevelXUpDown.ConfigText = ""
         Me.LevelXUpDown.Custom_Format = ""
         Me.LevelXUpDown.DefaultValue = 100.0R
         Me.LevelXUpDown.Font = New System.Drawing.Font("Segoe UI", 13.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel)
         Me.LevelXUpDown.Inc = -1.0R
         Me.LevelXUpDown.Location = New System.Drawing.Point(40, 160)
-        Me.LevelXUpDown.LYO = "X=2;Y=7"
+        Me.LevelXUpDown.LayoutKey = "X=2;Y=7"
         Me.LevelXUpDown.Margin = New System.Windows.Forms.Padding(5)
         Me.LevelXUpDown.Max = 10000.0R
         Me.LevelXUpDown.Min = 1.0R
         Me.LevelXUpDown.Name = "CNC_UD_LVL_X"
         Me.LevelXUpDown.Options = "Touchable"
         Me.LevelXUpDown.Size = New System.Drawing.Size(80, 20)
-        Me.LevelXUpDown.ST = "CNC_UD_LVL_X"
+        Me.LevelXUpDown.SourceText = "CNC_UD_LVL_X"
         Me.LevelXUpDown.Stellen = -1
         Me.LevelXUpDown.Steps = True
-        Me.LevelXUpDown.SZ = New System.Drawing.Size(80, 20)
+        Me.LevelXUpDown.NominalSize = New System.Drawing.Size(80, 20)
         Me.LevelXUpDown.TabIndex = 1203
         Me.LevelXUpDown.Tag = ""
         Me.LevelXUpDown.Unit = Calleza.Unit2.Length
@@ -1157,23 +1157,23 @@ Partial Class CncDialog
         '
         Me.LevelYUpDown.Auto = False
         Me.LevelYUpDown.BackColor = System.Drawing.Color.LightSteelBlue
-        Me.LevelYUpDown.CT = ""
+        Me.LevelYUpDown.ConfigText = ""
         Me.LevelYUpDown.Custom_Format = ""
         Me.LevelYUpDown.DefaultValue = 100.0R
         Me.LevelYUpDown.Font = New System.Drawing.Font("Segoe UI", 13.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel)
         Me.LevelYUpDown.Inc = -1.0R
         Me.LevelYUpDown.Location = New System.Drawing.Point(40, 180)
-        Me.LevelYUpDown.LYO = "X=2;Y=8"
+        Me.LevelYUpDown.LayoutKey = "X=2;Y=8"
         Me.LevelYUpDown.Margin = New System.Windows.Forms.Padding(5)
         Me.LevelYUpDown.Max = 10000.0R
         Me.LevelYUpDown.Min = 1.0R
         Me.LevelYUpDown.Name = "CNC_UD_LVL_Y"
         Me.LevelYUpDown.Options = "Touchable"
         Me.LevelYUpDown.Size = New System.Drawing.Size(80, 20)
-        Me.LevelYUpDown.ST = "CNC_UD_LVL_Y"
+        Me.LevelYUpDown.SourceText = "CNC_UD_LVL_Y"
         Me.LevelYUpDown.Stellen = -1
         Me.LevelYUpDown.Steps = True
-        Me.LevelYUpDown.SZ = New System.Drawing.Size(80, 20)
+        Me.LevelYUpDown.NominalSize = New System.Drawing.Size(80, 20)
         Me.LevelYUpDown.TabIndex = 1204
         Me.LevelYUpDown.Tag = ""
         Me.LevelYUpDown.Unit = Calleza.Unit2.Length
@@ -1183,23 +1183,23 @@ Partial Class CncDialog
         '
         Me.LevelDiameterUpDown.Auto = False
         Me.LevelDiameterUpDown.BackColor = System.Drawing.Color.LightSteelBlue
-        Me.LevelDiameterUpDown.CT = ""
+        Me.LevelDiameterUpDown.ConfigText = ""
         Me.LevelDiameterUpDown.Custom_Format = ""
         Me.LevelDiameterUpDown.DefaultValue = 100.0R
         Me.LevelDiameterUpDown.Font = New System.Drawing.Font("Segoe UI", 13.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel)
         Me.LevelDiameterUpDown.Inc = -1.0R
         Me.LevelDiameterUpDown.Location = New System.Drawing.Point(40, 260)
-        Me.LevelDiameterUpDown.LYO = "X=2;Y=11"
+        Me.LevelDiameterUpDown.LayoutKey = "X=2;Y=11"
         Me.LevelDiameterUpDown.Margin = New System.Windows.Forms.Padding(5)
         Me.LevelDiameterUpDown.Max = 10000.0R
         Me.LevelDiameterUpDown.Min = 1.0R
         Me.LevelDiameterUpDown.Name = "CNC_UD_LVL_D"
         Me.LevelDiameterUpDown.Options = "Touchable"
         Me.LevelDiameterUpDown.Size = New System.Drawing.Size(80, 20)
-        Me.LevelDiameterUpDown.ST = "CNC_UD_LVL_D"
+        Me.LevelDiameterUpDown.SourceText = "CNC_UD_LVL_D"
         Me.LevelDiameterUpDown.Stellen = -1
         Me.LevelDiameterUpDown.Steps = True
-        Me.LevelDiameterUpDown.SZ = New System.Drawing.Size(80, 20)
+        Me.LevelDiameterUpDown.NominalSize = New System.Drawing.Size(80, 20)
         Me.LevelDiameterUpDown.TabIndex = 1205
         Me.LevelDiameterUpDown.Tag = ""
         Me.LevelDiameterUpDown.Unit = Calleza.Unit2.Length
@@ -1209,23 +1209,23 @@ Partial Class CncDialog
         '
         Me.CNC_UD_LVL_Z.Auto = False
         Me.CNC_UD_LVL_Z.BackColor = System.Drawing.Color.LightSteelBlue
-        Me.CNC_UD_LVL_Z.CT = ""
+        Me.CNC_UD_LVL_Z.ConfigText = ""
         Me.CNC_UD_LVL_Z.Custom_Format = ""
         Me.CNC_UD_LVL_Z.DefaultValue = 1.0R
         Me.CNC_UD_LVL_Z.Font = New System.Drawing.Font("Segoe UI", 13.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel)
         Me.CNC_UD_LVL_Z.Inc = -1.0R
         Me.CNC_UD_LVL_Z.Location = New System.Drawing.Point(42, 39)
-        Me.CNC_UD_LVL_Z.LYO = "X=2;Y=2"
+        Me.CNC_UD_LVL_Z.LayoutKey = "X=2;Y=2"
         Me.CNC_UD_LVL_Z.Margin = New System.Windows.Forms.Padding(5)
         Me.CNC_UD_LVL_Z.Max = 100.0R
         Me.CNC_UD_LVL_Z.Min = 0.0R
         Me.CNC_UD_LVL_Z.Name = "CNC_UD_LVL_Z"
         Me.CNC_UD_LVL_Z.Options = "Touchable"
         Me.CNC_UD_LVL_Z.Size = New System.Drawing.Size(80, 20)
-        Me.CNC_UD_LVL_Z.ST = "CNC_UD_LVL_Z"
+        Me.CNC_UD_LVL_Z.SourceText = "CNC_UD_LVL_Z"
         Me.CNC_UD_LVL_Z.Stellen = -1
         Me.CNC_UD_LVL_Z.Steps = True
-        Me.CNC_UD_LVL_Z.SZ = New System.Drawing.Size(80, 20)
+        Me.CNC_UD_LVL_Z.NominalSize = New System.Drawing.Size(80, 20)
         Me.CNC_UD_LVL_Z.TabIndex = 1200
         Me.CNC_UD_LVL_Z.Tag = ""
         Me.CNC_UD_LVL_Z.Unit = Calleza.Unit2.Length
@@ -1335,7 +1335,7 @@ Partial Class CncDialog
         Me.CNC_PNL_AT.Controls.Add(Me.CNC_BTN_Scan)
         Me.CNC_PNL_AT.Controls.Add(Me.CNC_LBL_AT_Title)
         Me.CNC_PNL_AT.Location = New System.Drawing.Point(612, 60)
-        Me.CNC_PNL_AT.LYO = ""
+        Me.CNC_PNL_AT.LayoutKey = ""
         Me.CNC_PNL_AT.Name = "CNC_PNL_AT"
         Me.CNC_PNL_AT.Size = New System.Drawing.Size(160, 480)
         Me.CNC_PNL_AT.TabIndex = 0
@@ -1349,7 +1349,7 @@ Partial Class CncDialog
         Me.CNC_PNL_AT_XYZ.Controls.Add(Me.CNC_BTN_AT_Y1)
         Me.CNC_PNL_AT_XYZ.Controls.Add(Me.CNC_BTN_AT_Z)
         Me.CNC_PNL_AT_XYZ.Location = New System.Drawing.Point(778, 60)
-        Me.CNC_PNL_AT_XYZ.LYO = ""
+        Me.CNC_PNL_AT_XYZ.LayoutKey = ""
         Me.CNC_PNL_AT_XYZ.Name = "CNC_PNL_AT_XYZ"
         Me.CNC_PNL_AT_XYZ.Size = New System.Drawing.Size(180, 180)
         Me.CNC_PNL_AT_XYZ.TabIndex = 7
@@ -1367,7 +1367,7 @@ Partial Class CncDialog
         Me.CNC_PNL_TLM.Controls.Add(Me.CNC_BTN_ATC_Measure)
         Me.CNC_PNL_TLM.Controls.Add(Me.CNC_LBL_TLM)
         Me.CNC_PNL_TLM.Location = New System.Drawing.Point(1139, 99)
-        Me.CNC_PNL_TLM.LYO = ""
+        Me.CNC_PNL_TLM.LayoutKey = ""
         Me.CNC_PNL_TLM.Name = "CNC_PNL_TLM"
         Me.CNC_PNL_TLM.Size = New System.Drawing.Size(400, 501)
         Me.CNC_PNL_TLM.TabIndex = 8
@@ -1377,18 +1377,18 @@ Partial Class CncDialog
         '
         Me.CNC_LST_TLM_Missing.AllowDrop = True
         Me.CNC_LST_TLM_Missing.BackColor = System.Drawing.Color.White
-        Me.CNC_LST_TLM_Missing.CT = "Missing List"
+        Me.CNC_LST_TLM_Missing.ConfigText = "Missing List"
         Me.CNC_LST_TLM_Missing.ForeColor = System.Drawing.Color.Black
         Me.CNC_LST_TLM_Missing.Has_Header = False
         Me.CNC_LST_TLM_Missing.Leftalign = True
         Me.CNC_LST_TLM_Missing.Linecount = 10
         Me.CNC_LST_TLM_Missing.Location = New System.Drawing.Point(0, 220)
-        Me.CNC_LST_TLM_Missing.LYO = "X=1;Y=5;FWD"
+        Me.CNC_LST_TLM_Missing.LayoutKey = "X=1;Y=5;FWD"
         Me.CNC_LST_TLM_Missing.Name = "CNC_LST_TLM_Missing"
-        Me.CNC_LST_TLM_Missing.OPS = ""
+        Me.CNC_LST_TLM_Missing.Options = ""
         Me.CNC_LST_TLM_Missing.Size = New System.Drawing.Size(200, 100)
-        Me.CNC_LST_TLM_Missing.ST = "CNC_LST_TLM_Missing"
-        Me.CNC_LST_TLM_Missing.SZ = New System.Drawing.Size(200, 20)
+        Me.CNC_LST_TLM_Missing.SourceText = "CNC_LST_TLM_Missing"
+        Me.CNC_LST_TLM_Missing.NominalSize = New System.Drawing.Size(200, 20)
         Me.CNC_LST_TLM_Missing.TabIndex = 20
         Me.CNC_LST_TLM_Missing.Tag = ""
         Me.CNC_LST_TLM_Missing.Visible = False
@@ -1414,18 +1414,18 @@ Partial Class CncDialog
         '
         Me.CNC_LST_TLM_Sockets.AllowDrop = True
         Me.CNC_LST_TLM_Sockets.BackColor = System.Drawing.Color.White
-        Me.CNC_LST_TLM_Sockets.CT = "Socket List"
+        Me.CNC_LST_TLM_Sockets.ConfigText = "Socket List"
         Me.CNC_LST_TLM_Sockets.ForeColor = System.Drawing.Color.Black
         Me.CNC_LST_TLM_Sockets.Has_Header = False
         Me.CNC_LST_TLM_Sockets.Leftalign = True
         Me.CNC_LST_TLM_Sockets.Linecount = 10
         Me.CNC_LST_TLM_Sockets.Location = New System.Drawing.Point(0, 120)
-        Me.CNC_LST_TLM_Sockets.LYO = "X=1;Y=4;FWD"
+        Me.CNC_LST_TLM_Sockets.LayoutKey = "X=1;Y=4;FWD"
         Me.CNC_LST_TLM_Sockets.Name = "CNC_LST_TLM_Sockets"
-        Me.CNC_LST_TLM_Sockets.OPS = "Touchable"
+        Me.CNC_LST_TLM_Sockets.Options = "Touchable"
         Me.CNC_LST_TLM_Sockets.Size = New System.Drawing.Size(200, 100)
-        Me.CNC_LST_TLM_Sockets.ST = "CNC_LST_TLM_Sockets"
-        Me.CNC_LST_TLM_Sockets.SZ = New System.Drawing.Size(200, 20)
+        Me.CNC_LST_TLM_Sockets.SourceText = "CNC_LST_TLM_Sockets"
+        Me.CNC_LST_TLM_Sockets.NominalSize = New System.Drawing.Size(200, 20)
         Me.CNC_LST_TLM_Sockets.TabIndex = 12
         Me.CNC_LST_TLM_Sockets.Tag = ""
         Me.CNC_LST_TLM_Sockets.Visible = False
@@ -1434,18 +1434,18 @@ Partial Class CncDialog
         '
         Me.ToolList.AllowDrop = True
         Me.ToolList.BackColor = System.Drawing.Color.White
-        Me.ToolList.CT = "Tool List"
+        Me.ToolList.ConfigText = "Tool List"
         Me.ToolList.ForeColor = System.Drawing.Color.Black
         Me.ToolList.Has_Header = False
         Me.ToolList.Leftalign = True
         Me.ToolList.Linecount = 20
         Me.ToolList.Location = New System.Drawing.Point(200, 120)
-        Me.ToolList.LYO = "X=2;Y=4;FWD;H=2"
+        Me.ToolList.LayoutKey = "X=2;Y=4;FWD;H=2"
         Me.ToolList.Name = "CNC_LST_TLM"
-        Me.ToolList.OPS = "Touchable"
+        Me.ToolList.Options = "Touchable"
         Me.ToolList.Size = New System.Drawing.Size(200, 100)
-        Me.ToolList.ST = "CNC_LST_TLM"
-        Me.ToolList.SZ = New System.Drawing.Size(200, 20)
+        Me.ToolList.SourceText = "CNC_LST_TLM"
+        Me.ToolList.NominalSize = New System.Drawing.Size(200, 20)
         Me.ToolList.TabIndex = 0
         Me.ToolList.Tag = ""
         Me.ToolList.Visible = False
@@ -1455,14 +1455,14 @@ Partial Class CncDialog
         Me.CNC_BTN_Load_Spindle.PicSpec = "img_arrow;180"
         Me.CNC_BTN_Load_Spindle.Align = Calleza.Alignment.C
         Me.CNC_BTN_Load_Spindle.BackColor = System.Drawing.Color.LightSteelBlue
-        Me.CNC_BTN_Load_Spindle.CT = "ATC LOAD TOOL"
+        Me.CNC_BTN_Load_Spindle.ConfigText = "ATC LOAD TOOL"
         Me.CNC_BTN_Load_Spindle.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CNC_BTN_Load_Spindle.Location = New System.Drawing.Point(0, 380)
-        Me.CNC_BTN_Load_Spindle.LYO = "X=1;Y=7;L=2"
+        Me.CNC_BTN_Load_Spindle.LayoutKey = "X=1;Y=7;L=2"
         Me.CNC_BTN_Load_Spindle.Name = "CNC_BTN_Load_Spindle"
         Me.CNC_BTN_Load_Spindle.Size = New System.Drawing.Size(200, 60)
-        Me.CNC_BTN_Load_Spindle.ST = "CNC_BTN_Load_Spindle"
-        Me.CNC_BTN_Load_Spindle.SZ = New System.Drawing.Size(200, 60)
+        Me.CNC_BTN_Load_Spindle.SourceText = "CNC_BTN_Load_Spindle"
+        Me.CNC_BTN_Load_Spindle.NominalSize = New System.Drawing.Size(200, 60)
         Me.CNC_BTN_Load_Spindle.TabIndex = 15
         Me.CNC_BTN_Load_Spindle.TabStop = False
         Me.CNC_BTN_Load_Spindle.Tag = ""
@@ -1473,14 +1473,14 @@ Partial Class CncDialog
         Me.CNC_BTN_Unload_Spindle.PicSpec = "img_arrow"
         Me.CNC_BTN_Unload_Spindle.Align = Calleza.Alignment.C
         Me.CNC_BTN_Unload_Spindle.BackColor = System.Drawing.Color.LightSteelBlue
-        Me.CNC_BTN_Unload_Spindle.CT = "ATC UNLOAD TOOL"
+        Me.CNC_BTN_Unload_Spindle.ConfigText = "ATC UNLOAD TOOL"
         Me.CNC_BTN_Unload_Spindle.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CNC_BTN_Unload_Spindle.Location = New System.Drawing.Point(0, 320)
-        Me.CNC_BTN_Unload_Spindle.LYO = "X=1;Y=6;L=2"
+        Me.CNC_BTN_Unload_Spindle.LayoutKey = "X=1;Y=6;L=2"
         Me.CNC_BTN_Unload_Spindle.Name = "CNC_BTN_Unload_Spindle"
         Me.CNC_BTN_Unload_Spindle.Size = New System.Drawing.Size(200, 60)
-        Me.CNC_BTN_Unload_Spindle.ST = "CNC_BTN_Unload_Spindle"
-        Me.CNC_BTN_Unload_Spindle.SZ = New System.Drawing.Size(200, 60)
+        Me.CNC_BTN_Unload_Spindle.SourceText = "CNC_BTN_Unload_Spindle"
+        Me.CNC_BTN_Unload_Spindle.NominalSize = New System.Drawing.Size(200, 60)
         Me.CNC_BTN_Unload_Spindle.TabIndex = 14
         Me.CNC_BTN_Unload_Spindle.TabStop = False
         Me.CNC_BTN_Unload_Spindle.Tag = ""
@@ -1508,14 +1508,14 @@ Partial Class CncDialog
         Me.CNC_BTN_ATC_Measure.PicSpec = "Tool_Measure"
         Me.CNC_BTN_ATC_Measure.Align = Calleza.Alignment.C
         Me.CNC_BTN_ATC_Measure.BackColor = System.Drawing.Color.LightSteelBlue
-        Me.CNC_BTN_ATC_Measure.CT = "Tool Measure ATC"
+        Me.CNC_BTN_ATC_Measure.ConfigText = "Tool Measure ATC"
         Me.CNC_BTN_ATC_Measure.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CNC_BTN_ATC_Measure.Location = New System.Drawing.Point(0, 440)
-        Me.CNC_BTN_ATC_Measure.LYO = "X=1;Y=8;L=2"
+        Me.CNC_BTN_ATC_Measure.LayoutKey = "X=1;Y=8;L=2"
         Me.CNC_BTN_ATC_Measure.Name = "CNC_BTN_ATC_Measure"
         Me.CNC_BTN_ATC_Measure.Size = New System.Drawing.Size(200, 60)
-        Me.CNC_BTN_ATC_Measure.ST = "CNC_BTN_ATC_Measure"
-        Me.CNC_BTN_ATC_Measure.SZ = New System.Drawing.Size(200, 60)
+        Me.CNC_BTN_ATC_Measure.SourceText = "CNC_BTN_ATC_Measure"
+        Me.CNC_BTN_ATC_Measure.NominalSize = New System.Drawing.Size(200, 60)
         Me.CNC_BTN_ATC_Measure.TabIndex = 11
         Me.CNC_BTN_ATC_Measure.TabStop = False
         Me.CNC_BTN_ATC_Measure.Tag = ""
@@ -1544,14 +1544,14 @@ Partial Class CncDialog
         Me.CNC_BTN_LVL_R.PicSpec = "Planen_Rect;Pause"
         Me.CNC_BTN_LVL_R.Align = Calleza.Alignment.C
         Me.CNC_BTN_LVL_R.BackColor = System.Drawing.Color.LightSteelBlue
-        Me.CNC_BTN_LVL_R.CT = "LVL R"
+        Me.CNC_BTN_LVL_R.ConfigText = "LVL R"
         Me.CNC_BTN_LVL_R.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CNC_BTN_LVL_R.Location = New System.Drawing.Point(0, 200)
-        Me.CNC_BTN_LVL_R.LYO = "X=1;Y=9;L=2"
+        Me.CNC_BTN_LVL_R.LayoutKey = "X=1;Y=9;L=2"
         Me.CNC_BTN_LVL_R.Name = "CNC_BTN_LVL_R"
         Me.CNC_BTN_LVL_R.Size = New System.Drawing.Size(120, 60)
-        Me.CNC_BTN_LVL_R.ST = "CNC_BTN_LVL_R"
-        Me.CNC_BTN_LVL_R.SZ = New System.Drawing.Size(120, 60)
+        Me.CNC_BTN_LVL_R.SourceText = "CNC_BTN_LVL_R"
+        Me.CNC_BTN_LVL_R.NominalSize = New System.Drawing.Size(120, 60)
         Me.CNC_BTN_LVL_R.TabIndex = 9
         Me.CNC_BTN_LVL_R.TabStop = False
         Me.CNC_BTN_LVL_R.Tag = ""
@@ -1645,7 +1645,7 @@ Partial Class CncDialog
         Me.CNC_pnl_Planen.Controls.Add(Me.CNC_LBL_LVL_X)
         Me.CNC_pnl_Planen.Controls.Add(Me.CNC_LBL_LVL)
         Me.CNC_pnl_Planen.Location = New System.Drawing.Point(300, 280)
-        Me.CNC_pnl_Planen.LYO = ""
+        Me.CNC_pnl_Planen.LayoutKey = ""
         Me.CNC_pnl_Planen.Name = "CNC_pnl_Planen"
         Me.CNC_pnl_Planen.Size = New System.Drawing.Size(120, 402)
         Me.CNC_pnl_Planen.TabIndex = 0
@@ -1656,14 +1656,14 @@ Partial Class CncDialog
         Me.CNC_BTN_LVL_LP.PicSpec = ""
         Me.CNC_BTN_LVL_LP.Align = Calleza.Alignment.C
         Me.CNC_BTN_LVL_LP.BackColor = System.Drawing.Color.LightSteelBlue
-        Me.CNC_BTN_LVL_LP.CT = "LVL LP"
+        Me.CNC_BTN_LVL_LP.ConfigText = "LVL LP"
         Me.CNC_BTN_LVL_LP.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CNC_BTN_LVL_LP.Location = New System.Drawing.Point(0, 340)
-        Me.CNC_BTN_LVL_LP.LYO = "X=1;Y=13;L=2"
+        Me.CNC_BTN_LVL_LP.LayoutKey = "X=1;Y=13;L=2"
         Me.CNC_BTN_LVL_LP.Name = "CNC_BTN_LVL_LP"
         Me.CNC_BTN_LVL_LP.Size = New System.Drawing.Size(120, 60)
-        Me.CNC_BTN_LVL_LP.ST = "CNC_BTN_LVL_LP"
-        Me.CNC_BTN_LVL_LP.SZ = New System.Drawing.Size(120, 60)
+        Me.CNC_BTN_LVL_LP.SourceText = "CNC_BTN_LVL_LP"
+        Me.CNC_BTN_LVL_LP.NominalSize = New System.Drawing.Size(120, 60)
         Me.CNC_BTN_LVL_LP.TabIndex = 20
         Me.CNC_BTN_LVL_LP.TabStop = False
         Me.CNC_BTN_LVL_LP.Tag = ""
@@ -1674,14 +1674,14 @@ Partial Class CncDialog
         Me.CNC_BTN_LVL_Add_Point.PicSpec = "Plus"
         Me.CNC_BTN_LVL_Add_Point.Align = Calleza.Alignment.C
         Me.CNC_BTN_LVL_Add_Point.BackColor = System.Drawing.Color.LightSteelBlue
-        Me.CNC_BTN_LVL_Add_Point.CT = "AT_P"
+        Me.CNC_BTN_LVL_Add_Point.ConfigText = "AT_P"
         Me.CNC_BTN_LVL_Add_Point.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CNC_BTN_LVL_Add_Point.Location = New System.Drawing.Point(0, 100)
-        Me.CNC_BTN_LVL_Add_Point.LYO = "X=1;Y=5;L=2"
+        Me.CNC_BTN_LVL_Add_Point.LayoutKey = "X=1;Y=5;L=2"
         Me.CNC_BTN_LVL_Add_Point.Name = "CNC_BTN_LVL_Add_Point"
         Me.CNC_BTN_LVL_Add_Point.Size = New System.Drawing.Size(120, 60)
-        Me.CNC_BTN_LVL_Add_Point.ST = "CNC_BTN_LVL_Add_Point"
-        Me.CNC_BTN_LVL_Add_Point.SZ = New System.Drawing.Size(120, 60)
+        Me.CNC_BTN_LVL_Add_Point.SourceText = "CNC_BTN_LVL_Add_Point"
+        Me.CNC_BTN_LVL_Add_Point.NominalSize = New System.Drawing.Size(120, 60)
         Me.CNC_BTN_LVL_Add_Point.TabIndex = 18
         Me.CNC_BTN_LVL_Add_Point.TabStop = False
         Me.CNC_BTN_LVL_Add_Point.Tag = ""
@@ -1708,23 +1708,23 @@ Partial Class CncDialog
         '
         Me.CNC_UD_LVL_XY.Auto = False
         Me.CNC_UD_LVL_XY.BackColor = System.Drawing.Color.LightSteelBlue
-        Me.CNC_UD_LVL_XY.CT = ""
+        Me.CNC_UD_LVL_XY.ConfigText = ""
         Me.CNC_UD_LVL_XY.Custom_Format = ""
         Me.CNC_UD_LVL_XY.DefaultValue = 5.0R
         Me.CNC_UD_LVL_XY.Font = New System.Drawing.Font("Segoe UI", 13.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel)
         Me.CNC_UD_LVL_XY.Inc = -1.0R
         Me.CNC_UD_LVL_XY.Location = New System.Drawing.Point(42, 79)
-        Me.CNC_UD_LVL_XY.LYO = "X=2;Y=4"
+        Me.CNC_UD_LVL_XY.LayoutKey = "X=2;Y=4"
         Me.CNC_UD_LVL_XY.Margin = New System.Windows.Forms.Padding(5)
         Me.CNC_UD_LVL_XY.Max = 100.0R
         Me.CNC_UD_LVL_XY.Min = 0.1R
         Me.CNC_UD_LVL_XY.Name = "CNC_UD_LVL_XY"
         Me.CNC_UD_LVL_XY.Options = "Touchable"
         Me.CNC_UD_LVL_XY.Size = New System.Drawing.Size(80, 20)
-        Me.CNC_UD_LVL_XY.ST = "CNC_UD_LVL_XY"
+        Me.CNC_UD_LVL_XY.SourceText = "CNC_UD_LVL_XY"
         Me.CNC_UD_LVL_XY.Stellen = -1
         Me.CNC_UD_LVL_XY.Steps = True
-        Me.CNC_UD_LVL_XY.SZ = New System.Drawing.Size(80, 20)
+        Me.CNC_UD_LVL_XY.NominalSize = New System.Drawing.Size(80, 20)
         Me.CNC_UD_LVL_XY.TabIndex = 1202
         Me.CNC_UD_LVL_XY.Tag = ""
         Me.CNC_UD_LVL_XY.Unit = Calleza.Unit2.Length
@@ -1751,23 +1751,23 @@ Partial Class CncDialog
         '
         Me.CNC_UD_LVL_DPP.Auto = False
         Me.CNC_UD_LVL_DPP.BackColor = System.Drawing.Color.LightSteelBlue
-        Me.CNC_UD_LVL_DPP.CT = ""
+        Me.CNC_UD_LVL_DPP.ConfigText = ""
         Me.CNC_UD_LVL_DPP.Custom_Format = ""
         Me.CNC_UD_LVL_DPP.DefaultValue = 0.1R
         Me.CNC_UD_LVL_DPP.Font = New System.Drawing.Font("Segoe UI", 13.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel)
         Me.CNC_UD_LVL_DPP.Inc = -1.0R
         Me.CNC_UD_LVL_DPP.Location = New System.Drawing.Point(42, 59)
-        Me.CNC_UD_LVL_DPP.LYO = "X=2;Y=3"
+        Me.CNC_UD_LVL_DPP.LayoutKey = "X=2;Y=3"
         Me.CNC_UD_LVL_DPP.Margin = New System.Windows.Forms.Padding(5)
         Me.CNC_UD_LVL_DPP.Max = 100.0R
         Me.CNC_UD_LVL_DPP.Min = 0.01R
         Me.CNC_UD_LVL_DPP.Name = "CNC_UD_LVL_DPP"
         Me.CNC_UD_LVL_DPP.Options = "Touchable"
         Me.CNC_UD_LVL_DPP.Size = New System.Drawing.Size(80, 20)
-        Me.CNC_UD_LVL_DPP.ST = "CNC_UD_LVL_DPP"
+        Me.CNC_UD_LVL_DPP.SourceText = "CNC_UD_LVL_DPP"
         Me.CNC_UD_LVL_DPP.Stellen = -1
         Me.CNC_UD_LVL_DPP.Steps = True
-        Me.CNC_UD_LVL_DPP.SZ = New System.Drawing.Size(80, 20)
+        Me.CNC_UD_LVL_DPP.NominalSize = New System.Drawing.Size(80, 20)
         Me.CNC_UD_LVL_DPP.TabIndex = 1201
         Me.CNC_UD_LVL_DPP.Tag = ""
         Me.CNC_UD_LVL_DPP.Unit = Calleza.Unit2.Length
@@ -1778,14 +1778,14 @@ Partial Class CncDialog
         Me.CNC_BTN_LVL_C.PicSpec = "Planen_Circ;Pause"
         Me.CNC_BTN_LVL_C.Align = Calleza.Alignment.C
         Me.CNC_BTN_LVL_C.BackColor = System.Drawing.Color.LightSteelBlue
-        Me.CNC_BTN_LVL_C.CT = "LVL C"
+        Me.CNC_BTN_LVL_C.ConfigText = "LVL C"
         Me.CNC_BTN_LVL_C.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CNC_BTN_LVL_C.Location = New System.Drawing.Point(0, 280)
-        Me.CNC_BTN_LVL_C.LYO = "X=1;Y=12;L=2"
+        Me.CNC_BTN_LVL_C.LayoutKey = "X=1;Y=12;L=2"
         Me.CNC_BTN_LVL_C.Name = "CNC_BTN_LVL_C"
         Me.CNC_BTN_LVL_C.Size = New System.Drawing.Size(120, 60)
-        Me.CNC_BTN_LVL_C.ST = "CNC_BTN_LVL_C"
-        Me.CNC_BTN_LVL_C.SZ = New System.Drawing.Size(120, 60)
+        Me.CNC_BTN_LVL_C.SourceText = "CNC_BTN_LVL_C"
+        Me.CNC_BTN_LVL_C.NominalSize = New System.Drawing.Size(120, 60)
         Me.CNC_BTN_LVL_C.TabIndex = 13
         Me.CNC_BTN_LVL_C.TabStop = False
         Me.CNC_BTN_LVL_C.Tag = ""
@@ -1814,14 +1814,14 @@ Partial Class CncDialog
         Me.CNC_BTN_LVL.PicSpec = "Planen"
         Me.CNC_BTN_LVL.Align = Calleza.Alignment.C
         Me.CNC_BTN_LVL.BackColor = System.Drawing.Color.LightSteelBlue
-        Me.CNC_BTN_LVL.CT = "LVL"
+        Me.CNC_BTN_LVL.ConfigText = "LVL"
         Me.CNC_BTN_LVL.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CNC_BTN_LVL.Location = New System.Drawing.Point(1035, 180)
-        Me.CNC_BTN_LVL.LYO = ""
+        Me.CNC_BTN_LVL.LayoutKey = ""
         Me.CNC_BTN_LVL.Name = "CNC_BTN_LVL"
         Me.CNC_BTN_LVL.Size = New System.Drawing.Size(60, 60)
-        Me.CNC_BTN_LVL.ST = "CNC_BTN_LVL"
-        Me.CNC_BTN_LVL.SZ = New System.Drawing.Size(60, 60)
+        Me.CNC_BTN_LVL.SourceText = "CNC_BTN_LVL"
+        Me.CNC_BTN_LVL.NominalSize = New System.Drawing.Size(60, 60)
         Me.CNC_BTN_LVL.TabIndex = 10
         Me.CNC_BTN_LVL.TabStop = False
         Me.CNC_BTN_LVL.Tag = ""
@@ -1832,14 +1832,14 @@ Partial Class CncDialog
         Me.CNC_BTN_Setup.PicSpec = "Edit"
         Me.CNC_BTN_Setup.Align = Calleza.Alignment.C
         Me.CNC_BTN_Setup.BackColor = System.Drawing.Color.LightSteelBlue
-        Me.CNC_BTN_Setup.CT = "Setup"
+        Me.CNC_BTN_Setup.ConfigText = "Setup"
         Me.CNC_BTN_Setup.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CNC_BTN_Setup.Location = New System.Drawing.Point(1035, 540)
-        Me.CNC_BTN_Setup.LYO = ""
+        Me.CNC_BTN_Setup.LayoutKey = ""
         Me.CNC_BTN_Setup.Name = "CNC_BTN_Setup"
         Me.CNC_BTN_Setup.Size = New System.Drawing.Size(60, 60)
-        Me.CNC_BTN_Setup.ST = "CNC_BTN_Setup"
-        Me.CNC_BTN_Setup.SZ = New System.Drawing.Size(60, 60)
+        Me.CNC_BTN_Setup.SourceText = "CNC_BTN_Setup"
+        Me.CNC_BTN_Setup.NominalSize = New System.Drawing.Size(60, 60)
         Me.CNC_BTN_Setup.TabIndex = 11
         Me.CNC_BTN_Setup.TabStop = False
         Me.CNC_BTN_Setup.Tag = ""
@@ -1849,13 +1849,13 @@ Partial Class CncDialog
         '
         Me.CNC_PIC_Stop.BackColor = System.Drawing.Color.LightSteelBlue
         Me.CNC_PIC_Stop.BackgroundImageLayout = System.Windows.Forms.ImageLayout.[Center]
-        Me.CNC_PIC_Stop.CT = ""
+        Me.CNC_PIC_Stop.ConfigText = ""
         Me.CNC_PIC_Stop.Location = New System.Drawing.Point(320, 0)
-        Me.CNC_PIC_Stop.LYO = ""
+        Me.CNC_PIC_Stop.LayoutKey = ""
         Me.CNC_PIC_Stop.Name = "CNC_PIC_Stop"
         Me.CNC_PIC_Stop.Size = New System.Drawing.Size(20, 20)
-        Me.CNC_PIC_Stop.ST = ""
-        Me.CNC_PIC_Stop.SZ = New System.Drawing.Size(1, 1)
+        Me.CNC_PIC_Stop.SourceText = ""
+        Me.CNC_PIC_Stop.NominalSize = New System.Drawing.Size(1, 1)
         Me.CNC_PIC_Stop.TabIndex = 12
         Me.CNC_PIC_Stop.TabStop = False
         Me.CNC_PIC_Stop.Visible = False
@@ -1865,14 +1865,14 @@ Partial Class CncDialog
         Me.CNC_BTN_AT_IS.PicSpec = "AT_IS"
         Me.CNC_BTN_AT_IS.Align = Calleza.Alignment.C
         Me.CNC_BTN_AT_IS.BackColor = System.Drawing.Color.LightSteelBlue
-        Me.CNC_BTN_AT_IS.CT = "AT_IS"
+        Me.CNC_BTN_AT_IS.ConfigText = "AT_IS"
         Me.CNC_BTN_AT_IS.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CNC_BTN_AT_IS.Location = New System.Drawing.Point(972, 192)
-        Me.CNC_BTN_AT_IS.LYO = ""
+        Me.CNC_BTN_AT_IS.LayoutKey = ""
         Me.CNC_BTN_AT_IS.Name = "CNC_BTN_AT_IS"
         Me.CNC_BTN_AT_IS.Size = New System.Drawing.Size(60, 60)
-        Me.CNC_BTN_AT_IS.ST = "CNC_BTN_AT_IS"
-        Me.CNC_BTN_AT_IS.SZ = New System.Drawing.Size(60, 60)
+        Me.CNC_BTN_AT_IS.SourceText = "CNC_BTN_AT_IS"
+        Me.CNC_BTN_AT_IS.NominalSize = New System.Drawing.Size(60, 60)
         Me.CNC_BTN_AT_IS.TabIndex = 1102
         Me.CNC_BTN_AT_IS.TabStop = False
         Me.CNC_BTN_AT_IS.Tag = ""
@@ -1883,14 +1883,14 @@ Partial Class CncDialog
         Me.CNC_BTN_AT_DC.PicSpec = "AT_DC"
         Me.CNC_BTN_AT_DC.Align = Calleza.Alignment.C
         Me.CNC_BTN_AT_DC.BackColor = System.Drawing.Color.LightSteelBlue
-        Me.CNC_BTN_AT_DC.CT = "AT_DC"
+        Me.CNC_BTN_AT_DC.ConfigText = "AT_DC"
         Me.CNC_BTN_AT_DC.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CNC_BTN_AT_DC.Location = New System.Drawing.Point(972, 432)
-        Me.CNC_BTN_AT_DC.LYO = ""
+        Me.CNC_BTN_AT_DC.LayoutKey = ""
         Me.CNC_BTN_AT_DC.Name = "CNC_BTN_AT_DC"
         Me.CNC_BTN_AT_DC.Size = New System.Drawing.Size(60, 60)
-        Me.CNC_BTN_AT_DC.ST = "CNC_BTN_AT_DC"
-        Me.CNC_BTN_AT_DC.SZ = New System.Drawing.Size(60, 60)
+        Me.CNC_BTN_AT_DC.SourceText = "CNC_BTN_AT_DC"
+        Me.CNC_BTN_AT_DC.NominalSize = New System.Drawing.Size(60, 60)
         Me.CNC_BTN_AT_DC.TabIndex = 1103
         Me.CNC_BTN_AT_DC.TabStop = False
         Me.CNC_BTN_AT_DC.Tag = ""
@@ -1901,14 +1901,14 @@ Partial Class CncDialog
         Me.CNC_BTN_Touch.PicSpec = "Hand"
         Me.CNC_BTN_Touch.Align = Calleza.Alignment.C
         Me.CNC_BTN_Touch.BackColor = System.Drawing.Color.LightSteelBlue
-        Me.CNC_BTN_Touch.CT = "Touch"
+        Me.CNC_BTN_Touch.ConfigText = "Touch"
         Me.CNC_BTN_Touch.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CNC_BTN_Touch.Location = New System.Drawing.Point(1035, 600)
-        Me.CNC_BTN_Touch.LYO = ""
+        Me.CNC_BTN_Touch.LayoutKey = ""
         Me.CNC_BTN_Touch.Name = "CNC_BTN_Touch"
         Me.CNC_BTN_Touch.Size = New System.Drawing.Size(60, 60)
-        Me.CNC_BTN_Touch.ST = "CNC_BTN_Touch"
-        Me.CNC_BTN_Touch.SZ = New System.Drawing.Size(60, 60)
+        Me.CNC_BTN_Touch.SourceText = "CNC_BTN_Touch"
+        Me.CNC_BTN_Touch.NominalSize = New System.Drawing.Size(60, 60)
         Me.CNC_BTN_Touch.TabIndex = 1104
         Me.CNC_BTN_Touch.TabStop = False
         Me.CNC_BTN_Touch.Tag = ""
@@ -1917,16 +1917,16 @@ Partial Class CncDialog
         'CNC_SLD_MMS
         '
         Me.CNC_SLD_MMS.BackColor = System.Drawing.Color.LightSteelBlue
-        Me.CNC_SLD_MMS.CT = "MMS OVR"
+        Me.CNC_SLD_MMS.ConfigText = "MMS OVR"
         Me.CNC_SLD_MMS.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CNC_SLD_MMS.Location = New System.Drawing.Point(0, 400)
-        Me.CNC_SLD_MMS.LYO = "SCALE=4"
+        Me.CNC_SLD_MMS.LayoutKey = "SCALE=4"
         Me.CNC_SLD_MMS.Max = 400.0R
         Me.CNC_SLD_MMS.Min = 25.0R
         Me.CNC_SLD_MMS.Name = "CNC_SLD_MMS"
         Me.CNC_SLD_MMS.Size = New System.Drawing.Size(285, 20)
-        Me.CNC_SLD_MMS.ST = "CNC_SLD_MMS"
-        Me.CNC_SLD_MMS.SZ = New System.Drawing.Size(285, 20)
+        Me.CNC_SLD_MMS.SourceText = "CNC_SLD_MMS"
+        Me.CNC_SLD_MMS.NominalSize = New System.Drawing.Size(285, 20)
         Me.CNC_SLD_MMS.TabIndex = 1105
         Me.CNC_SLD_MMS.TabStop = False
         Me.CNC_SLD_MMS.Tag = ""

@@ -136,7 +136,7 @@ Partial Public Class CncDialog
         For i As Integer = 0 To LED.CNT
             ' The lamp caption numbers inputs from 1. For example, index 0 gives "1;" followed by
             ' the name of input 0.
-            LED(i) = New LampControl("CNC_LED_" & i, "CNC_LED_Input_Forced", (i + 1) & ";" & CncMachine.IP.Name(i), Me, Color.LightSteelBlue, False)
+            LED(i) = New LampControl("CNC_LED_" & i, "CNC_LED_Input_Forced", (i + 1) & ";" & CncMachine.Inputs.Name(i), Me, Color.LightSteelBlue, False)
         Next
 
         'OPB Buttons
@@ -144,17 +144,17 @@ Partial Public Class CncDialog
             ' The name prefix and tag prefix ("O", "M", "MMS") tell operation, macro and switch
             ' buttons apart. The index after them selects the picture from the matching machine
             ' table.
-            OperationButtons(i) = New ImageButton("CNC_BTN_O_" & i, "O;" & i, "CNC_BTN_O", New Drawing.Size(60, 60), "FWD", CncMachine.OP.Pic(i), False, Me)
+            OperationButtons(i) = New ImageButton("CNC_BTN_O_" & i, "O;" & i, "CNC_BTN_O", New Drawing.Size(60, 60), "FWD", CncMachine.OutputSettings.Picture(i), False, Me)
         Next
 
         'Makro Buttons
         For i As Integer = 0 To MachineButtons.CNT
-            MachineButtons(i) = New ImageButton("CNC_BTN_M_" & i, "M;" & i, "CNC_BTN_M", New Drawing.Size(60, 60), "FWD", CncMachine.MA.Pic(i), False, Me)
+            MachineButtons(i) = New ImageButton("CNC_BTN_M_" & i, "M;" & i, "CNC_BTN_M", New Drawing.Size(60, 60), "FWD", CncMachine.Macros.Picture(i), False, Me)
         Next
 
         'Fully Definable MMS Buton 
         For i As Integer = 0 To MacroSwitchButtons.CNT
-            MacroSwitchButtons(i) = New ImageButton("CNC_BTN_S_" & i, "MMS;" & i, "CNC_BTN_S", New Drawing.Size(60, 60), "FWD", CncMachine.MMS.Pic(i), False, Me)
+            MacroSwitchButtons(i) = New ImageButton("CNC_BTN_S_" & i, "MMS;" & i, "CNC_BTN_S", New Drawing.Size(60, 60), "FWD", CncMachine.MMS.Picture(i), False, Me)
         Next
 
     End Sub
@@ -167,25 +167,25 @@ Partial Public Class CncDialog
             ' The empty spec first makes the next assignment a change even when the spec text is
             ' the same as before.
             OperationButtons(i).PicSpec = ""
-            OperationButtons(i).PicSpec = CncMachine.OP.Pic(i)
+            OperationButtons(i).PicSpec = CncMachine.OutputSettings.Picture(i)
         Next
         For i As Integer = 0 To MachineButtons.CNT
             MachineButtons(i).PicSpec = ""
-            MachineButtons(i).PicSpec = CncMachine.MA.Pic(i)
+            MachineButtons(i).PicSpec = CncMachine.Macros.Picture(i)
         Next
         For i As Integer = 0 To MacroSwitchButtons.CNT
             MacroSwitchButtons(i).PicSpec = ""
-            MacroSwitchButtons(i).PicSpec = CncMachine.MMS.Pic(i)
+            MacroSwitchButtons(i).PicSpec = CncMachine.MMS.Picture(i)
         Next
         ' Layout is redone after the images change.
         Hauptlayout()
     End Sub
 
     Sub Update_Tool_List(Optional Layout As Boolean = False)
-        With CncMachine.ATC
+        With CncMachine.ToolChanger
             ' The spindle tool is only shown when it lies within the tool table. Otherwise the
             ' first label is cleared and the second shows that no tool is loaded.
-            If (.Tool).I_Range(CncMachine.ATC.Tools) Then
+            If (.Tool).I_Range(CncMachine.ToolChanger.Tools) Then
                 ' A socket index of -1 means no socket holds the tool, so the socket caption is
                 ' left out.
                 If .Socket(.Tool) = -1 Then
@@ -194,7 +194,7 @@ Partial Public Class CncDialog
                     CNC_LBL_Tool_1.Text = Ü("TLM_Tool_No") & " """ & .Tool & """ / " & Ü("TLM_Tool_Socket") & " """ & .Socket_Name(.Tool) & """"
                 End If
                 ' The tool number is used directly as the index into the tool table.
-                CNC_LBL_Tool_2.Text = CncMachine.ATC.Tools(CInt(.Tool)).Name
+                CNC_LBL_Tool_2.Text = CncMachine.ToolChanger.Tools(CInt(.Tool)).Name
             Else
                 CNC_LBL_Tool_1.Text = ""
                 CNC_LBL_Tool_2.Text = Ü("TLM_No_Tool")
@@ -209,15 +209,15 @@ Partial Public Class CncDialog
             .Add_Zeile(HeaderColumns, {Ü("TLM_No"), Ü("TLM_Name"), Ü("TLM_Length")}, 0, "", Nothing, Integer.MinValue, Color.Gray, "", False, False)
             ' Tools start at index 1 and row 0 is the header, so tool i is always at row i.
             ' Set_Zeile below relies on this to pick the row straight from Tool_Selected.
-            For i As Integer = 1 To CncMachine.ATC.Tools.CNT
-                Dim t As c_ATC_Tool = CncMachine.ATC.Tools(i)
+            For i As Integer = 1 To CncMachine.ToolChanger.Tools.CNT
+                Dim t As c_ATC_Tool = CncMachine.ToolChanger.Tools(i)
                 ' The tool in the spindle is drawn red.
-                .Add_Zeile(ToolColumns, {CStr(t.Tool), t.Name, D2S(t.Length, Length_Calleza, Ü("TLM_Length_Unknown"), True, -1, False, False, "")}, 0, "", Nothing, i, (t.Tool = CncMachine.ATC.Tool).SelectColor(Color_Rot, Color.Black), "", True, False)
+                .Add_Zeile(ToolColumns, {CStr(t.Tool), t.Name, D2S(t.Length, Length_Calleza, Ü("TLM_Length_Unknown"), True, -1, False, False, "")}, 0, "", Nothing, i, (t.Tool = CncMachine.ToolChanger.Tool).SelectColor(Color_Rot, Color.Black), "", True, False)
             Next
             ' Double.MinValue means no tool is selected. In that case nothing is marked and the
             ' list is not scrolled.
-            If CncMachine.ATC.Tool_Selected <> Double.MinValue Then
-                .Set_Zeile(CInt(CncMachine.ATC.Tool_Selected), False)
+            If CncMachine.ToolChanger.Tool_Selected <> Double.MinValue Then
+                .Set_Zeile(CInt(CncMachine.ToolChanger.Tool_Selected), False)
                 .Scroll_To_Selection()
             End If
             .Refresh()
@@ -227,20 +227,20 @@ Partial Public Class CncDialog
         With CNC_LST_TLM_Sockets
             .Clear()
             .Add_Zeile(SocketHeaderColumns, {Ü("TLM_Socket"), Ü("TLM_No"), Ü("TLM_Name")}, 0, "", Nothing, Integer.MinValue, Color.Gray, "", False, False)
-            For i As Integer = 0 To CncMachine.ATC.Socket_Count - 1
-                Dim s As c_ATC_Socket = CncMachine.ATC.Sockets(i)
-                If s.Tool.I_Range(CncMachine.ATC.Tools) Then
+            For i As Integer = 0 To CncMachine.ToolChanger.Socket_Count - 1
+                Dim s As c_ATC_Socket = CncMachine.ToolChanger.Sockets(i)
+                If s.Tool.I_Range(CncMachine.ToolChanger.Tools) Then
                     ' Later assignments override earlier ones. The selected tool is black even
                     ' when it is in the spindle, the spindle tool is red, and other tools the job
                     ' does not require are blue. For example, a tool that is both selected and not
                     ' required shows black.
                     Dim Col As Color = Color.Black
-                    If Not CncMachine.ATC.T_Required(CInt(s.Tool)) Then Col = Color_Blau
-                    If s.Tool = CncMachine.ATC.Tool Then Col = Color_Rot
-                    If s.Tool = CncMachine.ATC.Tool_Selected Then Col = Color.Black
-                    .Add_Zeile(SocketColumns, {s.Name(), CStr(s.Tool), CncMachine.ATC.Tools(CInt(s.Tool)).Name}, 0, "", Nothing, CInt(s.Tool), Col, "", True, False)
+                    If Not CncMachine.ToolChanger.T_Required(CInt(s.Tool)) Then Col = Color_Blau
+                    If s.Tool = CncMachine.ToolChanger.Tool Then Col = Color_Rot
+                    If s.Tool = CncMachine.ToolChanger.Tool_Selected Then Col = Color.Black
+                    .Add_Zeile(SocketColumns, {s.Name(), CStr(s.Tool), CncMachine.ToolChanger.Tools(CInt(s.Tool)).Name}, 0, "", Nothing, CInt(s.Tool), Col, "", True, False)
                     ' Socket i is at row i + 1 because the header takes row 0.
-                    If s.Tool = CncMachine.ATC.Tool_Selected Then .Set_Zeile(i + 1, False)
+                    If s.Tool = CncMachine.ToolChanger.Tool_Selected Then .Set_Zeile(i + 1, False)
                 Else
                     ' Empty sockets get the value 0 and are drawn blue.
                     .Add_Zeile(SocketColumns, {s.Name(), Ü("TLM_Socket_Empty"), "---"}, 0, "", Nothing, 0, Color_Blau, "", True, False)
@@ -250,19 +250,19 @@ Partial Public Class CncDialog
         End With
 
         'List - Alle benötigten Werkzeug-Wechsel
-        CNC_BTN_Load_Spindle.Enabled = CncMachine.ATC.Tool_Selected <> Double.MinValue AndAlso CncMachine.ATC.Tool_Selected <> CncMachine.ATC.Tool
+        CNC_BTN_Load_Spindle.Enabled = CncMachine.ToolChanger.Tool_Selected <> Double.MinValue AndAlso CncMachine.ToolChanger.Tool_Selected <> CncMachine.ToolChanger.Tool
         ' Measuring needs a tool in the spindle.
-        CNC_BTN_ATC_Measure.Enabled = CncMachine.ATC.Tool <> Double.MinValue
+        CNC_BTN_ATC_Measure.Enabled = CncMachine.ToolChanger.Tool <> Double.MinValue
         With CNC_LST_TLM_Missing
             .Clear()
             .Add_Zeile(MissingColumns, {Ü("TLM_No"), Ü("TLM_Changes"), Ü("TLM_Name")}, 0, "", Nothing, Integer.MinValue, Color.Gray, "", False, False)
-            For Each t As c_ATC_Tool In CncMachine.ATC.Toolchanges
+            For Each t As c_ATC_Tool In CncMachine.ToolChanger.Toolchanges
                 ' A socket index of -1 means no socket holds the tool. Only such tools are listed
                 ' here, so this list shows changes that cannot run from the changer as it is
                 ' loaded.
-                If CncMachine.ATC.Socket(t.Tool) = -1 Then
+                If CncMachine.ToolChanger.Socket(t.Tool) = -1 Then
                     .Add_Zeile(MissingColumns, {CStr(t.Tool), CStr(t.Changes), t.Name}, 0, "", Nothing, t.Tool, Nothing, "", True, False)
-                    If t.Tool = CncMachine.ATC.Tool_Selected Then .Set_Zeile(.Zeilen.Count - 1, False)      'Zuletzt angeklickten Wert markieren
+                    If t.Tool = CncMachine.ToolChanger.Tool_Selected Then .Set_Zeile(.Zeilen.Count - 1, False)      'Zuletzt angeklickten Wert markieren
                 End If
             Next
             .Refresh()

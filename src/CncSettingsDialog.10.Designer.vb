@@ -9,11 +9,11 @@ Partial Class CncSettingsDialog
         'CS_LBL_S_Typ
         '
         Me.CS_LBL_S_Typ.Location = New System.Drawing.Point(0, 20)
-        Me.CS_LBL_S_Typ.LYO = "X=1;Y=2"
+        Me.CS_LBL_S_Typ.LayoutKey = "X=1;Y=2"
         Me.CS_LBL_S_Typ.Name = "CS_LBL_S_Typ"
         Me.CS_LBL_S_Typ.Size = New System.Drawing.Size(80, 20)
-        Me.CS_LBL_S_Typ.ST = "CS_LST_S_Typ"
-        Me.CS_LBL_S_Typ.SZ = New System.Drawing.Size(80, 20)
+        Me.CS_LBL_S_Typ.SourceText = "CS_LST_S_Typ"
+        Me.CS_LBL_S_Typ.NominalSize = New System.Drawing.Size(80, 20)
         Me.CS_LBL_S_Typ.TabIndex = 100
         Me.CS_LBL_S_Typ.Tag = ""
         Me.CS_LBL_S_Typ.Text = "Sensortyp:"
@@ -23,43 +23,43 @@ Partial Class CncSettingsDialog
         'SpindleTypeList
         '
         Me.SpindleTypeList.BackColor = System.Drawing.Color.White
-        Me.SpindleTypeList.CT = "S_Typ"
+        Me.SpindleTypeList.ConfigText = "S_Typ"
         Me.SpindleTypeList.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.SpindleTypeList.ForeColor = System.Drawing.Color.Black
         Me.SpindleTypeList.Items = ""
         Me.SpindleTypeList.Location = New System.Drawing.Point(80, 20)
-        Me.SpindleTypeList.LYO = "X=2;Y=2;L=3"
+        Me.SpindleTypeList.LayoutKey = "X=2;Y=2;L=3"
         Me.SpindleTypeList.Margin = New System.Windows.Forms.Padding(5)
         Me.SpindleTypeList.Name = "CS_LST_S_Typ"
         Me.SpindleTypeList.Size = New System.Drawing.Size(80, 20)
-        Me.SpindleTypeList.ST = "CS_LST_S_Typ"
-        Me.SpindleTypeList.SZ = New System.Drawing.Size(80, 20)
+        Me.SpindleTypeList.SourceText = "CS_LST_S_Typ"
+        Me.SpindleTypeList.NominalSize = New System.Drawing.Size(80, 20)
         Me.SpindleTypeList.TabIndex = 100
         Me.SpindleTypeList.TabStop = False
         Me.SpindleTypeList.Tag = ""
-        Me.SpindleTypeList.Typ = ResourceKind.Normal
+        Me.SpindleTypeList.Kind = ResourceKind.Normal
         Me.SpindleTypeList.Visible = False
         '
         'CS_UD_S_OK_Max
         '
         Me.CS_UD_S_OK_Max.Auto = False
         Me.CS_UD_S_OK_Max.BackColor = System.Drawing.Color.White
-        Me.CS_UD_S_OK_Max.CT = ""
+        Me.CS_UD_S_OK_Max.ConfigText = ""
         Me.CS_UD_S_OK_Max.Custom_Format = ""
-        Me.CS_UD_S_OK_Max.Def = CType(0, Double)
+        Me.CS_UD_S_OK_Max.DefaultValue = CType(0, Double)
         Me.CS_UD_S_OK_Max.Inc = CType(-1, Double)
         Me.CS_UD_S_OK_Max.Location = New System.Drawing.Point(160, 177)
-        Me.CS_UD_S_OK_Max.LYO = "X=3;Y=12"
+        Me.CS_UD_S_OK_Max.LayoutKey = "X=3;Y=12"
         Me.CS_UD_S_OK_Max.Margin = New System.Windows.Forms.Padding(5)
         Me.CS_UD_S_OK_Max.Max = CType(1000000, Double)
         Me.CS_UD_S_OK_Max.Min = CType(-1000000, Double)
         Me.CS_UD_S_OK_Max.Name = "CS_UD_S_OK_Max"
-        Me.CS_UD_S_OK_Max.OPS = ""
+        Me.CS_UD_S_OK_Max.Options = ""
         Me.CS_UD_S_OK_Max.Size = New System.Drawing.Size(80, 20)
-        Me.CS_UD_S_OK_Max.ST = "CS_UD_S_OK_Max"
+        Me.CS_UD_S_OK_Max.SourceText = "CS_UD_S_OK_Max"
         Me.CS_UD_S_OK_Max.Stellen = -1
         Me.CS_UD_S_OK_Max.Steps = False
-        Me.CS_UD_S_OK_Max.SZ = New System.Drawing.Size(80, 20)
+        Me.CS_UD_S_OK_Max.NominalSize = New System.Drawing.Size(80, 20)
         Me.CS_UD_S_OK_Max.TabIndex = 100
         Me.CS_UD_S_OK_Max.Tag = ""
         Me.CS_UD_S_OK_Max.Unit = Unit2.Float_4
@@ -69,22 +69,22 @@ Partial Class CncSettingsDialog
         '
         Me.CS_UD_S_OK_Min.Auto = False
         Me.CS_UD_S_OK_Min.BackColor = System.Drawing.Color.White
-        Me.CS_UD_S_OK_Min.CT = ""
+        Me.CS_UD_S_OK_Min.ConfigText = ""
         Me.CS_UD_S_OK_Min.Custom_Format = ""
-        Me.CS_UD_S_OK_Min.Def = CType(0, Double)
+        Me.CS_UD_S_OK_Min.DefaultValue = CType(0, Double)
         Me.CS_UD_S_OK_Min.Inc = CType(-1, Double)
         Me.CS_UD_S_OK_Min.Location = New System.Drawing.Point(80, 177)
-        Me.CS_UD_S_OK_Min.LYO = "X=2;Y=12"
+        Me.CS_UD_S_OK_Min.LayoutKey = "X=2;Y=12"
         Me.CS_UD_S_OK_Min.Margin = New System.Windows.Forms.Padding(5)
         Me.CS_UD_S_OK_Min.Max = CType(1000000, Double)
         Me.CS_UD_S_OK_Min.Min = CType(-1000000, Double)
         Me.CS_UD_S_OK_Min.Name = "CS_UD_S_OK_Min"
-        Me.CS_UD_S_OK_Min.OPS = ""
+        Me.CS_UD_S_OK_Min.Options = ""
         Me.CS_UD_S_OK_Min.Size = New System.Drawing.Size(80, 20)
-        Me.CS_UD_S_OK_Min.ST = "CS_UD_S_OK_Min"
+        Me.CS_UD_S_OK_Min.SourceText = "CS_UD_S_OK_Min"
         Me.CS_UD_S_OK_Min.Stellen = -1
         Me.CS_UD_S_OK_Min.Steps = False
-        Me.CS_UD_S_OK_Min.SZ = New System.Drawing.Size(80, 20)
+        Me.CS_UD_S_OK_Min.NominalSize = New System.Drawing.Size(80, 20)
         Me.CS_UD_S_OK_Min.TabIndex = 100
         Me.CS_UD_S_OK_Min.Tag = ""
         Me.CS_UD_S_OK_Min.Unit = Unit2.Float_4
@@ -92,15 +92,15 @@ Partial Class CncSettingsDialog
         '
         'CS_LBL_S_OK_Range
         '
-        Me.CS_LBL_S_OK_Range.CT = ""
+        Me.CS_LBL_S_OK_Range.ConfigText = ""
         Me.CS_LBL_S_OK_Range.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CS_LBL_S_OK_Range.ForeColor = System.Drawing.Color.Black
         Me.CS_LBL_S_OK_Range.Location = New System.Drawing.Point(0, 177)
-        Me.CS_LBL_S_OK_Range.LYO = "X=1;Y=12"
+        Me.CS_LBL_S_OK_Range.LayoutKey = "X=1;Y=12"
         Me.CS_LBL_S_OK_Range.Name = "CS_LBL_S_OK_Range"
         Me.CS_LBL_S_OK_Range.Size = New System.Drawing.Size(80, 20)
-        Me.CS_LBL_S_OK_Range.ST = "CS_LBL_S_OK_Range"
-        Me.CS_LBL_S_OK_Range.SZ = New System.Drawing.Size(80, 20)
+        Me.CS_LBL_S_OK_Range.SourceText = "CS_LBL_S_OK_Range"
+        Me.CS_LBL_S_OK_Range.NominalSize = New System.Drawing.Size(80, 20)
         Me.CS_LBL_S_OK_Range.TabIndex = 100
         Me.CS_LBL_S_OK_Range.Tag = ""
         Me.CS_LBL_S_OK_Range.Text = "OK Bereich:"
@@ -111,22 +111,22 @@ Partial Class CncSettingsDialog
         '
         Me.CS_UD_S_View_Max.Auto = False
         Me.CS_UD_S_View_Max.BackColor = System.Drawing.Color.White
-        Me.CS_UD_S_View_Max.CT = ""
+        Me.CS_UD_S_View_Max.ConfigText = ""
         Me.CS_UD_S_View_Max.Custom_Format = ""
-        Me.CS_UD_S_View_Max.Def = CType(0, Double)
+        Me.CS_UD_S_View_Max.DefaultValue = CType(0, Double)
         Me.CS_UD_S_View_Max.Inc = CType(-1, Double)
         Me.CS_UD_S_View_Max.Location = New System.Drawing.Point(160, 157)
-        Me.CS_UD_S_View_Max.LYO = "X=3;Y=11"
+        Me.CS_UD_S_View_Max.LayoutKey = "X=3;Y=11"
         Me.CS_UD_S_View_Max.Margin = New System.Windows.Forms.Padding(5)
         Me.CS_UD_S_View_Max.Max = CType(1000000, Double)
         Me.CS_UD_S_View_Max.Min = CType(-1000000, Double)
         Me.CS_UD_S_View_Max.Name = "CS_UD_S_View_Max"
-        Me.CS_UD_S_View_Max.OPS = ""
+        Me.CS_UD_S_View_Max.Options = ""
         Me.CS_UD_S_View_Max.Size = New System.Drawing.Size(80, 20)
-        Me.CS_UD_S_View_Max.ST = "CS_UD_S_View_Max"
+        Me.CS_UD_S_View_Max.SourceText = "CS_UD_S_View_Max"
         Me.CS_UD_S_View_Max.Stellen = -1
         Me.CS_UD_S_View_Max.Steps = False
-        Me.CS_UD_S_View_Max.SZ = New System.Drawing.Size(80, 20)
+        Me.CS_UD_S_View_Max.NominalSize = New System.Drawing.Size(80, 20)
         Me.CS_UD_S_View_Max.TabIndex = 100
         Me.CS_UD_S_View_Max.Tag = ""
         Me.CS_UD_S_View_Max.Unit = Unit2.Float_4
@@ -136,22 +136,22 @@ Partial Class CncSettingsDialog
         '
         Me.CS_UD_S_View_Min.Auto = False
         Me.CS_UD_S_View_Min.BackColor = System.Drawing.Color.White
-        Me.CS_UD_S_View_Min.CT = ""
+        Me.CS_UD_S_View_Min.ConfigText = ""
         Me.CS_UD_S_View_Min.Custom_Format = ""
-        Me.CS_UD_S_View_Min.Def = CType(0, Double)
+        Me.CS_UD_S_View_Min.DefaultValue = CType(0, Double)
         Me.CS_UD_S_View_Min.Inc = CType(-1, Double)
         Me.CS_UD_S_View_Min.Location = New System.Drawing.Point(80, 157)
-        Me.CS_UD_S_View_Min.LYO = "X=2;Y=11"
+        Me.CS_UD_S_View_Min.LayoutKey = "X=2;Y=11"
         Me.CS_UD_S_View_Min.Margin = New System.Windows.Forms.Padding(5)
         Me.CS_UD_S_View_Min.Max = CType(1000000, Double)
         Me.CS_UD_S_View_Min.Min = CType(-1000000, Double)
         Me.CS_UD_S_View_Min.Name = "CS_UD_S_View_Min"
-        Me.CS_UD_S_View_Min.OPS = ""
+        Me.CS_UD_S_View_Min.Options = ""
         Me.CS_UD_S_View_Min.Size = New System.Drawing.Size(80, 20)
-        Me.CS_UD_S_View_Min.ST = "CS_UD_S_View_Min"
+        Me.CS_UD_S_View_Min.SourceText = "CS_UD_S_View_Min"
         Me.CS_UD_S_View_Min.Stellen = -1
         Me.CS_UD_S_View_Min.Steps = False
-        Me.CS_UD_S_View_Min.SZ = New System.Drawing.Size(80, 20)
+        Me.CS_UD_S_View_Min.NominalSize = New System.Drawing.Size(80, 20)
         Me.CS_UD_S_View_Min.TabIndex = 100
         Me.CS_UD_S_View_Min.Tag = ""
         Me.CS_UD_S_View_Min.Unit = Unit2.Float_4
@@ -159,15 +159,15 @@ Partial Class CncSettingsDialog
         '
         'CS_LBL_S_View_Range
         '
-        Me.CS_LBL_S_View_Range.CT = ""
+        Me.CS_LBL_S_View_Range.ConfigText = ""
         Me.CS_LBL_S_View_Range.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CS_LBL_S_View_Range.ForeColor = System.Drawing.Color.Black
         Me.CS_LBL_S_View_Range.Location = New System.Drawing.Point(0, 157)
-        Me.CS_LBL_S_View_Range.LYO = "X=1;Y=11"
+        Me.CS_LBL_S_View_Range.LayoutKey = "X=1;Y=11"
         Me.CS_LBL_S_View_Range.Name = "CS_LBL_S_View_Range"
         Me.CS_LBL_S_View_Range.Size = New System.Drawing.Size(80, 20)
-        Me.CS_LBL_S_View_Range.ST = "CS_LBL_S_View_Range"
-        Me.CS_LBL_S_View_Range.SZ = New System.Drawing.Size(80, 20)
+        Me.CS_LBL_S_View_Range.SourceText = "CS_LBL_S_View_Range"
+        Me.CS_LBL_S_View_Range.NominalSize = New System.Drawing.Size(80, 20)
         Me.CS_LBL_S_View_Range.TabIndex = 100
         Me.CS_LBL_S_View_Range.Tag = ""
         Me.CS_LBL_S_View_Range.Text = "Anzeige Bereich:"
@@ -178,32 +178,32 @@ Partial Class CncSettingsDialog
         '
         Me.CS_EDT_S_Name.BackColor = System.Drawing.Color.White
         Me.CS_EDT_S_Name.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.CS_EDT_S_Name.CT = ""
+        Me.CS_EDT_S_Name.ConfigText = ""
         Me.CS_EDT_S_Name.Font = New System.Drawing.Font("Segoe UI", 10.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel)
         Me.CS_EDT_S_Name.ForeColor = System.Drawing.Color.Black
         Me.CS_EDT_S_Name.Linecount = 1
         Me.CS_EDT_S_Name.Location = New System.Drawing.Point(80, 0)
-        Me.CS_EDT_S_Name.LYO = "X=2;Y=1;L=3"
+        Me.CS_EDT_S_Name.LayoutKey = "X=2;Y=1;L=3"
         Me.CS_EDT_S_Name.Name = "CS_EDT_S_Name"
-        Me.CS_EDT_S_Name.OPS = ""
+        Me.CS_EDT_S_Name.Options = ""
         Me.CS_EDT_S_Name.Size = New System.Drawing.Size(80, 20)
-        Me.CS_EDT_S_Name.ST = "CS_EDT_S_Name"
-        Me.CS_EDT_S_Name.SZ = New System.Drawing.Size(80, 20)
+        Me.CS_EDT_S_Name.SourceText = "CS_EDT_S_Name"
+        Me.CS_EDT_S_Name.NominalSize = New System.Drawing.Size(80, 20)
         Me.CS_EDT_S_Name.TabIndex = 100
         Me.CS_EDT_S_Name.Tag = ""
         Me.CS_EDT_S_Name.Visible = False
         '
         'CS_LBL_S_Name
         '
-        Me.CS_LBL_S_Name.CT = ""
+        Me.CS_LBL_S_Name.ConfigText = ""
         Me.CS_LBL_S_Name.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CS_LBL_S_Name.ForeColor = System.Drawing.Color.Black
         Me.CS_LBL_S_Name.Location = New System.Drawing.Point(0, 0)
-        Me.CS_LBL_S_Name.LYO = "X=1;Y=1"
+        Me.CS_LBL_S_Name.LayoutKey = "X=1;Y=1"
         Me.CS_LBL_S_Name.Name = "CS_LBL_S_Name"
         Me.CS_LBL_S_Name.Size = New System.Drawing.Size(80, 20)
-        Me.CS_LBL_S_Name.ST = "CS_EDT_S_Name"
-        Me.CS_LBL_S_Name.SZ = New System.Drawing.Size(80, 20)
+        Me.CS_LBL_S_Name.SourceText = "CS_EDT_S_Name"
+        Me.CS_LBL_S_Name.NominalSize = New System.Drawing.Size(80, 20)
         Me.CS_LBL_S_Name.TabIndex = 100
         Me.CS_LBL_S_Name.Tag = ""
         Me.CS_LBL_S_Name.Text = "Name:"
@@ -213,17 +213,17 @@ Partial Class CncSettingsDialog
         'CS_CHK_S_Show
         '
         Me.CS_CHK_S_Show.BackColor = System.Drawing.Color.White
-        Me.CS_CHK_S_Show.CT = "Layout"
-        Me.CS_CHK_S_Show.Def = False
+        Me.CS_CHK_S_Show.ConfigText = "Layout"
+        Me.CS_CHK_S_Show.DefaultChecked = False
         Me.CS_CHK_S_Show.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.CS_CHK_S_Show.ForeColor = System.Drawing.Color.Black
         Me.CS_CHK_S_Show.Location = New System.Drawing.Point(80, 61)
-        Me.CS_CHK_S_Show.LYO = "X=2;Y=4;NO_TEXT;Align=L"
+        Me.CS_CHK_S_Show.LayoutKey = "X=2;Y=4;NO_TEXT;Align=L"
         Me.CS_CHK_S_Show.Margin = New System.Windows.Forms.Padding(4)
         Me.CS_CHK_S_Show.Name = "CS_CHK_S_Show"
         Me.CS_CHK_S_Show.Size = New System.Drawing.Size(20, 20)
-        Me.CS_CHK_S_Show.ST = "CS_CHK_S_Show"
-        Me.CS_CHK_S_Show.SZ = New System.Drawing.Size(20, 20)
+        Me.CS_CHK_S_Show.SourceText = "CS_CHK_S_Show"
+        Me.CS_CHK_S_Show.NominalSize = New System.Drawing.Size(20, 20)
         Me.CS_CHK_S_Show.TabIndex = 100
         Me.CS_CHK_S_Show.TabStop = False
         Me.CS_CHK_S_Show.Visible = False
@@ -231,18 +231,18 @@ Partial Class CncSettingsDialog
         'CS_LST_S_Conversion
         '
         Me.CS_LST_S_Conversion.BackColor = System.Drawing.Color.White
-        Me.CS_LST_S_Conversion.CT = "CS_LST_S_Conversion"
+        Me.CS_LST_S_Conversion.ConfigText = "CS_LST_S_Conversion"
         Me.CS_LST_S_Conversion.ForeColor = System.Drawing.Color.Black
         Me.CS_LST_S_Conversion.Has_Header = False
         Me.CS_LST_S_Conversion.Leftalign = False
         Me.CS_LST_S_Conversion.Linecount = 10
         Me.CS_LST_S_Conversion.Location = New System.Drawing.Point(80, 196)
-        Me.CS_LST_S_Conversion.LYO = "X=2;Y=14;L=3"
+        Me.CS_LST_S_Conversion.LayoutKey = "X=2;Y=14;L=3"
         Me.CS_LST_S_Conversion.Name = "CS_LST_S_Conversion"
-        Me.CS_LST_S_Conversion.OPS = ""
+        Me.CS_LST_S_Conversion.Options = ""
         Me.CS_LST_S_Conversion.Size = New System.Drawing.Size(160, 21)
-        Me.CS_LST_S_Conversion.ST = "CS_LST_S_Conversion"
-        Me.CS_LST_S_Conversion.SZ = New System.Drawing.Size(200, 210)
+        Me.CS_LST_S_Conversion.SourceText = "CS_LST_S_Conversion"
+        Me.CS_LST_S_Conversion.NominalSize = New System.Drawing.Size(200, 210)
         Me.CS_LST_S_Conversion.TabIndex = 100
         Me.CS_LST_S_Conversion.TabStop = False
         Me.CS_LST_S_Conversion.Tag = ""
@@ -250,15 +250,15 @@ Partial Class CncSettingsDialog
         'CS_TAB_Sensors
         '
         Me.CS_TAB_Sensors.BackColor = System.Drawing.Color.WhiteSmoke
-        Me.CS_TAB_Sensors.CT = "TAB_S"
+        Me.CS_TAB_Sensors.ConfigText = "TAB_S"
         Me.CS_TAB_Sensors.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CS_TAB_Sensors.Location = New System.Drawing.Point(0, 0)
-        Me.CS_TAB_Sensors.LYO = "X=1;Y=1"
+        Me.CS_TAB_Sensors.LayoutKey = "X=1;Y=1"
         Me.CS_TAB_Sensors.Margin = New System.Windows.Forms.Padding(2, 2, 2, 2)
         Me.CS_TAB_Sensors.Name = "CS_TAB_Sensors"
         Me.CS_TAB_Sensors.Size = New System.Drawing.Size(467, 274)
-        Me.CS_TAB_Sensors.ST = ""
-        Me.CS_TAB_Sensors.SZ = New System.Drawing.Size(800, 600)
+        Me.CS_TAB_Sensors.SourceText = ""
+        Me.CS_TAB_Sensors.NominalSize = New System.Drawing.Size(800, 600)
         Me.CS_TAB_Sensors.Tabcolor = System.Drawing.Color.White
         Me.CS_TAB_Sensors.TabIndex = 100
         Me.CS_TAB_Sensors.Tabs = "CS_TAB_ID_ADC_01;CS_TAB_ID_ADC_02;CS_TAB_ID_ADC_03;CS_TAB_ID_ADC_04;CS_TAB_ID_A" &
@@ -271,7 +271,7 @@ Partial Class CncSettingsDialog
         Me.CS_PNL_MMS1.Controls.Add(Me.CS_PNL_MMS2)
         Me.CS_PNL_MMS1.Controls.Add(Me.CS_TAB_MMS)
         Me.CS_PNL_MMS1.Location = New System.Drawing.Point(628, 716)
-        Me.CS_PNL_MMS1.LYO = ""
+        Me.CS_PNL_MMS1.LayoutKey = ""
         Me.CS_PNL_MMS1.Name = "CS_PNL_MMS1"
         Me.CS_PNL_MMS1.Size = New System.Drawing.Size(215, 325)
         Me.CS_PNL_MMS1.TabIndex = 100
@@ -299,7 +299,7 @@ Partial Class CncSettingsDialog
         Me.CS_PNL_MMS2.Controls.Add(Me.CS_LBL_MMS_Picture)
         Me.CS_PNL_MMS2.Controls.Add(Me.CS_LBL_MMS_Name)
         Me.CS_PNL_MMS2.Location = New System.Drawing.Point(86, 0)
-        Me.CS_PNL_MMS2.LYO = ""
+        Me.CS_PNL_MMS2.LayoutKey = ""
         Me.CS_PNL_MMS2.Name = "CS_PNL_MMS2"
         Me.CS_PNL_MMS2.Size = New System.Drawing.Size(124, 319)
         Me.CS_PNL_MMS2.TabIndex = 100
@@ -308,17 +308,17 @@ Partial Class CncSettingsDialog
         'CS_CHK_MMS_Spindle_Link
         '
         Me.CS_CHK_MMS_Spindle_Link.BackColor = System.Drawing.Color.White
-        Me.CS_CHK_MMS_Spindle_Link.CT = ""
-        Me.CS_CHK_MMS_Spindle_Link.Def = False
+        Me.CS_CHK_MMS_Spindle_Link.ConfigText = ""
+        Me.CS_CHK_MMS_Spindle_Link.DefaultChecked = False
         Me.CS_CHK_MMS_Spindle_Link.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.CS_CHK_MMS_Spindle_Link.ForeColor = System.Drawing.Color.Black
         Me.CS_CHK_MMS_Spindle_Link.Location = New System.Drawing.Point(0, 140)
-        Me.CS_CHK_MMS_Spindle_Link.LYO = "X=1;Y=6;L=11"
+        Me.CS_CHK_MMS_Spindle_Link.LayoutKey = "X=1;Y=6;L=11"
         Me.CS_CHK_MMS_Spindle_Link.Margin = New System.Windows.Forms.Padding(4)
         Me.CS_CHK_MMS_Spindle_Link.Name = "CS_CHK_MMS_Spindle_Link"
         Me.CS_CHK_MMS_Spindle_Link.Size = New System.Drawing.Size(115, 20)
-        Me.CS_CHK_MMS_Spindle_Link.ST = "CS_CHK_MMS_Spindle_Link"
-        Me.CS_CHK_MMS_Spindle_Link.SZ = New System.Drawing.Size(60, 20)
+        Me.CS_CHK_MMS_Spindle_Link.SourceText = "CS_CHK_MMS_Spindle_Link"
+        Me.CS_CHK_MMS_Spindle_Link.NominalSize = New System.Drawing.Size(60, 20)
         Me.CS_CHK_MMS_Spindle_Link.TabIndex = 100
         Me.CS_CHK_MMS_Spindle_Link.TabStop = False
         Me.CS_CHK_MMS_Spindle_Link.Visible = False
@@ -326,34 +326,34 @@ Partial Class CncSettingsDialog
         'CS_LST_MMS_Out_Blow
         '
         Me.CS_LST_MMS_Out_Blow.BackColor = System.Drawing.Color.White
-        Me.CS_LST_MMS_Out_Blow.CT = ""
+        Me.CS_LST_MMS_Out_Blow.ConfigText = ""
         Me.CS_LST_MMS_Out_Blow.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CS_LST_MMS_Out_Blow.ForeColor = System.Drawing.Color.Black
         Me.CS_LST_MMS_Out_Blow.Items = ""
         Me.CS_LST_MMS_Out_Blow.Location = New System.Drawing.Point(59, 263)
-        Me.CS_LST_MMS_Out_Blow.LYO = "X=2;Y=13;L=10"
+        Me.CS_LST_MMS_Out_Blow.LayoutKey = "X=2;Y=13;L=10"
         Me.CS_LST_MMS_Out_Blow.Margin = New System.Windows.Forms.Padding(5)
         Me.CS_LST_MMS_Out_Blow.Name = "CS_LST_MMS_Out_Blow"
         Me.CS_LST_MMS_Out_Blow.Size = New System.Drawing.Size(60, 20)
-        Me.CS_LST_MMS_Out_Blow.ST = "CS_LST_MMS_Out_Blow"
-        Me.CS_LST_MMS_Out_Blow.SZ = New System.Drawing.Size(60, 20)
+        Me.CS_LST_MMS_Out_Blow.SourceText = "CS_LST_MMS_Out_Blow"
+        Me.CS_LST_MMS_Out_Blow.NominalSize = New System.Drawing.Size(60, 20)
         Me.CS_LST_MMS_Out_Blow.TabIndex = 100
         Me.CS_LST_MMS_Out_Blow.TabStop = False
         Me.CS_LST_MMS_Out_Blow.Tag = ""
-        Me.CS_LST_MMS_Out_Blow.Typ = ResourceKind.Normal
+        Me.CS_LST_MMS_Out_Blow.Kind = ResourceKind.Normal
         Me.CS_LST_MMS_Out_Blow.Visible = False
         '
         'CS_LBL_MMS_Out
         '
-        Me.CS_LBL_MMS_Out.CT = ""
+        Me.CS_LBL_MMS_Out.ConfigText = ""
         Me.CS_LBL_MMS_Out.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CS_LBL_MMS_Out.ForeColor = System.Drawing.Color.Black
         Me.CS_LBL_MMS_Out.Location = New System.Drawing.Point(0, 160)
-        Me.CS_LBL_MMS_Out.LYO = "X=1;Y=8"
+        Me.CS_LBL_MMS_Out.LayoutKey = "X=1;Y=8"
         Me.CS_LBL_MMS_Out.Name = "CS_LBL_MMS_Out"
         Me.CS_LBL_MMS_Out.Size = New System.Drawing.Size(60, 20)
-        Me.CS_LBL_MMS_Out.ST = "CS_LST_MMS_Out"
-        Me.CS_LBL_MMS_Out.SZ = New System.Drawing.Size(60, 20)
+        Me.CS_LBL_MMS_Out.SourceText = "CS_LST_MMS_Out"
+        Me.CS_LBL_MMS_Out.NominalSize = New System.Drawing.Size(60, 20)
         Me.CS_LBL_MMS_Out.TabIndex = 100
         Me.CS_LBL_MMS_Out.Tag = ""
         Me.CS_LBL_MMS_Out.Text = "Hilfsausgänge:"
@@ -362,15 +362,15 @@ Partial Class CncSettingsDialog
         '
         'CS_LBL_MMS_Blow_Length
         '
-        Me.CS_LBL_MMS_Blow_Length.CT = ""
+        Me.CS_LBL_MMS_Blow_Length.ConfigText = ""
         Me.CS_LBL_MMS_Blow_Length.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CS_LBL_MMS_Blow_Length.ForeColor = System.Drawing.Color.Black
         Me.CS_LBL_MMS_Blow_Length.Location = New System.Drawing.Point(0, 303)
-        Me.CS_LBL_MMS_Blow_Length.LYO = "X=1;Y=15"
+        Me.CS_LBL_MMS_Blow_Length.LayoutKey = "X=1;Y=15"
         Me.CS_LBL_MMS_Blow_Length.Name = "CS_LBL_MMS_Blow_Length"
         Me.CS_LBL_MMS_Blow_Length.Size = New System.Drawing.Size(60, 20)
-        Me.CS_LBL_MMS_Blow_Length.ST = "CS_UD_MMS_Blow_Length"
-        Me.CS_LBL_MMS_Blow_Length.SZ = New System.Drawing.Size(60, 20)
+        Me.CS_LBL_MMS_Blow_Length.SourceText = "CS_UD_MMS_Blow_Length"
+        Me.CS_LBL_MMS_Blow_Length.NominalSize = New System.Drawing.Size(60, 20)
         Me.CS_LBL_MMS_Blow_Length.TabIndex = 100
         Me.CS_LBL_MMS_Blow_Length.Tag = ""
         Me.CS_LBL_MMS_Blow_Length.Text = "Ausblasdauer:"
@@ -381,22 +381,22 @@ Partial Class CncSettingsDialog
         '
         Me.CS_UD_MMS_Blow_Length.Auto = False
         Me.CS_UD_MMS_Blow_Length.BackColor = System.Drawing.Color.White
-        Me.CS_UD_MMS_Blow_Length.CT = ""
+        Me.CS_UD_MMS_Blow_Length.ConfigText = ""
         Me.CS_UD_MMS_Blow_Length.Custom_Format = ""
-        Me.CS_UD_MMS_Blow_Length.Def = CType(0, Double)
+        Me.CS_UD_MMS_Blow_Length.DefaultValue = CType(0, Double)
         Me.CS_UD_MMS_Blow_Length.Inc = CType(-1, Double)
         Me.CS_UD_MMS_Blow_Length.Location = New System.Drawing.Point(60, 303)
-        Me.CS_UD_MMS_Blow_Length.LYO = "X=2;Y=15;L=10"
+        Me.CS_UD_MMS_Blow_Length.LayoutKey = "X=2;Y=15;L=10"
         Me.CS_UD_MMS_Blow_Length.Margin = New System.Windows.Forms.Padding(5)
         Me.CS_UD_MMS_Blow_Length.Max = CType(499, Double)
         Me.CS_UD_MMS_Blow_Length.Min = CType(0, Double)
         Me.CS_UD_MMS_Blow_Length.Name = "CS_UD_MMS_Blow_Length"
-        Me.CS_UD_MMS_Blow_Length.OPS = ""
+        Me.CS_UD_MMS_Blow_Length.Options = ""
         Me.CS_UD_MMS_Blow_Length.Size = New System.Drawing.Size(60, 20)
-        Me.CS_UD_MMS_Blow_Length.ST = "CS_UD_MMS_Blow_Length"
+        Me.CS_UD_MMS_Blow_Length.SourceText = "CS_UD_MMS_Blow_Length"
         Me.CS_UD_MMS_Blow_Length.Stellen = 2
         Me.CS_UD_MMS_Blow_Length.Steps = False
-        Me.CS_UD_MMS_Blow_Length.SZ = New System.Drawing.Size(60, 20)
+        Me.CS_UD_MMS_Blow_Length.NominalSize = New System.Drawing.Size(60, 20)
         Me.CS_UD_MMS_Blow_Length.TabIndex = 100
         Me.CS_UD_MMS_Blow_Length.Tag = ""
         Me.CS_UD_MMS_Blow_Length.Unit = Unit2.s
@@ -404,15 +404,15 @@ Partial Class CncSettingsDialog
         '
         'CS_LBL_MMS_Blow_Interval
         '
-        Me.CS_LBL_MMS_Blow_Interval.CT = ""
+        Me.CS_LBL_MMS_Blow_Interval.ConfigText = ""
         Me.CS_LBL_MMS_Blow_Interval.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CS_LBL_MMS_Blow_Interval.ForeColor = System.Drawing.Color.Black
         Me.CS_LBL_MMS_Blow_Interval.Location = New System.Drawing.Point(0, 283)
-        Me.CS_LBL_MMS_Blow_Interval.LYO = "X=1;Y=14"
+        Me.CS_LBL_MMS_Blow_Interval.LayoutKey = "X=1;Y=14"
         Me.CS_LBL_MMS_Blow_Interval.Name = "CS_LBL_MMS_Blow_Interval"
         Me.CS_LBL_MMS_Blow_Interval.Size = New System.Drawing.Size(60, 20)
-        Me.CS_LBL_MMS_Blow_Interval.ST = "CS_UD_MMS_Blow_Interval"
-        Me.CS_LBL_MMS_Blow_Interval.SZ = New System.Drawing.Size(60, 20)
+        Me.CS_LBL_MMS_Blow_Interval.SourceText = "CS_UD_MMS_Blow_Interval"
+        Me.CS_LBL_MMS_Blow_Interval.NominalSize = New System.Drawing.Size(60, 20)
         Me.CS_LBL_MMS_Blow_Interval.TabIndex = 100
         Me.CS_LBL_MMS_Blow_Interval.Tag = ""
         Me.CS_LBL_MMS_Blow_Interval.Text = "Ausblasintervall:"
@@ -423,22 +423,22 @@ Partial Class CncSettingsDialog
         '
         Me.CS_UD_MMS_Blow_Interval.Auto = False
         Me.CS_UD_MMS_Blow_Interval.BackColor = System.Drawing.Color.White
-        Me.CS_UD_MMS_Blow_Interval.CT = ""
+        Me.CS_UD_MMS_Blow_Interval.ConfigText = ""
         Me.CS_UD_MMS_Blow_Interval.Custom_Format = ""
-        Me.CS_UD_MMS_Blow_Interval.Def = CType(0, Double)
+        Me.CS_UD_MMS_Blow_Interval.DefaultValue = CType(0, Double)
         Me.CS_UD_MMS_Blow_Interval.Inc = CType(-1, Double)
         Me.CS_UD_MMS_Blow_Interval.Location = New System.Drawing.Point(60, 283)
-        Me.CS_UD_MMS_Blow_Interval.LYO = "X=2;Y=14;L=10"
+        Me.CS_UD_MMS_Blow_Interval.LayoutKey = "X=2;Y=14;L=10"
         Me.CS_UD_MMS_Blow_Interval.Margin = New System.Windows.Forms.Padding(5)
         Me.CS_UD_MMS_Blow_Interval.Max = CType(500, Double)
         Me.CS_UD_MMS_Blow_Interval.Min = CType(0, Double)
         Me.CS_UD_MMS_Blow_Interval.Name = "CS_UD_MMS_Blow_Interval"
-        Me.CS_UD_MMS_Blow_Interval.OPS = ""
+        Me.CS_UD_MMS_Blow_Interval.Options = ""
         Me.CS_UD_MMS_Blow_Interval.Size = New System.Drawing.Size(60, 20)
-        Me.CS_UD_MMS_Blow_Interval.ST = "CS_UD_MMS_Blow_Interval"
+        Me.CS_UD_MMS_Blow_Interval.SourceText = "CS_UD_MMS_Blow_Interval"
         Me.CS_UD_MMS_Blow_Interval.Stellen = -1
         Me.CS_UD_MMS_Blow_Interval.Steps = False
-        Me.CS_UD_MMS_Blow_Interval.SZ = New System.Drawing.Size(60, 20)
+        Me.CS_UD_MMS_Blow_Interval.NominalSize = New System.Drawing.Size(60, 20)
         Me.CS_UD_MMS_Blow_Interval.TabIndex = 100
         Me.CS_UD_MMS_Blow_Interval.Tag = ""
         Me.CS_UD_MMS_Blow_Interval.Unit = Unit2.s
@@ -446,15 +446,15 @@ Partial Class CncSettingsDialog
         '
         'CS_LBL_MMS_Out_Blow
         '
-        Me.CS_LBL_MMS_Out_Blow.CT = ""
+        Me.CS_LBL_MMS_Out_Blow.ConfigText = ""
         Me.CS_LBL_MMS_Out_Blow.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CS_LBL_MMS_Out_Blow.ForeColor = System.Drawing.Color.Black
         Me.CS_LBL_MMS_Out_Blow.Location = New System.Drawing.Point(0, 263)
-        Me.CS_LBL_MMS_Out_Blow.LYO = "X=1;Y=13"
+        Me.CS_LBL_MMS_Out_Blow.LayoutKey = "X=1;Y=13"
         Me.CS_LBL_MMS_Out_Blow.Name = "CS_LBL_MMS_Out_Blow"
         Me.CS_LBL_MMS_Out_Blow.Size = New System.Drawing.Size(60, 20)
-        Me.CS_LBL_MMS_Out_Blow.ST = "CS_LST_MMS_Out_Blow"
-        Me.CS_LBL_MMS_Out_Blow.SZ = New System.Drawing.Size(60, 20)
+        Me.CS_LBL_MMS_Out_Blow.SourceText = "CS_LST_MMS_Out_Blow"
+        Me.CS_LBL_MMS_Out_Blow.NominalSize = New System.Drawing.Size(60, 20)
         Me.CS_LBL_MMS_Out_Blow.TabIndex = 100
         Me.CS_LBL_MMS_Out_Blow.Tag = ""
         Me.CS_LBL_MMS_Out_Blow.Text = "Ausblase Ausgang:"
@@ -463,15 +463,15 @@ Partial Class CncSettingsDialog
         '
         'CS_LBL_MMS_Pulse_Length
         '
-        Me.CS_LBL_MMS_Pulse_Length.CT = ""
+        Me.CS_LBL_MMS_Pulse_Length.ConfigText = ""
         Me.CS_LBL_MMS_Pulse_Length.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CS_LBL_MMS_Pulse_Length.ForeColor = System.Drawing.Color.Black
         Me.CS_LBL_MMS_Pulse_Length.Location = New System.Drawing.Point(0, 120)
-        Me.CS_LBL_MMS_Pulse_Length.LYO = "X=1;Y=5"
+        Me.CS_LBL_MMS_Pulse_Length.LayoutKey = "X=1;Y=5"
         Me.CS_LBL_MMS_Pulse_Length.Name = "CS_LBL_MMS_Pulse_Length"
         Me.CS_LBL_MMS_Pulse_Length.Size = New System.Drawing.Size(60, 20)
-        Me.CS_LBL_MMS_Pulse_Length.ST = "CS_UD_MMS_Pulse_Length"
-        Me.CS_LBL_MMS_Pulse_Length.SZ = New System.Drawing.Size(60, 20)
+        Me.CS_LBL_MMS_Pulse_Length.SourceText = "CS_UD_MMS_Pulse_Length"
+        Me.CS_LBL_MMS_Pulse_Length.NominalSize = New System.Drawing.Size(60, 20)
         Me.CS_LBL_MMS_Pulse_Length.TabIndex = 100
         Me.CS_LBL_MMS_Pulse_Length.Tag = ""
         Me.CS_LBL_MMS_Pulse_Length.Text = "Sprühimpulslänge:"
@@ -482,22 +482,22 @@ Partial Class CncSettingsDialog
         '
         Me.CS_UD_MMS_Pulse_Length.Auto = False
         Me.CS_UD_MMS_Pulse_Length.BackColor = System.Drawing.Color.White
-        Me.CS_UD_MMS_Pulse_Length.CT = ""
+        Me.CS_UD_MMS_Pulse_Length.ConfigText = ""
         Me.CS_UD_MMS_Pulse_Length.Custom_Format = ""
-        Me.CS_UD_MMS_Pulse_Length.Def = CType(5, Double)
+        Me.CS_UD_MMS_Pulse_Length.DefaultValue = CType(5, Double)
         Me.CS_UD_MMS_Pulse_Length.Inc = CType(-1, Double)
         Me.CS_UD_MMS_Pulse_Length.Location = New System.Drawing.Point(60, 120)
-        Me.CS_UD_MMS_Pulse_Length.LYO = "X=2;Y=5;L=10"
+        Me.CS_UD_MMS_Pulse_Length.LayoutKey = "X=2;Y=5;L=10"
         Me.CS_UD_MMS_Pulse_Length.Margin = New System.Windows.Forms.Padding(5)
         Me.CS_UD_MMS_Pulse_Length.Max = CType(1000, Double)
         Me.CS_UD_MMS_Pulse_Length.Min = CType(0.1R, Double)
         Me.CS_UD_MMS_Pulse_Length.Name = "CS_UD_MMS_Pulse_Length"
-        Me.CS_UD_MMS_Pulse_Length.OPS = ""
+        Me.CS_UD_MMS_Pulse_Length.Options = ""
         Me.CS_UD_MMS_Pulse_Length.Size = New System.Drawing.Size(60, 20)
-        Me.CS_UD_MMS_Pulse_Length.ST = "CS_UD_MMS_Pulse_Length"
+        Me.CS_UD_MMS_Pulse_Length.SourceText = "CS_UD_MMS_Pulse_Length"
         Me.CS_UD_MMS_Pulse_Length.Stellen = 1
         Me.CS_UD_MMS_Pulse_Length.Steps = False
-        Me.CS_UD_MMS_Pulse_Length.SZ = New System.Drawing.Size(60, 20)
+        Me.CS_UD_MMS_Pulse_Length.NominalSize = New System.Drawing.Size(60, 20)
         Me.CS_UD_MMS_Pulse_Length.TabIndex = 100
         Me.CS_UD_MMS_Pulse_Length.Tag = ""
         Me.CS_UD_MMS_Pulse_Length.Unit = Unit2.ms
@@ -505,15 +505,15 @@ Partial Class CncSettingsDialog
         '
         'CS_LBL_MMS_Pulse_Freq
         '
-        Me.CS_LBL_MMS_Pulse_Freq.CT = ""
+        Me.CS_LBL_MMS_Pulse_Freq.ConfigText = ""
         Me.CS_LBL_MMS_Pulse_Freq.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CS_LBL_MMS_Pulse_Freq.ForeColor = System.Drawing.Color.Black
         Me.CS_LBL_MMS_Pulse_Freq.Location = New System.Drawing.Point(0, 100)
-        Me.CS_LBL_MMS_Pulse_Freq.LYO = "X=1;Y=4"
+        Me.CS_LBL_MMS_Pulse_Freq.LayoutKey = "X=1;Y=4"
         Me.CS_LBL_MMS_Pulse_Freq.Name = "CS_LBL_MMS_Pulse_Freq"
         Me.CS_LBL_MMS_Pulse_Freq.Size = New System.Drawing.Size(60, 20)
-        Me.CS_LBL_MMS_Pulse_Freq.ST = "CS_UD_MMS_Pulse_Freq"
-        Me.CS_LBL_MMS_Pulse_Freq.SZ = New System.Drawing.Size(60, 20)
+        Me.CS_LBL_MMS_Pulse_Freq.SourceText = "CS_UD_MMS_Pulse_Freq"
+        Me.CS_LBL_MMS_Pulse_Freq.NominalSize = New System.Drawing.Size(60, 20)
         Me.CS_LBL_MMS_Pulse_Freq.TabIndex = 100
         Me.CS_LBL_MMS_Pulse_Freq.Tag = ""
         Me.CS_LBL_MMS_Pulse_Freq.Text = "Sprühimpulse:"
@@ -524,22 +524,22 @@ Partial Class CncSettingsDialog
         '
         Me.CS_UD_MMS_Pulse_Freq.Auto = False
         Me.CS_UD_MMS_Pulse_Freq.BackColor = System.Drawing.Color.White
-        Me.CS_UD_MMS_Pulse_Freq.CT = ""
+        Me.CS_UD_MMS_Pulse_Freq.ConfigText = ""
         Me.CS_UD_MMS_Pulse_Freq.Custom_Format = ""
-        Me.CS_UD_MMS_Pulse_Freq.Def = CType(2, Double)
+        Me.CS_UD_MMS_Pulse_Freq.DefaultValue = CType(2, Double)
         Me.CS_UD_MMS_Pulse_Freq.Inc = CType(-1, Double)
         Me.CS_UD_MMS_Pulse_Freq.Location = New System.Drawing.Point(60, 100)
-        Me.CS_UD_MMS_Pulse_Freq.LYO = "X=2;Y=4;L=10"
+        Me.CS_UD_MMS_Pulse_Freq.LayoutKey = "X=2;Y=4;L=10"
         Me.CS_UD_MMS_Pulse_Freq.Margin = New System.Windows.Forms.Padding(5)
         Me.CS_UD_MMS_Pulse_Freq.Max = CType(500, Double)
         Me.CS_UD_MMS_Pulse_Freq.Min = CType(0, Double)
         Me.CS_UD_MMS_Pulse_Freq.Name = "CS_UD_MMS_Pulse_Freq"
-        Me.CS_UD_MMS_Pulse_Freq.OPS = ""
+        Me.CS_UD_MMS_Pulse_Freq.Options = ""
         Me.CS_UD_MMS_Pulse_Freq.Size = New System.Drawing.Size(60, 20)
-        Me.CS_UD_MMS_Pulse_Freq.ST = "CS_UD_MMS_Pulse_Freq"
+        Me.CS_UD_MMS_Pulse_Freq.SourceText = "CS_UD_MMS_Pulse_Freq"
         Me.CS_UD_MMS_Pulse_Freq.Stellen = 1
         Me.CS_UD_MMS_Pulse_Freq.Steps = False
-        Me.CS_UD_MMS_Pulse_Freq.SZ = New System.Drawing.Size(60, 20)
+        Me.CS_UD_MMS_Pulse_Freq.NominalSize = New System.Drawing.Size(60, 20)
         Me.CS_UD_MMS_Pulse_Freq.TabIndex = 100
         Me.CS_UD_MMS_Pulse_Freq.Tag = ""
         Me.CS_UD_MMS_Pulse_Freq.Unit = Unit2.Hz
@@ -549,33 +549,33 @@ Partial Class CncSettingsDialog
         '
         Me.CS_EDT_MMS_Text.BackColor = System.Drawing.Color.White
         Me.CS_EDT_MMS_Text.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.CS_EDT_MMS_Text.CT = ""
+        Me.CS_EDT_MMS_Text.ConfigText = ""
         Me.CS_EDT_MMS_Text.Font = New System.Drawing.Font("Segoe UI", 10.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel)
         Me.CS_EDT_MMS_Text.ForeColor = System.Drawing.Color.Black
         Me.CS_EDT_MMS_Text.Linecount = 1
         Me.CS_EDT_MMS_Text.Location = New System.Drawing.Point(60, 80)
-        Me.CS_EDT_MMS_Text.LYO = "X=2;Y=3;L=10"
+        Me.CS_EDT_MMS_Text.LayoutKey = "X=2;Y=3;L=10"
         Me.CS_EDT_MMS_Text.Name = "CS_EDT_MMS_Text"
-        Me.CS_EDT_MMS_Text.OPS = ""
+        Me.CS_EDT_MMS_Text.Options = ""
         Me.CS_EDT_MMS_Text.Size = New System.Drawing.Size(60, 21)
-        Me.CS_EDT_MMS_Text.ST = "CS_EDT_MMS_Text"
-        Me.CS_EDT_MMS_Text.SZ = New System.Drawing.Size(250, 20)
+        Me.CS_EDT_MMS_Text.SourceText = "CS_EDT_MMS_Text"
+        Me.CS_EDT_MMS_Text.NominalSize = New System.Drawing.Size(250, 20)
         Me.CS_EDT_MMS_Text.TabIndex = 100
         Me.CS_EDT_MMS_Text.Tag = ""
         Me.CS_EDT_MMS_Text.Visible = False
         '
         'CS_BTN_MMS_Picture
         '
-        Me.CS_BTN_MMS_Picture._Pic = ""
+        Me.CS_BTN_MMS_Picture.PicSpec = ""
         Me.CS_BTN_MMS_Picture.Align = Alignment.C
-        Me.CS_BTN_MMS_Picture.CT = "BS"
+        Me.CS_BTN_MMS_Picture.ConfigText = "BS"
         Me.CS_BTN_MMS_Picture.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CS_BTN_MMS_Picture.Location = New System.Drawing.Point(60, 20)
-        Me.CS_BTN_MMS_Picture.LYO = "X=2;Y=2;Fixed_W;Fixed_H;No_Text;L=10"
+        Me.CS_BTN_MMS_Picture.LayoutKey = "X=2;Y=2;Fixed_W;Fixed_H;No_Text;L=10"
         Me.CS_BTN_MMS_Picture.Name = "CS_BTN_MMS_Picture"
         Me.CS_BTN_MMS_Picture.Size = New System.Drawing.Size(60, 60)
-        Me.CS_BTN_MMS_Picture.ST = "CS_BTN_MMS_Picture"
-        Me.CS_BTN_MMS_Picture.SZ = New System.Drawing.Size(60, 60)
+        Me.CS_BTN_MMS_Picture.SourceText = "CS_BTN_MMS_Picture"
+        Me.CS_BTN_MMS_Picture.NominalSize = New System.Drawing.Size(60, 60)
         Me.CS_BTN_MMS_Picture.TabIndex = 100
         Me.CS_BTN_MMS_Picture.TabStop = False
         Me.CS_BTN_MMS_Picture.Tag = ""
@@ -585,32 +585,32 @@ Partial Class CncSettingsDialog
         '
         Me.CS_EDT_MMS_Name.BackColor = System.Drawing.Color.White
         Me.CS_EDT_MMS_Name.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.CS_EDT_MMS_Name.CT = ""
+        Me.CS_EDT_MMS_Name.ConfigText = ""
         Me.CS_EDT_MMS_Name.Font = New System.Drawing.Font("Segoe UI", 10.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel)
         Me.CS_EDT_MMS_Name.ForeColor = System.Drawing.Color.Black
         Me.CS_EDT_MMS_Name.Linecount = 1
         Me.CS_EDT_MMS_Name.Location = New System.Drawing.Point(60, 0)
-        Me.CS_EDT_MMS_Name.LYO = "X=2;Y=1;L=10"
+        Me.CS_EDT_MMS_Name.LayoutKey = "X=2;Y=1;L=10"
         Me.CS_EDT_MMS_Name.Name = "CS_EDT_MMS_Name"
-        Me.CS_EDT_MMS_Name.OPS = ""
+        Me.CS_EDT_MMS_Name.Options = ""
         Me.CS_EDT_MMS_Name.Size = New System.Drawing.Size(60, 21)
-        Me.CS_EDT_MMS_Name.ST = "CS_EDT_MMS_Name"
-        Me.CS_EDT_MMS_Name.SZ = New System.Drawing.Size(250, 20)
+        Me.CS_EDT_MMS_Name.SourceText = "CS_EDT_MMS_Name"
+        Me.CS_EDT_MMS_Name.NominalSize = New System.Drawing.Size(250, 20)
         Me.CS_EDT_MMS_Name.TabIndex = 100
         Me.CS_EDT_MMS_Name.Tag = ""
         Me.CS_EDT_MMS_Name.Visible = False
         '
         'CS_LBL_MMS_Text
         '
-        Me.CS_LBL_MMS_Text.CT = ""
+        Me.CS_LBL_MMS_Text.ConfigText = ""
         Me.CS_LBL_MMS_Text.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CS_LBL_MMS_Text.ForeColor = System.Drawing.Color.Black
         Me.CS_LBL_MMS_Text.Location = New System.Drawing.Point(0, 80)
-        Me.CS_LBL_MMS_Text.LYO = "X=1;Y=3"
+        Me.CS_LBL_MMS_Text.LayoutKey = "X=1;Y=3"
         Me.CS_LBL_MMS_Text.Name = "CS_LBL_MMS_Text"
         Me.CS_LBL_MMS_Text.Size = New System.Drawing.Size(60, 20)
-        Me.CS_LBL_MMS_Text.ST = "CS_EDT_MMS_Text"
-        Me.CS_LBL_MMS_Text.SZ = New System.Drawing.Size(60, 20)
+        Me.CS_LBL_MMS_Text.SourceText = "CS_EDT_MMS_Text"
+        Me.CS_LBL_MMS_Text.NominalSize = New System.Drawing.Size(60, 20)
         Me.CS_LBL_MMS_Text.TabIndex = 100
         Me.CS_LBL_MMS_Text.Tag = ""
         Me.CS_LBL_MMS_Text.Text = "Text:"
@@ -619,15 +619,15 @@ Partial Class CncSettingsDialog
         '
         'CS_LBL_MMS_Picture
         '
-        Me.CS_LBL_MMS_Picture.CT = ""
+        Me.CS_LBL_MMS_Picture.ConfigText = ""
         Me.CS_LBL_MMS_Picture.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CS_LBL_MMS_Picture.ForeColor = System.Drawing.Color.Black
         Me.CS_LBL_MMS_Picture.Location = New System.Drawing.Point(0, 20)
-        Me.CS_LBL_MMS_Picture.LYO = "X=1;Y=2"
+        Me.CS_LBL_MMS_Picture.LayoutKey = "X=1;Y=2"
         Me.CS_LBL_MMS_Picture.Name = "CS_LBL_MMS_Picture"
         Me.CS_LBL_MMS_Picture.Size = New System.Drawing.Size(60, 20)
-        Me.CS_LBL_MMS_Picture.ST = "CS_BTN_MMS_Picture"
-        Me.CS_LBL_MMS_Picture.SZ = New System.Drawing.Size(60, 20)
+        Me.CS_LBL_MMS_Picture.SourceText = "CS_BTN_MMS_Picture"
+        Me.CS_LBL_MMS_Picture.NominalSize = New System.Drawing.Size(60, 20)
         Me.CS_LBL_MMS_Picture.TabIndex = 100
         Me.CS_LBL_MMS_Picture.Tag = ""
         Me.CS_LBL_MMS_Picture.Text = "Bild:"
@@ -636,15 +636,15 @@ Partial Class CncSettingsDialog
         '
         'CS_LBL_MMS_Name
         '
-        Me.CS_LBL_MMS_Name.CT = ""
+        Me.CS_LBL_MMS_Name.ConfigText = ""
         Me.CS_LBL_MMS_Name.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CS_LBL_MMS_Name.ForeColor = System.Drawing.Color.Black
         Me.CS_LBL_MMS_Name.Location = New System.Drawing.Point(0, 0)
-        Me.CS_LBL_MMS_Name.LYO = "X=1;Y=1"
+        Me.CS_LBL_MMS_Name.LayoutKey = "X=1;Y=1"
         Me.CS_LBL_MMS_Name.Name = "CS_LBL_MMS_Name"
         Me.CS_LBL_MMS_Name.Size = New System.Drawing.Size(60, 20)
-        Me.CS_LBL_MMS_Name.ST = "CS_EDT_MMS_Name"
-        Me.CS_LBL_MMS_Name.SZ = New System.Drawing.Size(60, 20)
+        Me.CS_LBL_MMS_Name.SourceText = "CS_EDT_MMS_Name"
+        Me.CS_LBL_MMS_Name.NominalSize = New System.Drawing.Size(60, 20)
         Me.CS_LBL_MMS_Name.TabIndex = 100
         Me.CS_LBL_MMS_Name.Tag = ""
         Me.CS_LBL_MMS_Name.Text = "Name:"
@@ -654,15 +654,15 @@ Partial Class CncSettingsDialog
         'CS_TAB_MMS
         '
         Me.CS_TAB_MMS.BackColor = System.Drawing.Color.WhiteSmoke
-        Me.CS_TAB_MMS.CT = "TAB_MMS"
+        Me.CS_TAB_MMS.ConfigText = "TAB_MMS"
         Me.CS_TAB_MMS.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CS_TAB_MMS.Location = New System.Drawing.Point(0, 0)
-        Me.CS_TAB_MMS.LYO = "X=1;Y=1"
+        Me.CS_TAB_MMS.LayoutKey = "X=1;Y=1"
         Me.CS_TAB_MMS.Margin = New System.Windows.Forms.Padding(2, 2, 2, 2)
         Me.CS_TAB_MMS.Name = "CS_TAB_MMS"
         Me.CS_TAB_MMS.Size = New System.Drawing.Size(210, 319)
-        Me.CS_TAB_MMS.ST = ""
-        Me.CS_TAB_MMS.SZ = New System.Drawing.Size(800, 600)
+        Me.CS_TAB_MMS.SourceText = ""
+        Me.CS_TAB_MMS.NominalSize = New System.Drawing.Size(800, 600)
         Me.CS_TAB_MMS.Tabcolor = System.Drawing.Color.White
         Me.CS_TAB_MMS.TabIndex = 100
         Me.CS_TAB_MMS.Tabs = "TAB_MMS_1;TAB_MMS_2;TAB_MMS_3;TAB_MMS_4;TAB_MMS_5"
@@ -670,17 +670,17 @@ Partial Class CncSettingsDialog
         'CS_CHK_XY_Swap
         '
         Me.CS_CHK_XY_Swap.BackColor = System.Drawing.Color.White
-        Me.CS_CHK_XY_Swap.CT = ""
-        Me.CS_CHK_XY_Swap.Def = False
+        Me.CS_CHK_XY_Swap.ConfigText = ""
+        Me.CS_CHK_XY_Swap.DefaultChecked = False
         Me.CS_CHK_XY_Swap.Font = New System.Drawing.Font("Segoe UI", 16.66667!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel)
         Me.CS_CHK_XY_Swap.ForeColor = System.Drawing.Color.Black
         Me.CS_CHK_XY_Swap.Location = New System.Drawing.Point(0, 341)
-        Me.CS_CHK_XY_Swap.LYO = "X=1;Y=19;L=2"
+        Me.CS_CHK_XY_Swap.LayoutKey = "X=1;Y=19;L=2"
         Me.CS_CHK_XY_Swap.Margin = New System.Windows.Forms.Padding(4)
         Me.CS_CHK_XY_Swap.Name = "CS_CHK_XY_Swap"
         Me.CS_CHK_XY_Swap.Size = New System.Drawing.Size(60, 20)
-        Me.CS_CHK_XY_Swap.ST = "CS_CHK_XY_Swap"
-        Me.CS_CHK_XY_Swap.SZ = New System.Drawing.Size(60, 20)
+        Me.CS_CHK_XY_Swap.SourceText = "CS_CHK_XY_Swap"
+        Me.CS_CHK_XY_Swap.NominalSize = New System.Drawing.Size(60, 20)
         Me.CS_CHK_XY_Swap.TabIndex = 101
         Me.CS_CHK_XY_Swap.TabStop = False
         Me.CS_CHK_XY_Swap.Visible = False

@@ -25,7 +25,7 @@ Partial Public Class CncSettingsDialog
     ''' </summary>
     Public Sub RW_ATC(ByVal R As Boolean)
 
-        With Globale_Variablen.CncMachine.ATC
+        With Globale_Variablen.CncMachine.ToolChanger
             ControlFields.B(CS_CHK_TC_Pos_EN, .Pos_Man_EN, R)
             ControlFields.B(CS_CHK_ATC_EN, .EN, R)
 
@@ -54,7 +54,7 @@ Partial Public Class CncSettingsDialog
 
     Private Sub RW_HR(ByVal R As Boolean)
 
-        With Globale_Variablen.CncMachine.HR
+        With Globale_Variablen.CncMachine.Handwheel
             ControlFields.B(CS_CHK_Poti_F, .FeedKnobEnabled, R)
             ControlFields.B(CS_CHK_Poti_S, .SpindleKnobEnabled, R)
 
@@ -77,7 +77,7 @@ Partial Public Class CncSettingsDialog
 
     Public Sub RW_GP(ByVal R As Boolean)
 
-        With Globale_Variablen.CncMachine.GP
+        With Globale_Variablen.CncMachine.GpioConfig
             ControlFields.B(CS_CHK_GP_ENA, .Enabled, R)
             ControlFields.D(CS_UD_GP_F1, .Feed1, R)
             ControlFields.D(CS_UD_GP_F2, .Feed2, R)
@@ -99,7 +99,7 @@ Partial Public Class CncSettingsDialog
     ''' </summary>
     Private Sub RW_IP(ByVal R As Boolean)
 
-        With Globale_Variablen.CncMachine.IP
+        With Globale_Variablen.CncMachine.Inputs
             For i As Integer = 0 To 15
                 ControlFields.S(Me, I_EDT(i), .Name(i), R)
                 ControlFields.X(Me, I_LST(i), .InputTypes(i), R)
@@ -112,7 +112,7 @@ Partial Public Class CncSettingsDialog
 
     Private Sub RW_MKB(ByVal R As Boolean)
 
-        With Globale_Variablen.CncMachine.MKB
+        With Globale_Variablen.CncMachine.KeyboardMap
             ControlFields.B(CS_CHK_Mouse_ENA, .MouseEnabled, R)
             ControlFields.B(CS_CHK_Keyboard_ENA, .KeyboardEnabled, R)
             ControlFields.B(CS_CHK_Touch_ENA, .TouchEnabled, R)
@@ -136,7 +136,7 @@ Partial Public Class CncSettingsDialog
 
     Public Sub RW_TLS(ByVal R As Boolean)
 
-        With Globale_Variablen.CncMachine.TLS
+        With Globale_Variablen.CncMachine.ToolSetter
             ControlFields.I(CS_LST_TLS_Mode, .Mode, R)
             ControlFields.I(CS_LST_TLS_Active, .Active, R)
 
@@ -158,7 +158,7 @@ Partial Public Class CncSettingsDialog
 
     Private Sub RW_MA(ByVal R As Boolean)
 
-        With Globale_Variablen.CncMachine.MA
+        With Globale_Variablen.CncMachine.Macros
             ' Stops before Selected_Macro is used as an index into the ten macro slots 0 to 9.
             If IntHelper.O_Range(Selected_Macro, 0, 9) Then Exit Sub
 
@@ -174,7 +174,7 @@ Partial Public Class CncSettingsDialog
 
             ' Slot 0 gives "KEY;M1", because "+" is evaluated before "&". The hotkey id is
             ' one-based while Selected_Macro is zero-based.
-            CS_EDT_M_Hotkey.CT = "KEY;M" & Selected_Macro + 1
+            CS_EDT_M_Hotkey.ConfigText = "KEY;M" & Selected_Macro + 1
         End With
 
     End Sub
@@ -252,7 +252,7 @@ Partial Public Class CncSettingsDialog
     End Sub
 
     Private Sub RW_OP(ByVal R As Boolean)
-        With Globale_Variablen.CncMachine.OP
+        With Globale_Variablen.CncMachine.OutputSettings
             ' Stops before Selected_Output indexes the 16 outputs 0 to 15.
             If IntHelper.O_Range(Selected_Output, 0, 15) Then Exit Sub
 
@@ -273,7 +273,7 @@ Partial Public Class CncSettingsDialog
 
             ' Output 0 gets "KEY;O1". The same precedence and one-based numbering apply as for
             ' macros.
-            CS_EDT_O_Hotkey.CT = "KEY;O" & Selected_Output + 1
+            CS_EDT_O_Hotkey.ConfigText = "KEY;O" & Selected_Output + 1
         End With
     End Sub
 
@@ -283,7 +283,7 @@ Partial Public Class CncSettingsDialog
     ''' shown. When saving, the type list is only stored as an override when the caller asks for it.
     ''' </summary>
     Private Sub RW_SNS(ByVal R As Boolean, Optional ByVal Read_Sensortype As Boolean = False)
-        With Globale_Variablen.CncMachine.SNS
+        With Globale_Variablen.CncMachine.Sensors
             ' Eight sensor slots, 0 to 7. Selected_Sensor starts at 1, not 0.
             If IntHelper.O_Range(Selected_Sensor, 0, 7) Then Exit Sub
 
@@ -347,7 +347,7 @@ Partial Public Class CncSettingsDialog
     Private Sub Set_SNS_Units()
         If IntHelper.O_Range(Selected_Sensor, 0, 7) Then Exit Sub
 
-        With Globale_Variablen.CncMachine.SNS
+        With Globale_Variablen.CncMachine.Sensors
             CS_UD_S_Raw.Unit = .U_Raw(Selected_Sensor)
 
             Dim boxes() As SteppedNumberBox = {CS_UD_S_Value, CS_UD_S_View_Min, CS_UD_S_View_Max, CS_UD_S_OK_Min, CS_UD_S_OK_Max}
@@ -362,7 +362,7 @@ Partial Public Class CncSettingsDialog
 
     Private Sub RW_FM(ByVal R As Boolean)
 
-        With Globale_Variablen.CncMachine.FM
+        With Globale_Variablen.CncMachine.FmSettings
             ControlFields.B(CS_CHK_Spindle_On_Off, .On_Off_Control, R)
             ControlFields.B(CS_CHK_Spindle_F, .RPM_Control, R)
             ControlFields.D(CS_UD_Spindle_Delay, .Delay, R)
@@ -375,7 +375,7 @@ Partial Public Class CncSettingsDialog
             If R = False Then
                 CS_LST_PWM_Prescaler.Clear()
 
-                For Each Prescaler As Integer In Globale_Variablen.CncMachine.FW.PWM_Frequencies
+                For Each Prescaler As Integer In Globale_Variablen.CncMachine.Firmware.PWM_Frequencies
                     ' Each entry is shown as, for example, "1000Hz". Entry order follows
                     ' PWM_Frequencies, so the stored PWM_Prescaler depends on that order.
                     CS_LST_PWM_Prescaler.Add(Prescaler & "Hz")

@@ -16,33 +16,33 @@ Partial Public Class CncSettingsDialog
                 Dim Hide$ = ""
 
                 Hide &= ("6,")
-                If Not CncMachine.FW.Calleza_Original() Then Hide &= ("17,")
+                If Not CncMachine.Firmware.Calleza_Original() Then Hide &= ("17,")
                 If Not MachineTypeChecks.GRBL() Then Hide &= ("18,")
-                If Not CncMachine.FW.Calleza_Original() Then Hide &= ("19,")
+                If Not CncMachine.Firmware.Calleza_Original() Then Hide &= ("19,")
 
                 ControlFields.Grid_Layout(CS_PNL_GE, "RS;Hide=" & Hide, Nothing)
 
                 ' The Restore button follows the same Calleza_Original check that hides rows 17
                 ' and 19.
-                ControlFields.U(CS_BTN_Restore, -1, -1, -1, -1, Not CncMachine.FW.Calleza_Original(), TriState.UseDefault, Nothing, Nothing, "NONE")
+                ControlFields.U(CS_BTN_Restore, -1, -1, -1, -1, Not CncMachine.Firmware.Calleza_Original(), TriState.UseDefault, Nothing, Nothing, "NONE")
                 ControlFields.U(CS_BTN_HW_Prog, -1, -1, -1, -1, TriState.False, TriState.UseDefault, Nothing, Nothing, "NONE")
 
-                Select Case CncMachine.HW.HW
+                Select Case CncMachine.HardwareInfo.HW
                     Case Hardware.Uno, Hardware.Mega : CS_CT_Info._Doc = Ü("CS_CT_Info_Uno", Nothing)
                     Case Hardware.GRBL, Hardware.GRBL_Mega, Hardware.GRBL_ESP32 : CS_CT_Info._Doc = Ü("CS_CT_Info_GRBL", Nothing)
                     ' For any other hardware, the help key is built from the enum member name, so
                     ' renaming a Hardware member changes the text looked up.
-                    Case Else : CS_CT_Info._Doc = Ü("CS_CT_Info_" & CncMachine.HW.HW.ToString, Nothing)
+                    Case Else : CS_CT_Info._Doc = Ü("CS_CT_Info_" & CncMachine.HardwareInfo.HW.ToString, Nothing)
                 End Select
 
                 ' This runs after the Select, so the appended text follows whichever help text was
                 ' chosen.
-                If CncMachine.HW.HW = Hardware.RasPi_old_Pi Then
+                If CncMachine.HardwareInfo.HW = Hardware.RasPi_old_Pi Then
                     CS_CT_Info._Doc &= (Bezugsquellen())
                 End If
 
 
-                If CncMachine.FW.LPT_Adapter() Then
+                If CncMachine.Firmware.LPT_Adapter() Then
                     ControlFields.Grid_Layout(CS_pnl_LPT, "RS", Nothing)
                     ' The LPT panel sits one margin right of the general panel, with its bottom
                     ' edge level with it.
@@ -60,7 +60,7 @@ Partial Public Class CncSettingsDialog
 
             Case "CS_TAB_Spindle"
                 ' Row 10 is hidden or shown according to RPM_SCA; no other row is hidden here.
-                ControlFields.Grid_Layout(CS_PNL_Spindle, "RS;Hide=" & SelectText(CncMachine.FW.RPM_SCA, "", "10"), Nothing)
+                ControlFields.Grid_Layout(CS_PNL_Spindle, "RS;Hide=" & SelectText(CncMachine.Firmware.RPM_SCA, "", "10"), Nothing)
                 CS_TAB.Adjust_to_Panel(CS_PNL_Spindle)
 
 
@@ -68,7 +68,7 @@ Partial Public Class CncSettingsDialog
 
                 ' The hide list is built from the firmware input count plus 2, with 17 as the
                 ' other bound.
-                Dim Hide As String = Aufzählen(CncMachine.FW.INP_CNT + 2, 17, ",")
+                Dim Hide As String = Aufzählen(CncMachine.Firmware.INP_CNT + 2, 17, ",")
 
                 ControlFields.Grid_Layout(CS_PNL_Inputs, "RS;Hide=" & Hide, Nothing)
                 CS_TAB.Adjust_to_Panel(CS_PNL_Inputs)
@@ -78,8 +78,8 @@ Partial Public Class CncSettingsDialog
                 Dim Tabs As String = ""
                 ' Sub-tab ids use two-digit numbers: ADC_CNT = 3 gives ADC_01 to ADC_03, each
                 ' ending in ";". A count of 0 adds no ADC tabs.
-                For i = 1 To CncMachine.FW.ADC_CNT : Tabs &= ("CS_TAB_ID_ADC_" & i.ToString("00") & ";") : Next
-                Tabs &= (SelectText(CncMachine.FW.FRQ_Inp, "CS_TAB_ID_Freq", ""))
+                For i = 1 To CncMachine.Firmware.ADC_CNT : Tabs &= ("CS_TAB_ID_ADC_" & i.ToString("00") & ";") : Next
+                Tabs &= (SelectText(CncMachine.Firmware.FRQ_Inp, "CS_TAB_ID_Freq", ""))
                 CS_TAB_Sensors.Tabs = Tabs
 
                 ' Layout goes inside out: inner panel, inner tab, outer panel, outer tab. Each

@@ -12,7 +12,7 @@ Partial Public Class CncSettingsDialog
 
         Bezugsquellen = ""
 
-        If IO_funktionen.File_Exists(AppPaths.Bezugsquellen) = False Then Exit Function
+        If IO_funktionen.File_Exists(AppPaths.Files.Bezugsquellen) = False Then Exit Function
 
         Bezugsquellen = vbNewLine + "[b]" + Ü("CS_SUP_SUP", Nothing) + ":" + vbNewLine
 
@@ -24,8 +24,8 @@ Partial Public Class CncSettingsDialog
             Dim Lines As New List(Of String)
 
             ' The file is read again for each of the three types.
-            For Each tmp In Textfiles.Read_Textdatei_Lines(AppPaths.Bezugsquellen, TextEncoding.UTF8, False, False, False, False, False, ControlChars.NullChar)
-                String_Lists.AddIf(Lines, FieldAt(tmp, 0, ";"c, "").Gleich(Art), tmp)
+            For Each tmp In Textfiles.Read_Textdatei_Lines(AppPaths.Files.Bezugsquellen, TextEncoding.UTF8, False, False, False, False, False, ControlChars.NullChar)
+                Lists.AddIf(Lines, FieldAt(tmp, 0, ";"c, "").Gleich(Art), tmp)
             Next
 
             ' Shuffling gives each opening a different order within a type.
@@ -139,11 +139,11 @@ Partial Public Class CncSettingsDialog
 
                 'STEUERUNG spezifisch
                 If Not R Then
-                    CS_LST_Controller.S(.HW.Name, R)
+                    ControlFields.S(CS_LST_Controller, .HW.Name, R)
                 End If
 
                 Dim last_port = .Port
-                CS_LST_Ports.S(.Port, R)
+                ControlFields.S(CS_LST_Ports, .Port, R)
                 ' If the selected port reads back empty while the previous port was a COM port,
                 ' that COM port is kept.
                 If R AndAlso
@@ -153,25 +153,25 @@ Partial Public Class CncSettingsDialog
                 End If
 
                 For A As Axis = Axis.AxisX To Axis.Z
-                    Me.D("CS_UD_Steps_Rev_" & A.ToString, .Step_Rev(A), R)
-                    Me.D("CS_UD_Distance_Rev_" & A.ToString, .Dist_Rev(A), R)
-                    Me.D("CS_UD_Max_Feed_" & A.ToString, .Fmax(A), R)
-                    Me.D("CS_UD_Inertia_" & A.ToString, .Inertia(A), R)
+                    ControlFields.D(Me, "CS_UD_Steps_Rev_" & A.ToString, .Step_Rev(A), R)
+                    ControlFields.D(Me, "CS_UD_Distance_Rev_" & A.ToString, .Dist_Rev(A), R)
+                    ControlFields.D(Me, "CS_UD_Max_Feed_" & A.ToString, .Fmax(A), R)
+                    ControlFields.D(Me, "CS_UD_Inertia_" & A.ToString, .Inertia(A), R)
 
-                    Me.B("CS_CHK_Invert_" & A.ToString, .Inverted(A), R)
-                    Me.D("CS_UD_Current_" & A.ToString, .Strom(A), R)
+                    ControlFields.B(Me, "CS_CHK_Invert_" & A.ToString, .Inverted(A), R)
+                    ControlFields.D(Me, "CS_UD_Current_" & A.ToString, .Strom(A), R)
                 Next
 
-                CS_UD_Acc_Dist.D(.Acc_Dist, R)
-                CS_UD_Min_F.D(.Fmin, R)
+                ControlFields.D(CS_UD_Acc_Dist, .Acc_Dist, R)
+                ControlFields.D(CS_UD_Min_F, .Fmin, R)
 
-                CS_UD_Pulse_Length.D(.Step_Length, R)
-                CS_UD_Pulse_Pause.D(.Step_Pause, R)
+                ControlFields.D(CS_UD_Pulse_Length, .Step_Length, R)
+                ControlFields.D(CS_UD_Pulse_Pause, .Step_Pause, R)
 
-                CS_CHK_ENA_Invert.B(.ENA_Output_INV, R)
-                CS_CHK_Pulse_Invert.B(.Step_INV, R)
+                ControlFields.B(CS_CHK_ENA_Invert, .ENA_Output_INV, R)
+                ControlFields.B(CS_CHK_Pulse_Invert, .Step_INV, R)
 
-                CS_CHK_XY_Swap.B(.XY_Swap, R)
+                ControlFields.B(CS_CHK_XY_Swap, .XY_Swap, R)
 
 
                 If R Then
@@ -197,9 +197,9 @@ Partial Public Class CncSettingsDialog
                 RW_MA(R)
                 RW_MISC(R)
 
-                CS_UD_Scale.D(modul_paint.Scale, R)
+                ControlFields.D(CS_UD_Scale, modul_paint.Scale, R)
 
-                CS_CHK_Tooltips.B(Tips_Hide, R)
+                ControlFields.B(CS_CHK_Tooltips, Tips_Hide, R)
 
             End With
 
@@ -229,7 +229,7 @@ Partial Public Class CncSettingsDialog
     Private Sub SetPinFunction(ByVal Pin As Integer, Funktion As LineFunction)
         ' Pins rejected by Pin_OK are left untouched.
         If CncMachine.LPT.Pin_OK(Pin) Then _
-            Me.E("CS_LST_Pin_" & Pin, Funktion, False)
+            ControlFields.E(Me, "CS_LST_Pin_" & Pin, Funktion, False)
     End Sub
 
     Private Sub Set_LPT_Config()
@@ -244,16 +244,16 @@ Partial Public Class CncSettingsDialog
 
             ' Each axis has two direction and two step slots, matching the two-slot limit in
             ' Get_LPT_Config.
-            For Each Axe In {Axis.AxisX, Axis.Y, Axis.Z}
+            For Each Axe In {Axis.AxisX, Axis.AxisY, Axis.AxisZ}
                 For i = 0 To 1
-                    SetPinFunction(.LPT_DIR(Axe, i), LineFunction.X_DIR + Axe)
-                    SetPinFunction(.LPT_STP(Axe, i), LineFunction.X_STP + Axe)
+                    SetPinFunction(.LPT_DIR(Axe, i), LineFunction.Dir_X + Axe)
+                    SetPinFunction(.LPT_STP(Axe, i), LineFunction.Step_X + Axe)
                 Next
             Next
 
             SetPinFunction(.LPT_SPINDLE, LineFunction.Spindle)
             For i = 0 To 5
-                SetPinFunction(.LPT_OUTPUT(i), LineFunction.Output_7 + i)
+                SetPinFunction(.LPT_OUTPUT(i), LineFunction.Output_1 + i)
             Next
             SetPinFunction(.LPT_PWM, LineFunction.PWM)
 
@@ -283,25 +283,25 @@ Partial Public Class CncSettingsDialog
 
             For Each Pin In .OUT_PINS
                 Dim LPF As LineFunction
-                Me.E("CS_LST_Pin_" & Pin, LPF, True)
+                ControlFields.E(Me, "CS_LST_Pin_" & Pin, LPF, True)
 
                 Select Case LPF
-                    Case LineFunction.X_DIR To LineFunction.Z_DIR
+                    Case LineFunction.Dir_X To LineFunction.Dir_Z
                         ' This relies on X, Y and Z following each other in LineFunction in the
                         ' same order as in Axis, mirroring the addition in Set_LPT_Config.
-                        Dim Axe As Axis = CType(LPF - LineFunction.X_DIR, Axis)
+                        Dim Axe As Axis = CType(LPF - LineFunction.Dir_X, Axis)
                         ' The guard and the Min clamp keep the slot index at 0 or 1, so at most
                         ' two direction pins per axis are stored and further pins with the same
                         ' function are skipped.
                         If X_DIR_Cnt(Axe) < 2 Then .LPT_DIR(Axe, mathematik.Min(IntHelper.Post_Inc(X_DIR_Cnt(Axe), 1, Integer.MaxValue), 1)) = Pin
 
-                    Case LineFunction.X_STP To LineFunction.Z_STP
-                        Dim Axe As Axis = CType(LPF - LineFunction.X_STP, Axis)
+                    Case LineFunction.Step_X To LineFunction.Step_Z
+                        Dim Axe As Axis = CType(LPF - LineFunction.Step_X, Axis)
                         ' Step pins follow the same two-slot rule as the direction pins above.
                         If X_STP_Cnt(Axe) < 2 Then .LPT_STP(Axe, mathematik.Min(IntHelper.Post_Inc(X_STP_Cnt(Axe), 1, Integer.MaxValue), 1)) = Pin
 
                     Case LineFunction.Spindle : .LPT_SPINDLE = Pin
-                    Case LineFunction.Output_7 To LineFunction.Output_12 : .LPT_OUTPUT(LPF - LineFunction.Output_7) = Pin
+                    Case LineFunction.Output_1 To LineFunction.Output_6 : .LPT_OUTPUT(LPF - LineFunction.Output_1) = Pin
                     Case LineFunction.PWM : .LPT_PWM = Pin
 
 

@@ -18,7 +18,7 @@ Partial Public Class CncSettingsDialog : Inherits DialogForm
         End If
         With CncMachine
             Select Case Bis_First(e.ContentType, ";"c, False)
-                Case "Scale" : Send_Translate() : Update_Layout() : My.Forms.dlg_CNC.Hauptlayout() : If ReadAndReset(Scale_Restart_Tip) Then MSG("MSG_Scale_Restart", Nothing, True)
+                Case "Scale" : Send_Translate() : Update_Layout() : My.Forms.dlg_CNC.Hauptlayout() : If ReadAndReset(Scale_Restart_Tip) Then Dialogs.Show_Message("MSG_Scale_Restart", Nothing, True)
 
                 Case "BS"
                     My.Forms.dlg_BS.Pic = CType(e.Sender, ImageButton).PicSpec
@@ -88,7 +88,7 @@ Partial Public Class CncSettingsDialog : Inherits DialogForm
                         ' German UI text reads "MSG DE", every other language reads "MSG EN", and
                         ' "<br>" becomes a line break.
                         Dim Preset_Message As String = Preset_Setting.ReadString(SelectText(Gleich(Sprache_Basis.LNG, "de"), "MSG DE", "MSG EN"), "").Replace("<br>", vbCrLf)
-                        If Not Preset_Message = "" Then MSG(Preset_Message, Nothing, True)
+                        If Not Preset_Message = "" Then Dialogs.Show_Message(Preset_Message, Nothing, True)
                         ' Picking the "Neu"/"New" entry leaves the sensor without a preset name.
                         If ContainsAny(CS_LST_S_Preset.Text, New String() {"Neu", "New"}) Then .Preset(Selected_Sensor) = "" Else .Preset(Selected_Sensor) = e.TXT
                         RW_SNS(False, False)
@@ -117,11 +117,11 @@ Sort:                   For A As Integer = 0 To CncMachine.Sensors.CONV_INP(Sele
                     RW_SNS(False, False)
 
                 Case "ATC EN"
-                    If e.Aktiv Then CncMachine.ToolChanger.Pos_Man_EN = True : CS_CHK_TC_Pos_EN.Checked = True : CncMachine.TLS.Mode = ToolMeasureMode.Auto : MSG("MSG_ATC_Info", Nothing, True)
+                    If e.Aktiv Then CncMachine.ToolChanger.Pos_Man_EN = True : CS_CHK_TC_Pos_EN.Checked = True : CncMachine.ToolSetter.Mode = ToolMeasureMode.Auto : Dialogs.Show_Message("MSG_ATC_Info", Nothing, True)
 
                 ' Sets PWM 100 only when the machine is active and the lock was obtained, and
                 ' unlocks only in that case.
-                Case "RPM_CAL" : If CncMachine.Active AndAlso CncMachine.Lock(ControlMessage.Set_Spindle) Then CncMachine.Set_PWM(100) : CncMachine.Unlock()
+                Case "RPM_CAL" : If CncMachine.Active AndAlso CncMachine.Lock(ControlMessage.Spindel) Then CncMachine.Set_PWM(100) : CncMachine.Unlock()
 
             End Select
             ' Content types tagged "Layout" also redraw the main window after handling.
@@ -211,11 +211,11 @@ Sort:                   For A As Integer = 0 To CncMachine.Sensors.CONV_INP(Sele
         With CncMachine.State
             For I = 0 To 15
                 ' An input lamp lights when its bit is clear, not set.
-                LEDs(I).Checked = IsBitClear(.INP, CByte(I))
+                LEDs(I).Checked = UInt32Extensions.IsBitClear(.INP, CByte(I))
             Next
-            CS_LED_F.Checked = IsBitClear(.HR_INP, 8)
-            CS_LED_S.Checked = IsBitClear(.HR_INP, 9)
-            CS_LED_OK.Checked = IsBitClear(.HR_INP, 11)
+            CS_LED_F.Checked = UInt32Extensions.IsBitClear(.HR_INP, 8)
+            CS_LED_S.Checked = UInt32Extensions.IsBitClear(.HR_INP, 9)
+            CS_LED_OK.Checked = UInt32Extensions.IsBitClear(.HR_INP, 11)
 
             If CncMachine.Firmware.DB64() Then
                 CS_LED_EA.Checked = TestBit(CncMachine.ENCODER_AB, 0)

@@ -13,11 +13,11 @@ Partial Public Class CncSettingsDialog
         Me.CS_LBL_Key_D_NE.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CS_LBL_Key_D_NE.ForeColor = System.Drawing.Color.Black
         Me.CS_LBL_Key_D_NE.Location = New System.Drawing.Point(0, 110)
-        Me.CS_LBL_Key_D_NE.LYO = "X=1;Y=7"
+        Me.CS_LBL_Key_D_NE.LayoutKey = "X=1;Y=7"
         Me.CS_LBL_Key_D_NE.Name = "CS_LBL_Key_D_NE"
         Me.CS_LBL_Key_D_NE.Size = New System.Drawing.Size(60, 20)
-        Me.CS_LBL_Key_D_NE.ST = "CS_EDT_Key_D_NE"
-        Me.CS_LBL_Key_D_NE.SZ = New System.Drawing.Size(60, 20)
+        Me.CS_LBL_Key_D_NE.SourceText = "CS_EDT_Key_D_NE"
+        Me.CS_LBL_Key_D_NE.NominalSize = New System.Drawing.Size(60, 20)
         Me.CS_LBL_Key_D_NE.TabIndex = 100
         Me.CS_LBL_Key_D_NE.Tag = ""
         Me.CS_LBL_Key_D_NE.Text = "Nach hinten / rechts:"
@@ -28,22 +28,22 @@ Partial Public Class CncSettingsDialog
         '
         Me.CS_UD_S_2.Auto = False
         Me.CS_UD_S_2.BackColor = System.Drawing.Color.White
-        Me.CS_UD_S_2.CT = ""
+        Me.CS_UD_S_2.ConfigText = ""
         Me.CS_UD_S_2.Custom_Format = ""
-        Me.CS_UD_S_2.Def = 1.0R
+        Me.CS_UD_S_2.DefaultValue = 1.0R
         Me.CS_UD_S_2.Inc = -1.0R
         Me.CS_UD_S_2.Location = New System.Drawing.Point(270, 130)
-        Me.CS_UD_S_2.LYO = "X=7;Y=8"
+        Me.CS_UD_S_2.LayoutKey = "X=7;Y=8"
         Me.CS_UD_S_2.Margin = New System.Windows.Forms.Padding(5)
         Me.CS_UD_S_2.Max = 100.0R
         Me.CS_UD_S_2.Min = 0.1R
         Me.CS_UD_S_2.Name = "CS_UD_S_2"
-        Me.CS_UD_S_2.OPS = ""
+        Me.CS_UD_S_2.Options = ""
         Me.CS_UD_S_2.Size = New System.Drawing.Size(60, 20)
-        Me.CS_UD_S_2.ST = "CS_UD_S_2"
+        Me.CS_UD_S_2.SourceText = "CS_UD_S_2"
         Me.CS_UD_S_2.Stellen = -1
         Me.CS_UD_S_2.Steps = True
-        Me.CS_UD_S_2.SZ = New System.Drawing.Size(60, 20)
+        Me.CS_UD_S_2.NominalSize = New System.Drawing.Size(60, 20)
         Me.CS_UD_S_2.TabIndex = 100
         Me.CS_UD_S_2.Tag = ""
         Me.CS_UD_S_2.Unit = Unit2.Prozent
@@ -51,15 +51,15 @@ Partial Public Class CncSettingsDialog
         '
         'CS_LBL_Key_D_N
         '
-        Me.CS_LBL_Key_D_N.CT = ""
+        Me.CS_LBL_Key_D_N.ConfigText = ""
         Me.CS_LBL_Key_D_N.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CS_LBL_Key_D_N.ForeColor = System.Drawing.Color.Black
         Me.CS_LBL_Key_D_N.Location = New System.Drawing.Point(0, 90)
-        Me.CS_LBL_Key_D_N.LYO = "X=1;Y=6"
+        Me.CS_LBL_Key_D_N.LayoutKey = "X=1;Y=6"
         Me.CS_LBL_Key_D_N.Name = "CS_LBL_Key_D_N"
         Me.CS_LBL_Key_D_N.Size = New System.Drawing.Size(60, 20)
-        Me.CS_LBL_Key_D_N.ST = "CS_EDT_Key_D_N"
-        Me.CS_LBL_Key_D_N.SZ = New System.Drawing.Size(60, 20)
+        Me.CS_LBL_Key_D_N.SourceText = "CS_EDT_Key_D_N"
+        Me.CS_LBL_Key_D_N.NominalSize = New System.Drawing.Size(60, 20)
         Me.CS_LBL_Key_D_N.TabIndex = 100
         Me.CS_LBL_Key_D_N.Tag = ""
         Me.CS_LBL_Key_D_N.Text = "Nach hinten:"
@@ -70,22 +70,22 @@ Partial Public Class CncSettingsDialog
         '
         Me.CS_UD_S_3.Auto = False
         Me.CS_UD_S_3.BackColor = System.Drawing.Color.White
-        Me.CS_UD_S_3.CT = ""
+        Me.CS_UD_S_3.ConfigText = ""
         Me.CS_UD_S_3.Custom_Format = ""
-        Me.CS_UD_S_3.Def = 2.0R
+        Me.CS_UD_S_3.DefaultValue = 2.0R
         Me.CS_UD_S_3.Inc = -1.0R
         Me.CS_UD_S_3.Location = New System.Drawing.Point(270, 150)
-        Me.CS_UD_S_3.LYO = "X=7;Y=9"
+        Me.CS_UD_S_3.LayoutKey = "X=7;Y=9"
         Me.CS_UD_S_3.Margin = New System.Windows.Forms.Padding(5)
         Me.CS_UD_S_3.Max = 100.0R
         Me.CS_UD_S_3.Min = 0.1R
         Me.CS_UD_S_3.Name = "CS_UD_S_3"
-        Me.CS_UD_S_3.OPS = ""
+        Me.CS_UD_S_3.Options = ""
         Me.CS_UD_S_3.Size = New System.Drawing.Size(60, 20)
-        Me.CS_UD_S_3.ST = "CS_UD_S_3"
+        Me.CS_UD_S_3.SourceText = "CS_UD_S_3"
         Me.CS_UD_S_3.Stellen = -1
         Me.CS_UD_S_3.Steps = True
-        Me.CS_UD_S_3.SZ = New System.Drawing.Size(60, 20)
+        Me.CS_UD_S_3.NominalSize = New System.Drawing.Size(60, 20)
         Me.CS_UD_S_3.TabIndex = 100
         Me.CS_UD_S_3.Tag = ""
         Me.CS_UD_S_3.Unit = Unit2.Prozent
@@ -95,22 +95,22 @@ Partial Public Class CncSettingsDialog
         '
         Me.CS_UD_S_5.Auto = False
         Me.CS_UD_S_5.BackColor = System.Drawing.Color.White
-        Me.CS_UD_S_5.CT = ""
+        Me.CS_UD_S_5.ConfigText = ""
         Me.CS_UD_S_5.Custom_Format = ""
-        Me.CS_UD_S_5.Def = 100.0R
+        Me.CS_UD_S_5.DefaultValue = 100.0R
         Me.CS_UD_S_5.Inc = -1.0R
         Me.CS_UD_S_5.Location = New System.Drawing.Point(270, 190)
-        Me.CS_UD_S_5.LYO = "X=7;Y=11"
+        Me.CS_UD_S_5.LayoutKey = "X=7;Y=11"
         Me.CS_UD_S_5.Margin = New System.Windows.Forms.Padding(5)
         Me.CS_UD_S_5.Max = 100.0R
         Me.CS_UD_S_5.Min = 0.1R
         Me.CS_UD_S_5.Name = "CS_UD_S_5"
-        Me.CS_UD_S_5.OPS = ""
+        Me.CS_UD_S_5.Options = ""
         Me.CS_UD_S_5.Size = New System.Drawing.Size(60, 20)
-        Me.CS_UD_S_5.ST = "CS_UD_S_5"
+        Me.CS_UD_S_5.SourceText = "CS_UD_S_5"
         Me.CS_UD_S_5.Stellen = -1
         Me.CS_UD_S_5.Steps = True
-        Me.CS_UD_S_5.SZ = New System.Drawing.Size(60, 20)
+        Me.CS_UD_S_5.NominalSize = New System.Drawing.Size(60, 20)
         Me.CS_UD_S_5.TabIndex = 100
         Me.CS_UD_S_5.Tag = ""
         Me.CS_UD_S_5.Unit = Unit2.Prozent
@@ -119,17 +119,17 @@ Partial Public Class CncSettingsDialog
         'CS_CHK_Keyboard_ENA
         '
         Me.CS_CHK_Keyboard_ENA.BackColor = System.Drawing.Color.White
-        Me.CS_CHK_Keyboard_ENA.CT = ""
-        Me.CS_CHK_Keyboard_ENA.Def = False
+        Me.CS_CHK_Keyboard_ENA.ConfigText = ""
+        Me.CS_CHK_Keyboard_ENA.DefaultChecked = False
         Me.CS_CHK_Keyboard_ENA.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.CS_CHK_Keyboard_ENA.ForeColor = System.Drawing.Color.Black
         Me.CS_CHK_Keyboard_ENA.Location = New System.Drawing.Point(0, 40)
-        Me.CS_CHK_Keyboard_ENA.LYO = "X=1;Y=3;L=3;Align=L"
+        Me.CS_CHK_Keyboard_ENA.LayoutKey = "X=1;Y=3;L=3;Align=L"
         Me.CS_CHK_Keyboard_ENA.Margin = New System.Windows.Forms.Padding(4)
         Me.CS_CHK_Keyboard_ENA.Name = "CS_CHK_Keyboard_ENA"
         Me.CS_CHK_Keyboard_ENA.Size = New System.Drawing.Size(60, 20)
-        Me.CS_CHK_Keyboard_ENA.ST = "CS_CHK_Keyboard_ENA"
-        Me.CS_CHK_Keyboard_ENA.SZ = New System.Drawing.Size(60, 20)
+        Me.CS_CHK_Keyboard_ENA.SourceText = "CS_CHK_Keyboard_ENA"
+        Me.CS_CHK_Keyboard_ENA.NominalSize = New System.Drawing.Size(60, 20)
         Me.CS_CHK_Keyboard_ENA.TabIndex = 100
         Me.CS_CHK_Keyboard_ENA.TabStop = False
         Me.CS_CHK_Keyboard_ENA.Visible = False
@@ -138,22 +138,22 @@ Partial Public Class CncSettingsDialog
         '
         Me.CS_UD_S_1.Auto = False
         Me.CS_UD_S_1.BackColor = System.Drawing.Color.White
-        Me.CS_UD_S_1.CT = ""
+        Me.CS_UD_S_1.ConfigText = ""
         Me.CS_UD_S_1.Custom_Format = ""
-        Me.CS_UD_S_1.Def = 0.0R
+        Me.CS_UD_S_1.DefaultValue = 0.0R
         Me.CS_UD_S_1.Inc = -1.0R
         Me.CS_UD_S_1.Location = New System.Drawing.Point(270, 110)
-        Me.CS_UD_S_1.LYO = "X=7;Y=7"
+        Me.CS_UD_S_1.LayoutKey = "X=7;Y=7"
         Me.CS_UD_S_1.Margin = New System.Windows.Forms.Padding(5)
         Me.CS_UD_S_1.Max = 100.0R
         Me.CS_UD_S_1.Min = 0.1R
         Me.CS_UD_S_1.Name = "CS_UD_S_1"
-        Me.CS_UD_S_1.OPS = ""
+        Me.CS_UD_S_1.Options = ""
         Me.CS_UD_S_1.Size = New System.Drawing.Size(60, 20)
-        Me.CS_UD_S_1.ST = "CS_UD_S_1"
+        Me.CS_UD_S_1.SourceText = "CS_UD_S_1"
         Me.CS_UD_S_1.Stellen = -1
         Me.CS_UD_S_1.Steps = True
-        Me.CS_UD_S_1.SZ = New System.Drawing.Size(60, 20)
+        Me.CS_UD_S_1.NominalSize = New System.Drawing.Size(60, 20)
         Me.CS_UD_S_1.TabIndex = 100
         Me.CS_UD_S_1.Tag = ""
         Me.CS_UD_S_1.Unit = Unit2.Prozent
@@ -163,22 +163,22 @@ Partial Public Class CncSettingsDialog
         '
         Me.CS_UD_S_4.Auto = False
         Me.CS_UD_S_4.BackColor = System.Drawing.Color.White
-        Me.CS_UD_S_4.CT = ""
+        Me.CS_UD_S_4.ConfigText = ""
         Me.CS_UD_S_4.Custom_Format = ""
-        Me.CS_UD_S_4.Def = 50.0R
+        Me.CS_UD_S_4.DefaultValue = 50.0R
         Me.CS_UD_S_4.Inc = -1.0R
         Me.CS_UD_S_4.Location = New System.Drawing.Point(270, 170)
-        Me.CS_UD_S_4.LYO = "X=7;Y=10"
+        Me.CS_UD_S_4.LayoutKey = "X=7;Y=10"
         Me.CS_UD_S_4.Margin = New System.Windows.Forms.Padding(5)
         Me.CS_UD_S_4.Max = 100.0R
         Me.CS_UD_S_4.Min = 0.1R
         Me.CS_UD_S_4.Name = "CS_UD_S_4"
-        Me.CS_UD_S_4.OPS = ""
+        Me.CS_UD_S_4.Options = ""
         Me.CS_UD_S_4.Size = New System.Drawing.Size(60, 20)
-        Me.CS_UD_S_4.ST = "CS_UD_S_4"
+        Me.CS_UD_S_4.SourceText = "CS_UD_S_4"
         Me.CS_UD_S_4.Stellen = -1
         Me.CS_UD_S_4.Steps = True
-        Me.CS_UD_S_4.SZ = New System.Drawing.Size(60, 20)
+        Me.CS_UD_S_4.NominalSize = New System.Drawing.Size(60, 20)
         Me.CS_UD_S_4.TabIndex = 100
         Me.CS_UD_S_4.Tag = ""
         Me.CS_UD_S_4.Unit = Unit2.Prozent
@@ -187,15 +187,15 @@ Partial Public Class CncSettingsDialog
         'CS_LBL_Key_S_5
         '
         Me.CS_LBL_Key_S_5.BackColor = System.Drawing.Color.White
-        Me.CS_LBL_Key_S_5.CT = ""
+        Me.CS_LBL_Key_S_5.ConfigText = ""
         Me.CS_LBL_Key_S_5.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CS_LBL_Key_S_5.ForeColor = System.Drawing.Color.Black
         Me.CS_LBL_Key_S_5.Location = New System.Drawing.Point(150, 192)
-        Me.CS_LBL_Key_S_5.LYO = "X=5;Y=11"
+        Me.CS_LBL_Key_S_5.LayoutKey = "X=5;Y=11"
         Me.CS_LBL_Key_S_5.Name = "CS_LBL_Key_S_5"
         Me.CS_LBL_Key_S_5.Size = New System.Drawing.Size(60, 20)
-        Me.CS_LBL_Key_S_5.ST = "CS_EDT_Key_S_5"
-        Me.CS_LBL_Key_S_5.SZ = New System.Drawing.Size(60, 20)
+        Me.CS_LBL_Key_S_5.SourceText = "CS_EDT_Key_S_5"
+        Me.CS_LBL_Key_S_5.NominalSize = New System.Drawing.Size(60, 20)
         Me.CS_LBL_Key_S_5.TabIndex = 100
         Me.CS_LBL_Key_S_5.Tag = ""
         Me.CS_LBL_Key_S_5.Text = "Geschwindigkeit 5:"
@@ -206,17 +206,17 @@ Partial Public Class CncSettingsDialog
         '
         Me.CS_EDT_Key_S_3.BackColor = System.Drawing.Color.White
         Me.CS_EDT_Key_S_3.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.CS_EDT_Key_S_3.CT = "KEY;S3"
+        Me.CS_EDT_Key_S_3.ConfigText = "KEY;S3"
         Me.CS_EDT_Key_S_3.Font = New System.Drawing.Font("Segoe UI", 10.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel)
         Me.CS_EDT_Key_S_3.ForeColor = System.Drawing.Color.Black
         Me.CS_EDT_Key_S_3.Linecount = 1
         Me.CS_EDT_Key_S_3.Location = New System.Drawing.Point(210, 150)
-        Me.CS_EDT_Key_S_3.LYO = "X=6;Y=9"
+        Me.CS_EDT_Key_S_3.LayoutKey = "X=6;Y=9"
         Me.CS_EDT_Key_S_3.Name = "CS_EDT_Key_S_3"
-        Me.CS_EDT_Key_S_3.OPS = ""
+        Me.CS_EDT_Key_S_3.Options = ""
         Me.CS_EDT_Key_S_3.Size = New System.Drawing.Size(60, 21)
-        Me.CS_EDT_Key_S_3.ST = "CS_EDT_Key_S_3"
-        Me.CS_EDT_Key_S_3.SZ = New System.Drawing.Size(60, 20)
+        Me.CS_EDT_Key_S_3.SourceText = "CS_EDT_Key_S_3"
+        Me.CS_EDT_Key_S_3.NominalSize = New System.Drawing.Size(60, 20)
         Me.CS_EDT_Key_S_3.TabIndex = 0
         Me.CS_EDT_Key_S_3.TabStop = False
         Me.CS_EDT_Key_S_3.Tag = ""
@@ -225,15 +225,15 @@ Partial Public Class CncSettingsDialog
         'CS_LBL_Key_S_4
         '
         Me.CS_LBL_Key_S_4.BackColor = System.Drawing.Color.White
-        Me.CS_LBL_Key_S_4.CT = ""
+        Me.CS_LBL_Key_S_4.ConfigText = ""
         Me.CS_LBL_Key_S_4.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CS_LBL_Key_S_4.ForeColor = System.Drawing.Color.Black
         Me.CS_LBL_Key_S_4.Location = New System.Drawing.Point(150, 170)
-        Me.CS_LBL_Key_S_4.LYO = "X=5;Y=10"
+        Me.CS_LBL_Key_S_4.LayoutKey = "X=5;Y=10"
         Me.CS_LBL_Key_S_4.Name = "CS_LBL_Key_S_4"
         Me.CS_LBL_Key_S_4.Size = New System.Drawing.Size(60, 20)
-        Me.CS_LBL_Key_S_4.ST = "CS_EDT_Key_S_4"
-        Me.CS_LBL_Key_S_4.SZ = New System.Drawing.Size(60, 20)
+        Me.CS_LBL_Key_S_4.SourceText = "CS_EDT_Key_S_4"
+        Me.CS_LBL_Key_S_4.NominalSize = New System.Drawing.Size(60, 20)
         Me.CS_LBL_Key_S_4.TabIndex = 100
         Me.CS_LBL_Key_S_4.Tag = ""
         Me.CS_LBL_Key_S_4.Text = "Geschwindigkeit 4:"
@@ -244,17 +244,17 @@ Partial Public Class CncSettingsDialog
         '
         Me.CS_EDT_Key_S_4.BackColor = System.Drawing.Color.White
         Me.CS_EDT_Key_S_4.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.CS_EDT_Key_S_4.CT = "KEY;S4"
+        Me.CS_EDT_Key_S_4.ConfigText = "KEY;S4"
         Me.CS_EDT_Key_S_4.Font = New System.Drawing.Font("Segoe UI", 10.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel)
         Me.CS_EDT_Key_S_4.ForeColor = System.Drawing.Color.Black
         Me.CS_EDT_Key_S_4.Linecount = 1
         Me.CS_EDT_Key_S_4.Location = New System.Drawing.Point(210, 170)
-        Me.CS_EDT_Key_S_4.LYO = "X=6;Y=10"
+        Me.CS_EDT_Key_S_4.LayoutKey = "X=6;Y=10"
         Me.CS_EDT_Key_S_4.Name = "CS_EDT_Key_S_4"
-        Me.CS_EDT_Key_S_4.OPS = ""
+        Me.CS_EDT_Key_S_4.Options = ""
         Me.CS_EDT_Key_S_4.Size = New System.Drawing.Size(60, 21)
-        Me.CS_EDT_Key_S_4.ST = "CS_EDT_Key_S_4"
-        Me.CS_EDT_Key_S_4.SZ = New System.Drawing.Size(60, 20)
+        Me.CS_EDT_Key_S_4.SourceText = "CS_EDT_Key_S_4"
+        Me.CS_EDT_Key_S_4.NominalSize = New System.Drawing.Size(60, 20)
         Me.CS_EDT_Key_S_4.TabIndex = 0
         Me.CS_EDT_Key_S_4.TabStop = False
         Me.CS_EDT_Key_S_4.Tag = ""
@@ -263,15 +263,15 @@ Partial Public Class CncSettingsDialog
         'CS_LBL_Key_S_3
         '
         Me.CS_LBL_Key_S_3.BackColor = System.Drawing.Color.White
-        Me.CS_LBL_Key_S_3.CT = ""
+        Me.CS_LBL_Key_S_3.ConfigText = ""
         Me.CS_LBL_Key_S_3.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CS_LBL_Key_S_3.ForeColor = System.Drawing.Color.Black
         Me.CS_LBL_Key_S_3.Location = New System.Drawing.Point(150, 150)
-        Me.CS_LBL_Key_S_3.LYO = "X=5;Y=9"
+        Me.CS_LBL_Key_S_3.LayoutKey = "X=5;Y=9"
         Me.CS_LBL_Key_S_3.Name = "CS_LBL_Key_S_3"
         Me.CS_LBL_Key_S_3.Size = New System.Drawing.Size(60, 20)
-        Me.CS_LBL_Key_S_3.ST = "CS_EDT_Key_S_3"
-        Me.CS_LBL_Key_S_3.SZ = New System.Drawing.Size(60, 20)
+        Me.CS_LBL_Key_S_3.SourceText = "CS_EDT_Key_S_3"
+        Me.CS_LBL_Key_S_3.NominalSize = New System.Drawing.Size(60, 20)
         Me.CS_LBL_Key_S_3.TabIndex = 100
         Me.CS_LBL_Key_S_3.Tag = ""
         Me.CS_LBL_Key_S_3.Text = "Geschwindigkeit 3:"
@@ -282,17 +282,17 @@ Partial Public Class CncSettingsDialog
         '
         Me.CS_EDT_Key_S_5.BackColor = System.Drawing.Color.White
         Me.CS_EDT_Key_S_5.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.CS_EDT_Key_S_5.CT = "KEY;S5"
+        Me.CS_EDT_Key_S_5.ConfigText = "KEY;S5"
         Me.CS_EDT_Key_S_5.Font = New System.Drawing.Font("Segoe UI", 10.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel)
         Me.CS_EDT_Key_S_5.ForeColor = System.Drawing.Color.Black
         Me.CS_EDT_Key_S_5.Linecount = 1
         Me.CS_EDT_Key_S_5.Location = New System.Drawing.Point(210, 190)
-        Me.CS_EDT_Key_S_5.LYO = "X=6;Y=11"
+        Me.CS_EDT_Key_S_5.LayoutKey = "X=6;Y=11"
         Me.CS_EDT_Key_S_5.Name = "CS_EDT_Key_S_5"
-        Me.CS_EDT_Key_S_5.OPS = ""
+        Me.CS_EDT_Key_S_5.Options = ""
         Me.CS_EDT_Key_S_5.Size = New System.Drawing.Size(60, 21)
-        Me.CS_EDT_Key_S_5.ST = "CS_EDT_Key_S_5"
-        Me.CS_EDT_Key_S_5.SZ = New System.Drawing.Size(60, 20)
+        Me.CS_EDT_Key_S_5.SourceText = "CS_EDT_Key_S_5"
+        Me.CS_EDT_Key_S_5.NominalSize = New System.Drawing.Size(60, 20)
         Me.CS_EDT_Key_S_5.TabIndex = 0
         Me.CS_EDT_Key_S_5.TabStop = False
         Me.CS_EDT_Key_S_5.Tag = ""
@@ -319,7 +319,7 @@ Partial Public Class CncSettingsDialog
         Me.CS_PNL_Webcam.Controls.Add(Me.CS_UD_WC_Y)
         Me.CS_PNL_Webcam.Controls.Add(Me.CS_EDT_WC_Path)
         Me.CS_PNL_Webcam.Location = New System.Drawing.Point(853, 496)
-        Me.CS_PNL_Webcam.LYO = ""
+        Me.CS_PNL_Webcam.LayoutKey = ""
         Me.CS_PNL_Webcam.Name = "CS_PNL_Webcam"
         Me.CS_PNL_Webcam.Size = New System.Drawing.Size(120, 181)
         Me.CS_PNL_Webcam.TabIndex = 100
@@ -328,32 +328,32 @@ Partial Public Class CncSettingsDialog
         'CS_CHK_WC_Crosshairs
         '
         Me.CS_CHK_WC_Crosshairs.BackColor = System.Drawing.Color.White
-        Me.CS_CHK_WC_Crosshairs.CT = ""
-        Me.CS_CHK_WC_Crosshairs.Def = False
+        Me.CS_CHK_WC_Crosshairs.ConfigText = ""
+        Me.CS_CHK_WC_Crosshairs.DefaultChecked = False
         Me.CS_CHK_WC_Crosshairs.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.CS_CHK_WC_Crosshairs.ForeColor = System.Drawing.Color.Black
         Me.CS_CHK_WC_Crosshairs.Location = New System.Drawing.Point(60, 160)
-        Me.CS_CHK_WC_Crosshairs.LYO = "X=1;Y=9;L=3"
+        Me.CS_CHK_WC_Crosshairs.LayoutKey = "X=1;Y=9;L=3"
         Me.CS_CHK_WC_Crosshairs.Margin = New System.Windows.Forms.Padding(4)
         Me.CS_CHK_WC_Crosshairs.Name = "CS_CHK_WC_Crosshairs"
         Me.CS_CHK_WC_Crosshairs.Size = New System.Drawing.Size(60, 20)
-        Me.CS_CHK_WC_Crosshairs.ST = "CS_CHK_WC_Crosshairs"
-        Me.CS_CHK_WC_Crosshairs.SZ = New System.Drawing.Size(60, 20)
+        Me.CS_CHK_WC_Crosshairs.SourceText = "CS_CHK_WC_Crosshairs"
+        Me.CS_CHK_WC_Crosshairs.NominalSize = New System.Drawing.Size(60, 20)
         Me.CS_CHK_WC_Crosshairs.TabIndex = 100
         Me.CS_CHK_WC_Crosshairs.TabStop = False
         Me.CS_CHK_WC_Crosshairs.Visible = False
         '
         'CS_LBL_WC_Y
         '
-        Me.CS_LBL_WC_Y.CT = ""
+        Me.CS_LBL_WC_Y.ConfigText = ""
         Me.CS_LBL_WC_Y.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CS_LBL_WC_Y.ForeColor = System.Drawing.Color.Black
         Me.CS_LBL_WC_Y.Location = New System.Drawing.Point(0, 120)
-        Me.CS_LBL_WC_Y.LYO = "X=1;Y=7"
+        Me.CS_LBL_WC_Y.LayoutKey = "X=1;Y=7"
         Me.CS_LBL_WC_Y.Name = "CS_LBL_WC_Y"
         Me.CS_LBL_WC_Y.Size = New System.Drawing.Size(60, 20)
-        Me.CS_LBL_WC_Y.ST = "CS_UD_WC_Y"
-        Me.CS_LBL_WC_Y.SZ = New System.Drawing.Size(60, 20)
+        Me.CS_LBL_WC_Y.SourceText = "CS_UD_WC_Y"
+        Me.CS_LBL_WC_Y.NominalSize = New System.Drawing.Size(60, 20)
         Me.CS_LBL_WC_Y.TabIndex = 100
         Me.CS_LBL_WC_Y.Tag = ""
         Me.CS_LBL_WC_Y.Text = "Abstand zu Fräser Y:"
@@ -362,15 +362,15 @@ Partial Public Class CncSettingsDialog
         '
         'CS_LBL_WC_Path
         '
-        Me.CS_LBL_WC_Path.CT = ""
+        Me.CS_LBL_WC_Path.ConfigText = ""
         Me.CS_LBL_WC_Path.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CS_LBL_WC_Path.ForeColor = System.Drawing.Color.Black
         Me.CS_LBL_WC_Path.Location = New System.Drawing.Point(0, 0)
-        Me.CS_LBL_WC_Path.LYO = "X=1;Y=1"
+        Me.CS_LBL_WC_Path.LayoutKey = "X=1;Y=1"
         Me.CS_LBL_WC_Path.Name = "CS_LBL_WC_Path"
         Me.CS_LBL_WC_Path.Size = New System.Drawing.Size(60, 20)
-        Me.CS_LBL_WC_Path.ST = "CS_EDT_WC_Path"
-        Me.CS_LBL_WC_Path.SZ = New System.Drawing.Size(60, 20)
+        Me.CS_LBL_WC_Path.SourceText = "CS_EDT_WC_Path"
+        Me.CS_LBL_WC_Path.NominalSize = New System.Drawing.Size(60, 20)
         Me.CS_LBL_WC_Path.TabIndex = 100
         Me.CS_LBL_WC_Path.Tag = ""
         Me.CS_LBL_WC_Path.Text = "Anzeigeprogramm:"
@@ -379,15 +379,15 @@ Partial Public Class CncSettingsDialog
         '
         'CS_LBL_WC_X
         '
-        Me.CS_LBL_WC_X.CT = ""
+        Me.CS_LBL_WC_X.ConfigText = ""
         Me.CS_LBL_WC_X.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CS_LBL_WC_X.ForeColor = System.Drawing.Color.Black
         Me.CS_LBL_WC_X.Location = New System.Drawing.Point(0, 100)
-        Me.CS_LBL_WC_X.LYO = "X=1;Y=6"
+        Me.CS_LBL_WC_X.LayoutKey = "X=1;Y=6"
         Me.CS_LBL_WC_X.Name = "CS_LBL_WC_X"
         Me.CS_LBL_WC_X.Size = New System.Drawing.Size(60, 20)
-        Me.CS_LBL_WC_X.ST = "CS_UD_WC_X"
-        Me.CS_LBL_WC_X.SZ = New System.Drawing.Size(60, 20)
+        Me.CS_LBL_WC_X.SourceText = "CS_UD_WC_X"
+        Me.CS_LBL_WC_X.NominalSize = New System.Drawing.Size(60, 20)
         Me.CS_LBL_WC_X.TabIndex = 100
         Me.CS_LBL_WC_X.Tag = ""
         Me.CS_LBL_WC_X.Text = "Abstand zu Fräser X:"
@@ -396,16 +396,16 @@ Partial Public Class CncSettingsDialog
         '
         'CS_BTN_WC_Path
         '
-        Me.CS_BTN_WC_Path._Pic = ""
+        Me.CS_BTN_WC_Path.PicSpec = ""
         Me.CS_BTN_WC_Path.Align = Alignment.C
-        Me.CS_BTN_WC_Path.CT = "CAM Path"
+        Me.CS_BTN_WC_Path.ConfigText = "CAM Path"
         Me.CS_BTN_WC_Path.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CS_BTN_WC_Path.Location = New System.Drawing.Point(100, 0)
-        Me.CS_BTN_WC_Path.LYO = "X=3;Y=1;Fixed_W;Fixed_H"
+        Me.CS_BTN_WC_Path.LayoutKey = "X=3;Y=1;Fixed_W;Fixed_H"
         Me.CS_BTN_WC_Path.Name = "CS_BTN_WC_Path"
         Me.CS_BTN_WC_Path.Size = New System.Drawing.Size(20, 20)
-        Me.CS_BTN_WC_Path.ST = "CS_BTN_WC_Path"
-        Me.CS_BTN_WC_Path.SZ = New System.Drawing.Size(20, 20)
+        Me.CS_BTN_WC_Path.SourceText = "CS_BTN_WC_Path"
+        Me.CS_BTN_WC_Path.NominalSize = New System.Drawing.Size(20, 20)
         Me.CS_BTN_WC_Path.TabIndex = 100
         Me.CS_BTN_WC_Path.TabStop = False
         Me.CS_BTN_WC_Path.Tag = ""
@@ -413,15 +413,15 @@ Partial Public Class CncSettingsDialog
         '
         'CS_LBL_WC_M_Bottom
         '
-        Me.CS_LBL_WC_M_Bottom.CT = ""
+        Me.CS_LBL_WC_M_Bottom.ConfigText = ""
         Me.CS_LBL_WC_M_Bottom.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CS_LBL_WC_M_Bottom.ForeColor = System.Drawing.Color.Black
         Me.CS_LBL_WC_M_Bottom.Location = New System.Drawing.Point(0, 80)
-        Me.CS_LBL_WC_M_Bottom.LYO = "X=1;Y=5"
+        Me.CS_LBL_WC_M_Bottom.LayoutKey = "X=1;Y=5"
         Me.CS_LBL_WC_M_Bottom.Name = "CS_LBL_WC_M_Bottom"
         Me.CS_LBL_WC_M_Bottom.Size = New System.Drawing.Size(60, 20)
-        Me.CS_LBL_WC_M_Bottom.ST = "CS_UD_WC_M_#Bottom"
-        Me.CS_LBL_WC_M_Bottom.SZ = New System.Drawing.Size(60, 20)
+        Me.CS_LBL_WC_M_Bottom.SourceText = "CS_UD_WC_M_#Bottom"
+        Me.CS_LBL_WC_M_Bottom.NominalSize = New System.Drawing.Size(60, 20)
         Me.CS_LBL_WC_M_Bottom.TabIndex = 100
         Me.CS_LBL_WC_M_Bottom.Tag = ""
         Me.CS_LBL_WC_M_Bottom.Text = "Fadenkreuz Rand unten:"
@@ -432,22 +432,22 @@ Partial Public Class CncSettingsDialog
         '
         Me.CS_UD_WC_M_Left.Auto = False
         Me.CS_UD_WC_M_Left.BackColor = System.Drawing.Color.White
-        Me.CS_UD_WC_M_Left.CT = ""
+        Me.CS_UD_WC_M_Left.ConfigText = ""
         Me.CS_UD_WC_M_Left.Custom_Format = ""
-        Me.CS_UD_WC_M_Left.Def = 0.0R
+        Me.CS_UD_WC_M_Left.DefaultValue = 0.0R
         Me.CS_UD_WC_M_Left.Inc = -1.0R
         Me.CS_UD_WC_M_Left.Location = New System.Drawing.Point(60, 20)
-        Me.CS_UD_WC_M_Left.LYO = "X=2;Y=2;L=2"
+        Me.CS_UD_WC_M_Left.LayoutKey = "X=2;Y=2;L=2"
         Me.CS_UD_WC_M_Left.Margin = New System.Windows.Forms.Padding(5)
         Me.CS_UD_WC_M_Left.Max = 10000.0R
         Me.CS_UD_WC_M_Left.Min = 0.0R
         Me.CS_UD_WC_M_Left.Name = "CS_UD_WC_M_Left"
-        Me.CS_UD_WC_M_Left.OPS = ""
+        Me.CS_UD_WC_M_Left.Options = ""
         Me.CS_UD_WC_M_Left.Size = New System.Drawing.Size(60, 20)
-        Me.CS_UD_WC_M_Left.ST = "CS_UD_WC_M_#Left"
+        Me.CS_UD_WC_M_Left.SourceText = "CS_UD_WC_M_#Left"
         Me.CS_UD_WC_M_Left.Stellen = -1
         Me.CS_UD_WC_M_Left.Steps = True
-        Me.CS_UD_WC_M_Left.SZ = New System.Drawing.Size(60, 20)
+        Me.CS_UD_WC_M_Left.NominalSize = New System.Drawing.Size(60, 20)
         Me.CS_UD_WC_M_Left.TabIndex = 100
         Me.CS_UD_WC_M_Left.TabStop = False
         Me.CS_UD_WC_M_Left.Tag = ""
@@ -456,15 +456,15 @@ Partial Public Class CncSettingsDialog
         '
         'CS_LBL_WC_M_Top
         '
-        Me.CS_LBL_WC_M_Top.CT = ""
+        Me.CS_LBL_WC_M_Top.ConfigText = ""
         Me.CS_LBL_WC_M_Top.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CS_LBL_WC_M_Top.ForeColor = System.Drawing.Color.Black
         Me.CS_LBL_WC_M_Top.Location = New System.Drawing.Point(0, 60)
-        Me.CS_LBL_WC_M_Top.LYO = "X=1;Y=4"
+        Me.CS_LBL_WC_M_Top.LayoutKey = "X=1;Y=4"
         Me.CS_LBL_WC_M_Top.Name = "CS_LBL_WC_M_Top"
         Me.CS_LBL_WC_M_Top.Size = New System.Drawing.Size(60, 20)
-        Me.CS_LBL_WC_M_Top.ST = "CS_UD_WC_M_#Top"
-        Me.CS_LBL_WC_M_Top.SZ = New System.Drawing.Size(60, 20)
+        Me.CS_LBL_WC_M_Top.SourceText = "CS_UD_WC_M_#Top"
+        Me.CS_LBL_WC_M_Top.NominalSize = New System.Drawing.Size(60, 20)
         Me.CS_LBL_WC_M_Top.TabIndex = 100
         Me.CS_LBL_WC_M_Top.Tag = ""
         Me.CS_LBL_WC_M_Top.Text = "Fadenkreuz Rand oben:"
@@ -475,22 +475,22 @@ Partial Public Class CncSettingsDialog
         '
         Me.CS_UD_WC_M_Right.Auto = False
         Me.CS_UD_WC_M_Right.BackColor = System.Drawing.Color.White
-        Me.CS_UD_WC_M_Right.CT = ""
+        Me.CS_UD_WC_M_Right.ConfigText = ""
         Me.CS_UD_WC_M_Right.Custom_Format = ""
-        Me.CS_UD_WC_M_Right.Def = 0.0R
+        Me.CS_UD_WC_M_Right.DefaultValue = 0.0R
         Me.CS_UD_WC_M_Right.Inc = -1.0R
         Me.CS_UD_WC_M_Right.Location = New System.Drawing.Point(60, 40)
-        Me.CS_UD_WC_M_Right.LYO = "X=2;Y=3;L=2"
+        Me.CS_UD_WC_M_Right.LayoutKey = "X=2;Y=3;L=2"
         Me.CS_UD_WC_M_Right.Margin = New System.Windows.Forms.Padding(5)
         Me.CS_UD_WC_M_Right.Max = 10000.0R
         Me.CS_UD_WC_M_Right.Min = 0.0R
         Me.CS_UD_WC_M_Right.Name = "CS_UD_WC_M_Right"
-        Me.CS_UD_WC_M_Right.OPS = ""
+        Me.CS_UD_WC_M_Right.Options = ""
         Me.CS_UD_WC_M_Right.Size = New System.Drawing.Size(60, 20)
-        Me.CS_UD_WC_M_Right.ST = "CS_UD_WC_M_#Right"
+        Me.CS_UD_WC_M_Right.SourceText = "CS_UD_WC_M_#Right"
         Me.CS_UD_WC_M_Right.Stellen = -1
         Me.CS_UD_WC_M_Right.Steps = True
-        Me.CS_UD_WC_M_Right.SZ = New System.Drawing.Size(60, 20)
+        Me.CS_UD_WC_M_Right.NominalSize = New System.Drawing.Size(60, 20)
         Me.CS_UD_WC_M_Right.TabIndex = 100
         Me.CS_UD_WC_M_Right.TabStop = False
         Me.CS_UD_WC_M_Right.Tag = ""
@@ -499,15 +499,15 @@ Partial Public Class CncSettingsDialog
         '
         'CS_LBL_WC_M_Right
         '
-        Me.CS_LBL_WC_M_Right.CT = ""
+        Me.CS_LBL_WC_M_Right.ConfigText = ""
         Me.CS_LBL_WC_M_Right.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CS_LBL_WC_M_Right.ForeColor = System.Drawing.Color.Black
         Me.CS_LBL_WC_M_Right.Location = New System.Drawing.Point(0, 40)
-        Me.CS_LBL_WC_M_Right.LYO = "X=1;Y=3"
+        Me.CS_LBL_WC_M_Right.LayoutKey = "X=1;Y=3"
         Me.CS_LBL_WC_M_Right.Name = "CS_LBL_WC_M_Right"
         Me.CS_LBL_WC_M_Right.Size = New System.Drawing.Size(60, 20)
-        Me.CS_LBL_WC_M_Right.ST = "CS_UD_WC_M_#Right"
-        Me.CS_LBL_WC_M_Right.SZ = New System.Drawing.Size(60, 20)
+        Me.CS_LBL_WC_M_Right.SourceText = "CS_UD_WC_M_#Right"
+        Me.CS_LBL_WC_M_Right.NominalSize = New System.Drawing.Size(60, 20)
         Me.CS_LBL_WC_M_Right.TabIndex = 100
         Me.CS_LBL_WC_M_Right.Tag = ""
         Me.CS_LBL_WC_M_Right.Text = "Fadenkreuz Rand rechts:"
@@ -518,22 +518,22 @@ Partial Public Class CncSettingsDialog
         '
         Me.CS_UD_WC_M_Top.Auto = False
         Me.CS_UD_WC_M_Top.BackColor = System.Drawing.Color.White
-        Me.CS_UD_WC_M_Top.CT = ""
+        Me.CS_UD_WC_M_Top.ConfigText = ""
         Me.CS_UD_WC_M_Top.Custom_Format = ""
-        Me.CS_UD_WC_M_Top.Def = 0.0R
+        Me.CS_UD_WC_M_Top.DefaultValue = 0.0R
         Me.CS_UD_WC_M_Top.Inc = -1.0R
         Me.CS_UD_WC_M_Top.Location = New System.Drawing.Point(60, 60)
-        Me.CS_UD_WC_M_Top.LYO = "X=2;Y=4;L=2"
+        Me.CS_UD_WC_M_Top.LayoutKey = "X=2;Y=4;L=2"
         Me.CS_UD_WC_M_Top.Margin = New System.Windows.Forms.Padding(5)
         Me.CS_UD_WC_M_Top.Max = 10000.0R
         Me.CS_UD_WC_M_Top.Min = 0.0R
         Me.CS_UD_WC_M_Top.Name = "CS_UD_WC_M_Top"
-        Me.CS_UD_WC_M_Top.OPS = ""
+        Me.CS_UD_WC_M_Top.Options = ""
         Me.CS_UD_WC_M_Top.Size = New System.Drawing.Size(60, 20)
-        Me.CS_UD_WC_M_Top.ST = "CS_UD_WC_M_#Top"
+        Me.CS_UD_WC_M_Top.SourceText = "CS_UD_WC_M_#Top"
         Me.CS_UD_WC_M_Top.Stellen = -1
         Me.CS_UD_WC_M_Top.Steps = True
-        Me.CS_UD_WC_M_Top.SZ = New System.Drawing.Size(60, 20)
+        Me.CS_UD_WC_M_Top.NominalSize = New System.Drawing.Size(60, 20)
         Me.CS_UD_WC_M_Top.TabIndex = 100
         Me.CS_UD_WC_M_Top.TabStop = False
         Me.CS_UD_WC_M_Top.Tag = ""
@@ -542,15 +542,15 @@ Partial Public Class CncSettingsDialog
         '
         'CS_LBL_WC_M_Left
         '
-        Me.CS_LBL_WC_M_Left.CT = ""
+        Me.CS_LBL_WC_M_Left.ConfigText = ""
         Me.CS_LBL_WC_M_Left.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CS_LBL_WC_M_Left.ForeColor = System.Drawing.Color.Black
         Me.CS_LBL_WC_M_Left.Location = New System.Drawing.Point(0, 20)
-        Me.CS_LBL_WC_M_Left.LYO = "X=1;Y=2"
+        Me.CS_LBL_WC_M_Left.LayoutKey = "X=1;Y=2"
         Me.CS_LBL_WC_M_Left.Name = "CS_LBL_WC_M_Left"
         Me.CS_LBL_WC_M_Left.Size = New System.Drawing.Size(60, 20)
-        Me.CS_LBL_WC_M_Left.ST = "CS_UD_WC_M_#Left"
-        Me.CS_LBL_WC_M_Left.SZ = New System.Drawing.Size(60, 20)
+        Me.CS_LBL_WC_M_Left.SourceText = "CS_UD_WC_M_#Left"
+        Me.CS_LBL_WC_M_Left.NominalSize = New System.Drawing.Size(60, 20)
         Me.CS_LBL_WC_M_Left.TabIndex = 100
         Me.CS_LBL_WC_M_Left.Tag = ""
         Me.CS_LBL_WC_M_Left.Text = "Fadenkreuz Rand links:"
@@ -561,22 +561,22 @@ Partial Public Class CncSettingsDialog
         '
         Me.CS_UD_WC_M_Bottom.Auto = False
         Me.CS_UD_WC_M_Bottom.BackColor = System.Drawing.Color.White
-        Me.CS_UD_WC_M_Bottom.CT = ""
+        Me.CS_UD_WC_M_Bottom.ConfigText = ""
         Me.CS_UD_WC_M_Bottom.Custom_Format = ""
-        Me.CS_UD_WC_M_Bottom.Def = 0.0R
+        Me.CS_UD_WC_M_Bottom.DefaultValue = 0.0R
         Me.CS_UD_WC_M_Bottom.Inc = -1.0R
         Me.CS_UD_WC_M_Bottom.Location = New System.Drawing.Point(60, 80)
-        Me.CS_UD_WC_M_Bottom.LYO = "X=2;Y=5;L=2"
+        Me.CS_UD_WC_M_Bottom.LayoutKey = "X=2;Y=5;L=2"
         Me.CS_UD_WC_M_Bottom.Margin = New System.Windows.Forms.Padding(5)
         Me.CS_UD_WC_M_Bottom.Max = 10000.0R
         Me.CS_UD_WC_M_Bottom.Min = 0.0R
         Me.CS_UD_WC_M_Bottom.Name = "CS_UD_WC_M_Bottom"
-        Me.CS_UD_WC_M_Bottom.OPS = ""
+        Me.CS_UD_WC_M_Bottom.Options = ""
         Me.CS_UD_WC_M_Bottom.Size = New System.Drawing.Size(60, 20)
-        Me.CS_UD_WC_M_Bottom.ST = "CS_UD_WC_M_#Bottom"
+        Me.CS_UD_WC_M_Bottom.SourceText = "CS_UD_WC_M_#Bottom"
         Me.CS_UD_WC_M_Bottom.Stellen = -1
         Me.CS_UD_WC_M_Bottom.Steps = True
-        Me.CS_UD_WC_M_Bottom.SZ = New System.Drawing.Size(60, 20)
+        Me.CS_UD_WC_M_Bottom.NominalSize = New System.Drawing.Size(60, 20)
         Me.CS_UD_WC_M_Bottom.TabIndex = 100
         Me.CS_UD_WC_M_Bottom.TabStop = False
         Me.CS_UD_WC_M_Bottom.Tag = ""
@@ -587,22 +587,22 @@ Partial Public Class CncSettingsDialog
         '
         Me.CS_UD_WC_X.Auto = False
         Me.CS_UD_WC_X.BackColor = System.Drawing.Color.White
-        Me.CS_UD_WC_X.CT = ""
+        Me.CS_UD_WC_X.ConfigText = ""
         Me.CS_UD_WC_X.Custom_Format = ""
-        Me.CS_UD_WC_X.Def = 0.0R
+        Me.CS_UD_WC_X.DefaultValue = 0.0R
         Me.CS_UD_WC_X.Inc = -1.0R
         Me.CS_UD_WC_X.Location = New System.Drawing.Point(60, 100)
-        Me.CS_UD_WC_X.LYO = "X=2;Y=6;L=2"
+        Me.CS_UD_WC_X.LayoutKey = "X=2;Y=6;L=2"
         Me.CS_UD_WC_X.Margin = New System.Windows.Forms.Padding(5)
         Me.CS_UD_WC_X.Max = 10000.0R
         Me.CS_UD_WC_X.Min = -10000.0R
         Me.CS_UD_WC_X.Name = "CS_UD_WC_X"
-        Me.CS_UD_WC_X.OPS = ""
+        Me.CS_UD_WC_X.Options = ""
         Me.CS_UD_WC_X.Size = New System.Drawing.Size(60, 20)
-        Me.CS_UD_WC_X.ST = "CS_UD_WC_X"
+        Me.CS_UD_WC_X.SourceText = "CS_UD_WC_X"
         Me.CS_UD_WC_X.Stellen = -1
         Me.CS_UD_WC_X.Steps = True
-        Me.CS_UD_WC_X.SZ = New System.Drawing.Size(60, 20)
+        Me.CS_UD_WC_X.NominalSize = New System.Drawing.Size(60, 20)
         Me.CS_UD_WC_X.TabIndex = 100
         Me.CS_UD_WC_X.TabStop = False
         Me.CS_UD_WC_X.Tag = ""
@@ -612,17 +612,17 @@ Partial Public Class CncSettingsDialog
         'CS_CHK_WC_Align
         '
         Me.CS_CHK_WC_Align.BackColor = System.Drawing.Color.White
-        Me.CS_CHK_WC_Align.CT = ""
-        Me.CS_CHK_WC_Align.Def = False
+        Me.CS_CHK_WC_Align.ConfigText = ""
+        Me.CS_CHK_WC_Align.DefaultChecked = False
         Me.CS_CHK_WC_Align.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.CS_CHK_WC_Align.ForeColor = System.Drawing.Color.Black
         Me.CS_CHK_WC_Align.Location = New System.Drawing.Point(60, 141)
-        Me.CS_CHK_WC_Align.LYO = "X=1;Y=8;L=3"
+        Me.CS_CHK_WC_Align.LayoutKey = "X=1;Y=8;L=3"
         Me.CS_CHK_WC_Align.Margin = New System.Windows.Forms.Padding(4)
         Me.CS_CHK_WC_Align.Name = "CS_CHK_WC_Align"
         Me.CS_CHK_WC_Align.Size = New System.Drawing.Size(60, 20)
-        Me.CS_CHK_WC_Align.ST = "CS_CHK_WC_Align"
-        Me.CS_CHK_WC_Align.SZ = New System.Drawing.Size(60, 20)
+        Me.CS_CHK_WC_Align.SourceText = "CS_CHK_WC_Align"
+        Me.CS_CHK_WC_Align.NominalSize = New System.Drawing.Size(60, 20)
         Me.CS_CHK_WC_Align.TabIndex = 100
         Me.CS_CHK_WC_Align.TabStop = False
         Me.CS_CHK_WC_Align.Visible = False
@@ -631,22 +631,22 @@ Partial Public Class CncSettingsDialog
         '
         Me.CS_UD_WC_Y.Auto = False
         Me.CS_UD_WC_Y.BackColor = System.Drawing.Color.White
-        Me.CS_UD_WC_Y.CT = ""
+        Me.CS_UD_WC_Y.ConfigText = ""
         Me.CS_UD_WC_Y.Custom_Format = ""
-        Me.CS_UD_WC_Y.Def = 0.0R
+        Me.CS_UD_WC_Y.DefaultValue = 0.0R
         Me.CS_UD_WC_Y.Inc = -1.0R
         Me.CS_UD_WC_Y.Location = New System.Drawing.Point(60, 120)
-        Me.CS_UD_WC_Y.LYO = "X=2;Y=7;L=2"
+        Me.CS_UD_WC_Y.LayoutKey = "X=2;Y=7;L=2"
         Me.CS_UD_WC_Y.Margin = New System.Windows.Forms.Padding(5)
         Me.CS_UD_WC_Y.Max = 10000.0R
         Me.CS_UD_WC_Y.Min = -10000.0R
         Me.CS_UD_WC_Y.Name = "CS_UD_WC_Y"
-        Me.CS_UD_WC_Y.OPS = ""
+        Me.CS_UD_WC_Y.Options = ""
         Me.CS_UD_WC_Y.Size = New System.Drawing.Size(60, 20)
-        Me.CS_UD_WC_Y.ST = "CS_UD_WC_Y"
+        Me.CS_UD_WC_Y.SourceText = "CS_UD_WC_Y"
         Me.CS_UD_WC_Y.Stellen = -1
         Me.CS_UD_WC_Y.Steps = True
-        Me.CS_UD_WC_Y.SZ = New System.Drawing.Size(60, 20)
+        Me.CS_UD_WC_Y.NominalSize = New System.Drawing.Size(60, 20)
         Me.CS_UD_WC_Y.TabIndex = 100
         Me.CS_UD_WC_Y.TabStop = False
         Me.CS_UD_WC_Y.Tag = ""
@@ -657,17 +657,17 @@ Partial Public Class CncSettingsDialog
         '
         Me.CS_EDT_WC_Path.BackColor = System.Drawing.Color.White
         Me.CS_EDT_WC_Path.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.CS_EDT_WC_Path.CT = ""
+        Me.CS_EDT_WC_Path.ConfigText = ""
         Me.CS_EDT_WC_Path.Font = New System.Drawing.Font("Segoe UI", 10.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel)
         Me.CS_EDT_WC_Path.ForeColor = System.Drawing.Color.Black
         Me.CS_EDT_WC_Path.Linecount = 1
         Me.CS_EDT_WC_Path.Location = New System.Drawing.Point(60, 0)
-        Me.CS_EDT_WC_Path.LYO = "X=2;Y=1"
+        Me.CS_EDT_WC_Path.LayoutKey = "X=2;Y=1"
         Me.CS_EDT_WC_Path.Name = "CS_EDT_WC_Path"
-        Me.CS_EDT_WC_Path.OPS = ""
+        Me.CS_EDT_WC_Path.Options = ""
         Me.CS_EDT_WC_Path.Size = New System.Drawing.Size(40, 21)
-        Me.CS_EDT_WC_Path.ST = "CS_EDT_WC_Path"
-        Me.CS_EDT_WC_Path.SZ = New System.Drawing.Size(40, 20)
+        Me.CS_EDT_WC_Path.SourceText = "CS_EDT_WC_Path"
+        Me.CS_EDT_WC_Path.NominalSize = New System.Drawing.Size(40, 20)
         Me.CS_EDT_WC_Path.TabIndex = 100
         Me.CS_EDT_WC_Path.TabStop = False
         Me.CS_EDT_WC_Path.Tag = ""
@@ -679,7 +679,7 @@ Partial Public Class CncSettingsDialog
         Me.CS_PNL_Sensors.Controls.Add(Me.CS_PNL_Sensor)
         Me.CS_PNL_Sensors.Controls.Add(Me.CS_TAB_Sensors)
         Me.CS_PNL_Sensors.Location = New System.Drawing.Point(1019, 781)
-        Me.CS_PNL_Sensors.LYO = ""
+        Me.CS_PNL_Sensors.LayoutKey = ""
         Me.CS_PNL_Sensors.Name = "CS_PNL_Sensors"
         Me.CS_PNL_Sensors.Size = New System.Drawing.Size(467, 276)
         Me.CS_PNL_Sensors.TabIndex = 100
@@ -717,7 +717,7 @@ Partial Public Class CncSettingsDialog
         Me.CS_PNL_Sensor.Controls.Add(Me.CS_CHK_S_Show)
         Me.CS_PNL_Sensor.Controls.Add(Me.CS_LST_S_Conversion)
         Me.CS_PNL_Sensor.Location = New System.Drawing.Point(138, 3)
-        Me.CS_PNL_Sensor.LYO = ""
+        Me.CS_PNL_Sensor.LayoutKey = ""
         Me.CS_PNL_Sensor.Name = "CS_PNL_Sensor"
         Me.CS_PNL_Sensor.Size = New System.Drawing.Size(329, 270)
         Me.CS_PNL_Sensor.TabIndex = 100
@@ -726,43 +726,43 @@ Partial Public Class CncSettingsDialog
         'CS_LST_S_Ignore
         '
         Me.CS_LST_S_Ignore.BackColor = System.Drawing.Color.White
-        Me.CS_LST_S_Ignore.CT = "S_Typ"
+        Me.CS_LST_S_Ignore.ConfigText = "S_Typ"
         Me.CS_LST_S_Ignore.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CS_LST_S_Ignore.ForeColor = System.Drawing.Color.Black
         Me.CS_LST_S_Ignore.Items = "SI_Yes;SI_No;SI_Auto;SI_Man"
         Me.CS_LST_S_Ignore.Location = New System.Drawing.Point(80, 80)
-        Me.CS_LST_S_Ignore.LYO = "X=2;Y=5"
+        Me.CS_LST_S_Ignore.LayoutKey = "X=2;Y=5"
         Me.CS_LST_S_Ignore.Margin = New System.Windows.Forms.Padding(5)
         Me.CS_LST_S_Ignore.Name = "CS_LST_S_Ignore"
         Me.CS_LST_S_Ignore.Size = New System.Drawing.Size(80, 20)
-        Me.CS_LST_S_Ignore.ST = "CS_LST_S_Ignore"
-        Me.CS_LST_S_Ignore.SZ = New System.Drawing.Size(80, 20)
+        Me.CS_LST_S_Ignore.SourceText = "CS_LST_S_Ignore"
+        Me.CS_LST_S_Ignore.NominalSize = New System.Drawing.Size(80, 20)
         Me.CS_LST_S_Ignore.TabIndex = 100
         Me.CS_LST_S_Ignore.TabStop = False
         Me.CS_LST_S_Ignore.Tag = ""
-        Me.CS_LST_S_Ignore.Typ = ResourceKind.Presets
+        Me.CS_LST_S_Ignore.Kind = ResourceKind.Presets
         Me.CS_LST_S_Ignore.Visible = False
         '
         'CS_UD_S_Value_CP
         '
         Me.CS_UD_S_Value_CP.Auto = False
         Me.CS_UD_S_Value_CP.BackColor = System.Drawing.Color.White
-        Me.CS_UD_S_Value_CP.CT = "S_Calib"
+        Me.CS_UD_S_Value_CP.ConfigText = "S_Calib"
         Me.CS_UD_S_Value_CP.Custom_Format = ""
-        Me.CS_UD_S_Value_CP.Def = 0.0R
+        Me.CS_UD_S_Value_CP.DefaultValue = 0.0R
         Me.CS_UD_S_Value_CP.Inc = -1.0R
         Me.CS_UD_S_Value_CP.Location = New System.Drawing.Point(240, 119)
-        Me.CS_UD_S_Value_CP.LYO = "X=4;Y=9"
+        Me.CS_UD_S_Value_CP.LayoutKey = "X=4;Y=9"
         Me.CS_UD_S_Value_CP.Margin = New System.Windows.Forms.Padding(5)
         Me.CS_UD_S_Value_CP.Max = 20.0R
         Me.CS_UD_S_Value_CP.Min = -20.0R
         Me.CS_UD_S_Value_CP.Name = "CS_UD_S_Value_CP"
-        Me.CS_UD_S_Value_CP.OPS = ""
+        Me.CS_UD_S_Value_CP.Options = ""
         Me.CS_UD_S_Value_CP.Size = New System.Drawing.Size(80, 20)
-        Me.CS_UD_S_Value_CP.ST = "CS_UD_S_Value_CP"
+        Me.CS_UD_S_Value_CP.SourceText = "CS_UD_S_Value_CP"
         Me.CS_UD_S_Value_CP.Stellen = 2
         Me.CS_UD_S_Value_CP.Steps = False
-        Me.CS_UD_S_Value_CP.SZ = New System.Drawing.Size(80, 20)
+        Me.CS_UD_S_Value_CP.NominalSize = New System.Drawing.Size(80, 20)
         Me.CS_UD_S_Value_CP.TabIndex = 100
         Me.CS_UD_S_Value_CP.Tag = ""
         Me.CS_UD_S_Value_CP.Unit = Unit2.Prozent
@@ -772,22 +772,22 @@ Partial Public Class CncSettingsDialog
         '
         Me.CS_UD_S_Value_CA.Auto = False
         Me.CS_UD_S_Value_CA.BackColor = System.Drawing.Color.White
-        Me.CS_UD_S_Value_CA.CT = "S_Calib"
+        Me.CS_UD_S_Value_CA.ConfigText = "S_Calib"
         Me.CS_UD_S_Value_CA.Custom_Format = ""
-        Me.CS_UD_S_Value_CA.Def = 0.0R
+        Me.CS_UD_S_Value_CA.DefaultValue = 0.0R
         Me.CS_UD_S_Value_CA.Inc = -1.0R
         Me.CS_UD_S_Value_CA.Location = New System.Drawing.Point(160, 119)
-        Me.CS_UD_S_Value_CA.LYO = "X=3;Y=9"
+        Me.CS_UD_S_Value_CA.LayoutKey = "X=3;Y=9"
         Me.CS_UD_S_Value_CA.Margin = New System.Windows.Forms.Padding(5)
         Me.CS_UD_S_Value_CA.Max = 1000000.0R
         Me.CS_UD_S_Value_CA.Min = -1000000.0R
         Me.CS_UD_S_Value_CA.Name = "CS_UD_S_Value_CA"
-        Me.CS_UD_S_Value_CA.OPS = ""
+        Me.CS_UD_S_Value_CA.Options = ""
         Me.CS_UD_S_Value_CA.Size = New System.Drawing.Size(80, 20)
-        Me.CS_UD_S_Value_CA.ST = "CS_UD_S_Value_CA"
+        Me.CS_UD_S_Value_CA.SourceText = "CS_UD_S_Value_CA"
         Me.CS_UD_S_Value_CA.Stellen = -1
         Me.CS_UD_S_Value_CA.Steps = False
-        Me.CS_UD_S_Value_CA.SZ = New System.Drawing.Size(80, 20)
+        Me.CS_UD_S_Value_CA.NominalSize = New System.Drawing.Size(80, 20)
         Me.CS_UD_S_Value_CA.TabIndex = 100
         Me.CS_UD_S_Value_CA.Tag = ""
         Me.CS_UD_S_Value_CA.Unit = Unit2.Float_4
@@ -795,15 +795,15 @@ Partial Public Class CncSettingsDialog
         '
         'CS_LBL_S_Ignore
         '
-        Me.CS_LBL_S_Ignore.CT = ""
+        Me.CS_LBL_S_Ignore.ConfigText = ""
         Me.CS_LBL_S_Ignore.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CS_LBL_S_Ignore.ForeColor = System.Drawing.Color.Black
         Me.CS_LBL_S_Ignore.Location = New System.Drawing.Point(0, 80)
-        Me.CS_LBL_S_Ignore.LYO = "X=1;Y=5"
+        Me.CS_LBL_S_Ignore.LayoutKey = "X=1;Y=5"
         Me.CS_LBL_S_Ignore.Name = "CS_LBL_S_Ignore"
         Me.CS_LBL_S_Ignore.Size = New System.Drawing.Size(80, 20)
-        Me.CS_LBL_S_Ignore.ST = "CS_LST_S_Ignore"
-        Me.CS_LBL_S_Ignore.SZ = New System.Drawing.Size(80, 20)
+        Me.CS_LBL_S_Ignore.SourceText = "CS_LST_S_Ignore"
+        Me.CS_LBL_S_Ignore.NominalSize = New System.Drawing.Size(80, 20)
         Me.CS_LBL_S_Ignore.TabIndex = 100
         Me.CS_LBL_S_Ignore.Tag = ""
         Me.CS_LBL_S_Ignore.Text = "Ignorieren:"
@@ -812,15 +812,15 @@ Partial Public Class CncSettingsDialog
         '
         'CS_LBL_S_Show
         '
-        Me.CS_LBL_S_Show.CT = ""
+        Me.CS_LBL_S_Show.ConfigText = ""
         Me.CS_LBL_S_Show.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CS_LBL_S_Show.ForeColor = System.Drawing.Color.Black
         Me.CS_LBL_S_Show.Location = New System.Drawing.Point(0, 60)
-        Me.CS_LBL_S_Show.LYO = "X=1;Y=4"
+        Me.CS_LBL_S_Show.LayoutKey = "X=1;Y=4"
         Me.CS_LBL_S_Show.Name = "CS_LBL_S_Show"
         Me.CS_LBL_S_Show.Size = New System.Drawing.Size(80, 20)
-        Me.CS_LBL_S_Show.ST = "CS_CHK_S_Show"
-        Me.CS_LBL_S_Show.SZ = New System.Drawing.Size(80, 20)
+        Me.CS_LBL_S_Show.SourceText = "CS_CHK_S_Show"
+        Me.CS_LBL_S_Show.NominalSize = New System.Drawing.Size(80, 20)
         Me.CS_LBL_S_Show.TabIndex = 100
         Me.CS_LBL_S_Show.Tag = ""
         Me.CS_LBL_S_Show.Text = "Anzeigen:"
@@ -831,22 +831,22 @@ Partial Public Class CncSettingsDialog
         '
         Me.CS_UD_S_Raw_CP.Auto = False
         Me.CS_UD_S_Raw_CP.BackColor = System.Drawing.Color.White
-        Me.CS_UD_S_Raw_CP.CT = "S_Calib"
+        Me.CS_UD_S_Raw_CP.ConfigText = "S_Calib"
         Me.CS_UD_S_Raw_CP.Custom_Format = ""
-        Me.CS_UD_S_Raw_CP.Def = 0.0R
+        Me.CS_UD_S_Raw_CP.DefaultValue = 0.0R
         Me.CS_UD_S_Raw_CP.Inc = -1.0R
         Me.CS_UD_S_Raw_CP.Location = New System.Drawing.Point(240, 40)
-        Me.CS_UD_S_Raw_CP.LYO = "X=4;Y=3"
+        Me.CS_UD_S_Raw_CP.LayoutKey = "X=4;Y=3"
         Me.CS_UD_S_Raw_CP.Margin = New System.Windows.Forms.Padding(5)
         Me.CS_UD_S_Raw_CP.Max = 20.0R
         Me.CS_UD_S_Raw_CP.Min = -20.0R
         Me.CS_UD_S_Raw_CP.Name = "CS_UD_S_Raw_CP"
-        Me.CS_UD_S_Raw_CP.OPS = ""
+        Me.CS_UD_S_Raw_CP.Options = ""
         Me.CS_UD_S_Raw_CP.Size = New System.Drawing.Size(80, 20)
-        Me.CS_UD_S_Raw_CP.ST = "CS_UD_S_Raw_CP"
+        Me.CS_UD_S_Raw_CP.SourceText = "CS_UD_S_Raw_CP"
         Me.CS_UD_S_Raw_CP.Stellen = 2
         Me.CS_UD_S_Raw_CP.Steps = False
-        Me.CS_UD_S_Raw_CP.SZ = New System.Drawing.Size(80, 20)
+        Me.CS_UD_S_Raw_CP.NominalSize = New System.Drawing.Size(80, 20)
         Me.CS_UD_S_Raw_CP.TabIndex = 100
         Me.CS_UD_S_Raw_CP.Tag = ""
         Me.CS_UD_S_Raw_CP.Unit = Unit2.Prozent
@@ -856,22 +856,22 @@ Partial Public Class CncSettingsDialog
         '
         Me.CS_UD_S_Raw_CA.Auto = False
         Me.CS_UD_S_Raw_CA.BackColor = System.Drawing.Color.White
-        Me.CS_UD_S_Raw_CA.CT = "S_Calib"
+        Me.CS_UD_S_Raw_CA.ConfigText = "S_Calib"
         Me.CS_UD_S_Raw_CA.Custom_Format = ""
-        Me.CS_UD_S_Raw_CA.Def = 0.0R
+        Me.CS_UD_S_Raw_CA.DefaultValue = 0.0R
         Me.CS_UD_S_Raw_CA.Inc = -1.0R
         Me.CS_UD_S_Raw_CA.Location = New System.Drawing.Point(160, 40)
-        Me.CS_UD_S_Raw_CA.LYO = "X=3;Y=3"
+        Me.CS_UD_S_Raw_CA.LayoutKey = "X=3;Y=3"
         Me.CS_UD_S_Raw_CA.Margin = New System.Windows.Forms.Padding(5)
         Me.CS_UD_S_Raw_CA.Max = 1000000.0R
         Me.CS_UD_S_Raw_CA.Min = -1000000.0R
         Me.CS_UD_S_Raw_CA.Name = "CS_UD_S_Raw_CA"
-        Me.CS_UD_S_Raw_CA.OPS = ""
+        Me.CS_UD_S_Raw_CA.Options = ""
         Me.CS_UD_S_Raw_CA.Size = New System.Drawing.Size(80, 20)
-        Me.CS_UD_S_Raw_CA.ST = "CS_UD_S_Raw_CA"
+        Me.CS_UD_S_Raw_CA.SourceText = "CS_UD_S_Raw_CA"
         Me.CS_UD_S_Raw_CA.Stellen = -1
         Me.CS_UD_S_Raw_CA.Steps = False
-        Me.CS_UD_S_Raw_CA.SZ = New System.Drawing.Size(80, 20)
+        Me.CS_UD_S_Raw_CA.NominalSize = New System.Drawing.Size(80, 20)
         Me.CS_UD_S_Raw_CA.TabIndex = 100
         Me.CS_UD_S_Raw_CA.Tag = ""
         Me.CS_UD_S_Raw_CA.Unit = Unit2.Float_4
@@ -881,17 +881,17 @@ Partial Public Class CncSettingsDialog
         '
         Me.CS_EDT_S_Unit.BackColor = System.Drawing.Color.White
         Me.CS_EDT_S_Unit.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.CS_EDT_S_Unit.CT = "S_Unit"
+        Me.CS_EDT_S_Unit.ConfigText = "S_Unit"
         Me.CS_EDT_S_Unit.Font = New System.Drawing.Font("Segoe UI", 10.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel)
         Me.CS_EDT_S_Unit.ForeColor = System.Drawing.Color.Black
         Me.CS_EDT_S_Unit.Linecount = 1
         Me.CS_EDT_S_Unit.Location = New System.Drawing.Point(80, 138)
-        Me.CS_EDT_S_Unit.LYO = "X=2;Y=10"
+        Me.CS_EDT_S_Unit.LayoutKey = "X=2;Y=10"
         Me.CS_EDT_S_Unit.Name = "CS_EDT_S_Unit"
-        Me.CS_EDT_S_Unit.OPS = ""
+        Me.CS_EDT_S_Unit.Options = ""
         Me.CS_EDT_S_Unit.Size = New System.Drawing.Size(80, 20)
-        Me.CS_EDT_S_Unit.ST = "CS_EDT_S_Unit"
-        Me.CS_EDT_S_Unit.SZ = New System.Drawing.Size(80, 20)
+        Me.CS_EDT_S_Unit.SourceText = "CS_EDT_S_Unit"
+        Me.CS_EDT_S_Unit.NominalSize = New System.Drawing.Size(80, 20)
         Me.CS_EDT_S_Unit.TabIndex = 100
         Me.CS_EDT_S_Unit.Tag = ""
         Me.CS_EDT_S_Unit.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
@@ -899,15 +899,15 @@ Partial Public Class CncSettingsDialog
         '
         'CS_LBL_S_Unit
         '
-        Me.CS_LBL_S_Unit.CT = ""
+        Me.CS_LBL_S_Unit.ConfigText = ""
         Me.CS_LBL_S_Unit.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CS_LBL_S_Unit.ForeColor = System.Drawing.Color.Black
         Me.CS_LBL_S_Unit.Location = New System.Drawing.Point(0, 138)
-        Me.CS_LBL_S_Unit.LYO = "X=1;Y=10"
+        Me.CS_LBL_S_Unit.LayoutKey = "X=1;Y=10"
         Me.CS_LBL_S_Unit.Name = "CS_LBL_S_Unit"
         Me.CS_LBL_S_Unit.Size = New System.Drawing.Size(80, 20)
-        Me.CS_LBL_S_Unit.ST = "CS_EDT_S_Unit"
-        Me.CS_LBL_S_Unit.SZ = New System.Drawing.Size(80, 20)
+        Me.CS_LBL_S_Unit.SourceText = "CS_EDT_S_Unit"
+        Me.CS_LBL_S_Unit.NominalSize = New System.Drawing.Size(80, 20)
         Me.CS_LBL_S_Unit.TabIndex = 100
         Me.CS_LBL_S_Unit.Tag = ""
         Me.CS_LBL_S_Unit.Text = "Messwert Formatierung:"
@@ -916,15 +916,15 @@ Partial Public Class CncSettingsDialog
         '
         'CS_LBL_S_Conversion
         '
-        Me.CS_LBL_S_Conversion.CT = ""
+        Me.CS_LBL_S_Conversion.ConfigText = ""
         Me.CS_LBL_S_Conversion.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CS_LBL_S_Conversion.ForeColor = System.Drawing.Color.Black
         Me.CS_LBL_S_Conversion.Location = New System.Drawing.Point(0, 197)
-        Me.CS_LBL_S_Conversion.LYO = "X=1;Y=14"
+        Me.CS_LBL_S_Conversion.LayoutKey = "X=1;Y=14"
         Me.CS_LBL_S_Conversion.Name = "CS_LBL_S_Conversion"
         Me.CS_LBL_S_Conversion.Size = New System.Drawing.Size(80, 20)
-        Me.CS_LBL_S_Conversion.ST = "CS_LST_S_Conversion"
-        Me.CS_LBL_S_Conversion.SZ = New System.Drawing.Size(80, 20)
+        Me.CS_LBL_S_Conversion.SourceText = "CS_LST_S_Conversion"
+        Me.CS_LBL_S_Conversion.NominalSize = New System.Drawing.Size(80, 20)
         Me.CS_LBL_S_Conversion.TabIndex = 100
         Me.CS_LBL_S_Conversion.Tag = ""
         Me.CS_LBL_S_Conversion.Text = "Umrechnungstabelle:"
@@ -933,15 +933,15 @@ Partial Public Class CncSettingsDialog
         '
         'CS_LBL_S_Preset
         '
-        Me.CS_LBL_S_Preset.CT = ""
+        Me.CS_LBL_S_Preset.ConfigText = ""
         Me.CS_LBL_S_Preset.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CS_LBL_S_Preset.ForeColor = System.Drawing.Color.Black
         Me.CS_LBL_S_Preset.Location = New System.Drawing.Point(0, 100)
-        Me.CS_LBL_S_Preset.LYO = "X=1;Y=8"
+        Me.CS_LBL_S_Preset.LayoutKey = "X=1;Y=8"
         Me.CS_LBL_S_Preset.Name = "CS_LBL_S_Preset"
         Me.CS_LBL_S_Preset.Size = New System.Drawing.Size(80, 20)
-        Me.CS_LBL_S_Preset.ST = "CS_LST_S_Preset"
-        Me.CS_LBL_S_Preset.SZ = New System.Drawing.Size(80, 20)
+        Me.CS_LBL_S_Preset.SourceText = "CS_LST_S_Preset"
+        Me.CS_LBL_S_Preset.NominalSize = New System.Drawing.Size(80, 20)
         Me.CS_LBL_S_Preset.TabIndex = 100
         Me.CS_LBL_S_Preset.Tag = ""
         Me.CS_LBL_S_Preset.Text = "Sensorvoreinstellung:"
@@ -951,44 +951,44 @@ Partial Public Class CncSettingsDialog
         'CS_LST_S_Preset
         '
         Me.CS_LST_S_Preset.BackColor = System.Drawing.Color.White
-        Me.CS_LST_S_Preset.CT = "CS_LST_S_Preset"
+        Me.CS_LST_S_Preset.ConfigText = "CS_LST_S_Preset"
         Me.CS_LST_S_Preset.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CS_LST_S_Preset.ForeColor = System.Drawing.Color.Black
         Me.CS_LST_S_Preset.Items = ""
         Me.CS_LST_S_Preset.Location = New System.Drawing.Point(80, 100)
-        Me.CS_LST_S_Preset.LYO = "X=2;Y=8;L=3"
+        Me.CS_LST_S_Preset.LayoutKey = "X=2;Y=8;L=3"
         Me.CS_LST_S_Preset.Margin = New System.Windows.Forms.Padding(5)
         Me.CS_LST_S_Preset.Name = "CS_LST_S_Preset"
         Me.CS_LST_S_Preset.Size = New System.Drawing.Size(80, 20)
-        Me.CS_LST_S_Preset.ST = "CS_LST_S_Preset"
-        Me.CS_LST_S_Preset.SZ = New System.Drawing.Size(80, 20)
+        Me.CS_LST_S_Preset.SourceText = "CS_LST_S_Preset"
+        Me.CS_LST_S_Preset.NominalSize = New System.Drawing.Size(80, 20)
         Me.CS_LST_S_Preset.TabIndex = 100
         Me.CS_LST_S_Preset.TabStop = False
         Me.CS_LST_S_Preset.Tag = ""
-        Me.CS_LST_S_Preset.Typ = ResourceKind.Normal
+        Me.CS_LST_S_Preset.Kind = ResourceKind.Normal
         Me.CS_LST_S_Preset.Visible = False
         '
         'CS_UD_S_Value
         '
         Me.CS_UD_S_Value.Auto = False
         Me.CS_UD_S_Value.BackColor = System.Drawing.Color.White
-        Me.CS_UD_S_Value.CT = ""
+        Me.CS_UD_S_Value.ConfigText = ""
         Me.CS_UD_S_Value.Custom_Format = ""
-        Me.CS_UD_S_Value.Def = 0.0R
+        Me.CS_UD_S_Value.DefaultValue = 0.0R
         Me.CS_UD_S_Value.Enabled = False
         Me.CS_UD_S_Value.Inc = -1.0R
         Me.CS_UD_S_Value.Location = New System.Drawing.Point(80, 119)
-        Me.CS_UD_S_Value.LYO = "X=2;Y=9"
+        Me.CS_UD_S_Value.LayoutKey = "X=2;Y=9"
         Me.CS_UD_S_Value.Margin = New System.Windows.Forms.Padding(5)
         Me.CS_UD_S_Value.Max = 1000000.0R
         Me.CS_UD_S_Value.Min = -1000000.0R
         Me.CS_UD_S_Value.Name = "CS_UD_S_Value"
-        Me.CS_UD_S_Value.OPS = ""
+        Me.CS_UD_S_Value.Options = ""
         Me.CS_UD_S_Value.Size = New System.Drawing.Size(80, 20)
-        Me.CS_UD_S_Value.ST = "CS_UD_S_Value"
+        Me.CS_UD_S_Value.SourceText = "CS_UD_S_Value"
         Me.CS_UD_S_Value.Stellen = -1
         Me.CS_UD_S_Value.Steps = False
-        Me.CS_UD_S_Value.SZ = New System.Drawing.Size(80, 20)
+        Me.CS_UD_S_Value.NominalSize = New System.Drawing.Size(80, 20)
         Me.CS_UD_S_Value.TabIndex = 0
         Me.CS_UD_S_Value.TabStop = False
         Me.CS_UD_S_Value.Tag = ""
@@ -997,15 +997,15 @@ Partial Public Class CncSettingsDialog
         '
         'CS_LBL_S_Value
         '
-        Me.CS_LBL_S_Value.CT = ""
+        Me.CS_LBL_S_Value.ConfigText = ""
         Me.CS_LBL_S_Value.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CS_LBL_S_Value.ForeColor = System.Drawing.Color.Black
         Me.CS_LBL_S_Value.Location = New System.Drawing.Point(0, 119)
-        Me.CS_LBL_S_Value.LYO = "X=1;Y=9"
+        Me.CS_LBL_S_Value.LayoutKey = "X=1;Y=9"
         Me.CS_LBL_S_Value.Name = "CS_LBL_S_Value"
         Me.CS_LBL_S_Value.Size = New System.Drawing.Size(80, 20)
-        Me.CS_LBL_S_Value.ST = "CS_UD_S_Value"
-        Me.CS_LBL_S_Value.SZ = New System.Drawing.Size(80, 20)
+        Me.CS_LBL_S_Value.SourceText = "CS_UD_S_Value"
+        Me.CS_LBL_S_Value.NominalSize = New System.Drawing.Size(80, 20)
         Me.CS_LBL_S_Value.TabIndex = 100
         Me.CS_LBL_S_Value.Tag = ""
         Me.CS_LBL_S_Value.Text = "Messwert:"
@@ -1016,23 +1016,23 @@ Partial Public Class CncSettingsDialog
         '
         Me.CS_UD_S_Raw.Auto = False
         Me.CS_UD_S_Raw.BackColor = System.Drawing.Color.White
-        Me.CS_UD_S_Raw.CT = ""
+        Me.CS_UD_S_Raw.ConfigText = ""
         Me.CS_UD_S_Raw.Custom_Format = ""
-        Me.CS_UD_S_Raw.Def = 0.0R
+        Me.CS_UD_S_Raw.DefaultValue = 0.0R
         Me.CS_UD_S_Raw.Enabled = False
         Me.CS_UD_S_Raw.Inc = -1.0R
         Me.CS_UD_S_Raw.Location = New System.Drawing.Point(80, 41)
-        Me.CS_UD_S_Raw.LYO = "X=2;Y=3"
+        Me.CS_UD_S_Raw.LayoutKey = "X=2;Y=3"
         Me.CS_UD_S_Raw.Margin = New System.Windows.Forms.Padding(5)
         Me.CS_UD_S_Raw.Max = 1000000.0R
         Me.CS_UD_S_Raw.Min = -1000000.0R
         Me.CS_UD_S_Raw.Name = "CS_UD_S_Raw"
-        Me.CS_UD_S_Raw.OPS = ""
+        Me.CS_UD_S_Raw.Options = ""
         Me.CS_UD_S_Raw.Size = New System.Drawing.Size(80, 20)
-        Me.CS_UD_S_Raw.ST = "CS_UD_S_Raw"
+        Me.CS_UD_S_Raw.SourceText = "CS_UD_S_Raw"
         Me.CS_UD_S_Raw.Stellen = -1
         Me.CS_UD_S_Raw.Steps = False
-        Me.CS_UD_S_Raw.SZ = New System.Drawing.Size(80, 20)
+        Me.CS_UD_S_Raw.NominalSize = New System.Drawing.Size(80, 20)
         Me.CS_UD_S_Raw.TabIndex = 0
         Me.CS_UD_S_Raw.TabStop = False
         Me.CS_UD_S_Raw.Tag = ""
@@ -1041,15 +1041,15 @@ Partial Public Class CncSettingsDialog
         '
         'CS_LBL_S_Raw
         '
-        Me.CS_LBL_S_Raw.CT = ""
+        Me.CS_LBL_S_Raw.ConfigText = ""
         Me.CS_LBL_S_Raw.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CS_LBL_S_Raw.ForeColor = System.Drawing.Color.Black
         Me.CS_LBL_S_Raw.Location = New System.Drawing.Point(0, 41)
-        Me.CS_LBL_S_Raw.LYO = "X=1;Y=3"
+        Me.CS_LBL_S_Raw.LayoutKey = "X=1;Y=3"
         Me.CS_LBL_S_Raw.Name = "CS_LBL_S_Raw"
         Me.CS_LBL_S_Raw.Size = New System.Drawing.Size(80, 20)
-        Me.CS_LBL_S_Raw.ST = "CS_UD_S_Raw"
-        Me.CS_LBL_S_Raw.SZ = New System.Drawing.Size(80, 20)
+        Me.CS_LBL_S_Raw.SourceText = "CS_UD_S_Raw"
+        Me.CS_LBL_S_Raw.NominalSize = New System.Drawing.Size(80, 20)
         Me.CS_LBL_S_Raw.TabIndex = 100
         Me.CS_LBL_S_Raw.Tag = ""
         Me.CS_LBL_S_Raw.Text = "Sensor Roh-Signal:"
@@ -1058,7 +1058,7 @@ Partial Public Class CncSettingsDialog
         '
         'CS_LBL_S_Typ
         '
-        Me.CS_LBL_S_Typ.CT = ""
+        Me.CS_LBL_S_Typ.ConfigText = ""
         Me.CS_LBL_S_Typ.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CS_LBL_S_Typ.ForeColor = System.Drawing.Color.Black
     End Sub

@@ -686,49 +686,49 @@ Partial Class CncSettingsDialog
         Me.CS_LBL_Spindle_Preset.Visible = False
         'CS_CHK_Spindle_F
         Me.CS_CHK_Spindle_F.BackColor = System.Drawing.Color.White
-        Me.CS_CHK_Spindle_F.CT = ""
+        Me.CS_CHK_Spindle_F.ConfigText = ""
         Me.CS_CHK_Spindle_F.DefaultChecked = False
         Me.CS_CHK_Spindle_F.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel)
         Me.CS_CHK_Spindle_F.ForeColor = System.Drawing.Color.Black
         Me.CS_CHK_Spindle_F.Location = New System.Drawing.Point(0, 40)
-        Me.CS_CHK_Spindle_F.LYO = "X=1;Y=3;L=2"
+        Me.CS_CHK_Spindle_F.LayoutKey = "X=1;Y=3;L=2"
         Me.CS_CHK_Spindle_F.Margin = New System.Windows.Forms.Padding(4)
         Me.CS_CHK_Spindle_F.Name = "CS_CHK_Spindle_F"
         Me.CS_CHK_Spindle_F.Size = New System.Drawing.Size(80, 20)
-        Me.CS_CHK_Spindle_F.ST = "CS_CHK_Spindle_F"
-        Me.CS_CHK_Spindle_F.SZ = New System.Drawing.Size(80, 20)
+        Me.CS_CHK_Spindle_F.SourceText = "CS_CHK_Spindle_F"
+        Me.CS_CHK_Spindle_F.NominalSize = New System.Drawing.Size(80, 20)
         Me.CS_CHK_Spindle_F.TabIndex = 100
         Me.CS_CHK_Spindle_F.TabStop = False
         Me.CS_CHK_Spindle_F.Visible = False
         'CS_CHK_Spindle_On_Off
         Me.CS_CHK_Spindle_On_Off.BackColor = System.Drawing.Color.White
-        Me.CS_CHK_Spindle_On_Off.CT = ""
+        Me.CS_CHK_Spindle_On_Off.ConfigText = ""
         Me.CS_CHK_Spindle_On_Off.DefaultChecked = False
         Me.CS_CHK_Spindle_On_Off.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel)
         Me.CS_CHK_Spindle_On_Off.ForeColor = System.Drawing.Color.Black
         Me.CS_CHK_Spindle_On_Off.Location = New System.Drawing.Point(0, 20)
-        Me.CS_CHK_Spindle_On_Off.LYO = "X=1;Y=2;L=2"
+        Me.CS_CHK_Spindle_On_Off.LayoutKey = "X=1;Y=2;L=2"
         Me.CS_CHK_Spindle_On_Off.Margin = New System.Windows.Forms.Padding(4)
         Me.CS_CHK_Spindle_On_Off.Name = "CS_CHK_Spindle_On_Off"
         Me.CS_CHK_Spindle_On_Off.Size = New System.Drawing.Size(80, 20)
-        Me.CS_CHK_Spindle_On_Off.ST = "CS_CHK_Spindle_On_Off"
-        Me.CS_CHK_Spindle_On_Off.SZ = New System.Drawing.Size(80, 20)
+        Me.CS_CHK_Spindle_On_Off.SourceText = "CS_CHK_Spindle_On_Off"
+        Me.CS_CHK_Spindle_On_Off.NominalSize = New System.Drawing.Size(80, 20)
         Me.CS_CHK_Spindle_On_Off.TabIndex = 100
         Me.CS_CHK_Spindle_On_Off.TabStop = False
         Me.CS_CHK_Spindle_On_Off.Visible = False
         'CS_LST_Spindle_Preset
         Me.CS_LST_Spindle_Preset.BackColor = System.Drawing.Color.White
-        Me.CS_LST_Spindle_Preset.CT = "Spindle Preset"
+        Me.CS_LST_Spindle_Preset.ConfigText = "Spindle Preset"
         Me.CS_LST_Spindle_Preset.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CS_LST_Spindle_Preset.ForeColor = System.Drawing.Color.Black
         Me.CS_LST_Spindle_Preset.Items = ""
         Me.CS_LST_Spindle_Preset.Location = New System.Drawing.Point(80, 0)
-        Me.CS_LST_Spindle_Preset.LYO = "X=2;Y=1"
+        Me.CS_LST_Spindle_Preset.LayoutKey = "X=2;Y=1"
         Me.CS_LST_Spindle_Preset.Margin = New System.Windows.Forms.Padding(5)
         Me.CS_LST_Spindle_Preset.Name = "CS_LST_Spindle_Preset"
         Me.CS_LST_Spindle_Preset.Size = New System.Drawing.Size(80, 20)
-        Me.CS_LST_Spindle_Preset.ST = "CS_LST_Spindle_Preset"
-        Me.CS_LST_Spindle_Preset.SZ = New System.Drawing.Size(80, 20)
+        Me.CS_LST_Spindle_Preset.SourceText = "CS_LST_Spindle_Preset"
+        Me.CS_LST_Spindle_Preset.NominalSize = New System.Drawing.Size(80, 20)
         Me.CS_LST_Spindle_Preset.TabIndex = 100
         Me.CS_LST_Spindle_Preset.TabStop = False
         Me.CS_LST_Spindle_Preset.Tag = ""
@@ -737,22 +737,22 @@ Partial Class CncSettingsDialog
         'CS_UD_PWM_Min
         Me.CS_UD_PWM_Min.Auto = False
         Me.CS_UD_PWM_Min.BackColor = System.Drawing.Color.White
-        Me.CS_UD_PWM_Min.CT = ""
+        Me.CS_UD_PWM_Min.ConfigText = ""
         Me.CS_UD_PWM_Min.Custom_Format = ""
         Me.CS_UD_PWM_Min.DefaultValue = 0.0R
         Me.CS_UD_PWM_Min.Inc = -1.0R
         Me.CS_UD_PWM_Min.Location = New System.Drawing.Point(80, 139)
-        Me.CS_UD_PWM_Min.LYO = "X=2;Y=8"
+        Me.CS_UD_PWM_Min.LayoutKey = "X=2;Y=8"
         Me.CS_UD_PWM_Min.Margin = New System.Windows.Forms.Padding(5)
         Me.CS_UD_PWM_Min.Max = 99.0R
         Me.CS_UD_PWM_Min.Min = 0.0R
         Me.CS_UD_PWM_Min.Name = "CS_UD_PWM_Min"
         Me.CS_UD_PWM_Min.Options = ""
         Me.CS_UD_PWM_Min.Size = New System.Drawing.Size(80, 20)
-        Me.CS_UD_PWM_Min.ST = "CS_UD_PWM_Min"
+        Me.CS_UD_PWM_Min.SourceText = "CS_UD_PWM_Min"
         Me.CS_UD_PWM_Min.Stellen = -1
         Me.CS_UD_PWM_Min.Steps = True
-        Me.CS_UD_PWM_Min.SZ = New System.Drawing.Size(80, 20)
+        Me.CS_UD_PWM_Min.NominalSize = New System.Drawing.Size(80, 20)
         Me.CS_UD_PWM_Min.TabIndex = 100
         Me.CS_UD_PWM_Min.Tag = ""
         Me.CS_UD_PWM_Min.Unit = Unit2.Prozent
@@ -760,39 +760,39 @@ Partial Class CncSettingsDialog
         'CS_UD_PWM_Max
         Me.CS_UD_PWM_Max.Auto = False
         Me.CS_UD_PWM_Max.BackColor = System.Drawing.Color.White
-        Me.CS_UD_PWM_Max.CT = ""
+        Me.CS_UD_PWM_Max.ConfigText = ""
         Me.CS_UD_PWM_Max.Custom_Format = ""
         Me.CS_UD_PWM_Max.DefaultValue = 100.0R
         Me.CS_UD_PWM_Max.Inc = -1.0R
         Me.CS_UD_PWM_Max.Location = New System.Drawing.Point(80, 160)
-        Me.CS_UD_PWM_Max.LYO = "X=2;Y=9"
+        Me.CS_UD_PWM_Max.LayoutKey = "X=2;Y=9"
         Me.CS_UD_PWM_Max.Margin = New System.Windows.Forms.Padding(5)
         Me.CS_UD_PWM_Max.Max = 100.0R
         Me.CS_UD_PWM_Max.Min = 1.0R
         Me.CS_UD_PWM_Max.Name = "CS_UD_PWM_Max"
         Me.CS_UD_PWM_Max.Options = ""
         Me.CS_UD_PWM_Max.Size = New System.Drawing.Size(80, 20)
-        Me.CS_UD_PWM_Max.ST = "CS_UD_PWM_Max"
+        Me.CS_UD_PWM_Max.SourceText = "CS_UD_PWM_Max"
         Me.CS_UD_PWM_Max.Stellen = -1
         Me.CS_UD_PWM_Max.Steps = True
-        Me.CS_UD_PWM_Max.SZ = New System.Drawing.Size(80, 20)
+        Me.CS_UD_PWM_Max.NominalSize = New System.Drawing.Size(80, 20)
         Me.CS_UD_PWM_Max.TabIndex = 100
         Me.CS_UD_PWM_Max.Tag = ""
         Me.CS_UD_PWM_Max.Unit = Unit2.Prozent
         Me.CS_UD_PWM_Max.Visible = False
         'CS_LST_PWM_Prescaler
         Me.CS_LST_PWM_Prescaler.BackColor = System.Drawing.Color.White
-        Me.CS_LST_PWM_Prescaler.CT = "PWM Prescaler"
+        Me.CS_LST_PWM_Prescaler.ConfigText = "PWM Prescaler"
         Me.CS_LST_PWM_Prescaler.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CS_LST_PWM_Prescaler.ForeColor = System.Drawing.Color.Black
         Me.CS_LST_PWM_Prescaler.Items = ""
         Me.CS_LST_PWM_Prescaler.Location = New System.Drawing.Point(80, 120)
-        Me.CS_LST_PWM_Prescaler.LYO = "X=2;Y=7;ALIGN=R"
+        Me.CS_LST_PWM_Prescaler.LayoutKey = "X=2;Y=7;ALIGN=R"
         Me.CS_LST_PWM_Prescaler.Margin = New System.Windows.Forms.Padding(5)
         Me.CS_LST_PWM_Prescaler.Name = "CS_LST_PWM_Prescaler"
         Me.CS_LST_PWM_Prescaler.Size = New System.Drawing.Size(80, 20)
-        Me.CS_LST_PWM_Prescaler.ST = "CS_LST_PWM_Prescaler"
-        Me.CS_LST_PWM_Prescaler.SZ = New System.Drawing.Size(80, 20)
+        Me.CS_LST_PWM_Prescaler.SourceText = "CS_LST_PWM_Prescaler"
+        Me.CS_LST_PWM_Prescaler.NominalSize = New System.Drawing.Size(80, 20)
         Me.CS_LST_PWM_Prescaler.TabIndex = 100
         Me.CS_LST_PWM_Prescaler.TabStop = False
         Me.CS_LST_PWM_Prescaler.Tag = ""
@@ -800,39 +800,39 @@ Partial Class CncSettingsDialog
         Me.CS_LST_PWM_Prescaler.Visible = False
         'CS_CHK_Spindle_Invert
         Me.CS_CHK_Spindle_Invert.BackColor = System.Drawing.Color.White
-        Me.CS_CHK_Spindle_Invert.CT = ""
+        Me.CS_CHK_Spindle_Invert.ConfigText = ""
         Me.CS_CHK_Spindle_Invert.DefaultChecked = False
         Me.CS_CHK_Spindle_Invert.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel)
         Me.CS_CHK_Spindle_Invert.ForeColor = System.Drawing.Color.Black
         Me.CS_CHK_Spindle_Invert.Location = New System.Drawing.Point(0, 200)
-        Me.CS_CHK_Spindle_Invert.LYO = "X=1;Y=11;L=2"
+        Me.CS_CHK_Spindle_Invert.LayoutKey = "X=1;Y=11;L=2"
         Me.CS_CHK_Spindle_Invert.Margin = New System.Windows.Forms.Padding(4)
         Me.CS_CHK_Spindle_Invert.Name = "CS_CHK_Spindle_Invert"
         Me.CS_CHK_Spindle_Invert.Size = New System.Drawing.Size(80, 20)
-        Me.CS_CHK_Spindle_Invert.ST = "CS_CHK_Spindle_Invert"
-        Me.CS_CHK_Spindle_Invert.SZ = New System.Drawing.Size(80, 20)
+        Me.CS_CHK_Spindle_Invert.SourceText = "CS_CHK_Spindle_Invert"
+        Me.CS_CHK_Spindle_Invert.NominalSize = New System.Drawing.Size(80, 20)
         Me.CS_CHK_Spindle_Invert.TabIndex = 100
         Me.CS_CHK_Spindle_Invert.TabStop = False
         Me.CS_CHK_Spindle_Invert.Visible = False
         'CS_UD_Spindle_Min
         Me.CS_UD_Spindle_Min.Auto = False
         Me.CS_UD_Spindle_Min.BackColor = System.Drawing.Color.White
-        Me.CS_UD_Spindle_Min.CT = ""
+        Me.CS_UD_Spindle_Min.ConfigText = ""
         Me.CS_UD_Spindle_Min.Custom_Format = ""
         Me.CS_UD_Spindle_Min.DefaultValue = 8000.0R
         Me.CS_UD_Spindle_Min.Inc = -1.0R
         Me.CS_UD_Spindle_Min.Location = New System.Drawing.Point(80, 80)
-        Me.CS_UD_Spindle_Min.LYO = "X=2;Y=5"
+        Me.CS_UD_Spindle_Min.LayoutKey = "X=2;Y=5"
         Me.CS_UD_Spindle_Min.Margin = New System.Windows.Forms.Padding(5)
         Me.CS_UD_Spindle_Min.Max = 100000.0R
         Me.CS_UD_Spindle_Min.Min = 0.0R
         Me.CS_UD_Spindle_Min.Name = "CS_UD_Spindle_Min"
         Me.CS_UD_Spindle_Min.Options = ""
         Me.CS_UD_Spindle_Min.Size = New System.Drawing.Size(80, 20)
-        Me.CS_UD_Spindle_Min.ST = "CS_UD_Spindle_Min"
+        Me.CS_UD_Spindle_Min.SourceText = "CS_UD_Spindle_Min"
         Me.CS_UD_Spindle_Min.Stellen = -1
         Me.CS_UD_Spindle_Min.Steps = True
-        Me.CS_UD_Spindle_Min.SZ = New System.Drawing.Size(80, 20)
+        Me.CS_UD_Spindle_Min.NominalSize = New System.Drawing.Size(80, 20)
         Me.CS_UD_Spindle_Min.TabIndex = 100
         Me.CS_UD_Spindle_Min.Tag = ""
         Me.CS_UD_Spindle_Min.Unit = Unit2.rpm
@@ -840,22 +840,22 @@ Partial Class CncSettingsDialog
         'CS_UD_Spindle_Max
         Me.CS_UD_Spindle_Max.Auto = False
         Me.CS_UD_Spindle_Max.BackColor = System.Drawing.Color.White
-        Me.CS_UD_Spindle_Max.CT = ""
+        Me.CS_UD_Spindle_Max.ConfigText = ""
         Me.CS_UD_Spindle_Max.Custom_Format = ""
         Me.CS_UD_Spindle_Max.DefaultValue = 24000.0R
         Me.CS_UD_Spindle_Max.Inc = -1.0R
         Me.CS_UD_Spindle_Max.Location = New System.Drawing.Point(80, 100)
-        Me.CS_UD_Spindle_Max.LYO = "X=2;Y=6"
+        Me.CS_UD_Spindle_Max.LayoutKey = "X=2;Y=6"
         Me.CS_UD_Spindle_Max.Margin = New System.Windows.Forms.Padding(5)
         Me.CS_UD_Spindle_Max.Max = 100000.0R
         Me.CS_UD_Spindle_Max.Min = 0.0R
         Me.CS_UD_Spindle_Max.Name = "CS_UD_Spindle_Max"
         Me.CS_UD_Spindle_Max.Options = ""
         Me.CS_UD_Spindle_Max.Size = New System.Drawing.Size(80, 20)
-        Me.CS_UD_Spindle_Max.ST = "CS_UD_Spindle_Max"
+        Me.CS_UD_Spindle_Max.SourceText = "CS_UD_Spindle_Max"
         Me.CS_UD_Spindle_Max.Stellen = -1
         Me.CS_UD_Spindle_Max.Steps = True
-        Me.CS_UD_Spindle_Max.SZ = New System.Drawing.Size(80, 20)
+        Me.CS_UD_Spindle_Max.NominalSize = New System.Drawing.Size(80, 20)
         Me.CS_UD_Spindle_Max.TabIndex = 100
         Me.CS_UD_Spindle_Max.Tag = ""
         Me.CS_UD_Spindle_Max.Unit = Unit2.rpm
@@ -863,37 +863,37 @@ Partial Class CncSettingsDialog
         'CS_UD_Spindle_Delay
         Me.CS_UD_Spindle_Delay.Auto = False
         Me.CS_UD_Spindle_Delay.BackColor = System.Drawing.Color.White
-        Me.CS_UD_Spindle_Delay.CT = ""
+        Me.CS_UD_Spindle_Delay.ConfigText = ""
         Me.CS_UD_Spindle_Delay.Custom_Format = ""
         Me.CS_UD_Spindle_Delay.DefaultValue = 0.5R
         Me.CS_UD_Spindle_Delay.Inc = -1.0R
         Me.CS_UD_Spindle_Delay.Location = New System.Drawing.Point(80, 60)
-        Me.CS_UD_Spindle_Delay.LYO = "X=2;Y=4"
+        Me.CS_UD_Spindle_Delay.LayoutKey = "X=2;Y=4"
         Me.CS_UD_Spindle_Delay.Margin = New System.Windows.Forms.Padding(5)
         Me.CS_UD_Spindle_Delay.Max = 20.0R
         Me.CS_UD_Spindle_Delay.Min = 0.0R
         Me.CS_UD_Spindle_Delay.Name = "CS_UD_Spindle_Delay"
         Me.CS_UD_Spindle_Delay.Options = ""
         Me.CS_UD_Spindle_Delay.Size = New System.Drawing.Size(80, 20)
-        Me.CS_UD_Spindle_Delay.ST = "CS_UD_Spindle_Delay"
+        Me.CS_UD_Spindle_Delay.SourceText = "CS_UD_Spindle_Delay"
         Me.CS_UD_Spindle_Delay.Stellen = -1
         Me.CS_UD_Spindle_Delay.Steps = True
-        Me.CS_UD_Spindle_Delay.SZ = New System.Drawing.Size(80, 20)
+        Me.CS_UD_Spindle_Delay.NominalSize = New System.Drawing.Size(80, 20)
         Me.CS_UD_Spindle_Delay.TabIndex = 100
         Me.CS_UD_Spindle_Delay.Tag = ""
         Me.CS_UD_Spindle_Delay.Unit = Unit2.s
         Me.CS_UD_Spindle_Delay.Visible = False
         'CS_CT_Info
         Me.CS_CT_Info.BackColor = System.Drawing.Color.White
-        Me.CS_CT_Info.CT = ""
+        Me.CS_CT_Info.ConfigText = ""
         Me.CS_CT_Info.Font = New System.Drawing.Font("Segoe UI", 13.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel)
         Me.CS_CT_Info.Location = New System.Drawing.Point(692, 1)
-        Me.CS_CT_Info.LYO = ""
+        Me.CS_CT_Info.LayoutKey = ""
         Me.CS_CT_Info.Name = "CS_CT_Info"
         Me.CS_CT_Info.Scrollbars = True
         Me.CS_CT_Info.Size = New System.Drawing.Size(120, 100)
-        Me.CS_CT_Info.ST = ""
-        Me.CS_CT_Info.SZ = New System.Drawing.Size(600, 300)
+        Me.CS_CT_Info.SourceText = ""
+        Me.CS_CT_Info.NominalSize = New System.Drawing.Size(600, 300)
         Me.CS_CT_Info.T_Refresh = Nothing
         Me.CS_CT_Info.TabIndex = 100
         Me.CS_CT_Info.TabStop = False
@@ -901,15 +901,15 @@ Partial Class CncSettingsDialog
         Me.CS_CT_Info.Visible = False
         'CS_TAB
         Me.CS_TAB.BackColor = System.Drawing.Color.LightGray
-        Me.CS_TAB.CT = "TAB"
+        Me.CS_TAB.ConfigText = "TAB"
         Me.CS_TAB.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CS_TAB.Location = New System.Drawing.Point(0, 0)
-        Me.CS_TAB.LYO = ""
+        Me.CS_TAB.LayoutKey = ""
         Me.CS_TAB.Margin = New System.Windows.Forms.Padding(2, 2, 2, 2)
         Me.CS_TAB.Name = "CS_TAB"
         Me.CS_TAB.Size = New System.Drawing.Size(300, 300)
-        Me.CS_TAB.ST = ""
-        Me.CS_TAB.SZ = New System.Drawing.Size(800, 600)
+        Me.CS_TAB.SourceText = ""
+        Me.CS_TAB.NominalSize = New System.Drawing.Size(800, 600)
         Me.CS_TAB.Tabcolor = System.Drawing.Color.White
         Me.CS_TAB.TabIndex = 100
         Me.CS_TAB.Tabs = resources.GetString("CS_TAB.Tabs")
@@ -935,7 +935,7 @@ Partial Class CncSettingsDialog
         Me.CS_PNL_Spindle.Controls.Add(Me.CS_CHK_Spindle_F)
         Me.CS_PNL_Spindle.Controls.Add(Me.CS_CHK_Spindle_On_Off)
         Me.CS_PNL_Spindle.Location = New System.Drawing.Point(389, 903)
-        Me.CS_PNL_Spindle.LYO = ""
+        Me.CS_PNL_Spindle.LayoutKey = ""
         Me.CS_PNL_Spindle.Name = "CS_PNL_Spindle"
         Me.CS_PNL_Spindle.Size = New System.Drawing.Size(160, 220)
         Me.CS_PNL_Spindle.TabIndex = 100
@@ -958,22 +958,22 @@ Partial Class CncSettingsDialog
         'CS_UD_RPM_CAL
         Me.CS_UD_RPM_CAL.Auto = False
         Me.CS_UD_RPM_CAL.BackColor = System.Drawing.Color.White
-        Me.CS_UD_RPM_CAL.CT = "RPM_CAL"
+        Me.CS_UD_RPM_CAL.ConfigText = "RPM_CAL"
         Me.CS_UD_RPM_CAL.Custom_Format = ""
         Me.CS_UD_RPM_CAL.DefaultValue = 0.0R
         Me.CS_UD_RPM_CAL.Inc = -1.0R
         Me.CS_UD_RPM_CAL.Location = New System.Drawing.Point(80, 180)
-        Me.CS_UD_RPM_CAL.LYO = "X=2;Y=10"
+        Me.CS_UD_RPM_CAL.LayoutKey = "X=2;Y=10"
         Me.CS_UD_RPM_CAL.Margin = New System.Windows.Forms.Padding(5)
         Me.CS_UD_RPM_CAL.Max = 500.0R
         Me.CS_UD_RPM_CAL.Min = -500.0R
         Me.CS_UD_RPM_CAL.Name = "CS_UD_RPM_CAL"
         Me.CS_UD_RPM_CAL.Options = ""
         Me.CS_UD_RPM_CAL.Size = New System.Drawing.Size(80, 20)
-        Me.CS_UD_RPM_CAL.ST = "CS_UD_RPM_CAL"
+        Me.CS_UD_RPM_CAL.SourceText = "CS_UD_RPM_CAL"
         Me.CS_UD_RPM_CAL.Stellen = -1
         Me.CS_UD_RPM_CAL.Steps = False
-        Me.CS_UD_RPM_CAL.SZ = New System.Drawing.Size(80, 20)
+        Me.CS_UD_RPM_CAL.NominalSize = New System.Drawing.Size(80, 20)
         Me.CS_UD_RPM_CAL.TabIndex = 102
         Me.CS_UD_RPM_CAL.Tag = ""
         Me.CS_UD_RPM_CAL.Unit = Unit2.None
@@ -986,7 +986,7 @@ Partial Class CncSettingsDialog
         Me.CS_PNL_Inputs.Controls.Add(Me.CS_LBL_I_Name)
         Me.CS_PNL_Inputs.Controls.Add(Me.CS_LBL_I_Funktion)
         Me.CS_PNL_Inputs.Location = New System.Drawing.Point(690, 309)
-        Me.CS_PNL_Inputs.LYO = ""
+        Me.CS_PNL_Inputs.LayoutKey = ""
         Me.CS_PNL_Inputs.Name = "CS_PNL_Inputs"
         Me.CS_PNL_Inputs.Size = New System.Drawing.Size(300, 40)
         Me.CS_PNL_Inputs.TabIndex = 100

@@ -40,7 +40,8 @@ Public Class Contour
                 End If
             Next
         Next
-        NO.Sort(Function(A As PathSegment, B As PathSegment) A.Number.CompareTo(B.Number))
+        ' A stable sort, so split parts of one piece keep their path order.
+        NO = NO.OrderBy(Function(x As PathSegment) x.Number).ToList()
 
         AddDebug(NO, Color.Green, 2, "")
 
@@ -144,7 +145,9 @@ Public Class Contour
         For I As Integer = 1 To Me.Segments.Count
             Dim B1 As PathSegment = SegmentAt(I)
             If B0.IsArc Then W += B0.Sweep
-            W += B0.TAN_End - B1.TAN_Start
+            ' Turn at the joint, folded into -180..180 so the turns of a closed path add up to
+            ' +-360.
+            W += _B_EXT.A180(B1.TAN_Start - B0.TAN_End)
             B0 = B1
         Next
         Return W < 0

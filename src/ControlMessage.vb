@@ -41,5 +41,12 @@ Public Enum ControlMessage As Byte
     Beenden
     DEBUG
     Force
+    Watchdog
+    CMD_Active
+    JOG
+    IO
+    SN_Mon
+    Simulieren_Jetzt
+    Modell_Neuberechnen
 End Enum
 End Namespace

@@ -73,17 +73,17 @@ Partial Class DLG_GE
         'GE_LST_L_DXF
         '
         Me.GE_LST_L_DXF.BackColor = System.Drawing.Color.White
-        Me.GE_LST_L_DXF.CT = ""
+        Me.GE_LST_L_DXF.ConfigText = ""
         Me.GE_LST_L_DXF.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.GE_LST_L_DXF.ForeColor = System.Drawing.Color.Black
         Me.GE_LST_L_DXF.Items = ""
         Me.GE_LST_L_DXF.Location = New System.Drawing.Point(50, 187)
-        Me.GE_LST_L_DXF.LYO = "X=2;Y=10;ALIGN=L"
+        Me.GE_LST_L_DXF.LayoutKey = "X=2;Y=10;ALIGN=L"
         Me.GE_LST_L_DXF.Margin = New System.Windows.Forms.Padding(5)
         Me.GE_LST_L_DXF.Name = "GE_LST_L_DXF"
         Me.GE_LST_L_DXF.Size = New System.Drawing.Size(100, 20)
-        Me.GE_LST_L_DXF.ST = "GE_LST_L_DXF"
-        Me.GE_LST_L_DXF.SZ = New System.Drawing.Size(100, 20)
+        Me.GE_LST_L_DXF.SourceText = "GE_LST_L_DXF"
+        Me.GE_LST_L_DXF.NominalSize = New System.Drawing.Size(100, 20)
         Me.GE_LST_L_DXF.TabIndex = 0
         Me.GE_LST_L_DXF.TabStop = False
         Me.GE_LST_L_DXF.Tag = ""
@@ -92,17 +92,17 @@ Partial Class DLG_GE
         'GE_LST_L_STL
         '
         Me.GE_LST_L_STL.BackColor = System.Drawing.Color.White
-        Me.GE_LST_L_STL.CT = ""
+        Me.GE_LST_L_STL.ConfigText = ""
         Me.GE_LST_L_STL.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.GE_LST_L_STL.ForeColor = System.Drawing.Color.Black
         Me.GE_LST_L_STL.Items = ""
         Me.GE_LST_L_STL.Location = New System.Drawing.Point(50, 207)
-        Me.GE_LST_L_STL.LYO = "X=2;Y=11;ALIGN=L"
+        Me.GE_LST_L_STL.LayoutKey = "X=2;Y=11;ALIGN=L"
         Me.GE_LST_L_STL.Margin = New System.Windows.Forms.Padding(5)
         Me.GE_LST_L_STL.Name = "GE_LST_L_STL"
         Me.GE_LST_L_STL.Size = New System.Drawing.Size(100, 20)
-        Me.GE_LST_L_STL.ST = "GE_LST_L_STL"
-        Me.GE_LST_L_STL.SZ = New System.Drawing.Size(100, 20)
+        Me.GE_LST_L_STL.SourceText = "GE_LST_L_STL"
+        Me.GE_LST_L_STL.NominalSize = New System.Drawing.Size(100, 20)
         Me.GE_LST_L_STL.TabIndex = 0
         Me.GE_LST_L_STL.TabStop = False
         Me.GE_LST_L_STL.Tag = ""
@@ -111,17 +111,17 @@ Partial Class DLG_GE
         'GE_LST_Sprache
         '
         Me.GE_LST_Sprache.BackColor = System.Drawing.Color.White
-        Me.GE_LST_Sprache.CT = "Sprache"
+        Me.GE_LST_Sprache.ConfigText = "Sprache"
         Me.GE_LST_Sprache.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.GE_LST_Sprache.ForeColor = System.Drawing.Color.Black
         Me.GE_LST_Sprache.Items = ""
         Me.GE_LST_Sprache.Location = New System.Drawing.Point(50, 0)
-        Me.GE_LST_Sprache.LYO = "X=2;Y=1;ALIGN=L"
+        Me.GE_LST_Sprache.LayoutKey = "X=2;Y=1;ALIGN=L"
         Me.GE_LST_Sprache.Margin = New System.Windows.Forms.Padding(5)
         Me.GE_LST_Sprache.Name = "GE_LST_Sprache"
         Me.GE_LST_Sprache.Size = New System.Drawing.Size(100, 20)
-        Me.GE_LST_Sprache.ST = "GE_LST_Sprache"
-        Me.GE_LST_Sprache.SZ = New System.Drawing.Size(100, 20)
+        Me.GE_LST_Sprache.SourceText = "GE_LST_Sprache"
+        Me.GE_LST_Sprache.NominalSize = New System.Drawing.Size(100, 20)
         Me.GE_LST_Sprache.TabIndex = 0
         Me.GE_LST_Sprache.TabStop = False
         Me.GE_LST_Sprache.Tag = ""
@@ -130,17 +130,17 @@ Partial Class DLG_GE
         'GE_LST_Cut_Dir
         '
         Me.GE_LST_Cut_Dir.BackColor = System.Drawing.Color.White
-        Me.GE_LST_Cut_Dir.CT = "Dir Change"
+        Me.GE_LST_Cut_Dir.ConfigText = "Dir Change"
         Me.GE_LST_Cut_Dir.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.GE_LST_Cut_Dir.ForeColor = System.Drawing.Color.Black
         Me.GE_LST_Cut_Dir.Items = "Gegenlauf;Gleichlauf"
         Me.GE_LST_Cut_Dir.Location = New System.Drawing.Point(50, 367)
-        Me.GE_LST_Cut_Dir.LYO = "X=2;Y=19;ALIGN=L"
+        Me.GE_LST_Cut_Dir.LayoutKey = "X=2;Y=19;ALIGN=L"
         Me.GE_LST_Cut_Dir.Margin = New System.Windows.Forms.Padding(5)
         Me.GE_LST_Cut_Dir.Name = "GE_LST_Cut_Dir"
         Me.GE_LST_Cut_Dir.Size = New System.Drawing.Size(100, 20)
-        Me.GE_LST_Cut_Dir.ST = "GE_LST_Cut_Dir"
-        Me.GE_LST_Cut_Dir.SZ = New System.Drawing.Size(100, 20)
+        Me.GE_LST_Cut_Dir.SourceText = "GE_LST_Cut_Dir"
+        Me.GE_LST_Cut_Dir.NominalSize = New System.Drawing.Size(100, 20)
         Me.GE_LST_Cut_Dir.TabIndex = 0
         Me.GE_LST_Cut_Dir.TabStop = False
         Me.GE_LST_Cut_Dir.Tag = ""
@@ -149,17 +149,17 @@ Partial Class DLG_GE
         'GE_LST_Z_Origin
         '
         Me.GE_LST_Z_Origin.BackColor = System.Drawing.Color.White
-        Me.GE_LST_Z_Origin.CT = ""
+        Me.GE_LST_Z_Origin.ConfigText = ""
         Me.GE_LST_Z_Origin.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.GE_LST_Z_Origin.ForeColor = System.Drawing.Color.Black
         Me.GE_LST_Z_Origin.Items = "Z0_top;Z0_bot"
         Me.GE_LST_Z_Origin.Location = New System.Drawing.Point(50, 387)
-        Me.GE_LST_Z_Origin.LYO = "X=2;Y=20;ALIGN=L"
+        Me.GE_LST_Z_Origin.LayoutKey = "X=2;Y=20;ALIGN=L"
         Me.GE_LST_Z_Origin.Margin = New System.Windows.Forms.Padding(5)
         Me.GE_LST_Z_Origin.Name = "GE_LST_Z_Origin"
         Me.GE_LST_Z_Origin.Size = New System.Drawing.Size(100, 20)
-        Me.GE_LST_Z_Origin.ST = "GE_LST_Z_Origin"
-        Me.GE_LST_Z_Origin.SZ = New System.Drawing.Size(100, 20)
+        Me.GE_LST_Z_Origin.SourceText = "GE_LST_Z_Origin"
+        Me.GE_LST_Z_Origin.NominalSize = New System.Drawing.Size(100, 20)
         Me.GE_LST_Z_Origin.TabIndex = 0
         Me.GE_LST_Z_Origin.TabStop = False
         Me.GE_LST_Z_Origin.Tag = ""
@@ -168,17 +168,17 @@ Partial Class DLG_GE
         'GE_LST_L_Calleza
         '
         Me.GE_LST_L_Calleza.BackColor = System.Drawing.Color.White
-        Me.GE_LST_L_Calleza.CT = "Unit Change"
+        Me.GE_LST_L_Calleza.ConfigText = "Unit Change"
         Me.GE_LST_L_Calleza.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.GE_LST_L_Calleza.ForeColor = System.Drawing.Color.Black
         Me.GE_LST_L_Calleza.Items = ""
         Me.GE_LST_L_Calleza.Location = New System.Drawing.Point(50, 147)
-        Me.GE_LST_L_Calleza.LYO = "X=2;Y=8;ALIGN=L"
+        Me.GE_LST_L_Calleza.LayoutKey = "X=2;Y=8;ALIGN=L"
         Me.GE_LST_L_Calleza.Margin = New System.Windows.Forms.Padding(5)
         Me.GE_LST_L_Calleza.Name = "GE_LST_L_Calleza"
         Me.GE_LST_L_Calleza.Size = New System.Drawing.Size(100, 20)
-        Me.GE_LST_L_Calleza.ST = "GE_LST_L_Calleza"
-        Me.GE_LST_L_Calleza.SZ = New System.Drawing.Size(100, 20)
+        Me.GE_LST_L_Calleza.SourceText = "GE_LST_L_Calleza"
+        Me.GE_LST_L_Calleza.NominalSize = New System.Drawing.Size(100, 20)
         Me.GE_LST_L_Calleza.TabIndex = 0
         Me.GE_LST_L_Calleza.TabStop = False
         Me.GE_LST_L_Calleza.Tag = ""
@@ -187,17 +187,17 @@ Partial Class DLG_GE
         'GE_LST_End
         '
         Me.GE_LST_End.BackColor = System.Drawing.Color.White
-        Me.GE_LST_End.CT = ""
+        Me.GE_LST_End.ConfigText = ""
         Me.GE_LST_End.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.GE_LST_End.ForeColor = System.Drawing.Color.Black
         Me.GE_LST_End.Items = "At_Zero;Above_Zero;Above_Last"
         Me.GE_LST_End.Location = New System.Drawing.Point(50, 427)
-        Me.GE_LST_End.LYO = "X=2;Y=22;ALIGN=L"
+        Me.GE_LST_End.LayoutKey = "X=2;Y=22;ALIGN=L"
         Me.GE_LST_End.Margin = New System.Windows.Forms.Padding(5)
         Me.GE_LST_End.Name = "GE_LST_End"
         Me.GE_LST_End.Size = New System.Drawing.Size(100, 20)
-        Me.GE_LST_End.ST = "GE_LST_End"
-        Me.GE_LST_End.SZ = New System.Drawing.Size(100, 20)
+        Me.GE_LST_End.SourceText = "GE_LST_End"
+        Me.GE_LST_End.NominalSize = New System.Drawing.Size(100, 20)
         Me.GE_LST_End.TabIndex = 0
         Me.GE_LST_End.TabStop = False
         Me.GE_LST_End.Tag = ""
@@ -206,17 +206,17 @@ Partial Class DLG_GE
         'GE_LST_Start
         '
         Me.GE_LST_Start.BackColor = System.Drawing.Color.White
-        Me.GE_LST_Start.CT = ""
+        Me.GE_LST_Start.ConfigText = ""
         Me.GE_LST_Start.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.GE_LST_Start.ForeColor = System.Drawing.Color.Black
         Me.GE_LST_Start.Items = "At_Zero;Above_Zero;Safe_Zero;Zero_Safe;Safe_First"
         Me.GE_LST_Start.Location = New System.Drawing.Point(50, 407)
-        Me.GE_LST_Start.LYO = "X=2;Y=21;ALIGN=L"
+        Me.GE_LST_Start.LayoutKey = "X=2;Y=21;ALIGN=L"
         Me.GE_LST_Start.Margin = New System.Windows.Forms.Padding(5)
         Me.GE_LST_Start.Name = "GE_LST_Start"
         Me.GE_LST_Start.Size = New System.Drawing.Size(100, 20)
-        Me.GE_LST_Start.ST = "GE_LST_Start"
-        Me.GE_LST_Start.SZ = New System.Drawing.Size(100, 20)
+        Me.GE_LST_Start.SourceText = "GE_LST_Start"
+        Me.GE_LST_Start.NominalSize = New System.Drawing.Size(100, 20)
         Me.GE_LST_Start.TabIndex = 0
         Me.GE_LST_Start.TabStop = False
         Me.GE_LST_Start.Tag = ""
@@ -225,17 +225,17 @@ Partial Class DLG_GE
         'GE_LST_F_Calleza
         '
         Me.GE_LST_F_Calleza.BackColor = System.Drawing.Color.White
-        Me.GE_LST_F_Calleza.CT = "Unit Change"
+        Me.GE_LST_F_Calleza.ConfigText = "Unit Change"
         Me.GE_LST_F_Calleza.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.GE_LST_F_Calleza.ForeColor = System.Drawing.Color.Black
         Me.GE_LST_F_Calleza.Items = ""
         Me.GE_LST_F_Calleza.Location = New System.Drawing.Point(50, 267)
-        Me.GE_LST_F_Calleza.LYO = "X=2;Y=14;ALIGN=L"
+        Me.GE_LST_F_Calleza.LayoutKey = "X=2;Y=14;ALIGN=L"
         Me.GE_LST_F_Calleza.Margin = New System.Windows.Forms.Padding(5)
         Me.GE_LST_F_Calleza.Name = "GE_LST_F_Calleza"
         Me.GE_LST_F_Calleza.Size = New System.Drawing.Size(100, 20)
-        Me.GE_LST_F_Calleza.ST = "GE_LST_F_Calleza"
-        Me.GE_LST_F_Calleza.SZ = New System.Drawing.Size(100, 20)
+        Me.GE_LST_F_Calleza.SourceText = "GE_LST_F_Calleza"
+        Me.GE_LST_F_Calleza.NominalSize = New System.Drawing.Size(100, 20)
         Me.GE_LST_F_Calleza.TabIndex = 0
         Me.GE_LST_F_Calleza.TabStop = False
         Me.GE_LST_F_Calleza.Tag = ""
@@ -245,23 +245,23 @@ Partial Class DLG_GE
         '
         Me.GE_UD_Clearance.Auto = False
         Me.GE_UD_Clearance.BackColor = System.Drawing.Color.White
-        Me.GE_UD_Clearance.CT = ""
+        Me.GE_UD_Clearance.ConfigText = ""
         Me.GE_UD_Clearance.Custom_Format = ""
         Me.GE_UD_Clearance.DefaultValue = 5.0R
         Me.GE_UD_Clearance.Font = New System.Drawing.Font("Segoe UI", 13.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel)
         Me.GE_UD_Clearance.Inc = -1.0R
         Me.GE_UD_Clearance.Location = New System.Drawing.Point(50, 327)
-        Me.GE_UD_Clearance.LYO = "X=2;Y=17;ALIGN=L"
+        Me.GE_UD_Clearance.LayoutKey = "X=2;Y=17;ALIGN=L"
         Me.GE_UD_Clearance.Margin = New System.Windows.Forms.Padding(5)
         Me.GE_UD_Clearance.Max = 1000.0R
         Me.GE_UD_Clearance.Min = 0.2R
         Me.GE_UD_Clearance.Name = "GE_UD_Clearance"
         Me.GE_UD_Clearance.Options = ""
         Me.GE_UD_Clearance.Size = New System.Drawing.Size(100, 20)
-        Me.GE_UD_Clearance.ST = "GE_UD_Clearance"
+        Me.GE_UD_Clearance.SourceText = "GE_UD_Clearance"
         Me.GE_UD_Clearance.Stellen = -1
         Me.GE_UD_Clearance.Steps = True
-        Me.GE_UD_Clearance.SZ = New System.Drawing.Size(100, 20)
+        Me.GE_UD_Clearance.NominalSize = New System.Drawing.Size(100, 20)
         Me.GE_UD_Clearance.TabIndex = 0
         Me.GE_UD_Clearance.TabStop = False
         Me.GE_UD_Clearance.Tag = ""
@@ -270,17 +270,17 @@ Partial Class DLG_GE
         'GE_LST_F_CNC
         '
         Me.GE_LST_F_CNC.BackColor = System.Drawing.Color.White
-        Me.GE_LST_F_CNC.CT = ""
+        Me.GE_LST_F_CNC.ConfigText = ""
         Me.GE_LST_F_CNC.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.GE_LST_F_CNC.ForeColor = System.Drawing.Color.Black
         Me.GE_LST_F_CNC.Items = ""
         Me.GE_LST_F_CNC.Location = New System.Drawing.Point(50, 287)
-        Me.GE_LST_F_CNC.LYO = "X=2;Y=15;ALIGN=L"
+        Me.GE_LST_F_CNC.LayoutKey = "X=2;Y=15;ALIGN=L"
         Me.GE_LST_F_CNC.Margin = New System.Windows.Forms.Padding(5)
         Me.GE_LST_F_CNC.Name = "GE_LST_F_CNC"
         Me.GE_LST_F_CNC.Size = New System.Drawing.Size(100, 20)
-        Me.GE_LST_F_CNC.ST = "GE_LST_F_CNC"
-        Me.GE_LST_F_CNC.SZ = New System.Drawing.Size(100, 20)
+        Me.GE_LST_F_CNC.SourceText = "GE_LST_F_CNC"
+        Me.GE_LST_F_CNC.NominalSize = New System.Drawing.Size(100, 20)
         Me.GE_LST_F_CNC.TabIndex = 0
         Me.GE_LST_F_CNC.TabStop = False
         Me.GE_LST_F_CNC.Tag = ""
@@ -289,17 +289,17 @@ Partial Class DLG_GE
         'GE_LST_L_CNC
         '
         Me.GE_LST_L_CNC.BackColor = System.Drawing.Color.White
-        Me.GE_LST_L_CNC.CT = ""
+        Me.GE_LST_L_CNC.ConfigText = ""
         Me.GE_LST_L_CNC.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.GE_LST_L_CNC.ForeColor = System.Drawing.Color.Black
         Me.GE_LST_L_CNC.Items = ""
         Me.GE_LST_L_CNC.Location = New System.Drawing.Point(50, 167)
-        Me.GE_LST_L_CNC.LYO = "X=2;Y=9;ALIGN=L"
+        Me.GE_LST_L_CNC.LayoutKey = "X=2;Y=9;ALIGN=L"
         Me.GE_LST_L_CNC.Margin = New System.Windows.Forms.Padding(5)
         Me.GE_LST_L_CNC.Name = "GE_LST_L_CNC"
         Me.GE_LST_L_CNC.Size = New System.Drawing.Size(100, 20)
-        Me.GE_LST_L_CNC.ST = "GE_LST_L_CNC"
-        Me.GE_LST_L_CNC.SZ = New System.Drawing.Size(100, 20)
+        Me.GE_LST_L_CNC.SourceText = "GE_LST_L_CNC"
+        Me.GE_LST_L_CNC.NominalSize = New System.Drawing.Size(100, 20)
         Me.GE_LST_L_CNC.TabIndex = 0
         Me.GE_LST_L_CNC.TabStop = False
         Me.GE_LST_L_CNC.Tag = ""
@@ -309,14 +309,14 @@ Partial Class DLG_GE
         '
         Me.GE_BTN_OK.PicSpec = "img_yes"
         Me.GE_BTN_OK.Align = Calleza.Alignment.C
-        Me.GE_BTN_OK.CT = "OK"
+        Me.GE_BTN_OK.ConfigText = "OK"
         Me.GE_BTN_OK.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.GE_BTN_OK.Location = New System.Drawing.Point(0, 447)
-        Me.GE_BTN_OK.LYO = "X=1;Y=23;L=4"
+        Me.GE_BTN_OK.LayoutKey = "X=1;Y=23;L=4"
         Me.GE_BTN_OK.Name = "GE_BTN_OK"
         Me.GE_BTN_OK.Size = New System.Drawing.Size(150, 30)
-        Me.GE_BTN_OK.ST = "OK"
-        Me.GE_BTN_OK.SZ = New System.Drawing.Size(150, 30)
+        Me.GE_BTN_OK.SourceText = "OK"
+        Me.GE_BTN_OK.NominalSize = New System.Drawing.Size(150, 30)
         Me.GE_BTN_OK.TabIndex = 0
         Me.GE_BTN_OK.TabStop = False
         Me.GE_BTN_OK.Tag = ""
@@ -325,23 +325,23 @@ Partial Class DLG_GE
         '
         Me.GE_UD_Scale.Auto = False
         Me.GE_UD_Scale.BackColor = System.Drawing.Color.White
-        Me.GE_UD_Scale.CT = "Scale"
+        Me.GE_UD_Scale.ConfigText = "Scale"
         Me.GE_UD_Scale.Custom_Format = ""
         Me.GE_UD_Scale.DefaultValue = 1.0R
         Me.GE_UD_Scale.Font = New System.Drawing.Font("Segoe UI", 13.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel)
         Me.GE_UD_Scale.Inc = 0.1R
         Me.GE_UD_Scale.Location = New System.Drawing.Point(50, 42)
-        Me.GE_UD_Scale.LYO = "X=2;Y=3;ALIGN=L"
+        Me.GE_UD_Scale.LayoutKey = "X=2;Y=3;ALIGN=L"
         Me.GE_UD_Scale.Margin = New System.Windows.Forms.Padding(5)
         Me.GE_UD_Scale.Max = 5.0R
         Me.GE_UD_Scale.Min = 0.8R
         Me.GE_UD_Scale.Name = "GE_UD_Scale"
         Me.GE_UD_Scale.Options = ""
         Me.GE_UD_Scale.Size = New System.Drawing.Size(100, 20)
-        Me.GE_UD_Scale.ST = "GE_UD_Scale"
+        Me.GE_UD_Scale.SourceText = "GE_UD_Scale"
         Me.GE_UD_Scale.Stellen = -1
         Me.GE_UD_Scale.Steps = True
-        Me.GE_UD_Scale.SZ = New System.Drawing.Size(100, 20)
+        Me.GE_UD_Scale.NominalSize = New System.Drawing.Size(100, 20)
         Me.GE_UD_Scale.TabIndex = 0
         Me.GE_UD_Scale.TabStop = False
         Me.GE_UD_Scale.Tag = ""
@@ -350,19 +350,19 @@ Partial Class DLG_GE
         'GE_LST_Presets
         '
         Me.GE_LST_Presets.BackColor = System.Drawing.Color.White
-        Me.GE_LST_Presets.CT = "Preset"
+        Me.GE_LST_Presets.ConfigText = "Preset"
         Me.GE_LST_Presets.Font = New System.Drawing.Font("Segoe UI", 13.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel)
         Me.GE_LST_Presets.ForeColor = System.Drawing.Color.Black
         Me.GE_LST_Presets.Has_Header = False
         Me.GE_LST_Presets.Leftalign = False
         Me.GE_LST_Presets.Linecount = -1
         Me.GE_LST_Presets.Location = New System.Drawing.Point(150, 20)
-        Me.GE_LST_Presets.LYO = "X=4;Y=2;H=21"
+        Me.GE_LST_Presets.LayoutKey = "X=4;Y=2;H=21"
         Me.GE_LST_Presets.Name = "GE_LST_Presets"
-        Me.GE_LST_Presets.OPS = ""
+        Me.GE_LST_Presets.Options = ""
         Me.GE_LST_Presets.Size = New System.Drawing.Size(200, 20)
-        Me.GE_LST_Presets.ST = "GE_LST_Presets"
-        Me.GE_LST_Presets.SZ = New System.Drawing.Size(200, 20)
+        Me.GE_LST_Presets.SourceText = "GE_LST_Presets"
+        Me.GE_LST_Presets.NominalSize = New System.Drawing.Size(200, 20)
         Me.GE_LST_Presets.TabIndex = 0
         Me.GE_LST_Presets.Tag = ""
         '
@@ -624,39 +624,39 @@ Partial Class DLG_GE
         '
         'SpacerOne
         '
-        Me.SpacerOne.CT = ""
+        Me.SpacerOne.ConfigText = ""
         Me.SpacerOne.Location = New System.Drawing.Point(0, 107)
-        Me.SpacerOne.LYO = "X=1;Y=6;L=2"
+        Me.SpacerOne.LayoutKey = "X=1;Y=6;L=2"
         Me.SpacerOne.Name = "_VSP1"
         Me.SpacerOne.Size = New System.Drawing.Size(150, 20)
-        Me.SpacerOne.ST = ""
-        Me.SpacerOne.SZ = New System.Drawing.Size(150, 20)
+        Me.SpacerOne.SourceText = ""
+        Me.SpacerOne.NominalSize = New System.Drawing.Size(150, 20)
         Me.SpacerOne.TabIndex = 15
         Me.SpacerOne.TabStop = False
         Me.SpacerOne.Tag = ""
         '
         'SpacerTwo
         '
-        Me.SpacerTwo.CT = ""
+        Me.SpacerTwo.ConfigText = ""
         Me.SpacerTwo.Location = New System.Drawing.Point(0, 227)
-        Me.SpacerTwo.LYO = "X=1;Y=12;L=2"
+        Me.SpacerTwo.LayoutKey = "X=1;Y=12;L=2"
         Me.SpacerTwo.Name = "_VSP2"
         Me.SpacerTwo.Size = New System.Drawing.Size(150, 20)
-        Me.SpacerTwo.ST = ""
-        Me.SpacerTwo.SZ = New System.Drawing.Size(150, 20)
+        Me.SpacerTwo.SourceText = ""
+        Me.SpacerTwo.NominalSize = New System.Drawing.Size(150, 20)
         Me.SpacerTwo.TabIndex = 16
         Me.SpacerTwo.TabStop = False
         Me.SpacerTwo.Tag = ""
         '
         'SpacerThree
         '
-        Me.SpacerThree.CT = ""
+        Me.SpacerThree.ConfigText = ""
         Me.SpacerThree.Location = New System.Drawing.Point(0, 307)
-        Me.SpacerThree.LYO = "X=1;Y=16;L=2"
+        Me.SpacerThree.LayoutKey = "X=1;Y=16;L=2"
         Me.SpacerThree.Name = "_VSP3"
         Me.SpacerThree.Size = New System.Drawing.Size(150, 20)
-        Me.SpacerThree.ST = ""
-        Me.SpacerThree.SZ = New System.Drawing.Size(150, 20)
+        Me.SpacerThree.SourceText = ""
+        Me.SpacerThree.NominalSize = New System.Drawing.Size(150, 20)
         Me.SpacerThree.TabIndex = 17
         Me.SpacerThree.TabStop = False
         Me.SpacerThree.Tag = ""
@@ -664,15 +664,15 @@ Partial Class DLG_GE
         'GE_CHK_Tooltips
         '
         Me.GE_CHK_Tooltips.BackColor = System.Drawing.Color.White
-        Me.GE_CHK_Tooltips.CT = ""
+        Me.GE_CHK_Tooltips.ConfigText = ""
         Me.GE_CHK_Tooltips.DefaultChecked = False
         Me.GE_CHK_Tooltips.ForeColor = System.Drawing.Color.Black
         Me.GE_CHK_Tooltips.Location = New System.Drawing.Point(0, 87)
-        Me.GE_CHK_Tooltips.LYO = "X=1;Y=5;L=2;ALIGN=R"
+        Me.GE_CHK_Tooltips.LayoutKey = "X=1;Y=5;L=2;ALIGN=R"
         Me.GE_CHK_Tooltips.Name = "GE_CHK_Tooltips"
         Me.GE_CHK_Tooltips.Size = New System.Drawing.Size(150, 20)
-        Me.GE_CHK_Tooltips.ST = "GE_CHK_Tooltips"
-        Me.GE_CHK_Tooltips.SZ = New System.Drawing.Size(150, 20)
+        Me.GE_CHK_Tooltips.SourceText = "GE_CHK_Tooltips"
+        Me.GE_CHK_Tooltips.NominalSize = New System.Drawing.Size(150, 20)
         Me.GE_CHK_Tooltips.TabIndex = 18
         '
         'GE_LBL_DXF_App
@@ -729,17 +729,17 @@ Partial Class DLG_GE
         'GE_LST_Basissprache
         '
         Me.GE_LST_Basissprache.BackColor = System.Drawing.Color.White
-        Me.GE_LST_Basissprache.CT = "Basissprache"
+        Me.GE_LST_Basissprache.ConfigText = "Basissprache"
         Me.GE_LST_Basissprache.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.GE_LST_Basissprache.ForeColor = System.Drawing.Color.Black
         Me.GE_LST_Basissprache.Items = ""
         Me.GE_LST_Basissprache.Location = New System.Drawing.Point(50, 20)
-        Me.GE_LST_Basissprache.LYO = "X=2;Y=2;ALIGN=L"
+        Me.GE_LST_Basissprache.LayoutKey = "X=2;Y=2;ALIGN=L"
         Me.GE_LST_Basissprache.Margin = New System.Windows.Forms.Padding(5)
         Me.GE_LST_Basissprache.Name = "GE_LST_Basissprache"
         Me.GE_LST_Basissprache.Size = New System.Drawing.Size(100, 20)
-        Me.GE_LST_Basissprache.ST = "GE_LST_Basissprache"
-        Me.GE_LST_Basissprache.SZ = New System.Drawing.Size(100, 20)
+        Me.GE_LST_Basissprache.SourceText = "GE_LST_Basissprache"
+        Me.GE_LST_Basissprache.NominalSize = New System.Drawing.Size(100, 20)
         Me.GE_LST_Basissprache.TabIndex = 21
         Me.GE_LST_Basissprache.TabStop = False
         Me.GE_LST_Basissprache.Tag = ""
@@ -765,23 +765,23 @@ Partial Class DLG_GE
         '
         Me.GE_UD_Fly_Low.Auto = False
         Me.GE_UD_Fly_Low.BackColor = System.Drawing.Color.White
-        Me.GE_UD_Fly_Low.CT = ""
+        Me.GE_UD_Fly_Low.ConfigText = ""
         Me.GE_UD_Fly_Low.Custom_Format = ""
         Me.GE_UD_Fly_Low.DefaultValue = 1.0R
         Me.GE_UD_Fly_Low.Font = New System.Drawing.Font("Segoe UI", 13.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel)
         Me.GE_UD_Fly_Low.Inc = -1.0R
         Me.GE_UD_Fly_Low.Location = New System.Drawing.Point(50, 346)
-        Me.GE_UD_Fly_Low.LYO = "X=2;Y=18;ALIGN=L"
+        Me.GE_UD_Fly_Low.LayoutKey = "X=2;Y=18;ALIGN=L"
         Me.GE_UD_Fly_Low.Margin = New System.Windows.Forms.Padding(5)
         Me.GE_UD_Fly_Low.Max = 1000.0R
         Me.GE_UD_Fly_Low.Min = 0.2R
         Me.GE_UD_Fly_Low.Name = "GE_UD_Fly_Low"
         Me.GE_UD_Fly_Low.Options = ""
         Me.GE_UD_Fly_Low.Size = New System.Drawing.Size(100, 20)
-        Me.GE_UD_Fly_Low.ST = "GE_UD_Fly_Low"
+        Me.GE_UD_Fly_Low.SourceText = "GE_UD_Fly_Low"
         Me.GE_UD_Fly_Low.Stellen = -1
         Me.GE_UD_Fly_Low.Steps = True
-        Me.GE_UD_Fly_Low.SZ = New System.Drawing.Size(100, 20)
+        Me.GE_UD_Fly_Low.NominalSize = New System.Drawing.Size(100, 20)
         Me.GE_UD_Fly_Low.TabIndex = 23
         Me.GE_UD_Fly_Low.TabStop = False
         Me.GE_UD_Fly_Low.Tag = ""

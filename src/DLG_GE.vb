@@ -66,7 +66,7 @@ Public Class DLG_GE
             Case "Scale"
                 Send_Translate()
                 If Scale_Restart_Tip.ReadAndReset Then
-                    MSG("MSG_Scale_Restart", Nothing, True)
+                    Dialogs.Show_Message("MSG_Scale_Restart", Nothing, True)
                 End If
             Case "Unit Change"
                 Send_Unit_Change()

@@ -116,17 +116,17 @@ Partial Class DLG_HW_Prog
         'HW_LST_Prog
         '
         Me.HW_LST_Prog.BackColor = System.Drawing.Color.White
-        Me.HW_LST_Prog.CT = ""
+        Me.HW_LST_Prog.ConfigText = ""
         Me.HW_LST_Prog.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.HW_LST_Prog.ForeColor = System.Drawing.Color.Black
         Me.HW_LST_Prog.Items = "ESTL;ICE;HEX"
         Me.HW_LST_Prog.Location = New System.Drawing.Point(50, 20)
-        Me.HW_LST_Prog.LYO = "X=2;Y=2;ALIGN=L;Setting=Programmer"
+        Me.HW_LST_Prog.LayoutKey = "X=2;Y=2;ALIGN=L;Setting=Programmer"
         Me.HW_LST_Prog.Margin = New System.Windows.Forms.Padding(5)
         Me.HW_LST_Prog.Name = "HW_LST_Prog"
         Me.HW_LST_Prog.Size = New System.Drawing.Size(100, 20)
-        Me.HW_LST_Prog.ST = "HW_LST_Prog"
-        Me.HW_LST_Prog.SZ = New System.Drawing.Size(100, 20)
+        Me.HW_LST_Prog.SourceText = "HW_LST_Prog"
+        Me.HW_LST_Prog.NominalSize = New System.Drawing.Size(100, 20)
         Me.HW_LST_Prog.TabIndex = 242
         Me.HW_LST_Prog.TabStop = False
         Me.HW_LST_Prog.Tag = ""
@@ -221,17 +221,17 @@ Partial Class DLG_HW_Prog
         'HW_LST_Preset
         '
         Me.HW_LST_Preset.BackColor = System.Drawing.Color.White
-        Me.HW_LST_Preset.CT = ""
+        Me.HW_LST_Preset.ConfigText = ""
         Me.HW_LST_Preset.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.HW_LST_Preset.ForeColor = System.Drawing.Color.Black
         Me.HW_LST_Preset.Items = ""
         Me.HW_LST_Preset.Location = New System.Drawing.Point(50, 0)
-        Me.HW_LST_Preset.LYO = "X=2;Y=1;ALIGN=L"
+        Me.HW_LST_Preset.LayoutKey = "X=2;Y=1;ALIGN=L"
         Me.HW_LST_Preset.Margin = New System.Windows.Forms.Padding(5)
         Me.HW_LST_Preset.Name = "HW_LST_Preset"
         Me.HW_LST_Preset.Size = New System.Drawing.Size(100, 20)
-        Me.HW_LST_Preset.ST = "HW_LST_Preset"
-        Me.HW_LST_Preset.SZ = New System.Drawing.Size(100, 20)
+        Me.HW_LST_Preset.SourceText = "HW_LST_Preset"
+        Me.HW_LST_Preset.NominalSize = New System.Drawing.Size(100, 20)
         Me.HW_LST_Preset.TabIndex = 246
         Me.HW_LST_Preset.TabStop = False
         Me.HW_LST_Preset.Tag = ""
@@ -240,29 +240,29 @@ Partial Class DLG_HW_Prog
         'HW_CHK_Autosquare
         '
         Me.HW_CHK_Autosquare.BackColor = System.Drawing.Color.White
-        Me.HW_CHK_Autosquare.CT = ""
+        Me.HW_CHK_Autosquare.ConfigText = ""
         Me.HW_CHK_Autosquare.DefaultChecked = False
         Me.HW_CHK_Autosquare.ForeColor = System.Drawing.Color.Black
         Me.HW_CHK_Autosquare.Location = New System.Drawing.Point(0, 40)
-        Me.HW_CHK_Autosquare.LYO = "X=1;Y=3;L=2;ALIGN=L"
+        Me.HW_CHK_Autosquare.LayoutKey = "X=1;Y=3;L=2;ALIGN=L"
         Me.HW_CHK_Autosquare.Name = "HW_CHK_Autosquare"
         Me.HW_CHK_Autosquare.Size = New System.Drawing.Size(150, 20)
-        Me.HW_CHK_Autosquare.ST = """Y left / right (Autosquare)"""
-        Me.HW_CHK_Autosquare.SZ = New System.Drawing.Size(150, 20)
+        Me.HW_CHK_Autosquare.SourceText = """Y left / right (Autosquare)"""
+        Me.HW_CHK_Autosquare.NominalSize = New System.Drawing.Size(150, 20)
         Me.HW_CHK_Autosquare.TabIndex = 253
         '
         'HW_CHK_Handwheel
         '
         Me.HW_CHK_Handwheel.BackColor = System.Drawing.Color.White
-        Me.HW_CHK_Handwheel.CT = ""
+        Me.HW_CHK_Handwheel.ConfigText = ""
         Me.HW_CHK_Handwheel.DefaultChecked = False
         Me.HW_CHK_Handwheel.ForeColor = System.Drawing.Color.Black
         Me.HW_CHK_Handwheel.Location = New System.Drawing.Point(0, 60)
-        Me.HW_CHK_Handwheel.LYO = "X=1;Y=4;L=2;ALIGN=L"
+        Me.HW_CHK_Handwheel.LayoutKey = "X=1;Y=4;L=2;ALIGN=L"
         Me.HW_CHK_Handwheel.Name = "HW_CHK_Handwheel"
         Me.HW_CHK_Handwheel.Size = New System.Drawing.Size(150, 20)
-        Me.HW_CHK_Handwheel.ST = """Handwheel connector"""
-        Me.HW_CHK_Handwheel.SZ = New System.Drawing.Size(150, 20)
+        Me.HW_CHK_Handwheel.SourceText = """Handwheel connector"""
+        Me.HW_CHK_Handwheel.NominalSize = New System.Drawing.Size(150, 20)
         Me.HW_CHK_Handwheel.TabIndex = 254
         '
         'HW_LBL_Number_00
@@ -295,7 +295,7 @@ Partial Class DLG_HW_Prog
         Me.HW_PNL_3.Controls.Add(Me.HW_LBL_Dig_Input)
         Me.HW_PNL_3.Controls.Add(Me.HW_LBL_Number_00)
         Me.HW_PNL_3.Location = New System.Drawing.Point(0, 300)
-        Me.HW_PNL_3.LYO = ""
+        Me.HW_PNL_3.LayoutKey = ""
         Me.HW_PNL_3.Name = "HW_PNL_3"
         Me.HW_PNL_3.Size = New System.Drawing.Size(310, 100)
         Me.HW_PNL_3.TabIndex = 256
@@ -304,23 +304,23 @@ Partial Class DLG_HW_Prog
         '
         Me.HW_UD_ADC_CNT.Auto = False
         Me.HW_UD_ADC_CNT.BackColor = System.Drawing.Color.White
-        Me.HW_UD_ADC_CNT.CT = ""
+        Me.HW_UD_ADC_CNT.ConfigText = ""
         Me.HW_UD_ADC_CNT.Custom_Format = ""
         Me.HW_UD_ADC_CNT.DefaultValue = 0.0R
         Me.HW_UD_ADC_CNT.Font = New System.Drawing.Font("Segoe UI", 13.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel)
         Me.HW_UD_ADC_CNT.Inc = -1.0R
         Me.HW_UD_ADC_CNT.Location = New System.Drawing.Point(0, 58)
-        Me.HW_UD_ADC_CNT.LYO = "X=1;Y=4"
+        Me.HW_UD_ADC_CNT.LayoutKey = "X=1;Y=4"
         Me.HW_UD_ADC_CNT.Margin = New System.Windows.Forms.Padding(5)
         Me.HW_UD_ADC_CNT.Max = 7.0R
         Me.HW_UD_ADC_CNT.Min = 0.0R
         Me.HW_UD_ADC_CNT.Name = "HW_UD_ADC_CNT"
         Me.HW_UD_ADC_CNT.Options = ""
         Me.HW_UD_ADC_CNT.Size = New System.Drawing.Size(50, 20)
-        Me.HW_UD_ADC_CNT.ST = ""
+        Me.HW_UD_ADC_CNT.SourceText = ""
         Me.HW_UD_ADC_CNT.Stellen = -1
         Me.HW_UD_ADC_CNT.Steps = False
-        Me.HW_UD_ADC_CNT.SZ = New System.Drawing.Size(50, 20)
+        Me.HW_UD_ADC_CNT.NominalSize = New System.Drawing.Size(50, 20)
         Me.HW_UD_ADC_CNT.TabIndex = 272
         Me.HW_UD_ADC_CNT.TabStop = False
         Me.HW_UD_ADC_CNT.Tag = ""
@@ -330,23 +330,23 @@ Partial Class DLG_HW_Prog
         '
         Me.HW_UD_OUT_CNT.Auto = False
         Me.HW_UD_OUT_CNT.BackColor = System.Drawing.Color.White
-        Me.HW_UD_OUT_CNT.CT = ""
+        Me.HW_UD_OUT_CNT.ConfigText = ""
         Me.HW_UD_OUT_CNT.Custom_Format = ""
         Me.HW_UD_OUT_CNT.DefaultValue = 1.0R
         Me.HW_UD_OUT_CNT.Font = New System.Drawing.Font("Segoe UI", 13.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel)
         Me.HW_UD_OUT_CNT.Inc = -1.0R
         Me.HW_UD_OUT_CNT.Location = New System.Drawing.Point(0, 40)
-        Me.HW_UD_OUT_CNT.LYO = "X=1;Y=3"
+        Me.HW_UD_OUT_CNT.LayoutKey = "X=1;Y=3"
         Me.HW_UD_OUT_CNT.Margin = New System.Windows.Forms.Padding(5)
         Me.HW_UD_OUT_CNT.Max = 16.0R
         Me.HW_UD_OUT_CNT.Min = 0.0R
         Me.HW_UD_OUT_CNT.Name = "HW_UD_OUT_CNT"
         Me.HW_UD_OUT_CNT.Options = ""
         Me.HW_UD_OUT_CNT.Size = New System.Drawing.Size(50, 20)
-        Me.HW_UD_OUT_CNT.ST = ""
+        Me.HW_UD_OUT_CNT.SourceText = ""
         Me.HW_UD_OUT_CNT.Stellen = -1
         Me.HW_UD_OUT_CNT.Steps = False
-        Me.HW_UD_OUT_CNT.SZ = New System.Drawing.Size(50, 20)
+        Me.HW_UD_OUT_CNT.NominalSize = New System.Drawing.Size(50, 20)
         Me.HW_UD_OUT_CNT.TabIndex = 271
         Me.HW_UD_OUT_CNT.TabStop = False
         Me.HW_UD_OUT_CNT.Tag = ""
@@ -356,23 +356,23 @@ Partial Class DLG_HW_Prog
         '
         Me.HW_UD_INP_CNT.Auto = False
         Me.HW_UD_INP_CNT.BackColor = System.Drawing.Color.White
-        Me.HW_UD_INP_CNT.CT = ""
+        Me.HW_UD_INP_CNT.ConfigText = ""
         Me.HW_UD_INP_CNT.Custom_Format = ""
         Me.HW_UD_INP_CNT.DefaultValue = 16.0R
         Me.HW_UD_INP_CNT.Font = New System.Drawing.Font("Segoe UI", 13.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel)
         Me.HW_UD_INP_CNT.Inc = -1.0R
         Me.HW_UD_INP_CNT.Location = New System.Drawing.Point(0, 20)
-        Me.HW_UD_INP_CNT.LYO = "X=1;Y=2"
+        Me.HW_UD_INP_CNT.LayoutKey = "X=1;Y=2"
         Me.HW_UD_INP_CNT.Margin = New System.Windows.Forms.Padding(5)
         Me.HW_UD_INP_CNT.Max = 16.0R
         Me.HW_UD_INP_CNT.Min = 0.0R
         Me.HW_UD_INP_CNT.Name = "HW_UD_INP_CNT"
         Me.HW_UD_INP_CNT.Options = ""
         Me.HW_UD_INP_CNT.Size = New System.Drawing.Size(50, 20)
-        Me.HW_UD_INP_CNT.ST = ""
+        Me.HW_UD_INP_CNT.SourceText = ""
         Me.HW_UD_INP_CNT.Stellen = -1
         Me.HW_UD_INP_CNT.Steps = False
-        Me.HW_UD_INP_CNT.SZ = New System.Drawing.Size(50, 20)
+        Me.HW_UD_INP_CNT.NominalSize = New System.Drawing.Size(50, 20)
         Me.HW_UD_INP_CNT.TabIndex = 270
         Me.HW_UD_INP_CNT.TabStop = False
         Me.HW_UD_INP_CNT.Tag = ""
@@ -381,17 +381,17 @@ Partial Class DLG_HW_Prog
         'HW_LST_Out_00
         '
         Me.HW_LST_Out_00.BackColor = System.Drawing.Color.White
-        Me.HW_LST_Out_00.CT = ""
+        Me.HW_LST_Out_00.ConfigText = ""
         Me.HW_LST_Out_00.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.HW_LST_Out_00.ForeColor = System.Drawing.Color.Black
         Me.HW_LST_Out_00.Items = """A0"";""A1"";""A6"";""A7"";""B0"";""E3"";""E4"";""E5"";""E6"";""E7"";""F0"";""F1"";""F4"";""F5"""
         Me.HW_LST_Out_00.Location = New System.Drawing.Point(150, 39)
-        Me.HW_LST_Out_00.LYO = "X=3;Y=3;ALIGN=L;Multi=16"
+        Me.HW_LST_Out_00.LayoutKey = "X=3;Y=3;ALIGN=L;Multi=16"
         Me.HW_LST_Out_00.Margin = New System.Windows.Forms.Padding(5)
         Me.HW_LST_Out_00.Name = "HW_LST_Out_00"
         Me.HW_LST_Out_00.Size = New System.Drawing.Size(50, 20)
-        Me.HW_LST_Out_00.ST = ""
-        Me.HW_LST_Out_00.SZ = New System.Drawing.Size(50, 20)
+        Me.HW_LST_Out_00.SourceText = ""
+        Me.HW_LST_Out_00.NominalSize = New System.Drawing.Size(50, 20)
         Me.HW_LST_Out_00.TabIndex = 265
         Me.HW_LST_Out_00.TabStop = False
         Me.HW_LST_Out_00.Tag = ""
@@ -416,17 +416,17 @@ Partial Class DLG_HW_Prog
         'HW_LST_ADC_TYP_00
         '
         Me.HW_LST_ADC_TYP_00.BackColor = System.Drawing.Color.White
-        Me.HW_LST_ADC_TYP_00.CT = ""
+        Me.HW_LST_ADC_TYP_00.ConfigText = ""
         Me.HW_LST_ADC_TYP_00.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.HW_LST_ADC_TYP_00.ForeColor = System.Drawing.Color.Black
         Me.HW_LST_ADC_TYP_00.Items = """R"";""I"";""U"""
         Me.HW_LST_ADC_TYP_00.Location = New System.Drawing.Point(150, 78)
-        Me.HW_LST_ADC_TYP_00.LYO = "X=3;Y=5;ALIGN=L;Multi=7"
+        Me.HW_LST_ADC_TYP_00.LayoutKey = "X=3;Y=5;ALIGN=L;Multi=7"
         Me.HW_LST_ADC_TYP_00.Margin = New System.Windows.Forms.Padding(5)
         Me.HW_LST_ADC_TYP_00.Name = "HW_LST_ADC_TYP_00"
         Me.HW_LST_ADC_TYP_00.Size = New System.Drawing.Size(50, 20)
-        Me.HW_LST_ADC_TYP_00.ST = ""
-        Me.HW_LST_ADC_TYP_00.SZ = New System.Drawing.Size(50, 20)
+        Me.HW_LST_ADC_TYP_00.SourceText = ""
+        Me.HW_LST_ADC_TYP_00.NominalSize = New System.Drawing.Size(50, 20)
         Me.HW_LST_ADC_TYP_00.TabIndex = 262
         Me.HW_LST_ADC_TYP_00.TabStop = False
         Me.HW_LST_ADC_TYP_00.Tag = ""
@@ -435,17 +435,17 @@ Partial Class DLG_HW_Prog
         'HW_LST_ADC_CHN_00
         '
         Me.HW_LST_ADC_CHN_00.BackColor = System.Drawing.Color.White
-        Me.HW_LST_ADC_CHN_00.CT = ""
+        Me.HW_LST_ADC_CHN_00.ConfigText = ""
         Me.HW_LST_ADC_CHN_00.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.HW_LST_ADC_CHN_00.ForeColor = System.Drawing.Color.Black
         Me.HW_LST_ADC_CHN_00.Items = """D0"";""D1"";""D2"";""D3"";""D4"";""D5"";""D6"";""D7"";""E0"";""E1"";""E2"";""E3"";""E4"";""E5"";""E6"";""E7"";""F0"";""F1"";""F2"";""F3"";""F4"";""F5"""
         Me.HW_LST_ADC_CHN_00.Location = New System.Drawing.Point(150, 58)
-        Me.HW_LST_ADC_CHN_00.LYO = "X=3;Y=4;ALIGN=L;Multi=7"
+        Me.HW_LST_ADC_CHN_00.LayoutKey = "X=3;Y=4;ALIGN=L;Multi=7"
         Me.HW_LST_ADC_CHN_00.Margin = New System.Windows.Forms.Padding(5)
         Me.HW_LST_ADC_CHN_00.Name = "HW_LST_ADC_CHN_00"
         Me.HW_LST_ADC_CHN_00.Size = New System.Drawing.Size(50, 20)
-        Me.HW_LST_ADC_CHN_00.ST = ""
-        Me.HW_LST_ADC_CHN_00.SZ = New System.Drawing.Size(50, 20)
+        Me.HW_LST_ADC_CHN_00.SourceText = ""
+        Me.HW_LST_ADC_CHN_00.NominalSize = New System.Drawing.Size(50, 20)
         Me.HW_LST_ADC_CHN_00.TabIndex = 261
         Me.HW_LST_ADC_CHN_00.TabStop = False
         Me.HW_LST_ADC_CHN_00.Tag = ""
@@ -486,17 +486,17 @@ Partial Class DLG_HW_Prog
         'HW_LST_INP_00
         '
         Me.HW_LST_INP_00.BackColor = System.Drawing.Color.White
-        Me.HW_LST_INP_00.CT = ""
+        Me.HW_LST_INP_00.ConfigText = ""
         Me.HW_LST_INP_00.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.HW_LST_INP_00.ForeColor = System.Drawing.Color.Black
         Me.HW_LST_INP_00.Items = """NPN"";""PNP"""
         Me.HW_LST_INP_00.Location = New System.Drawing.Point(150, 20)
-        Me.HW_LST_INP_00.LYO = "X=3;Y=2;ALIGN=L;Multi=16"
+        Me.HW_LST_INP_00.LayoutKey = "X=3;Y=2;ALIGN=L;Multi=16"
         Me.HW_LST_INP_00.Margin = New System.Windows.Forms.Padding(5)
         Me.HW_LST_INP_00.Name = "HW_LST_INP_00"
         Me.HW_LST_INP_00.Size = New System.Drawing.Size(50, 20)
-        Me.HW_LST_INP_00.ST = ""
-        Me.HW_LST_INP_00.SZ = New System.Drawing.Size(50, 20)
+        Me.HW_LST_INP_00.SourceText = ""
+        Me.HW_LST_INP_00.NominalSize = New System.Drawing.Size(50, 20)
         Me.HW_LST_INP_00.TabIndex = 257
         Me.HW_LST_INP_00.TabStop = False
         Me.HW_LST_INP_00.Tag = ""
@@ -521,113 +521,113 @@ Partial Class DLG_HW_Prog
         'HW_CHK_Spindle_Out
         '
         Me.HW_CHK_Spindle_Out.BackColor = System.Drawing.Color.White
-        Me.HW_CHK_Spindle_Out.CT = ""
+        Me.HW_CHK_Spindle_Out.ConfigText = ""
         Me.HW_CHK_Spindle_Out.DefaultChecked = False
         Me.HW_CHK_Spindle_Out.ForeColor = System.Drawing.Color.Black
         Me.HW_CHK_Spindle_Out.Location = New System.Drawing.Point(0, 80)
-        Me.HW_CHK_Spindle_Out.LYO = "X=1;Y=5;L=2;ALIGN=L"
+        Me.HW_CHK_Spindle_Out.LayoutKey = "X=1;Y=5;L=2;ALIGN=L"
         Me.HW_CHK_Spindle_Out.Name = "HW_CHK_Spindle_Out"
         Me.HW_CHK_Spindle_Out.Size = New System.Drawing.Size(150, 20)
-        Me.HW_CHK_Spindle_Out.ST = """Spindle motor output"""
-        Me.HW_CHK_Spindle_Out.SZ = New System.Drawing.Size(150, 20)
+        Me.HW_CHK_Spindle_Out.SourceText = """Spindle motor output"""
+        Me.HW_CHK_Spindle_Out.NominalSize = New System.Drawing.Size(150, 20)
         Me.HW_CHK_Spindle_Out.TabIndex = 259
         '
         'HW_CHK_USB_ISO
         '
         Me.HW_CHK_USB_ISO.BackColor = System.Drawing.Color.White
-        Me.HW_CHK_USB_ISO.CT = ""
+        Me.HW_CHK_USB_ISO.ConfigText = ""
         Me.HW_CHK_USB_ISO.DefaultChecked = False
         Me.HW_CHK_USB_ISO.ForeColor = System.Drawing.Color.Black
         Me.HW_CHK_USB_ISO.Location = New System.Drawing.Point(0, 20)
-        Me.HW_CHK_USB_ISO.LYO = "X=1;Y=2;L=2;ALIGN=L"
+        Me.HW_CHK_USB_ISO.LayoutKey = "X=1;Y=2;L=2;ALIGN=L"
         Me.HW_CHK_USB_ISO.Name = "HW_CHK_USB_ISO"
         Me.HW_CHK_USB_ISO.Size = New System.Drawing.Size(150, 20)
-        Me.HW_CHK_USB_ISO.ST = """USB isolated"""
-        Me.HW_CHK_USB_ISO.SZ = New System.Drawing.Size(150, 20)
+        Me.HW_CHK_USB_ISO.SourceText = """USB isolated"""
+        Me.HW_CHK_USB_ISO.NominalSize = New System.Drawing.Size(150, 20)
         Me.HW_CHK_USB_ISO.TabIndex = 258
         '
         'HW_CHK_RPM_Out
         '
         Me.HW_CHK_RPM_Out.BackColor = System.Drawing.Color.White
-        Me.HW_CHK_RPM_Out.CT = ""
+        Me.HW_CHK_RPM_Out.ConfigText = ""
         Me.HW_CHK_RPM_Out.DefaultChecked = False
         Me.HW_CHK_RPM_Out.ForeColor = System.Drawing.Color.Black
         Me.HW_CHK_RPM_Out.Location = New System.Drawing.Point(0, 100)
-        Me.HW_CHK_RPM_Out.LYO = "X=1;Y=6;L=2;ALIGN=L"
+        Me.HW_CHK_RPM_Out.LayoutKey = "X=1;Y=6;L=2;ALIGN=L"
         Me.HW_CHK_RPM_Out.Name = "HW_CHK_RPM_Out"
         Me.HW_CHK_RPM_Out.Size = New System.Drawing.Size(150, 20)
-        Me.HW_CHK_RPM_Out.ST = """0-10V RPM output"""
-        Me.HW_CHK_RPM_Out.SZ = New System.Drawing.Size(150, 20)
+        Me.HW_CHK_RPM_Out.SourceText = """0-10V RPM output"""
+        Me.HW_CHK_RPM_Out.NominalSize = New System.Drawing.Size(150, 20)
         Me.HW_CHK_RPM_Out.TabIndex = 260
         '
         'HW_CHK_FRQ_In
         '
         Me.HW_CHK_FRQ_In.BackColor = System.Drawing.Color.White
-        Me.HW_CHK_FRQ_In.CT = ""
+        Me.HW_CHK_FRQ_In.ConfigText = ""
         Me.HW_CHK_FRQ_In.DefaultChecked = False
         Me.HW_CHK_FRQ_In.ForeColor = System.Drawing.Color.Black
         Me.HW_CHK_FRQ_In.Location = New System.Drawing.Point(0, 200)
-        Me.HW_CHK_FRQ_In.LYO = "X=1;Y=11;L=4;ALIGN=L"
+        Me.HW_CHK_FRQ_In.LayoutKey = "X=1;Y=11;L=4;ALIGN=L"
         Me.HW_CHK_FRQ_In.Name = "HW_CHK_FRQ_In"
         Me.HW_CHK_FRQ_In.Size = New System.Drawing.Size(150, 20)
-        Me.HW_CHK_FRQ_In.ST = """FRQ input"""
-        Me.HW_CHK_FRQ_In.SZ = New System.Drawing.Size(150, 20)
+        Me.HW_CHK_FRQ_In.SourceText = """FRQ input"""
+        Me.HW_CHK_FRQ_In.NominalSize = New System.Drawing.Size(150, 20)
         Me.HW_CHK_FRQ_In.TabIndex = 264
         '
         'HW_CHK_MMS_Out
         '
         Me.HW_CHK_MMS_Out.BackColor = System.Drawing.Color.White
-        Me.HW_CHK_MMS_Out.CT = ""
+        Me.HW_CHK_MMS_Out.ConfigText = ""
         Me.HW_CHK_MMS_Out.DefaultChecked = False
         Me.HW_CHK_MMS_Out.ForeColor = System.Drawing.Color.Black
         Me.HW_CHK_MMS_Out.Location = New System.Drawing.Point(0, 180)
-        Me.HW_CHK_MMS_Out.LYO = "X=1;Y=10;L=4;ALIGN=L"
+        Me.HW_CHK_MMS_Out.LayoutKey = "X=1;Y=10;L=4;ALIGN=L"
         Me.HW_CHK_MMS_Out.Name = "HW_CHK_MMS_Out"
         Me.HW_CHK_MMS_Out.Size = New System.Drawing.Size(150, 20)
-        Me.HW_CHK_MMS_Out.ST = """MMS output"""
-        Me.HW_CHK_MMS_Out.SZ = New System.Drawing.Size(150, 20)
+        Me.HW_CHK_MMS_Out.SourceText = """MMS output"""
+        Me.HW_CHK_MMS_Out.NominalSize = New System.Drawing.Size(150, 20)
         Me.HW_CHK_MMS_Out.TabIndex = 263
         '
         'HW_CHK_RUN_Out
         '
         Me.HW_CHK_RUN_Out.BackColor = System.Drawing.Color.White
-        Me.HW_CHK_RUN_Out.CT = ""
+        Me.HW_CHK_RUN_Out.ConfigText = ""
         Me.HW_CHK_RUN_Out.DefaultChecked = False
         Me.HW_CHK_RUN_Out.ForeColor = System.Drawing.Color.Black
         Me.HW_CHK_RUN_Out.Location = New System.Drawing.Point(0, 160)
-        Me.HW_CHK_RUN_Out.LYO = "X=1;Y=9;L=4;ALIGN=L"
+        Me.HW_CHK_RUN_Out.LayoutKey = "X=1;Y=9;L=4;ALIGN=L"
         Me.HW_CHK_RUN_Out.Name = "HW_CHK_RUN_Out"
         Me.HW_CHK_RUN_Out.Size = New System.Drawing.Size(150, 20)
-        Me.HW_CHK_RUN_Out.ST = """RUN output"""
-        Me.HW_CHK_RUN_Out.SZ = New System.Drawing.Size(150, 20)
+        Me.HW_CHK_RUN_Out.SourceText = """RUN output"""
+        Me.HW_CHK_RUN_Out.NominalSize = New System.Drawing.Size(150, 20)
         Me.HW_CHK_RUN_Out.TabIndex = 262
         '
         'HW_CHK_PWM_Out
         '
         Me.HW_CHK_PWM_Out.BackColor = System.Drawing.Color.White
-        Me.HW_CHK_PWM_Out.CT = ""
+        Me.HW_CHK_PWM_Out.ConfigText = ""
         Me.HW_CHK_PWM_Out.DefaultChecked = False
         Me.HW_CHK_PWM_Out.ForeColor = System.Drawing.Color.Black
         Me.HW_CHK_PWM_Out.Location = New System.Drawing.Point(0, 140)
-        Me.HW_CHK_PWM_Out.LYO = "X=1;Y=8;L=4;ALIGN=L"
+        Me.HW_CHK_PWM_Out.LayoutKey = "X=1;Y=8;L=4;ALIGN=L"
         Me.HW_CHK_PWM_Out.Name = "HW_CHK_PWM_Out"
         Me.HW_CHK_PWM_Out.Size = New System.Drawing.Size(150, 20)
-        Me.HW_CHK_PWM_Out.ST = """PWM output"""
-        Me.HW_CHK_PWM_Out.SZ = New System.Drawing.Size(150, 20)
+        Me.HW_CHK_PWM_Out.SourceText = """PWM output"""
+        Me.HW_CHK_PWM_Out.NominalSize = New System.Drawing.Size(150, 20)
         Me.HW_CHK_PWM_Out.TabIndex = 261
         '
         'HW_BTN_Prog
         '
         Me.HW_BTN_Prog.PicSpec = ""
         Me.HW_BTN_Prog.Align = Calleza.Alignment.C
-        Me.HW_BTN_Prog.CT = ""
+        Me.HW_BTN_Prog.ConfigText = ""
         Me.HW_BTN_Prog.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.HW_BTN_Prog.Location = New System.Drawing.Point(0, 100)
-        Me.HW_BTN_Prog.LYO = "X=1;Y=2"
+        Me.HW_BTN_Prog.LayoutKey = "X=1;Y=2"
         Me.HW_BTN_Prog.Name = "HW_BTN_Prog"
         Me.HW_BTN_Prog.Size = New System.Drawing.Size(200, 40)
-        Me.HW_BTN_Prog.ST = """Program Bootloader"""
-        Me.HW_BTN_Prog.SZ = New System.Drawing.Size(200, 40)
+        Me.HW_BTN_Prog.SourceText = """Program Bootloader"""
+        Me.HW_BTN_Prog.NominalSize = New System.Drawing.Size(200, 40)
         Me.HW_BTN_Prog.TabIndex = 265
         Me.HW_BTN_Prog.TabStop = False
         Me.HW_BTN_Prog.Tag = ""
@@ -635,14 +635,14 @@ Partial Class DLG_HW_Prog
         'HW_CT_Info
         '
         Me.HW_CT_Info.BackColor = System.Drawing.Color.Gainsboro
-        Me.HW_CT_Info.CT = ""
+        Me.HW_CT_Info.ConfigText = ""
         Me.HW_CT_Info.Location = New System.Drawing.Point(0, 0)
-        Me.HW_CT_Info.LYO = "X=1;Y=1;L=4;FIXED_H;SZ_MEASURE"
+        Me.HW_CT_Info.LayoutKey = "X=1;Y=1;L=4;FIXED_H;SZ_MEASURE"
         Me.HW_CT_Info.Name = "HW_CT_Info"
         Me.HW_CT_Info.Scrollbars = False
         Me.HW_CT_Info.Size = New System.Drawing.Size(800, 100)
-        Me.HW_CT_Info.ST = ""
-        Me.HW_CT_Info.SZ = New System.Drawing.Size(500, 300)
+        Me.HW_CT_Info.SourceText = ""
+        Me.HW_CT_Info.NominalSize = New System.Drawing.Size(500, 300)
         Me.HW_CT_Info.T_Refresh = Nothing
         Me.HW_CT_Info.TabIndex = 106
         '
@@ -654,7 +654,7 @@ Partial Class DLG_HW_Prog
         Me.HW_PNL_4.Controls.Add(Me.HW_CT_Info)
         Me.HW_PNL_4.Controls.Add(Me.HW_BTN_Prog)
         Me.HW_PNL_4.Location = New System.Drawing.Point(0, 400)
-        Me.HW_PNL_4.LYO = ""
+        Me.HW_PNL_4.LayoutKey = ""
         Me.HW_PNL_4.Name = "HW_PNL_4"
         Me.HW_PNL_4.Size = New System.Drawing.Size(809, 141)
         Me.HW_PNL_4.TabIndex = 266
@@ -663,14 +663,14 @@ Partial Class DLG_HW_Prog
         '
         Me.HW_BTN_Calibrate.PicSpec = ""
         Me.HW_BTN_Calibrate.Align = Calleza.Alignment.C
-        Me.HW_BTN_Calibrate.CT = ""
+        Me.HW_BTN_Calibrate.ConfigText = ""
         Me.HW_BTN_Calibrate.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.HW_BTN_Calibrate.Location = New System.Drawing.Point(300, 100)
-        Me.HW_BTN_Calibrate.LYO = "X=3;Y=2"
+        Me.HW_BTN_Calibrate.LayoutKey = "X=3;Y=2"
         Me.HW_BTN_Calibrate.Name = "HW_BTN_Calibrate"
         Me.HW_BTN_Calibrate.Size = New System.Drawing.Size(100, 40)
-        Me.HW_BTN_Calibrate.ST = """Calibrate"""
-        Me.HW_BTN_Calibrate.SZ = New System.Drawing.Size(100, 40)
+        Me.HW_BTN_Calibrate.SourceText = """Calibrate"""
+        Me.HW_BTN_Calibrate.NominalSize = New System.Drawing.Size(100, 40)
         Me.HW_BTN_Calibrate.TabIndex = 271
         Me.HW_BTN_Calibrate.TabStop = False
         Me.HW_BTN_Calibrate.Tag = ""
@@ -679,14 +679,14 @@ Partial Class DLG_HW_Prog
         '
         Me.HW_BTN_Prog_Test.PicSpec = ""
         Me.HW_BTN_Prog_Test.Align = Calleza.Alignment.C
-        Me.HW_BTN_Prog_Test.CT = ""
+        Me.HW_BTN_Prog_Test.ConfigText = ""
         Me.HW_BTN_Prog_Test.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.HW_BTN_Prog_Test.Location = New System.Drawing.Point(400, 100)
-        Me.HW_BTN_Prog_Test.LYO = "X=4;Y=2"
+        Me.HW_BTN_Prog_Test.LayoutKey = "X=4;Y=2"
         Me.HW_BTN_Prog_Test.Name = "HW_BTN_Prog_Test"
         Me.HW_BTN_Prog_Test.Size = New System.Drawing.Size(200, 40)
-        Me.HW_BTN_Prog_Test.ST = """Program, Test, Calibrate"""
-        Me.HW_BTN_Prog_Test.SZ = New System.Drawing.Size(200, 40)
+        Me.HW_BTN_Prog_Test.SourceText = """Program, Test, Calibrate"""
+        Me.HW_BTN_Prog_Test.NominalSize = New System.Drawing.Size(200, 40)
         Me.HW_BTN_Prog_Test.TabIndex = 269
         Me.HW_BTN_Prog_Test.TabStop = False
         Me.HW_BTN_Prog_Test.Tag = ""
@@ -695,29 +695,29 @@ Partial Class DLG_HW_Prog
         '
         Me.HW_BTN_Test.PicSpec = ""
         Me.HW_BTN_Test.Align = Calleza.Alignment.C
-        Me.HW_BTN_Test.CT = ""
+        Me.HW_BTN_Test.ConfigText = ""
         Me.HW_BTN_Test.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.HW_BTN_Test.Location = New System.Drawing.Point(200, 100)
-        Me.HW_BTN_Test.LYO = "X=2;Y=2"
+        Me.HW_BTN_Test.LayoutKey = "X=2;Y=2"
         Me.HW_BTN_Test.Name = "HW_BTN_Test"
         Me.HW_BTN_Test.Size = New System.Drawing.Size(100, 40)
-        Me.HW_BTN_Test.ST = """Test"""
-        Me.HW_BTN_Test.SZ = New System.Drawing.Size(100, 40)
+        Me.HW_BTN_Test.SourceText = """Test"""
+        Me.HW_BTN_Test.NominalSize = New System.Drawing.Size(100, 40)
         Me.HW_BTN_Test.TabIndex = 266
         Me.HW_BTN_Test.TabStop = False
         Me.HW_BTN_Test.Tag = ""
         '
         'HW_PIC_Currents
         '
-        Me.HW_PIC_Currents._Pic = ""
-        Me.HW_PIC_Currents.CT = ""
+        Me.HW_PIC_Currents.PicSpec = ""
+        Me.HW_PIC_Currents.ConfigText = ""
         Me.HW_PIC_Currents.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.HW_PIC_Currents.Location = New System.Drawing.Point(309, 0)
-        Me.HW_PIC_Currents.LYO = ""
+        Me.HW_PIC_Currents.LayoutKey = ""
         Me.HW_PIC_Currents.Name = "HW_PIC_Currents"
         Me.HW_PIC_Currents.Size = New System.Drawing.Size(500, 200)
-        Me.HW_PIC_Currents.ST = ""
-        Me.HW_PIC_Currents.SZ = New System.Drawing.Size(500, 200)
+        Me.HW_PIC_Currents.SourceText = ""
+        Me.HW_PIC_Currents.NominalSize = New System.Drawing.Size(500, 200)
         Me.HW_PIC_Currents.TabIndex = 271
         Me.HW_PIC_Currents.TabStop = False
         Me.HW_PIC_Currents.Tag = ""
@@ -741,7 +741,7 @@ Partial Class DLG_HW_Prog
         Me.HW_PNL_1.Controls.Add(Me.HW_LBL_Target_COM)
         Me.HW_PNL_1.Controls.Add(Me.HW_EDT_Target_COM)
         Me.HW_PNL_1.Location = New System.Drawing.Point(0, 0)
-        Me.HW_PNL_1.LYO = ""
+        Me.HW_PNL_1.LayoutKey = ""
         Me.HW_PNL_1.Name = "HW_PNL_1"
         Me.HW_PNL_1.Size = New System.Drawing.Size(310, 80)
         Me.HW_PNL_1.TabIndex = 267
@@ -749,17 +749,17 @@ Partial Class DLG_HW_Prog
         'HW_LST_Test
         '
         Me.HW_LST_Test.BackColor = System.Drawing.Color.White
-        Me.HW_LST_Test.CT = ""
+        Me.HW_LST_Test.ConfigText = ""
         Me.HW_LST_Test.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.HW_LST_Test.ForeColor = System.Drawing.Color.Black
         Me.HW_LST_Test.Items = "None;TATB"
         Me.HW_LST_Test.Location = New System.Drawing.Point(50, 57)
-        Me.HW_LST_Test.LYO = "X=2;Y=4;ALIGN=L;Setting=Test board"
+        Me.HW_LST_Test.LayoutKey = "X=2;Y=4;ALIGN=L;Setting=Test board"
         Me.HW_LST_Test.Margin = New System.Windows.Forms.Padding(5)
         Me.HW_LST_Test.Name = "HW_LST_Test"
         Me.HW_LST_Test.Size = New System.Drawing.Size(100, 20)
-        Me.HW_LST_Test.ST = "HW_LST_Test"
-        Me.HW_LST_Test.SZ = New System.Drawing.Size(100, 20)
+        Me.HW_LST_Test.SourceText = "HW_LST_Test"
+        Me.HW_LST_Test.NominalSize = New System.Drawing.Size(100, 20)
         Me.HW_LST_Test.TabIndex = 284
         Me.HW_LST_Test.TabStop = False
         Me.HW_LST_Test.Tag = ""
@@ -820,14 +820,14 @@ Partial Class DLG_HW_Prog
         '
         Me.HW_BTN_Preset_Open.PicSpec = ""
         Me.HW_BTN_Preset_Open.Align = Calleza.Alignment.C
-        Me.HW_BTN_Preset_Open.CT = ""
+        Me.HW_BTN_Preset_Open.ConfigText = ""
         Me.HW_BTN_Preset_Open.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.HW_BTN_Preset_Open.Location = New System.Drawing.Point(230, 0)
-        Me.HW_BTN_Preset_Open.LYO = "X=4;Y=1"
+        Me.HW_BTN_Preset_Open.LayoutKey = "X=4;Y=1"
         Me.HW_BTN_Preset_Open.Name = "HW_BTN_Preset_Open"
         Me.HW_BTN_Preset_Open.Size = New System.Drawing.Size(80, 20)
-        Me.HW_BTN_Preset_Open.ST = """Open"""
-        Me.HW_BTN_Preset_Open.SZ = New System.Drawing.Size(80, 20)
+        Me.HW_BTN_Preset_Open.SourceText = """Open"""
+        Me.HW_BTN_Preset_Open.NominalSize = New System.Drawing.Size(80, 20)
         Me.HW_BTN_Preset_Open.TabIndex = 271
         Me.HW_BTN_Preset_Open.TabStop = False
         Me.HW_BTN_Preset_Open.Tag = ""
@@ -836,14 +836,14 @@ Partial Class DLG_HW_Prog
         '
         Me.HW_BTN_Preset_Save.PicSpec = ""
         Me.HW_BTN_Preset_Save.Align = Calleza.Alignment.C
-        Me.HW_BTN_Preset_Save.CT = ""
+        Me.HW_BTN_Preset_Save.ConfigText = ""
         Me.HW_BTN_Preset_Save.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.HW_BTN_Preset_Save.Location = New System.Drawing.Point(150, 0)
-        Me.HW_BTN_Preset_Save.LYO = "X=3;Y=1"
+        Me.HW_BTN_Preset_Save.LayoutKey = "X=3;Y=1"
         Me.HW_BTN_Preset_Save.Name = "HW_BTN_Preset_Save"
         Me.HW_BTN_Preset_Save.Size = New System.Drawing.Size(80, 20)
-        Me.HW_BTN_Preset_Save.ST = """Save"""
-        Me.HW_BTN_Preset_Save.SZ = New System.Drawing.Size(80, 20)
+        Me.HW_BTN_Preset_Save.SourceText = """Save"""
+        Me.HW_BTN_Preset_Save.NominalSize = New System.Drawing.Size(80, 20)
         Me.HW_BTN_Preset_Save.TabIndex = 270
         Me.HW_BTN_Preset_Save.TabStop = False
         Me.HW_BTN_Preset_Save.Tag = ""
@@ -851,17 +851,17 @@ Partial Class DLG_HW_Prog
         'HW_LST_Target
         '
         Me.HW_LST_Target.BackColor = System.Drawing.Color.White
-        Me.HW_LST_Target.CT = ""
+        Me.HW_LST_Target.ConfigText = ""
         Me.HW_LST_Target.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.HW_LST_Target.ForeColor = System.Drawing.Color.Black
         Me.HW_LST_Target.Items = "TA;LP;HW;TATB"
         Me.HW_LST_Target.Location = New System.Drawing.Point(50, 40)
-        Me.HW_LST_Target.LYO = "X=2;Y=3;ALIGN=L;Setting=Hardware"
+        Me.HW_LST_Target.LayoutKey = "X=2;Y=3;ALIGN=L;Setting=Hardware"
         Me.HW_LST_Target.Margin = New System.Windows.Forms.Padding(5)
         Me.HW_LST_Target.Name = "HW_LST_Target"
         Me.HW_LST_Target.Size = New System.Drawing.Size(100, 20)
-        Me.HW_LST_Target.ST = "HW_LST_Target"
-        Me.HW_LST_Target.SZ = New System.Drawing.Size(100, 20)
+        Me.HW_LST_Target.SourceText = "HW_LST_Target"
+        Me.HW_LST_Target.NominalSize = New System.Drawing.Size(100, 20)
         Me.HW_LST_Target.TabIndex = 250
         Me.HW_LST_Target.TabStop = False
         Me.HW_LST_Target.Tag = ""
@@ -887,14 +887,14 @@ Partial Class DLG_HW_Prog
         '
         Me.HW_BTN_Current_Profile.PicSpec = ""
         Me.HW_BTN_Current_Profile.Align = Calleza.Alignment.C
-        Me.HW_BTN_Current_Profile.CT = ""
+        Me.HW_BTN_Current_Profile.ConfigText = ""
         Me.HW_BTN_Current_Profile.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.HW_BTN_Current_Profile.Location = New System.Drawing.Point(150, 120)
-        Me.HW_BTN_Current_Profile.LYO = "X=3;Y=6;L=2"
+        Me.HW_BTN_Current_Profile.LayoutKey = "X=3;Y=6;L=2"
         Me.HW_BTN_Current_Profile.Name = "HW_BTN_Current_Profile"
         Me.HW_BTN_Current_Profile.Size = New System.Drawing.Size(150, 20)
-        Me.HW_BTN_Current_Profile.ST = """Reset current profile"""
-        Me.HW_BTN_Current_Profile.SZ = New System.Drawing.Size(150, 20)
+        Me.HW_BTN_Current_Profile.SourceText = """Reset current profile"""
+        Me.HW_BTN_Current_Profile.NominalSize = New System.Drawing.Size(150, 20)
         Me.HW_BTN_Current_Profile.TabIndex = 287
         Me.HW_BTN_Current_Profile.TabStop = False
         Me.HW_BTN_Current_Profile.Tag = ""
@@ -932,38 +932,38 @@ Partial Class DLG_HW_Prog
         'HW_CHK_USB_Orientation
         '
         Me.HW_CHK_USB_Orientation.BackColor = System.Drawing.Color.White
-        Me.HW_CHK_USB_Orientation.CT = ""
+        Me.HW_CHK_USB_Orientation.ConfigText = ""
         Me.HW_CHK_USB_Orientation.DefaultChecked = False
         Me.HW_CHK_USB_Orientation.ForeColor = System.Drawing.Color.Black
         Me.HW_CHK_USB_Orientation.Location = New System.Drawing.Point(150, 100)
-        Me.HW_CHK_USB_Orientation.LYO = "X=3;Y=5;L=2;ALIGN=R"
+        Me.HW_CHK_USB_Orientation.LayoutKey = "X=3;Y=5;L=2;ALIGN=R"
         Me.HW_CHK_USB_Orientation.Name = "HW_CHK_USB_Orientation"
         Me.HW_CHK_USB_Orientation.Size = New System.Drawing.Size(150, 20)
-        Me.HW_CHK_USB_Orientation.ST = """USB orientation check"""
-        Me.HW_CHK_USB_Orientation.SZ = New System.Drawing.Size(150, 20)
+        Me.HW_CHK_USB_Orientation.SourceText = """USB orientation check"""
+        Me.HW_CHK_USB_Orientation.NominalSize = New System.Drawing.Size(150, 20)
         Me.HW_CHK_USB_Orientation.TabIndex = 281
         '
         'HW_UD_I_REF
         '
         Me.HW_UD_I_REF.Auto = False
         Me.HW_UD_I_REF.BackColor = System.Drawing.Color.White
-        Me.HW_UD_I_REF.CT = ""
+        Me.HW_UD_I_REF.ConfigText = ""
         Me.HW_UD_I_REF.Custom_Format = ""
         Me.HW_UD_I_REF.DefaultValue = 20.0R
         Me.HW_UD_I_REF.Font = New System.Drawing.Font("Segoe UI", 13.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel)
         Me.HW_UD_I_REF.Inc = -1.0R
         Me.HW_UD_I_REF.Location = New System.Drawing.Point(230, 60)
-        Me.HW_UD_I_REF.LYO = "X=4;Y=4"
+        Me.HW_UD_I_REF.LayoutKey = "X=4;Y=4"
         Me.HW_UD_I_REF.Margin = New System.Windows.Forms.Padding(5)
         Me.HW_UD_I_REF.Max = 24.0R
         Me.HW_UD_I_REF.Min = 16.0R
         Me.HW_UD_I_REF.Name = "HW_UD_I_REF"
         Me.HW_UD_I_REF.Options = ""
         Me.HW_UD_I_REF.Size = New System.Drawing.Size(50, 20)
-        Me.HW_UD_I_REF.ST = "HW_UD_I_REF"
+        Me.HW_UD_I_REF.SourceText = "HW_UD_I_REF"
         Me.HW_UD_I_REF.Stellen = -1
         Me.HW_UD_I_REF.Steps = False
-        Me.HW_UD_I_REF.SZ = New System.Drawing.Size(50, 20)
+        Me.HW_UD_I_REF.NominalSize = New System.Drawing.Size(50, 20)
         Me.HW_UD_I_REF.TabIndex = 277
         Me.HW_UD_I_REF.TabStop = False
         Me.HW_UD_I_REF.Tag = ""
@@ -989,23 +989,23 @@ Partial Class DLG_HW_Prog
         '
         Me.HW_UD_U_REF.Auto = False
         Me.HW_UD_U_REF.BackColor = System.Drawing.Color.White
-        Me.HW_UD_U_REF.CT = ""
+        Me.HW_UD_U_REF.ConfigText = ""
         Me.HW_UD_U_REF.Custom_Format = ""
         Me.HW_UD_U_REF.DefaultValue = 10.0R
         Me.HW_UD_U_REF.Font = New System.Drawing.Font("Segoe UI", 13.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel)
         Me.HW_UD_U_REF.Inc = -1.0R
         Me.HW_UD_U_REF.Location = New System.Drawing.Point(230, 40)
-        Me.HW_UD_U_REF.LYO = "X=4;Y=3"
+        Me.HW_UD_U_REF.LayoutKey = "X=4;Y=3"
         Me.HW_UD_U_REF.Margin = New System.Windows.Forms.Padding(5)
         Me.HW_UD_U_REF.Max = 12.0R
         Me.HW_UD_U_REF.Min = 8.0R
         Me.HW_UD_U_REF.Name = "HW_UD_U_REF"
         Me.HW_UD_U_REF.Options = ""
         Me.HW_UD_U_REF.Size = New System.Drawing.Size(50, 20)
-        Me.HW_UD_U_REF.ST = "HW_UD_U_REF"
+        Me.HW_UD_U_REF.SourceText = "HW_UD_U_REF"
         Me.HW_UD_U_REF.Stellen = -1
         Me.HW_UD_U_REF.Steps = False
-        Me.HW_UD_U_REF.SZ = New System.Drawing.Size(50, 20)
+        Me.HW_UD_U_REF.NominalSize = New System.Drawing.Size(50, 20)
         Me.HW_UD_U_REF.TabIndex = 275
         Me.HW_UD_U_REF.TabStop = False
         Me.HW_UD_U_REF.Tag = ""
@@ -1031,23 +1031,23 @@ Partial Class DLG_HW_Prog
         '
         Me.HW_UD_R_REF.Auto = False
         Me.HW_UD_R_REF.BackColor = System.Drawing.Color.White
-        Me.HW_UD_R_REF.CT = ""
+        Me.HW_UD_R_REF.ConfigText = ""
         Me.HW_UD_R_REF.Custom_Format = ""
         Me.HW_UD_R_REF.DefaultValue = 1000.0R
         Me.HW_UD_R_REF.Font = New System.Drawing.Font("Segoe UI", 13.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel)
         Me.HW_UD_R_REF.Inc = -1.0R
         Me.HW_UD_R_REF.Location = New System.Drawing.Point(230, 18)
-        Me.HW_UD_R_REF.LYO = "X=4;Y=2"
+        Me.HW_UD_R_REF.LayoutKey = "X=4;Y=2"
         Me.HW_UD_R_REF.Margin = New System.Windows.Forms.Padding(5)
         Me.HW_UD_R_REF.Max = 1100.0R
         Me.HW_UD_R_REF.Min = 900.0R
         Me.HW_UD_R_REF.Name = "HW_UD_R_REF"
         Me.HW_UD_R_REF.Options = ""
         Me.HW_UD_R_REF.Size = New System.Drawing.Size(50, 20)
-        Me.HW_UD_R_REF.ST = "HW_UD_R_REF"
+        Me.HW_UD_R_REF.SourceText = "HW_UD_R_REF"
         Me.HW_UD_R_REF.Stellen = -1
         Me.HW_UD_R_REF.Steps = False
-        Me.HW_UD_R_REF.SZ = New System.Drawing.Size(50, 20)
+        Me.HW_UD_R_REF.NominalSize = New System.Drawing.Size(50, 20)
         Me.HW_UD_R_REF.TabIndex = 273
         Me.HW_UD_R_REF.TabStop = False
         Me.HW_UD_R_REF.Tag = ""
@@ -1072,15 +1072,15 @@ Partial Class DLG_HW_Prog
         'HW_CHK_RPM_SCA
         '
         Me.HW_CHK_RPM_SCA.BackColor = System.Drawing.Color.White
-        Me.HW_CHK_RPM_SCA.CT = ""
+        Me.HW_CHK_RPM_SCA.ConfigText = ""
         Me.HW_CHK_RPM_SCA.DefaultChecked = False
         Me.HW_CHK_RPM_SCA.ForeColor = System.Drawing.Color.Black
         Me.HW_CHK_RPM_SCA.Location = New System.Drawing.Point(0, 120)
-        Me.HW_CHK_RPM_SCA.LYO = "X=1;Y=7;L=2;ALIGN=L"
+        Me.HW_CHK_RPM_SCA.LayoutKey = "X=1;Y=7;L=2;ALIGN=L"
         Me.HW_CHK_RPM_SCA.Name = "HW_CHK_RPM_SCA"
         Me.HW_CHK_RPM_SCA.Size = New System.Drawing.Size(150, 20)
-        Me.HW_CHK_RPM_SCA.ST = """0-10V RPM software calibration"""
-        Me.HW_CHK_RPM_SCA.SZ = New System.Drawing.Size(150, 20)
+        Me.HW_CHK_RPM_SCA.SourceText = """0-10V RPM software calibration"""
+        Me.HW_CHK_RPM_SCA.NominalSize = New System.Drawing.Size(150, 20)
         Me.HW_CHK_RPM_SCA.TabIndex = 268
         '
         'HW_PNL_2
@@ -1106,7 +1106,7 @@ Partial Class DLG_HW_Prog
         Me.HW_PNL_2.Controls.Add(Me.HW_LBL_R_REF)
         Me.HW_PNL_2.Controls.Add(Me.HW_UD_R_REF)
         Me.HW_PNL_2.Location = New System.Drawing.Point(0, 80)
-        Me.HW_PNL_2.LYO = ""
+        Me.HW_PNL_2.LayoutKey = ""
         Me.HW_PNL_2.Name = "HW_PNL_2"
         Me.HW_PNL_2.Size = New System.Drawing.Size(310, 220)
         Me.HW_PNL_2.TabIndex = 272

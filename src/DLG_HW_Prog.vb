@@ -73,7 +73,7 @@ Partial Public Class DLG_HW_Prog
             ' EEPROM data is only generated and written for targets other than TATB and HW. The
             ' argument names EEProm.eep relative to the working directory set below.
             If .HW_Target.IsNotInArray({HardwareTool.TATB, HardwareTool.HW}) Then
-                Textfiles.Write_Textdatei(AppPaths.Burn.EEProm, Intel_HEX(.EEProm), TextEncoding.UTF8)
+                Textfiles.Write_Textdatei(AppPaths.Files.EEProm, Intel_HEX(.EEProm), TextEncoding.UTF8)
                 EEProm = "-Ueeprom:w:EEProm.eep:i "
             End If
 
@@ -89,8 +89,8 @@ Partial Public Class DLG_HW_Prog
             End If
 
             With AVRDude.StartInfo
-                .FileName = AppPaths.Burn.AVRDude
-                .WorkingDirectory = File_Dir(AppPaths.Burn.AVRDude)
+                .FileName = AppPaths.Files.AVRDude
+                .WorkingDirectory = File_Dir(AppPaths.Files.AVRDude)
 
                 ' -e erases the chip before the flash, EEPROM and fuse writes that follow.
                 .Arguments = "-F -q -e -pavr64db64 " + Opts + HexF + EEProm + Fuses
@@ -107,8 +107,8 @@ Partial Public Class DLG_HW_Prog
 
             If .HW_Prog = HardwareProfile.HEX Then
 
-                File_Copy(File_Dir(AppPaths.Burn.AVRDude) + HexF, FBD.SelectedPath + "\Flash.hex")
-                File_Copy(AppPaths.Burn.EEProm, FBD.SelectedPath + "\EEProm.eep")
+                File_Copy(File_Dir(AppPaths.Files.AVRDude) + HexF, FBD.SelectedPath + "\Flash.hex")
+                File_Copy(AppPaths.Files.EEProm, FBD.SelectedPath + "\EEProm.eep")
                 Textfiles.Write_Textdatei(FBD.SelectedPath + "\Fuses.txt", Fuses, TextEncoding.UTF8)
 
                 .TB_ADD("[b]Flash, EEProm and Fuse programming files written to:", True)
@@ -185,16 +185,16 @@ EXIT_Z:
 
         ' The dialog starts from the Defaults file. _VC writes that same file when the dialog is
         ' hidden.
-        ApplySettings(True, AppPaths.Burn.Defaults)
+        ApplySettings(True, AppPaths.Files.HW_Defaults)
 
         ' The layout is recalculated after loading, because the loaded target and the I/O counts
         ' decide which panels and rows are shown.
         Update_Layout()
 
-        HW_LST_Preset.Add(List_Files(AppPaths.Folders.Hardware, "*.txt", False, False, SearchOption.TopDirectoryOnly, False, False, False, Setting_Type))
+        HW_LST_Preset.Add(List_Files(AppPaths.Dirs.Hardware, "*.txt", False, False, SearchOption.TopDirectoryOnly, False, False, False, Setting_Type))
 
-        If Not File_Exists(AppPaths.Burn.AVRDude) Then
-            Messages.Show("MSG_AVRDude_Missing", Nothing, True)
+        If Not File_Exists(AppPaths.Files.AVRDude) Then
+            Dialogs.Show_Message("MSG_AVRDude_Missing", Nothing, True)
         End If
 
         Reset(T_Update, 25)
@@ -215,7 +215,7 @@ EXIT_Z:
             Case "HW_LST_PRESET"
                 ' The preset path is built from the Hardware folder, the item text and ".txt",
                 ' which matches the *.txt files listed on Load.
-                ApplySettings(True, AppPaths.Folders.Hardware + e.TXT + ".txt")
+                ApplySettings(True, AppPaths.Dirs.Hardware + e.TXT + ".txt")
             Case "HW_BTN_PROG"
                 Prog(True)
 
@@ -242,8 +242,8 @@ EXIT_Z:
                 ApplySettings(True, FD(New OpenFileDialog()))
 
             Case "HW_BTN_FTDI"
-                Messages.Show("MSG_FTDI_Tool", Nothing, True)
-                System.Diagnostics.Process.Start(AppPaths.Folders.Hardware + "FTDI_IgnoreSerialNo.exe")
+                Dialogs.Show_Message("MSG_FTDI_Tool", Nothing, True)
+                System.Diagnostics.Process.Start(AppPaths.Dirs.Hardware + "FTDI_IgnoreSerialNo.exe")
 
         End Select
 
@@ -264,7 +264,7 @@ EXIT_X:
 
         With CncMachine
             .Save_Settings = True
-            .OS_Settings(AppPaths.Burn.Settings, False, "", "")
+            .OS_Settings(AppPaths.Files.HW_Settings, False, "", "")
             .Save_Settings = False
 
             OS.SyncEnum(.HW_Prog, "Programmer", HW_LST_Prog, Nothing, Nothing)
@@ -369,7 +369,7 @@ EXIT_X:
     ''' Returns the chosen file name, or "" when the dialog is not confirmed with OK.
     ''' </summary>
     Private Function FD(O As FileDialog) As String
-        O.InitialDirectory = AppPaths.Folders.Hardware
+        O.InitialDirectory = AppPaths.Dirs.Hardware
 
         O.Filter = "Calleza Hardware configuration|*.txt"
         If O.ShowDialog() = DialogResult.OK Then
@@ -421,44 +421,44 @@ EXIT_X:
 
         ' Any exception during the layout is swallowed, and the rest of the layout is skipped.
         Try
-            Grid_Layout(HW_PNL_1, "RS", Nothing)
-            Grid_Layout(HW_PNL_2, "RS", Nothing)
-            Grid_Layout(HW_PNL_3, "RS", Nothing)
-            Grid_Layout(HW_PNL_4, "RS", Nothing)
+            ControlFields.Grid_Layout(HW_PNL_1, "RS", Nothing)
+            ControlFields.Grid_Layout(HW_PNL_2, "RS", Nothing)
+            ControlFields.Grid_Layout(HW_PNL_3, "RS", Nothing)
+            ControlFields.Grid_Layout(HW_PNL_4, "RS", Nothing)
 
             ' Panels 2 and 3 and the test controls apply only to the TA and LP targets. For other
             ' targets, panel 4 sits directly below panel 1.
             Dim B As Boolean = CncMachine.HW_Target.IsInArray({HardwareTool.TA, HardwareTool.LP})
 
-            HW_PNL_2.Location = New Point(0, HW_PNL_1.Bottom + Rand())
-            HW_PNL_3.Location = New Point(0, HW_PNL_2.Bottom + Rand())
+            HW_PNL_2.Location = New Point(0, HW_PNL_1.Bottom + ControlFields.Rand())
+            HW_PNL_3.Location = New Point(0, HW_PNL_2.Bottom + ControlFields.Rand())
 
-            HW_PNL_4.Location = New Point(0, SelectInt(B, HW_PNL_3.Bottom, HW_PNL_1.Bottom) + Rand())
+            HW_PNL_4.Location = New Point(0, SelectInt(B, HW_PNL_3.Bottom, HW_PNL_1.Bottom) + ControlFields.Rand())
 
             ' Label i shows i + 1, for example "01" for i = 0. It stays visible while i is below
             ' the largest of the three counts. With 16 inputs, 1 output and 0 sensors, all 16
             ' labels show.
             For i = 0 To 15
-                With CType(Find(Me, "HW_LBL_Number_" + Microsoft.VisualBasic.Format(i, "00")), InfoLabel)
+                With CType(ControlFields.Find(Me, "HW_LBL_Number_" + Microsoft.VisualBasic.Format(i, "00")), InfoLabel)
                     .SourceText = """" + Microsoft.VisualBasic.Format(i + 1, "00") + """"
                     .Visible = (i < mathematik.Max(CncMachine.Firmware.INP_CNT, CncMachine.Firmware.OUT_CNT, CncMachine.Firmware.ADC_CNT, Double.MinValue))
                 End With
             Next
 
             For i = 0 To 15
-                Find(Me, "HW_LST_INP_" + Microsoft.VisualBasic.Format(i, "00")).Visible = i < CncMachine.Firmware.INP_CNT
+                ControlFields.Find(Me, "HW_LST_INP_" + Microsoft.VisualBasic.Format(i, "00")).Visible = i < CncMachine.Firmware.INP_CNT
             Next
 
             For i = 0 To 15
-                Find(Me, "HW_LST_OUT_" + Microsoft.VisualBasic.Format(i, "00")).Visible = i < CncMachine.Firmware.OUT_CNT
+                ControlFields.Find(Me, "HW_LST_OUT_" + Microsoft.VisualBasic.Format(i, "00")).Visible = i < CncMachine.Firmware.OUT_CNT
             Next
 
             For i = 0 To 6
-                Find(Me, "HW_LST_ADC_CHN_" + Microsoft.VisualBasic.Format(i, "00")).Visible = i < CncMachine.Firmware.ADC_CNT
+                ControlFields.Find(Me, "HW_LST_ADC_CHN_" + Microsoft.VisualBasic.Format(i, "00")).Visible = i < CncMachine.Firmware.ADC_CNT
             Next
 
             For i = 0 To 6
-                Find(Me, "HW_LST_ADC_TYP_" + Microsoft.VisualBasic.Format(i, "00")).Visible = i < CncMachine.Firmware.ADC_CNT
+                ControlFields.Find(Me, "HW_LST_ADC_TYP_" + Microsoft.VisualBasic.Format(i, "00")).Visible = i < CncMachine.Firmware.ADC_CNT
             Next
 
             HW_PIC_Currents.Location = New Point(HW_PNL_1.Right, 0)
@@ -480,8 +480,8 @@ EXIT_X:
                 C.Visible = B
             Next
 
-            Adjust_ClientSize(HW_PNL_3, True)
-            Adjust_ClientSize(Me, True)
+            ControlFields.Adjust_ClientSize(HW_PNL_3, True)
+            ControlFields.Adjust_ClientSize(Me, True)
 
         Catch ex As Exception
 
@@ -578,7 +578,7 @@ EXIT_X:
         If Not Me.Visible Then
             ' Hiding the dialog writes the current state to Defaults, and the next Load reads it
             ' back.
-            ApplySettings(False, AppPaths.Burn.Defaults)
+            ApplySettings(False, AppPaths.Files.HW_Defaults)
         End If
 
         CncMachine.Flag_HW_Prog = Me.Visible

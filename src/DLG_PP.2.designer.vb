@@ -181,14 +181,14 @@ Partial Class DLG_PP
 		'
 		Me.PP_BTN_OK_1.PicSpec = "Yes"
 		Me.PP_BTN_OK_1.Align = Alignment.C
-		Me.PP_BTN_OK_1.CT = "OK"
+		Me.PP_BTN_OK_1.ConfigText = "OK"
 		Me.PP_BTN_OK_1.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
 		Me.PP_BTN_OK_1.Location = New System.Drawing.Point(0, 220)
-		Me.PP_BTN_OK_1.LYO = "X=1;Y=11;L=3"
+		Me.PP_BTN_OK_1.LayoutKey = "X=1;Y=11;L=3"
 		Me.PP_BTN_OK_1.Name = "PP_BTN_OK_1"
 		Me.PP_BTN_OK_1.Size = New System.Drawing.Size(200, 30)
-		Me.PP_BTN_OK_1.ST = "OK"
-		Me.PP_BTN_OK_1.SZ = New System.Drawing.Size(200, 30)
+		Me.PP_BTN_OK_1.SourceText = "OK"
+		Me.PP_BTN_OK_1.NominalSize = New System.Drawing.Size(200, 30)
 		Me.PP_BTN_OK_1.TabIndex = 0
 		Me.PP_BTN_OK_1.TabStop = False
 		Me.PP_BTN_OK_1.Tag = ""
@@ -229,14 +229,14 @@ Partial Class DLG_PP
 		'
 		Me.PP_BTN_Save.PicSpec = ""
 		Me.PP_BTN_Save.Align = Alignment.C
-		Me.PP_BTN_Save.CT = "Save"
+		Me.PP_BTN_Save.ConfigText = "Save"
 		Me.PP_BTN_Save.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
 		Me.PP_BTN_Save.Location = New System.Drawing.Point(0, 190)
-		Me.PP_BTN_Save.LYO = "X=1;Y=10;L=2"
+		Me.PP_BTN_Save.LayoutKey = "X=1;Y=10;L=2"
 		Me.PP_BTN_Save.Name = "PP_BTN_Save"
 		Me.PP_BTN_Save.Size = New System.Drawing.Size(200, 30)
-		Me.PP_BTN_Save.ST = "PP_BTN_Save"
-		Me.PP_BTN_Save.SZ = New System.Drawing.Size(200, 30)
+		Me.PP_BTN_Save.SourceText = "PP_BTN_Save"
+		Me.PP_BTN_Save.NominalSize = New System.Drawing.Size(200, 30)
 		Me.PP_BTN_Save.TabIndex = 0
 		Me.PP_BTN_Save.TabStop = False
 		Me.PP_BTN_Save.Tag = ""
@@ -261,14 +261,14 @@ Partial Class DLG_PP
 		'
 		Me.PP_BTN_Open.PicSpec = ""
 		Me.PP_BTN_Open.Align = Alignment.C
-		Me.PP_BTN_Open.CT = "Open"
+		Me.PP_BTN_Open.ConfigText = "Open"
 		Me.PP_BTN_Open.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
 		Me.PP_BTN_Open.Location = New System.Drawing.Point(0, 160)
-		Me.PP_BTN_Open.LYO = "X=1;Y=9;L=2"
+		Me.PP_BTN_Open.LayoutKey = "X=1;Y=9;L=2"
 		Me.PP_BTN_Open.Name = "PP_BTN_Open"
 		Me.PP_BTN_Open.Size = New System.Drawing.Size(200, 30)
-		Me.PP_BTN_Open.ST = "PP_BTN_Open"
-		Me.PP_BTN_Open.SZ = New System.Drawing.Size(200, 30)
+		Me.PP_BTN_Open.SourceText = "PP_BTN_Open"
+		Me.PP_BTN_Open.NominalSize = New System.Drawing.Size(200, 30)
 		Me.PP_BTN_Open.TabIndex = 0
 		Me.PP_BTN_Open.TabStop = False
 		Me.PP_BTN_Open.Tag = ""
@@ -311,15 +311,15 @@ Partial Class DLG_PP
 		'PP_CT_Preset
 		'
 		Me.PP_CT_Preset.BackColor = System.Drawing.Color.WhiteSmoke
-		Me.PP_CT_Preset.CT = ""
+		Me.PP_CT_Preset.ConfigText = ""
 		Me.PP_CT_Preset.Font = New System.Drawing.Font("Segoe UI", 13.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel)
 		Me.PP_CT_Preset.Location = New System.Drawing.Point(200, 0)
-		Me.PP_CT_Preset.LYO = "X=3;Y=1;H=10"
+		Me.PP_CT_Preset.LayoutKey = "X=3;Y=1;H=10"
 		Me.PP_CT_Preset.Name = "PP_CT_Preset"
 		Me.PP_CT_Preset.Scrollbars = False
 		Me.PP_CT_Preset.Size = New System.Drawing.Size(250, 250)
-		Me.PP_CT_Preset.ST = "PP_CT_Preset"
-		Me.PP_CT_Preset.SZ = New System.Drawing.Size(650, 600)
+		Me.PP_CT_Preset.SourceText = "PP_CT_Preset"
+		Me.PP_CT_Preset.NominalSize = New System.Drawing.Size(650, 600)
 		Me.PP_CT_Preset.T_Refresh = Nothing
 		Me.PP_CT_Preset.TabIndex = 0
 		Me.PP_CT_Preset.Tag = ""
@@ -327,17 +327,17 @@ Partial Class DLG_PP
 		'PP_LST_F_CNC
 		'
 		Me.PP_LST_F_CNC.BackColor = System.Drawing.Color.White
-		Me.PP_LST_F_CNC.CT = "F"
+		Me.PP_LST_F_CNC.ConfigText = "F"
 		Me.PP_LST_F_CNC.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
 		Me.PP_LST_F_CNC.ForeColor = System.Drawing.Color.Black
 		Me.PP_LST_F_CNC.Items = ""
 		Me.PP_LST_F_CNC.Location = New System.Drawing.Point(100, 40)
-		Me.PP_LST_F_CNC.LYO = "X=2;Y=3;Align=L"
+		Me.PP_LST_F_CNC.LayoutKey = "X=2;Y=3;Align=L"
 		Me.PP_LST_F_CNC.Margin = New System.Windows.Forms.Padding(5)
 		Me.PP_LST_F_CNC.Name = "PP_LST_F_CNC"
 		Me.PP_LST_F_CNC.Size = New System.Drawing.Size(100, 20)
-		Me.PP_LST_F_CNC.ST = "PP_LST_F_CNC"
-		Me.PP_LST_F_CNC.SZ = New System.Drawing.Size(100, 20)
+		Me.PP_LST_F_CNC.SourceText = "PP_LST_F_CNC"
+		Me.PP_LST_F_CNC.NominalSize = New System.Drawing.Size(100, 20)
 		Me.PP_LST_F_CNC.TabIndex = 0
 		Me.PP_LST_F_CNC.TabStop = False
 		Me.PP_LST_F_CNC.Tag = ""
@@ -346,20 +346,20 @@ Partial Class DLG_PP
 		'PP_LST_Presets
 		'
 		Me.PP_LST_Presets.BackColor = System.Drawing.Color.White
-		Me.PP_LST_Presets.CT = "Preset"
+		Me.PP_LST_Presets.ConfigText = "Preset"
 		Me.PP_LST_Presets.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel)
 		Me.PP_LST_Presets.ForeColor = System.Drawing.Color.Black
 		Me.PP_LST_Presets.Has_Header = False
 		Me.PP_LST_Presets.Leftalign = True
 		Me.PP_LST_Presets.Linecount = 10
 		Me.PP_LST_Presets.Location = New System.Drawing.Point(0, 0)
-		Me.PP_LST_Presets.LYO = "X=1;Y=1;L=2"
+		Me.PP_LST_Presets.LayoutKey = "X=1;Y=1;L=2"
 		Me.PP_LST_Presets.Margin = New System.Windows.Forms.Padding(5)
 		Me.PP_LST_Presets.Name = "PP_LST_Presets"
-		Me.PP_LST_Presets.OPS = ""
+		Me.PP_LST_Presets.Options = ""
 		Me.PP_LST_Presets.Size = New System.Drawing.Size(200, 20)
-		Me.PP_LST_Presets.ST = "PP_LST_Presets"
-		Me.PP_LST_Presets.SZ = New System.Drawing.Size(200, 20)
+		Me.PP_LST_Presets.SourceText = "PP_LST_Presets"
+		Me.PP_LST_Presets.NominalSize = New System.Drawing.Size(200, 20)
 		Me.PP_LST_Presets.TabIndex = 0
 		Me.PP_LST_Presets.TabStop = False
 		Me.PP_LST_Presets.Tag = ""
@@ -367,17 +367,17 @@ Partial Class DLG_PP
 		'PP_LST_L_CNC
 		'
 		Me.PP_LST_L_CNC.BackColor = System.Drawing.Color.White
-		Me.PP_LST_L_CNC.CT = "L"
+		Me.PP_LST_L_CNC.ConfigText = "L"
 		Me.PP_LST_L_CNC.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
 		Me.PP_LST_L_CNC.ForeColor = System.Drawing.Color.Black
 		Me.PP_LST_L_CNC.Items = ""
 		Me.PP_LST_L_CNC.Location = New System.Drawing.Point(100, 20)
-		Me.PP_LST_L_CNC.LYO = "X=2;Y=2;Align=L"
+		Me.PP_LST_L_CNC.LayoutKey = "X=2;Y=2;Align=L"
 		Me.PP_LST_L_CNC.Margin = New System.Windows.Forms.Padding(5)
 		Me.PP_LST_L_CNC.Name = "PP_LST_L_CNC"
 		Me.PP_LST_L_CNC.Size = New System.Drawing.Size(100, 20)
-		Me.PP_LST_L_CNC.ST = "PP_LST_L_CNC"
-		Me.PP_LST_L_CNC.SZ = New System.Drawing.Size(100, 20)
+		Me.PP_LST_L_CNC.SourceText = "PP_LST_L_CNC"
+		Me.PP_LST_L_CNC.NominalSize = New System.Drawing.Size(100, 20)
 		Me.PP_LST_L_CNC.TabIndex = 0
 		Me.PP_LST_L_CNC.TabStop = False
 		Me.PP_LST_L_CNC.Tag = ""
@@ -386,16 +386,16 @@ Partial Class DLG_PP
 		'PP_CHK_Z_Invert
 		'
 		Me.PP_CHK_Z_Invert.BackColor = System.Drawing.Color.White
-		Me.PP_CHK_Z_Invert.CT = "Invert Z"
+		Me.PP_CHK_Z_Invert.ConfigText = "Invert Z"
 		Me.PP_CHK_Z_Invert.DefaultChecked = False
 		Me.PP_CHK_Z_Invert.Font = New System.Drawing.Font("Segoe UI", 13.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel)
 		Me.PP_CHK_Z_Invert.ForeColor = System.Drawing.Color.Black
 		Me.PP_CHK_Z_Invert.Location = New System.Drawing.Point(0, 140)
-		Me.PP_CHK_Z_Invert.LYO = "X=1;Y=8;L=2"
+		Me.PP_CHK_Z_Invert.LayoutKey = "X=1;Y=8;L=2"
 		Me.PP_CHK_Z_Invert.Name = "PP_CHK_Z_Invert"
 		Me.PP_CHK_Z_Invert.Size = New System.Drawing.Size(100, 20)
-		Me.PP_CHK_Z_Invert.ST = "PP_CHK_Z_Invert"
-		Me.PP_CHK_Z_Invert.SZ = New System.Drawing.Size(100, 20)
+		Me.PP_CHK_Z_Invert.SourceText = "PP_CHK_Z_Invert"
+		Me.PP_CHK_Z_Invert.NominalSize = New System.Drawing.Size(100, 20)
 		Me.PP_CHK_Z_Invert.TabIndex = 0
 		Me.PP_CHK_Z_Invert.TabStop = False
 		'
@@ -421,32 +421,32 @@ Partial Class DLG_PP
 		'PP_CHK_IJ_Relative
 		'
 		Me.PP_CHK_IJ_Relative.BackColor = System.Drawing.Color.White
-		Me.PP_CHK_IJ_Relative.CT = ""
+		Me.PP_CHK_IJ_Relative.ConfigText = ""
 		Me.PP_CHK_IJ_Relative.DefaultChecked = False
 		Me.PP_CHK_IJ_Relative.Font = New System.Drawing.Font("Segoe UI", 13.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel)
 		Me.PP_CHK_IJ_Relative.ForeColor = System.Drawing.Color.Black
 		Me.PP_CHK_IJ_Relative.Location = New System.Drawing.Point(0, 120)
-		Me.PP_CHK_IJ_Relative.LYO = "X=1;Y=7;L=2"
+		Me.PP_CHK_IJ_Relative.LayoutKey = "X=1;Y=7;L=2"
 		Me.PP_CHK_IJ_Relative.Name = "PP_CHK_IJ_Relative"
 		Me.PP_CHK_IJ_Relative.Size = New System.Drawing.Size(100, 20)
-		Me.PP_CHK_IJ_Relative.ST = "PP_CHK_IJ_Relative"
-		Me.PP_CHK_IJ_Relative.SZ = New System.Drawing.Size(100, 20)
+		Me.PP_CHK_IJ_Relative.SourceText = "PP_CHK_IJ_Relative"
+		Me.PP_CHK_IJ_Relative.NominalSize = New System.Drawing.Size(100, 20)
 		Me.PP_CHK_IJ_Relative.TabIndex = 0
 		Me.PP_CHK_IJ_Relative.TabStop = False
 		'
 		'PP_CHK_Use_Arcs
 		'
 		Me.PP_CHK_Use_Arcs.BackColor = System.Drawing.Color.White
-		Me.PP_CHK_Use_Arcs.CT = ""
+		Me.PP_CHK_Use_Arcs.ConfigText = ""
 		Me.PP_CHK_Use_Arcs.DefaultChecked = False
 		Me.PP_CHK_Use_Arcs.Font = New System.Drawing.Font("Segoe UI", 13.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel)
 		Me.PP_CHK_Use_Arcs.ForeColor = System.Drawing.Color.Black
 		Me.PP_CHK_Use_Arcs.Location = New System.Drawing.Point(0, 100)
-		Me.PP_CHK_Use_Arcs.LYO = "X=1;Y=6;L=2"
+		Me.PP_CHK_Use_Arcs.LayoutKey = "X=1;Y=6;L=2"
 		Me.PP_CHK_Use_Arcs.Name = "PP_CHK_Use_Arcs"
 		Me.PP_CHK_Use_Arcs.Size = New System.Drawing.Size(100, 20)
-		Me.PP_CHK_Use_Arcs.ST = "PP_CHK_Use_Arcs"
-		Me.PP_CHK_Use_Arcs.SZ = New System.Drawing.Size(100, 20)
+		Me.PP_CHK_Use_Arcs.SourceText = "PP_CHK_Use_Arcs"
+		Me.PP_CHK_Use_Arcs.NominalSize = New System.Drawing.Size(100, 20)
 		Me.PP_CHK_Use_Arcs.TabIndex = 0
 		Me.PP_CHK_Use_Arcs.TabStop = False
 		'
@@ -454,14 +454,14 @@ Partial Class DLG_PP
 		'
 		Me.PP_BTN_OK_5.PicSpec = "Yes"
 		Me.PP_BTN_OK_5.Align = Alignment.C
-		Me.PP_BTN_OK_5.CT = "OK"
+		Me.PP_BTN_OK_5.ConfigText = "OK"
 		Me.PP_BTN_OK_5.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
 		Me.PP_BTN_OK_5.Location = New System.Drawing.Point(0, 100)
-		Me.PP_BTN_OK_5.LYO = "X=1;Y=6;L=4"
+		Me.PP_BTN_OK_5.LayoutKey = "X=1;Y=6;L=4"
 		Me.PP_BTN_OK_5.Name = "PP_BTN_OK_5"
 		Me.PP_BTN_OK_5.Size = New System.Drawing.Size(200, 30)
-		Me.PP_BTN_OK_5.ST = "OK"
-		Me.PP_BTN_OK_5.SZ = New System.Drawing.Size(200, 30)
+		Me.PP_BTN_OK_5.SourceText = "OK"
+		Me.PP_BTN_OK_5.NominalSize = New System.Drawing.Size(200, 30)
 		Me.PP_BTN_OK_5.TabIndex = 6
 		Me.PP_BTN_OK_5.TabStop = False
 		Me.PP_BTN_OK_5.Tag = ""
@@ -533,17 +533,17 @@ Partial Class DLG_PP
 		'PP_LST_Special_Formatter
 		'
 		Me.PP_LST_Special_Formatter.BackColor = System.Drawing.Color.White
-		Me.PP_LST_Special_Formatter.CT = ""
+		Me.PP_LST_Special_Formatter.ConfigText = ""
 		Me.PP_LST_Special_Formatter.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
 		Me.PP_LST_Special_Formatter.ForeColor = System.Drawing.Color.Black
 		Me.PP_LST_Special_Formatter.Items = ""
 		Me.PP_LST_Special_Formatter.Location = New System.Drawing.Point(100, 80)
-		Me.PP_LST_Special_Formatter.LYO = "X=2;Y=5"
+		Me.PP_LST_Special_Formatter.LayoutKey = "X=2;Y=5"
 		Me.PP_LST_Special_Formatter.Margin = New System.Windows.Forms.Padding(5)
 		Me.PP_LST_Special_Formatter.Name = "PP_LST_Special_Formatter"
 		Me.PP_LST_Special_Formatter.Size = New System.Drawing.Size(100, 20)
-		Me.PP_LST_Special_Formatter.ST = "PP_LST_Special_Formatter"
-		Me.PP_LST_Special_Formatter.SZ = New System.Drawing.Size(100, 20)
+		Me.PP_LST_Special_Formatter.SourceText = "PP_LST_Special_Formatter"
+		Me.PP_LST_Special_Formatter.NominalSize = New System.Drawing.Size(100, 20)
 		Me.PP_LST_Special_Formatter.TabIndex = 100
 		Me.PP_LST_Special_Formatter.Tag = ""
 		Me.PP_LST_Special_Formatter.Kind = ResourceKind.Normal
@@ -551,17 +551,17 @@ Partial Class DLG_PP
 		'PP_LST_Encoder
 		'
 		Me.PP_LST_Encoder.BackColor = System.Drawing.Color.White
-		Me.PP_LST_Encoder.CT = "encoder"
+		Me.PP_LST_Encoder.ConfigText = "encoder"
 		Me.PP_LST_Encoder.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
 		Me.PP_LST_Encoder.ForeColor = System.Drawing.Color.Black
 		Me.PP_LST_Encoder.Items = ""
 		Me.PP_LST_Encoder.Location = New System.Drawing.Point(100, 0)
-		Me.PP_LST_Encoder.LYO = "X=2;Y=1"
+		Me.PP_LST_Encoder.LayoutKey = "X=2;Y=1"
 		Me.PP_LST_Encoder.Margin = New System.Windows.Forms.Padding(5)
 		Me.PP_LST_Encoder.Name = "PP_LST_Encoder"
 		Me.PP_LST_Encoder.Size = New System.Drawing.Size(100, 20)
-		Me.PP_LST_Encoder.ST = "PP_LST_Encoder"
-		Me.PP_LST_Encoder.SZ = New System.Drawing.Size(100, 20)
+		Me.PP_LST_Encoder.SourceText = "PP_LST_Encoder"
+		Me.PP_LST_Encoder.NominalSize = New System.Drawing.Size(100, 20)
 		Me.PP_LST_Encoder.TabIndex = 100
 		Me.PP_LST_Encoder.Tag = ""
 		Me.PP_LST_Encoder.Kind = ResourceKind.Encoders
@@ -671,15 +671,15 @@ Partial Class DLG_PP
 		'
 		'PP_TAB
 		'
-		Me.PP_TAB.CT = "TAB"
+		Me.PP_TAB.ConfigText = "TAB"
 		Me.PP_TAB.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
 		Me.PP_TAB.Location = New System.Drawing.Point(0, 0)
-		Me.PP_TAB.LYO = ""
+		Me.PP_TAB.LayoutKey = ""
 		Me.PP_TAB.Margin = New System.Windows.Forms.Padding(2, 2, 2, 2)
 		Me.PP_TAB.Name = "PP_TAB"
 		Me.PP_TAB.Size = New System.Drawing.Size(200, 200)
-		Me.PP_TAB.ST = ""
-		Me.PP_TAB.SZ = New System.Drawing.Size(200, 200)
+		Me.PP_TAB.SourceText = ""
+		Me.PP_TAB.NominalSize = New System.Drawing.Size(200, 200)
 		Me.PP_TAB.Tabcolor = System.Drawing.Color.White
 		Me.PP_TAB.TabIndex = 1
 		Me.PP_TAB.Tabs = "PP_TAB_Preset;PP_TAB_Texts;PP_TAB_Values;PP_TAB_CMDs;PP_TAB_Format"
@@ -703,7 +703,7 @@ Partial Class DLG_PP
 		Me.PP_PNL_Presets.Controls.Add(Me.PP_EDT_Ext_PP)
 		Me.PP_PNL_Presets.Controls.Add(Me.PP_CT_Preset)
 		Me.PP_PNL_Presets.Location = New System.Drawing.Point(200, 0)
-		Me.PP_PNL_Presets.LYO = ""
+		Me.PP_PNL_Presets.LayoutKey = ""
 		Me.PP_PNL_Presets.Name = "PP_PNL_Presets"
 		Me.PP_PNL_Presets.Size = New System.Drawing.Size(450, 250)
 		Me.PP_PNL_Presets.TabIndex = 2
@@ -732,7 +732,7 @@ Partial Class DLG_PP
 		Me.PP_PNL_Texts.Controls.Add(Me.PP_EDT_Tool_Change)
 		Me.PP_PNL_Texts.Controls.Add(Me.PP_EDT_Laser_A_UP)
 		Me.PP_PNL_Texts.Location = New System.Drawing.Point(0, 260)
-		Me.PP_PNL_Texts.LYO = ""
+		Me.PP_PNL_Texts.LayoutKey = ""
 		Me.PP_PNL_Texts.Name = "PP_PNL_Texts"
 		Me.PP_PNL_Texts.Size = New System.Drawing.Size(600, 310)
 		Me.PP_PNL_Texts.TabIndex = 3
@@ -740,75 +740,75 @@ Partial Class DLG_PP
 		'PP_CHK_Laser_A_UP
 		'
 		Me.PP_CHK_Laser_A_UP.BackColor = System.Drawing.Color.White
-		Me.PP_CHK_Laser_A_UP.CT = ""
+		Me.PP_CHK_Laser_A_UP.ConfigText = ""
 		Me.PP_CHK_Laser_A_UP.DefaultChecked = False
 		Me.PP_CHK_Laser_A_UP.Font = New System.Drawing.Font("Segoe UI", 13.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel)
 		Me.PP_CHK_Laser_A_UP.ForeColor = System.Drawing.Color.Black
 		Me.PP_CHK_Laser_A_UP.Location = New System.Drawing.Point(300, 260)
-		Me.PP_CHK_Laser_A_UP.LYO = "X=2;Y=12;Align=L"
+		Me.PP_CHK_Laser_A_UP.LayoutKey = "X=2;Y=12;Align=L"
 		Me.PP_CHK_Laser_A_UP.Name = "PP_CHK_Laser_A_UP"
 		Me.PP_CHK_Laser_A_UP.Size = New System.Drawing.Size(80, 20)
-		Me.PP_CHK_Laser_A_UP.ST = "PP_CHK_Laser_A_UP"
-		Me.PP_CHK_Laser_A_UP.SZ = New System.Drawing.Size(80, 20)
+		Me.PP_CHK_Laser_A_UP.SourceText = "PP_CHK_Laser_A_UP"
+		Me.PP_CHK_Laser_A_UP.NominalSize = New System.Drawing.Size(80, 20)
 		Me.PP_CHK_Laser_A_UP.TabIndex = 104
 		'
 		'PP_CHK_Laser_B_UP
 		'
 		Me.PP_CHK_Laser_B_UP.BackColor = System.Drawing.Color.White
-		Me.PP_CHK_Laser_B_UP.CT = ""
+		Me.PP_CHK_Laser_B_UP.ConfigText = ""
 		Me.PP_CHK_Laser_B_UP.DefaultChecked = False
 		Me.PP_CHK_Laser_B_UP.Font = New System.Drawing.Font("Segoe UI", 13.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel)
 		Me.PP_CHK_Laser_B_UP.ForeColor = System.Drawing.Color.Black
 		Me.PP_CHK_Laser_B_UP.Location = New System.Drawing.Point(300, 187)
-		Me.PP_CHK_Laser_B_UP.LYO = "X=2;Y=9;Align=L"
+		Me.PP_CHK_Laser_B_UP.LayoutKey = "X=2;Y=9;Align=L"
 		Me.PP_CHK_Laser_B_UP.Name = "PP_CHK_Laser_B_UP"
 		Me.PP_CHK_Laser_B_UP.Size = New System.Drawing.Size(80, 20)
-		Me.PP_CHK_Laser_B_UP.ST = "PP_CHK_Laser_B_UP"
-		Me.PP_CHK_Laser_B_UP.SZ = New System.Drawing.Size(80, 20)
+		Me.PP_CHK_Laser_B_UP.SourceText = "PP_CHK_Laser_B_UP"
+		Me.PP_CHK_Laser_B_UP.NominalSize = New System.Drawing.Size(80, 20)
 		Me.PP_CHK_Laser_B_UP.TabIndex = 103
 		'
 		'PP_CHK_Laser_A_DN
 		'
 		Me.PP_CHK_Laser_A_DN.BackColor = System.Drawing.Color.White
-		Me.PP_CHK_Laser_A_DN.CT = ""
+		Me.PP_CHK_Laser_A_DN.ConfigText = ""
 		Me.PP_CHK_Laser_A_DN.DefaultChecked = False
 		Me.PP_CHK_Laser_A_DN.Font = New System.Drawing.Font("Segoe UI", 13.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel)
 		Me.PP_CHK_Laser_A_DN.ForeColor = System.Drawing.Color.Black
 		Me.PP_CHK_Laser_A_DN.Location = New System.Drawing.Point(300, 120)
-		Me.PP_CHK_Laser_A_DN.LYO = "X=2;Y=6;Align=L"
+		Me.PP_CHK_Laser_A_DN.LayoutKey = "X=2;Y=6;Align=L"
 		Me.PP_CHK_Laser_A_DN.Name = "PP_CHK_Laser_A_DN"
 		Me.PP_CHK_Laser_A_DN.Size = New System.Drawing.Size(80, 20)
-		Me.PP_CHK_Laser_A_DN.ST = "PP_CHK_Laser_A_DN"
-		Me.PP_CHK_Laser_A_DN.SZ = New System.Drawing.Size(80, 20)
+		Me.PP_CHK_Laser_A_DN.SourceText = "PP_CHK_Laser_A_DN"
+		Me.PP_CHK_Laser_A_DN.NominalSize = New System.Drawing.Size(80, 20)
 		Me.PP_CHK_Laser_A_DN.TabIndex = 102
 		'
 		'PP_CHK_Laser_B_DN
 		'
 		Me.PP_CHK_Laser_B_DN.BackColor = System.Drawing.Color.White
-		Me.PP_CHK_Laser_B_DN.CT = ""
+		Me.PP_CHK_Laser_B_DN.ConfigText = ""
 		Me.PP_CHK_Laser_B_DN.DefaultChecked = False
 		Me.PP_CHK_Laser_B_DN.Font = New System.Drawing.Font("Segoe UI", 13.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel)
 		Me.PP_CHK_Laser_B_DN.ForeColor = System.Drawing.Color.Black
 		Me.PP_CHK_Laser_B_DN.Location = New System.Drawing.Point(300, 50)
-		Me.PP_CHK_Laser_B_DN.LYO = "X=2;Y=3;Align=L"
+		Me.PP_CHK_Laser_B_DN.LayoutKey = "X=2;Y=3;Align=L"
 		Me.PP_CHK_Laser_B_DN.Name = "PP_CHK_Laser_B_DN"
 		Me.PP_CHK_Laser_B_DN.Size = New System.Drawing.Size(80, 20)
-		Me.PP_CHK_Laser_B_DN.ST = "PP_CHK_Laser_B_DN"
-		Me.PP_CHK_Laser_B_DN.SZ = New System.Drawing.Size(80, 20)
+		Me.PP_CHK_Laser_B_DN.SourceText = "PP_CHK_Laser_B_DN"
+		Me.PP_CHK_Laser_B_DN.NominalSize = New System.Drawing.Size(80, 20)
 		Me.PP_CHK_Laser_B_DN.TabIndex = 101
 		'
 		'PP_BTN_OK_2
 		'
 		Me.PP_BTN_OK_2.PicSpec = "Yes"
 		Me.PP_BTN_OK_2.Align = Alignment.C
-		Me.PP_BTN_OK_2.CT = "OK"
+		Me.PP_BTN_OK_2.ConfigText = "OK"
 		Me.PP_BTN_OK_2.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
 		Me.PP_BTN_OK_2.Location = New System.Drawing.Point(0, 280)
-		Me.PP_BTN_OK_2.LYO = "X=1;Y=13;L=2"
+		Me.PP_BTN_OK_2.LayoutKey = "X=1;Y=13;L=2"
 		Me.PP_BTN_OK_2.Name = "PP_BTN_OK_2"
 		Me.PP_BTN_OK_2.Size = New System.Drawing.Size(200, 30)
-		Me.PP_BTN_OK_2.ST = "OK"
-		Me.PP_BTN_OK_2.SZ = New System.Drawing.Size(200, 30)
+		Me.PP_BTN_OK_2.SourceText = "OK"
+		Me.PP_BTN_OK_2.NominalSize = New System.Drawing.Size(200, 30)
 		Me.PP_BTN_OK_2.TabIndex = 5
 		Me.PP_BTN_OK_2.TabStop = False
 		Me.PP_BTN_OK_2.Tag = ""
@@ -1171,7 +1171,7 @@ Partial Class DLG_PP
 		Me.PP_PNL_Values.Controls.Add(Me.PP_CHK_Repeat_Y)
 		Me.PP_PNL_Values.Controls.Add(Me.PP_CHK_Repeat_Z)
 		Me.PP_PNL_Values.Location = New System.Drawing.Point(0, 580)
-		Me.PP_PNL_Values.LYO = ""
+		Me.PP_PNL_Values.LayoutKey = ""
 		Me.PP_PNL_Values.Name = "PP_PNL_Values"
 		Me.PP_PNL_Values.Size = New System.Drawing.Size(720, 230)
 		Me.PP_PNL_Values.TabIndex = 3
@@ -1180,14 +1180,14 @@ Partial Class DLG_PP
 		'
 		Me.PP_BTN_OK_3.PicSpec = "Yes"
 		Me.PP_BTN_OK_3.Align = Alignment.C
-		Me.PP_BTN_OK_3.CT = "OK"
+		Me.PP_BTN_OK_3.ConfigText = "OK"
 		Me.PP_BTN_OK_3.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
 		Me.PP_BTN_OK_3.Location = New System.Drawing.Point(0, 200)
-		Me.PP_BTN_OK_3.LYO = "X=1;Y=11;L=9"
+		Me.PP_BTN_OK_3.LayoutKey = "X=1;Y=11;L=9"
 		Me.PP_BTN_OK_3.Name = "PP_BTN_OK_3"
 		Me.PP_BTN_OK_3.Size = New System.Drawing.Size(200, 30)
-		Me.PP_BTN_OK_3.ST = "OK"
-		Me.PP_BTN_OK_3.SZ = New System.Drawing.Size(200, 30)
+		Me.PP_BTN_OK_3.SourceText = "OK"
+		Me.PP_BTN_OK_3.NominalSize = New System.Drawing.Size(200, 30)
 		Me.PP_BTN_OK_3.TabIndex = 6
 		Me.PP_BTN_OK_3.TabStop = False
 		Me.PP_BTN_OK_3.Tag = ""
@@ -1656,16 +1656,16 @@ Partial Class DLG_PP
 		'PP_CHK_Enable_X
 		'
 		Me.PP_CHK_Enable_X.BackColor = System.Drawing.Color.White
-		Me.PP_CHK_Enable_X.CT = ""
+		Me.PP_CHK_Enable_X.ConfigText = ""
 		Me.PP_CHK_Enable_X.DefaultChecked = True
 		Me.PP_CHK_Enable_X.Font = New System.Drawing.Font("Segoe UI", 13.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel)
 		Me.PP_CHK_Enable_X.ForeColor = System.Drawing.Color.Black
 		Me.PP_CHK_Enable_X.Location = New System.Drawing.Point(80, 100)
-		Me.PP_CHK_Enable_X.LYO = "Y=6;X=2;No_Text;Align=C"
+		Me.PP_CHK_Enable_X.LayoutKey = "Y=6;X=2;No_Text;Align=C"
 		Me.PP_CHK_Enable_X.Name = "PP_CHK_Enable_X"
 		Me.PP_CHK_Enable_X.Size = New System.Drawing.Size(80, 20)
-		Me.PP_CHK_Enable_X.ST = "PP_CHK_Enable"
-		Me.PP_CHK_Enable_X.SZ = New System.Drawing.Size(80, 20)
+		Me.PP_CHK_Enable_X.SourceText = "PP_CHK_Enable"
+		Me.PP_CHK_Enable_X.NominalSize = New System.Drawing.Size(80, 20)
 		Me.PP_CHK_Enable_X.TabIndex = 100
 		'
 		'PP_EDT_Name_S
@@ -1688,16 +1688,16 @@ Partial Class DLG_PP
 		'PP_CHK_Enable_Y
 		'
 		Me.PP_CHK_Enable_Y.BackColor = System.Drawing.Color.White
-		Me.PP_CHK_Enable_Y.CT = ""
+		Me.PP_CHK_Enable_Y.ConfigText = ""
 		Me.PP_CHK_Enable_Y.DefaultChecked = True
 		Me.PP_CHK_Enable_Y.Font = New System.Drawing.Font("Segoe UI", 13.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel)
 		Me.PP_CHK_Enable_Y.ForeColor = System.Drawing.Color.Black
 		Me.PP_CHK_Enable_Y.Location = New System.Drawing.Point(160, 100)
-		Me.PP_CHK_Enable_Y.LYO = "Y=6;X=3;No_Text;Align=C"
+		Me.PP_CHK_Enable_Y.LayoutKey = "Y=6;X=3;No_Text;Align=C"
 		Me.PP_CHK_Enable_Y.Name = "PP_CHK_Enable_Y"
 		Me.PP_CHK_Enable_Y.Size = New System.Drawing.Size(80, 20)
-		Me.PP_CHK_Enable_Y.ST = "PP_CHK_Enable"
-		Me.PP_CHK_Enable_Y.SZ = New System.Drawing.Size(80, 20)
+		Me.PP_CHK_Enable_Y.SourceText = "PP_CHK_Enable"
+		Me.PP_CHK_Enable_Y.NominalSize = New System.Drawing.Size(80, 20)
 		Me.PP_CHK_Enable_Y.TabIndex = 100
 		'
 		'PP_EDT_Name_F
@@ -1720,16 +1720,16 @@ Partial Class DLG_PP
 		'PP_CHK_Enable_Z
 		'
 		Me.PP_CHK_Enable_Z.BackColor = System.Drawing.Color.White
-		Me.PP_CHK_Enable_Z.CT = ""
+		Me.PP_CHK_Enable_Z.ConfigText = ""
 		Me.PP_CHK_Enable_Z.DefaultChecked = True
 		Me.PP_CHK_Enable_Z.Font = New System.Drawing.Font("Segoe UI", 13.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel)
 		Me.PP_CHK_Enable_Z.ForeColor = System.Drawing.Color.Black
 		Me.PP_CHK_Enable_Z.Location = New System.Drawing.Point(240, 100)
-		Me.PP_CHK_Enable_Z.LYO = "Y=6;X=4;No_Text;Align=C"
+		Me.PP_CHK_Enable_Z.LayoutKey = "Y=6;X=4;No_Text;Align=C"
 		Me.PP_CHK_Enable_Z.Name = "PP_CHK_Enable_Z"
 		Me.PP_CHK_Enable_Z.Size = New System.Drawing.Size(80, 20)
-		Me.PP_CHK_Enable_Z.ST = "PP_CHK_Enable"
-		Me.PP_CHK_Enable_Z.SZ = New System.Drawing.Size(80, 20)
+		Me.PP_CHK_Enable_Z.SourceText = "PP_CHK_Enable"
+		Me.PP_CHK_Enable_Z.NominalSize = New System.Drawing.Size(80, 20)
 		Me.PP_CHK_Enable_Z.TabIndex = 100
 		'
 		'PP_EDT_Name_J
@@ -1752,16 +1752,16 @@ Partial Class DLG_PP
 		'PP_CHK_Enable_I
 		'
 		Me.PP_CHK_Enable_I.BackColor = System.Drawing.Color.White
-		Me.PP_CHK_Enable_I.CT = ""
+		Me.PP_CHK_Enable_I.ConfigText = ""
 		Me.PP_CHK_Enable_I.DefaultChecked = True
 		Me.PP_CHK_Enable_I.Font = New System.Drawing.Font("Segoe UI", 13.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel)
 		Me.PP_CHK_Enable_I.ForeColor = System.Drawing.Color.Black
 		Me.PP_CHK_Enable_I.Location = New System.Drawing.Point(320, 100)
-		Me.PP_CHK_Enable_I.LYO = "Y=6;X=5;No_Text;Align=C"
+		Me.PP_CHK_Enable_I.LayoutKey = "Y=6;X=5;No_Text;Align=C"
 		Me.PP_CHK_Enable_I.Name = "PP_CHK_Enable_I"
 		Me.PP_CHK_Enable_I.Size = New System.Drawing.Size(80, 20)
-		Me.PP_CHK_Enable_I.ST = "PP_CHK_Enable"
-		Me.PP_CHK_Enable_I.SZ = New System.Drawing.Size(80, 20)
+		Me.PP_CHK_Enable_I.SourceText = "PP_CHK_Enable"
+		Me.PP_CHK_Enable_I.NominalSize = New System.Drawing.Size(80, 20)
 		Me.PP_CHK_Enable_I.TabIndex = 100
 		'
 		'PP_EDT_Name_I
@@ -1784,16 +1784,16 @@ Partial Class DLG_PP
 		'PP_CHK_Enable_J
 		'
 		Me.PP_CHK_Enable_J.BackColor = System.Drawing.Color.White
-		Me.PP_CHK_Enable_J.CT = ""
+		Me.PP_CHK_Enable_J.ConfigText = ""
 		Me.PP_CHK_Enable_J.DefaultChecked = True
 		Me.PP_CHK_Enable_J.Font = New System.Drawing.Font("Segoe UI", 13.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel)
 		Me.PP_CHK_Enable_J.ForeColor = System.Drawing.Color.Black
 		Me.PP_CHK_Enable_J.Location = New System.Drawing.Point(400, 100)
-		Me.PP_CHK_Enable_J.LYO = "Y=6;X=6;No_Text;Align=C"
+		Me.PP_CHK_Enable_J.LayoutKey = "Y=6;X=6;No_Text;Align=C"
 		Me.PP_CHK_Enable_J.Name = "PP_CHK_Enable_J"
 		Me.PP_CHK_Enable_J.Size = New System.Drawing.Size(80, 20)
-		Me.PP_CHK_Enable_J.ST = "PP_CHK_Enable"
-		Me.PP_CHK_Enable_J.SZ = New System.Drawing.Size(80, 20)
+		Me.PP_CHK_Enable_J.SourceText = "PP_CHK_Enable"
+		Me.PP_CHK_Enable_J.NominalSize = New System.Drawing.Size(80, 20)
 		Me.PP_CHK_Enable_J.TabIndex = 100
 		'
 		'PP_EDT_Name_Z
@@ -1816,16 +1816,16 @@ Partial Class DLG_PP
 		'PP_CHK_Enable_F
 		'
 		Me.PP_CHK_Enable_F.BackColor = System.Drawing.Color.White
-		Me.PP_CHK_Enable_F.CT = ""
+		Me.PP_CHK_Enable_F.ConfigText = ""
 		Me.PP_CHK_Enable_F.DefaultChecked = True
 		Me.PP_CHK_Enable_F.Font = New System.Drawing.Font("Segoe UI", 13.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel)
 		Me.PP_CHK_Enable_F.ForeColor = System.Drawing.Color.Black
 		Me.PP_CHK_Enable_F.Location = New System.Drawing.Point(480, 100)
-		Me.PP_CHK_Enable_F.LYO = "Y=6;X=7;No_Text;Align=C"
+		Me.PP_CHK_Enable_F.LayoutKey = "Y=6;X=7;No_Text;Align=C"
 		Me.PP_CHK_Enable_F.Name = "PP_CHK_Enable_F"
 		Me.PP_CHK_Enable_F.Size = New System.Drawing.Size(80, 20)
-		Me.PP_CHK_Enable_F.ST = "PP_CHK_Enable"
-		Me.PP_CHK_Enable_F.SZ = New System.Drawing.Size(80, 20)
+		Me.PP_CHK_Enable_F.SourceText = "PP_CHK_Enable"
+		Me.PP_CHK_Enable_F.NominalSize = New System.Drawing.Size(80, 20)
 		Me.PP_CHK_Enable_F.TabIndex = 100
 		'
 		'PP_EDT_Name_Y
@@ -1848,16 +1848,16 @@ Partial Class DLG_PP
 		'PP_CHK_Enable_S
 		'
 		Me.PP_CHK_Enable_S.BackColor = System.Drawing.Color.White
-		Me.PP_CHK_Enable_S.CT = ""
+		Me.PP_CHK_Enable_S.ConfigText = ""
 		Me.PP_CHK_Enable_S.DefaultChecked = True
 		Me.PP_CHK_Enable_S.Font = New System.Drawing.Font("Segoe UI", 13.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel)
 		Me.PP_CHK_Enable_S.ForeColor = System.Drawing.Color.Black
 		Me.PP_CHK_Enable_S.Location = New System.Drawing.Point(560, 100)
-		Me.PP_CHK_Enable_S.LYO = "Y=6;X=8;No_Text;Align=C"
+		Me.PP_CHK_Enable_S.LayoutKey = "Y=6;X=8;No_Text;Align=C"
 		Me.PP_CHK_Enable_S.Name = "PP_CHK_Enable_S"
 		Me.PP_CHK_Enable_S.Size = New System.Drawing.Size(80, 20)
-		Me.PP_CHK_Enable_S.ST = "PP_CHK_Enable"
-		Me.PP_CHK_Enable_S.SZ = New System.Drawing.Size(80, 20)
+		Me.PP_CHK_Enable_S.SourceText = "PP_CHK_Enable"
+		Me.PP_CHK_Enable_S.NominalSize = New System.Drawing.Size(80, 20)
 		Me.PP_CHK_Enable_S.TabIndex = 100
 		'
 		'PP_EDT_Name_X
@@ -1881,22 +1881,22 @@ Partial Class DLG_PP
 		'
 		Me.PP_UD_Order_X.Auto = False
 		Me.PP_UD_Order_X.BackColor = System.Drawing.Color.White
-		Me.PP_UD_Order_X.CT = ""
+		Me.PP_UD_Order_X.ConfigText = ""
 		Me.PP_UD_Order_X.Custom_Format = ""
 		Me.PP_UD_Order_X.DefaultValue = 2.0R
 		Me.PP_UD_Order_X.Inc = -1.0R
 		Me.PP_UD_Order_X.Location = New System.Drawing.Point(80, 60)
-		Me.PP_UD_Order_X.LYO = "Y=4;X=2;ALIGN=L"
+		Me.PP_UD_Order_X.LayoutKey = "Y=4;X=2;ALIGN=L"
 		Me.PP_UD_Order_X.Margin = New System.Windows.Forms.Padding(5)
 		Me.PP_UD_Order_X.Max = 10.0R
 		Me.PP_UD_Order_X.Min = 1.0R
 		Me.PP_UD_Order_X.Name = "PP_UD_Order_X"
 		Me.PP_UD_Order_X.Options = ""
 		Me.PP_UD_Order_X.Size = New System.Drawing.Size(80, 20)
-		Me.PP_UD_Order_X.ST = "PP_UD_Order"
+		Me.PP_UD_Order_X.SourceText = "PP_UD_Order"
 		Me.PP_UD_Order_X.Stellen = -1
 		Me.PP_UD_Order_X.Steps = False
-		Me.PP_UD_Order_X.SZ = New System.Drawing.Size(80, 20)
+		Me.PP_UD_Order_X.NominalSize = New System.Drawing.Size(80, 20)
 		Me.PP_UD_Order_X.TabIndex = 100
 		Me.PP_UD_Order_X.Tag = ""
 		Me.PP_UD_Order_X.Unit = Unit2.Int
@@ -1905,22 +1905,22 @@ Partial Class DLG_PP
 		'
 		Me.PP_UD_Start_N.Auto = False
 		Me.PP_UD_Start_N.BackColor = System.Drawing.Color.White
-		Me.PP_UD_Start_N.CT = ""
+		Me.PP_UD_Start_N.ConfigText = ""
 		Me.PP_UD_Start_N.Custom_Format = ""
 		Me.PP_UD_Start_N.DefaultValue = 1.0R
 		Me.PP_UD_Start_N.Inc = -1.0R
 		Me.PP_UD_Start_N.Location = New System.Drawing.Point(640, 140)
-		Me.PP_UD_Start_N.LYO = "Y=8;X=9;ALIGN=L"
+		Me.PP_UD_Start_N.LayoutKey = "Y=8;X=9;ALIGN=L"
 		Me.PP_UD_Start_N.Margin = New System.Windows.Forms.Padding(5)
 		Me.PP_UD_Start_N.Max = 100000.0R
 		Me.PP_UD_Start_N.Min = 0.0R
 		Me.PP_UD_Start_N.Name = "PP_UD_Start_N"
 		Me.PP_UD_Start_N.Options = ""
 		Me.PP_UD_Start_N.Size = New System.Drawing.Size(80, 20)
-		Me.PP_UD_Start_N.ST = "PP_UD_Start_N"
+		Me.PP_UD_Start_N.SourceText = "PP_UD_Start_N"
 		Me.PP_UD_Start_N.Stellen = -1
 		Me.PP_UD_Start_N.Steps = False
-		Me.PP_UD_Start_N.SZ = New System.Drawing.Size(80, 20)
+		Me.PP_UD_Start_N.NominalSize = New System.Drawing.Size(80, 20)
 		Me.PP_UD_Start_N.TabIndex = 100
 		Me.PP_UD_Start_N.Tag = ""
 		Me.PP_UD_Start_N.Unit = Unit2.Int
@@ -1929,22 +1929,22 @@ Partial Class DLG_PP
 		'
 		Me.PP_UD_Order_Y.Auto = False
 		Me.PP_UD_Order_Y.BackColor = System.Drawing.Color.White
-		Me.PP_UD_Order_Y.CT = ""
+		Me.PP_UD_Order_Y.ConfigText = ""
 		Me.PP_UD_Order_Y.Custom_Format = ""
 		Me.PP_UD_Order_Y.DefaultValue = 3.0R
 		Me.PP_UD_Order_Y.Inc = -1.0R
 		Me.PP_UD_Order_Y.Location = New System.Drawing.Point(160, 60)
-		Me.PP_UD_Order_Y.LYO = "Y=4;X=3;ALIGN=L"
+		Me.PP_UD_Order_Y.LayoutKey = "Y=4;X=3;ALIGN=L"
 		Me.PP_UD_Order_Y.Margin = New System.Windows.Forms.Padding(5)
 		Me.PP_UD_Order_Y.Max = 10.0R
 		Me.PP_UD_Order_Y.Min = 1.0R
 		Me.PP_UD_Order_Y.Name = "PP_UD_Order_Y"
 		Me.PP_UD_Order_Y.Options = ""
 		Me.PP_UD_Order_Y.Size = New System.Drawing.Size(80, 20)
-		Me.PP_UD_Order_Y.ST = "PP_UD_Order"
+		Me.PP_UD_Order_Y.SourceText = "PP_UD_Order"
 		Me.PP_UD_Order_Y.Stellen = -1
 		Me.PP_UD_Order_Y.Steps = False
-		Me.PP_UD_Order_Y.SZ = New System.Drawing.Size(80, 20)
+		Me.PP_UD_Order_Y.NominalSize = New System.Drawing.Size(80, 20)
 		Me.PP_UD_Order_Y.TabIndex = 100
 		Me.PP_UD_Order_Y.Tag = ""
 		Me.PP_UD_Order_Y.Unit = Unit2.Int
@@ -1969,22 +1969,22 @@ Partial Class DLG_PP
 		'
 		Me.PP_UD_Order_Z.Auto = False
 		Me.PP_UD_Order_Z.BackColor = System.Drawing.Color.White
-		Me.PP_UD_Order_Z.CT = ""
+		Me.PP_UD_Order_Z.ConfigText = ""
 		Me.PP_UD_Order_Z.Custom_Format = ""
 		Me.PP_UD_Order_Z.DefaultValue = 4.0R
 		Me.PP_UD_Order_Z.Inc = -1.0R
 		Me.PP_UD_Order_Z.Location = New System.Drawing.Point(240, 60)
-		Me.PP_UD_Order_Z.LYO = "Y=4;X=4;ALIGN=L"
+		Me.PP_UD_Order_Z.LayoutKey = "Y=4;X=4;ALIGN=L"
 		Me.PP_UD_Order_Z.Margin = New System.Windows.Forms.Padding(5)
 		Me.PP_UD_Order_Z.Max = 10.0R
 		Me.PP_UD_Order_Z.Min = 1.0R
 		Me.PP_UD_Order_Z.Name = "PP_UD_Order_Z"
 		Me.PP_UD_Order_Z.Options = ""
 		Me.PP_UD_Order_Z.Size = New System.Drawing.Size(80, 20)
-		Me.PP_UD_Order_Z.ST = "PP_UD_Order"
+		Me.PP_UD_Order_Z.SourceText = "PP_UD_Order"
 		Me.PP_UD_Order_Z.Stellen = -1
 		Me.PP_UD_Order_Z.Steps = False
-		Me.PP_UD_Order_Z.SZ = New System.Drawing.Size(80, 20)
+		Me.PP_UD_Order_Z.NominalSize = New System.Drawing.Size(80, 20)
 		Me.PP_UD_Order_Z.TabIndex = 100
 		Me.PP_UD_Order_Z.Tag = ""
 		Me.PP_UD_Order_Z.Unit = Unit2.Int
@@ -1992,16 +1992,16 @@ Partial Class DLG_PP
 		'PP_CHK_Repeat_N
 		'
 		Me.PP_CHK_Repeat_N.BackColor = System.Drawing.Color.White
-		Me.PP_CHK_Repeat_N.CT = ""
+		Me.PP_CHK_Repeat_N.ConfigText = ""
 		Me.PP_CHK_Repeat_N.DefaultChecked = False
 		Me.PP_CHK_Repeat_N.Font = New System.Drawing.Font("Segoe UI", 13.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel)
 		Me.PP_CHK_Repeat_N.ForeColor = System.Drawing.Color.Black
 		Me.PP_CHK_Repeat_N.Location = New System.Drawing.Point(640, 120)
-		Me.PP_CHK_Repeat_N.LYO = "Y=7;X=9;No_Text;Align=C"
+		Me.PP_CHK_Repeat_N.LayoutKey = "Y=7;X=9;No_Text;Align=C"
 		Me.PP_CHK_Repeat_N.Name = "PP_CHK_Repeat_N"
 		Me.PP_CHK_Repeat_N.Size = New System.Drawing.Size(80, 20)
-		Me.PP_CHK_Repeat_N.ST = "PP_CHK_Repeat"
-		Me.PP_CHK_Repeat_N.SZ = New System.Drawing.Size(80, 20)
+		Me.PP_CHK_Repeat_N.SourceText = "PP_CHK_Repeat"
+		Me.PP_CHK_Repeat_N.NominalSize = New System.Drawing.Size(80, 20)
 		Me.PP_CHK_Repeat_N.TabIndex = 100
 		Me.PP_CHK_Repeat_N.Visible = False
 		'
@@ -2009,22 +2009,22 @@ Partial Class DLG_PP
 		'
 		Me.PP_UD_Order_I.Auto = False
 		Me.PP_UD_Order_I.BackColor = System.Drawing.Color.White
-		Me.PP_UD_Order_I.CT = ""
+		Me.PP_UD_Order_I.ConfigText = ""
 		Me.PP_UD_Order_I.Custom_Format = ""
 		Me.PP_UD_Order_I.DefaultValue = 5.0R
 		Me.PP_UD_Order_I.Inc = -1.0R
 		Me.PP_UD_Order_I.Location = New System.Drawing.Point(320, 60)
-		Me.PP_UD_Order_I.LYO = "Y=4;X=5;ALIGN=L"
+		Me.PP_UD_Order_I.LayoutKey = "Y=4;X=5;ALIGN=L"
 		Me.PP_UD_Order_I.Margin = New System.Windows.Forms.Padding(5)
 		Me.PP_UD_Order_I.Max = 10.0R
 		Me.PP_UD_Order_I.Min = 1.0R
 		Me.PP_UD_Order_I.Name = "PP_UD_Order_I"
 		Me.PP_UD_Order_I.Options = ""
 		Me.PP_UD_Order_I.Size = New System.Drawing.Size(80, 20)
-		Me.PP_UD_Order_I.ST = "PP_UD_Order"
+		Me.PP_UD_Order_I.SourceText = "PP_UD_Order"
 		Me.PP_UD_Order_I.Stellen = -1
 		Me.PP_UD_Order_I.Steps = False
-		Me.PP_UD_Order_I.SZ = New System.Drawing.Size(80, 20)
+		Me.PP_UD_Order_I.NominalSize = New System.Drawing.Size(80, 20)
 		Me.PP_UD_Order_I.TabIndex = 100
 		Me.PP_UD_Order_I.Tag = ""
 		Me.PP_UD_Order_I.Unit = Unit2.Int
@@ -2033,22 +2033,22 @@ Partial Class DLG_PP
 		'
 		Me.PP_UD_Order_N.Auto = False
 		Me.PP_UD_Order_N.BackColor = System.Drawing.Color.White
-		Me.PP_UD_Order_N.CT = ""
+		Me.PP_UD_Order_N.ConfigText = ""
 		Me.PP_UD_Order_N.Custom_Format = ""
 		Me.PP_UD_Order_N.DefaultValue = 8.0R
 		Me.PP_UD_Order_N.Inc = -1.0R
 		Me.PP_UD_Order_N.Location = New System.Drawing.Point(640, 60)
-		Me.PP_UD_Order_N.LYO = "Y=4;X=9;ALIGN=L"
+		Me.PP_UD_Order_N.LayoutKey = "Y=4;X=9;ALIGN=L"
 		Me.PP_UD_Order_N.Margin = New System.Windows.Forms.Padding(5)
 		Me.PP_UD_Order_N.Max = 10.0R
 		Me.PP_UD_Order_N.Min = 1.0R
 		Me.PP_UD_Order_N.Name = "PP_UD_Order_N"
 		Me.PP_UD_Order_N.Options = ""
 		Me.PP_UD_Order_N.Size = New System.Drawing.Size(80, 20)
-		Me.PP_UD_Order_N.ST = "PP_UD_Order"
+		Me.PP_UD_Order_N.SourceText = "PP_UD_Order"
 		Me.PP_UD_Order_N.Stellen = -1
 		Me.PP_UD_Order_N.Steps = False
-		Me.PP_UD_Order_N.SZ = New System.Drawing.Size(80, 20)
+		Me.PP_UD_Order_N.NominalSize = New System.Drawing.Size(80, 20)
 		Me.PP_UD_Order_N.TabIndex = 100
 		Me.PP_UD_Order_N.Tag = ""
 		Me.PP_UD_Order_N.Unit = Unit2.Int
@@ -2057,22 +2057,22 @@ Partial Class DLG_PP
 		'
 		Me.PP_UD_Order_J.Auto = False
 		Me.PP_UD_Order_J.BackColor = System.Drawing.Color.White
-		Me.PP_UD_Order_J.CT = ""
+		Me.PP_UD_Order_J.ConfigText = ""
 		Me.PP_UD_Order_J.Custom_Format = ""
 		Me.PP_UD_Order_J.DefaultValue = 6.0R
 		Me.PP_UD_Order_J.Inc = -1.0R
 		Me.PP_UD_Order_J.Location = New System.Drawing.Point(400, 60)
-		Me.PP_UD_Order_J.LYO = "Y=4;X=6;ALIGN=L"
+		Me.PP_UD_Order_J.LayoutKey = "Y=4;X=6;ALIGN=L"
 		Me.PP_UD_Order_J.Margin = New System.Windows.Forms.Padding(5)
 		Me.PP_UD_Order_J.Max = 10.0R
 		Me.PP_UD_Order_J.Min = 1.0R
 		Me.PP_UD_Order_J.Name = "PP_UD_Order_J"
 		Me.PP_UD_Order_J.Options = ""
 		Me.PP_UD_Order_J.Size = New System.Drawing.Size(80, 20)
-		Me.PP_UD_Order_J.ST = "PP_UD_Order"
+		Me.PP_UD_Order_J.SourceText = "PP_UD_Order"
 		Me.PP_UD_Order_J.Stellen = -1
 		Me.PP_UD_Order_J.Steps = False
-		Me.PP_UD_Order_J.SZ = New System.Drawing.Size(80, 20)
+		Me.PP_UD_Order_J.NominalSize = New System.Drawing.Size(80, 20)
 		Me.PP_UD_Order_J.TabIndex = 100
 		Me.PP_UD_Order_J.Tag = ""
 		Me.PP_UD_Order_J.Unit = Unit2.Int
@@ -2081,22 +2081,22 @@ Partial Class DLG_PP
 		'
 		Me.PP_UD_Scale_N.Auto = False
 		Me.PP_UD_Scale_N.BackColor = System.Drawing.Color.White
-		Me.PP_UD_Scale_N.CT = ""
+		Me.PP_UD_Scale_N.ConfigText = ""
 		Me.PP_UD_Scale_N.Custom_Format = ""
 		Me.PP_UD_Scale_N.DefaultValue = 1.0R
 		Me.PP_UD_Scale_N.Inc = -1.0R
 		Me.PP_UD_Scale_N.Location = New System.Drawing.Point(640, 80)
-		Me.PP_UD_Scale_N.LYO = "Y=5;X=9;ALIGN=L"
+		Me.PP_UD_Scale_N.LayoutKey = "Y=5;X=9;ALIGN=L"
 		Me.PP_UD_Scale_N.Margin = New System.Windows.Forms.Padding(5)
 		Me.PP_UD_Scale_N.Max = 1000.0R
 		Me.PP_UD_Scale_N.Min = -1000.0R
 		Me.PP_UD_Scale_N.Name = "PP_UD_Scale_N"
 		Me.PP_UD_Scale_N.Options = ""
 		Me.PP_UD_Scale_N.Size = New System.Drawing.Size(80, 20)
-		Me.PP_UD_Scale_N.ST = "PP_UD_Scale"
+		Me.PP_UD_Scale_N.SourceText = "PP_UD_Scale"
 		Me.PP_UD_Scale_N.Stellen = -1
 		Me.PP_UD_Scale_N.Steps = False
-		Me.PP_UD_Scale_N.SZ = New System.Drawing.Size(80, 20)
+		Me.PP_UD_Scale_N.NominalSize = New System.Drawing.Size(80, 20)
 		Me.PP_UD_Scale_N.TabIndex = 100
 		Me.PP_UD_Scale_N.Tag = ""
 		Me.PP_UD_Scale_N.Unit = Unit2.Float_Faktor
@@ -2105,22 +2105,22 @@ Partial Class DLG_PP
 		'
 		Me.PP_UD_Order_F.Auto = False
 		Me.PP_UD_Order_F.BackColor = System.Drawing.Color.White
-		Me.PP_UD_Order_F.CT = ""
+		Me.PP_UD_Order_F.ConfigText = ""
 		Me.PP_UD_Order_F.Custom_Format = ""
 		Me.PP_UD_Order_F.DefaultValue = 7.0R
 		Me.PP_UD_Order_F.Inc = -1.0R
 		Me.PP_UD_Order_F.Location = New System.Drawing.Point(480, 60)
-		Me.PP_UD_Order_F.LYO = "Y=4;X=7;ALIGN=L"
+		Me.PP_UD_Order_F.LayoutKey = "Y=4;X=7;ALIGN=L"
 		Me.PP_UD_Order_F.Margin = New System.Windows.Forms.Padding(5)
 		Me.PP_UD_Order_F.Max = 10.0R
 		Me.PP_UD_Order_F.Min = 1.0R
 		Me.PP_UD_Order_F.Name = "PP_UD_Order_F"
 		Me.PP_UD_Order_F.Options = ""
 		Me.PP_UD_Order_F.Size = New System.Drawing.Size(80, 20)
-		Me.PP_UD_Order_F.ST = "PP_UD_Order"
+		Me.PP_UD_Order_F.SourceText = "PP_UD_Order"
 		Me.PP_UD_Order_F.Stellen = -1
 		Me.PP_UD_Order_F.Steps = False
-		Me.PP_UD_Order_F.SZ = New System.Drawing.Size(80, 20)
+		Me.PP_UD_Order_F.NominalSize = New System.Drawing.Size(80, 20)
 		Me.PP_UD_Order_F.TabIndex = 100
 		Me.PP_UD_Order_F.Tag = ""
 		Me.PP_UD_Order_F.Unit = Unit2.Int
@@ -2128,38 +2128,38 @@ Partial Class DLG_PP
 		'PP_CHK_Enable_N
 		'
 		Me.PP_CHK_Enable_N.BackColor = System.Drawing.Color.White
-		Me.PP_CHK_Enable_N.CT = ""
+		Me.PP_CHK_Enable_N.ConfigText = ""
 		Me.PP_CHK_Enable_N.DefaultChecked = True
 		Me.PP_CHK_Enable_N.Font = New System.Drawing.Font("Segoe UI", 13.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel)
 		Me.PP_CHK_Enable_N.ForeColor = System.Drawing.Color.Black
 		Me.PP_CHK_Enable_N.Location = New System.Drawing.Point(640, 100)
-		Me.PP_CHK_Enable_N.LYO = "Y=6;X=9;No_Text;Align=C"
+		Me.PP_CHK_Enable_N.LayoutKey = "Y=6;X=9;No_Text;Align=C"
 		Me.PP_CHK_Enable_N.Name = "PP_CHK_Enable_N"
 		Me.PP_CHK_Enable_N.Size = New System.Drawing.Size(80, 20)
-		Me.PP_CHK_Enable_N.ST = "PP_CHK_Enable"
-		Me.PP_CHK_Enable_N.SZ = New System.Drawing.Size(80, 20)
+		Me.PP_CHK_Enable_N.SourceText = "PP_CHK_Enable"
+		Me.PP_CHK_Enable_N.NominalSize = New System.Drawing.Size(80, 20)
 		Me.PP_CHK_Enable_N.TabIndex = 100
 		'
 		'PP_UD_Order_S
 		'
 		Me.PP_UD_Order_S.Auto = False
 		Me.PP_UD_Order_S.BackColor = System.Drawing.Color.White
-		Me.PP_UD_Order_S.CT = ""
+		Me.PP_UD_Order_S.ConfigText = ""
 		Me.PP_UD_Order_S.Custom_Format = ""
 		Me.PP_UD_Order_S.DefaultValue = 8.0R
 		Me.PP_UD_Order_S.Inc = -1.0R
 		Me.PP_UD_Order_S.Location = New System.Drawing.Point(560, 60)
-		Me.PP_UD_Order_S.LYO = "Y=4;X=8;ALIGN=L"
+		Me.PP_UD_Order_S.LayoutKey = "Y=4;X=8;ALIGN=L"
 		Me.PP_UD_Order_S.Margin = New System.Windows.Forms.Padding(5)
 		Me.PP_UD_Order_S.Max = 10.0R
 		Me.PP_UD_Order_S.Min = 1.0R
 		Me.PP_UD_Order_S.Name = "PP_UD_Order_S"
 		Me.PP_UD_Order_S.Options = ""
 		Me.PP_UD_Order_S.Size = New System.Drawing.Size(80, 20)
-		Me.PP_UD_Order_S.ST = "PP_UD_Order"
+		Me.PP_UD_Order_S.SourceText = "PP_UD_Order"
 		Me.PP_UD_Order_S.Stellen = -1
 		Me.PP_UD_Order_S.Steps = False
-		Me.PP_UD_Order_S.SZ = New System.Drawing.Size(80, 20)
+		Me.PP_UD_Order_S.NominalSize = New System.Drawing.Size(80, 20)
 		Me.PP_UD_Order_S.TabIndex = 100
 		Me.PP_UD_Order_S.Tag = ""
 		Me.PP_UD_Order_S.Unit = Unit2.Int
@@ -2184,22 +2184,22 @@ Partial Class DLG_PP
 		'
 		Me.PP_UD_Scale_X.Auto = False
 		Me.PP_UD_Scale_X.BackColor = System.Drawing.Color.White
-		Me.PP_UD_Scale_X.CT = ""
+		Me.PP_UD_Scale_X.ConfigText = ""
 		Me.PP_UD_Scale_X.Custom_Format = ""
 		Me.PP_UD_Scale_X.DefaultValue = 1.0R
 		Me.PP_UD_Scale_X.Inc = -1.0R
 		Me.PP_UD_Scale_X.Location = New System.Drawing.Point(80, 80)
-		Me.PP_UD_Scale_X.LYO = "Y=5;X=2;ALIGN=L"
+		Me.PP_UD_Scale_X.LayoutKey = "Y=5;X=2;ALIGN=L"
 		Me.PP_UD_Scale_X.Margin = New System.Windows.Forms.Padding(5)
 		Me.PP_UD_Scale_X.Max = 1000.0R
 		Me.PP_UD_Scale_X.Min = -1000.0R
 		Me.PP_UD_Scale_X.Name = "PP_UD_Scale_X"
 		Me.PP_UD_Scale_X.Options = ""
 		Me.PP_UD_Scale_X.Size = New System.Drawing.Size(80, 20)
-		Me.PP_UD_Scale_X.ST = "PP_UD_Scale"
+		Me.PP_UD_Scale_X.SourceText = "PP_UD_Scale"
 		Me.PP_UD_Scale_X.Stellen = -1
 		Me.PP_UD_Scale_X.Steps = False
-		Me.PP_UD_Scale_X.SZ = New System.Drawing.Size(80, 20)
+		Me.PP_UD_Scale_X.NominalSize = New System.Drawing.Size(80, 20)
 		Me.PP_UD_Scale_X.TabIndex = 100
 		Me.PP_UD_Scale_X.Tag = ""
 		Me.PP_UD_Scale_X.Unit = Unit2.Float_Faktor
@@ -2224,22 +2224,22 @@ Partial Class DLG_PP
 		'
 		Me.PP_UD_Scale_Y.Auto = False
 		Me.PP_UD_Scale_Y.BackColor = System.Drawing.Color.White
-		Me.PP_UD_Scale_Y.CT = ""
+		Me.PP_UD_Scale_Y.ConfigText = ""
 		Me.PP_UD_Scale_Y.Custom_Format = ""
 		Me.PP_UD_Scale_Y.DefaultValue = 1.0R
 		Me.PP_UD_Scale_Y.Inc = -1.0R
 		Me.PP_UD_Scale_Y.Location = New System.Drawing.Point(160, 80)
-		Me.PP_UD_Scale_Y.LYO = "Y=5;X=3;ALIGN=L"
+		Me.PP_UD_Scale_Y.LayoutKey = "Y=5;X=3;ALIGN=L"
 		Me.PP_UD_Scale_Y.Margin = New System.Windows.Forms.Padding(5)
 		Me.PP_UD_Scale_Y.Max = 1000.0R
 		Me.PP_UD_Scale_Y.Min = -1000.0R
 		Me.PP_UD_Scale_Y.Name = "PP_UD_Scale_Y"
 		Me.PP_UD_Scale_Y.Options = ""
 		Me.PP_UD_Scale_Y.Size = New System.Drawing.Size(80, 20)
-		Me.PP_UD_Scale_Y.ST = "PP_UD_Scale"
+		Me.PP_UD_Scale_Y.SourceText = "PP_UD_Scale"
 		Me.PP_UD_Scale_Y.Stellen = -1
 		Me.PP_UD_Scale_Y.Steps = False
-		Me.PP_UD_Scale_Y.SZ = New System.Drawing.Size(80, 20)
+		Me.PP_UD_Scale_Y.NominalSize = New System.Drawing.Size(80, 20)
 		Me.PP_UD_Scale_Y.TabIndex = 100
 		Me.PP_UD_Scale_Y.Tag = ""
 		Me.PP_UD_Scale_Y.Unit = Unit2.Float_Faktor
@@ -2264,22 +2264,22 @@ Partial Class DLG_PP
 		'
 		Me.PP_UD_Scale_Z.Auto = False
 		Me.PP_UD_Scale_Z.BackColor = System.Drawing.Color.White
-		Me.PP_UD_Scale_Z.CT = "Scale Z"
+		Me.PP_UD_Scale_Z.ConfigText = "Scale Z"
 		Me.PP_UD_Scale_Z.Custom_Format = ""
 		Me.PP_UD_Scale_Z.DefaultValue = 1.0R
 		Me.PP_UD_Scale_Z.Inc = -1.0R
 		Me.PP_UD_Scale_Z.Location = New System.Drawing.Point(240, 80)
-		Me.PP_UD_Scale_Z.LYO = "Y=5;X=4;ALIGN=L"
+		Me.PP_UD_Scale_Z.LayoutKey = "Y=5;X=4;ALIGN=L"
 		Me.PP_UD_Scale_Z.Margin = New System.Windows.Forms.Padding(5)
 		Me.PP_UD_Scale_Z.Max = 1000.0R
 		Me.PP_UD_Scale_Z.Min = -1000.0R
 		Me.PP_UD_Scale_Z.Name = "PP_UD_Scale_Z"
 		Me.PP_UD_Scale_Z.Options = ""
 		Me.PP_UD_Scale_Z.Size = New System.Drawing.Size(80, 20)
-		Me.PP_UD_Scale_Z.ST = "PP_UD_Scale"
+		Me.PP_UD_Scale_Z.SourceText = "PP_UD_Scale"
 		Me.PP_UD_Scale_Z.Stellen = -1
 		Me.PP_UD_Scale_Z.Steps = False
-		Me.PP_UD_Scale_Z.SZ = New System.Drawing.Size(80, 20)
+		Me.PP_UD_Scale_Z.NominalSize = New System.Drawing.Size(80, 20)
 		Me.PP_UD_Scale_Z.TabIndex = 100
 		Me.PP_UD_Scale_Z.Tag = ""
 		Me.PP_UD_Scale_Z.Unit = Unit2.Float_Faktor
@@ -2304,22 +2304,22 @@ Partial Class DLG_PP
 		'
 		Me.PP_UD_Scale_I.Auto = False
 		Me.PP_UD_Scale_I.BackColor = System.Drawing.Color.White
-		Me.PP_UD_Scale_I.CT = ""
+		Me.PP_UD_Scale_I.ConfigText = ""
 		Me.PP_UD_Scale_I.Custom_Format = ""
 		Me.PP_UD_Scale_I.DefaultValue = 1.0R
 		Me.PP_UD_Scale_I.Inc = -1.0R
 		Me.PP_UD_Scale_I.Location = New System.Drawing.Point(320, 80)
-		Me.PP_UD_Scale_I.LYO = "Y=5;X=5;ALIGN=L"
+		Me.PP_UD_Scale_I.LayoutKey = "Y=5;X=5;ALIGN=L"
 		Me.PP_UD_Scale_I.Margin = New System.Windows.Forms.Padding(5)
 		Me.PP_UD_Scale_I.Max = 1000.0R
 		Me.PP_UD_Scale_I.Min = -1000.0R
 		Me.PP_UD_Scale_I.Name = "PP_UD_Scale_I"
 		Me.PP_UD_Scale_I.Options = ""
 		Me.PP_UD_Scale_I.Size = New System.Drawing.Size(80, 20)
-		Me.PP_UD_Scale_I.ST = "PP_UD_Scale"
+		Me.PP_UD_Scale_I.SourceText = "PP_UD_Scale"
 		Me.PP_UD_Scale_I.Stellen = -1
 		Me.PP_UD_Scale_I.Steps = False
-		Me.PP_UD_Scale_I.SZ = New System.Drawing.Size(80, 20)
+		Me.PP_UD_Scale_I.NominalSize = New System.Drawing.Size(80, 20)
 		Me.PP_UD_Scale_I.TabIndex = 100
 		Me.PP_UD_Scale_I.Tag = ""
 		Me.PP_UD_Scale_I.Unit = Unit2.Float_Faktor
@@ -2327,38 +2327,38 @@ Partial Class DLG_PP
 		'PP_CHK_Up_Down_Z
 		'
 		Me.PP_CHK_Up_Down_Z.BackColor = System.Drawing.Color.White
-		Me.PP_CHK_Up_Down_Z.CT = ""
+		Me.PP_CHK_Up_Down_Z.ConfigText = ""
 		Me.PP_CHK_Up_Down_Z.DefaultChecked = False
 		Me.PP_CHK_Up_Down_Z.Font = New System.Drawing.Font("Segoe UI", 13.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel)
 		Me.PP_CHK_Up_Down_Z.ForeColor = System.Drawing.Color.Black
 		Me.PP_CHK_Up_Down_Z.Location = New System.Drawing.Point(240, 140)
-		Me.PP_CHK_Up_Down_Z.LYO = "Y=8;X=4;No_Text;Align=C"
+		Me.PP_CHK_Up_Down_Z.LayoutKey = "Y=8;X=4;No_Text;Align=C"
 		Me.PP_CHK_Up_Down_Z.Name = "PP_CHK_Up_Down_Z"
 		Me.PP_CHK_Up_Down_Z.Size = New System.Drawing.Size(80, 20)
-		Me.PP_CHK_Up_Down_Z.ST = "PP_CHK_Up_Down_Z"
-		Me.PP_CHK_Up_Down_Z.SZ = New System.Drawing.Size(80, 20)
+		Me.PP_CHK_Up_Down_Z.SourceText = "PP_CHK_Up_Down_Z"
+		Me.PP_CHK_Up_Down_Z.NominalSize = New System.Drawing.Size(80, 20)
 		Me.PP_CHK_Up_Down_Z.TabIndex = 100
 		'
 		'PP_UD_Scale_J
 		'
 		Me.PP_UD_Scale_J.Auto = False
 		Me.PP_UD_Scale_J.BackColor = System.Drawing.Color.White
-		Me.PP_UD_Scale_J.CT = ""
+		Me.PP_UD_Scale_J.ConfigText = ""
 		Me.PP_UD_Scale_J.Custom_Format = ""
 		Me.PP_UD_Scale_J.DefaultValue = 1.0R
 		Me.PP_UD_Scale_J.Inc = -1.0R
 		Me.PP_UD_Scale_J.Location = New System.Drawing.Point(400, 80)
-		Me.PP_UD_Scale_J.LYO = "Y=5;X=6;ALIGN=L"
+		Me.PP_UD_Scale_J.LayoutKey = "Y=5;X=6;ALIGN=L"
 		Me.PP_UD_Scale_J.Margin = New System.Windows.Forms.Padding(5)
 		Me.PP_UD_Scale_J.Max = 1000.0R
 		Me.PP_UD_Scale_J.Min = -1000.0R
 		Me.PP_UD_Scale_J.Name = "PP_UD_Scale_J"
 		Me.PP_UD_Scale_J.Options = ""
 		Me.PP_UD_Scale_J.Size = New System.Drawing.Size(80, 20)
-		Me.PP_UD_Scale_J.ST = "PP_UD_Scale"
+		Me.PP_UD_Scale_J.SourceText = "PP_UD_Scale"
 		Me.PP_UD_Scale_J.Stellen = -1
 		Me.PP_UD_Scale_J.Steps = False
-		Me.PP_UD_Scale_J.SZ = New System.Drawing.Size(80, 20)
+		Me.PP_UD_Scale_J.NominalSize = New System.Drawing.Size(80, 20)
 		Me.PP_UD_Scale_J.TabIndex = 100
 		Me.PP_UD_Scale_J.Tag = ""
 		Me.PP_UD_Scale_J.Unit = Unit2.Float_Faktor
@@ -2366,38 +2366,38 @@ Partial Class DLG_PP
 		'PP_CHK_Repeat_S
 		'
 		Me.PP_CHK_Repeat_S.BackColor = System.Drawing.Color.White
-		Me.PP_CHK_Repeat_S.CT = ""
+		Me.PP_CHK_Repeat_S.ConfigText = ""
 		Me.PP_CHK_Repeat_S.DefaultChecked = False
 		Me.PP_CHK_Repeat_S.Font = New System.Drawing.Font("Segoe UI", 13.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel)
 		Me.PP_CHK_Repeat_S.ForeColor = System.Drawing.Color.Black
 		Me.PP_CHK_Repeat_S.Location = New System.Drawing.Point(560, 120)
-		Me.PP_CHK_Repeat_S.LYO = "Y=7;X=8;No_Text;Align=C"
+		Me.PP_CHK_Repeat_S.LayoutKey = "Y=7;X=8;No_Text;Align=C"
 		Me.PP_CHK_Repeat_S.Name = "PP_CHK_Repeat_S"
 		Me.PP_CHK_Repeat_S.Size = New System.Drawing.Size(80, 20)
-		Me.PP_CHK_Repeat_S.ST = "PP_CHK_Repeat"
-		Me.PP_CHK_Repeat_S.SZ = New System.Drawing.Size(80, 20)
+		Me.PP_CHK_Repeat_S.SourceText = "PP_CHK_Repeat"
+		Me.PP_CHK_Repeat_S.NominalSize = New System.Drawing.Size(80, 20)
 		Me.PP_CHK_Repeat_S.TabIndex = 100
 		'
 		'PP_UD_Scale_F
 		'
 		Me.PP_UD_Scale_F.Auto = False
 		Me.PP_UD_Scale_F.BackColor = System.Drawing.Color.White
-		Me.PP_UD_Scale_F.CT = ""
+		Me.PP_UD_Scale_F.ConfigText = ""
 		Me.PP_UD_Scale_F.Custom_Format = ""
 		Me.PP_UD_Scale_F.DefaultValue = 1.0R
 		Me.PP_UD_Scale_F.Inc = -1.0R
 		Me.PP_UD_Scale_F.Location = New System.Drawing.Point(480, 80)
-		Me.PP_UD_Scale_F.LYO = "Y=5;X=7;ALIGN=L"
+		Me.PP_UD_Scale_F.LayoutKey = "Y=5;X=7;ALIGN=L"
 		Me.PP_UD_Scale_F.Margin = New System.Windows.Forms.Padding(5)
 		Me.PP_UD_Scale_F.Max = 1000.0R
 		Me.PP_UD_Scale_F.Min = -1000.0R
 		Me.PP_UD_Scale_F.Name = "PP_UD_Scale_F"
 		Me.PP_UD_Scale_F.Options = ""
 		Me.PP_UD_Scale_F.Size = New System.Drawing.Size(80, 20)
-		Me.PP_UD_Scale_F.ST = "PP_UD_Scale"
+		Me.PP_UD_Scale_F.SourceText = "PP_UD_Scale"
 		Me.PP_UD_Scale_F.Stellen = -1
 		Me.PP_UD_Scale_F.Steps = False
-		Me.PP_UD_Scale_F.SZ = New System.Drawing.Size(80, 20)
+		Me.PP_UD_Scale_F.NominalSize = New System.Drawing.Size(80, 20)
 		Me.PP_UD_Scale_F.TabIndex = 100
 		Me.PP_UD_Scale_F.Tag = ""
 		Me.PP_UD_Scale_F.Unit = Unit2.Float_Faktor
@@ -2405,38 +2405,38 @@ Partial Class DLG_PP
 		'PP_CHK_Repeat_F
 		'
 		Me.PP_CHK_Repeat_F.BackColor = System.Drawing.Color.White
-		Me.PP_CHK_Repeat_F.CT = ""
+		Me.PP_CHK_Repeat_F.ConfigText = ""
 		Me.PP_CHK_Repeat_F.DefaultChecked = False
 		Me.PP_CHK_Repeat_F.Font = New System.Drawing.Font("Segoe UI", 13.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel)
 		Me.PP_CHK_Repeat_F.ForeColor = System.Drawing.Color.Black
 		Me.PP_CHK_Repeat_F.Location = New System.Drawing.Point(480, 120)
-		Me.PP_CHK_Repeat_F.LYO = "Y=7;X=7;No_Text;Align=C"
+		Me.PP_CHK_Repeat_F.LayoutKey = "Y=7;X=7;No_Text;Align=C"
 		Me.PP_CHK_Repeat_F.Name = "PP_CHK_Repeat_F"
 		Me.PP_CHK_Repeat_F.Size = New System.Drawing.Size(80, 20)
-		Me.PP_CHK_Repeat_F.ST = "PP_CHK_Repeat"
-		Me.PP_CHK_Repeat_F.SZ = New System.Drawing.Size(80, 20)
+		Me.PP_CHK_Repeat_F.SourceText = "PP_CHK_Repeat"
+		Me.PP_CHK_Repeat_F.NominalSize = New System.Drawing.Size(80, 20)
 		Me.PP_CHK_Repeat_F.TabIndex = 100
 		'
 		'PP_UD_Scale_S
 		'
 		Me.PP_UD_Scale_S.Auto = False
 		Me.PP_UD_Scale_S.BackColor = System.Drawing.Color.White
-		Me.PP_UD_Scale_S.CT = ""
+		Me.PP_UD_Scale_S.ConfigText = ""
 		Me.PP_UD_Scale_S.Custom_Format = ""
 		Me.PP_UD_Scale_S.DefaultValue = 1.0R
 		Me.PP_UD_Scale_S.Inc = -1.0R
 		Me.PP_UD_Scale_S.Location = New System.Drawing.Point(560, 80)
-		Me.PP_UD_Scale_S.LYO = "Y=5;X=8;ALIGN=L"
+		Me.PP_UD_Scale_S.LayoutKey = "Y=5;X=8;ALIGN=L"
 		Me.PP_UD_Scale_S.Margin = New System.Windows.Forms.Padding(5)
 		Me.PP_UD_Scale_S.Max = 1000.0R
 		Me.PP_UD_Scale_S.Min = -1000.0R
 		Me.PP_UD_Scale_S.Name = "PP_UD_Scale_S"
 		Me.PP_UD_Scale_S.Options = ""
 		Me.PP_UD_Scale_S.Size = New System.Drawing.Size(80, 20)
-		Me.PP_UD_Scale_S.ST = "PP_UD_Scale"
+		Me.PP_UD_Scale_S.SourceText = "PP_UD_Scale"
 		Me.PP_UD_Scale_S.Stellen = -1
 		Me.PP_UD_Scale_S.Steps = False
-		Me.PP_UD_Scale_S.SZ = New System.Drawing.Size(80, 20)
+		Me.PP_UD_Scale_S.NominalSize = New System.Drawing.Size(80, 20)
 		Me.PP_UD_Scale_S.TabIndex = 100
 		Me.PP_UD_Scale_S.Tag = ""
 		Me.PP_UD_Scale_S.Unit = Unit2.Float_Faktor
@@ -2444,76 +2444,76 @@ Partial Class DLG_PP
 		'PP_CHK_Repeat_J
 		'
 		Me.PP_CHK_Repeat_J.BackColor = System.Drawing.Color.White
-		Me.PP_CHK_Repeat_J.CT = ""
+		Me.PP_CHK_Repeat_J.ConfigText = ""
 		Me.PP_CHK_Repeat_J.DefaultChecked = False
 		Me.PP_CHK_Repeat_J.Font = New System.Drawing.Font("Segoe UI", 13.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel)
 		Me.PP_CHK_Repeat_J.ForeColor = System.Drawing.Color.Black
 		Me.PP_CHK_Repeat_J.Location = New System.Drawing.Point(400, 120)
-		Me.PP_CHK_Repeat_J.LYO = "Y=7;X=6;No_Text;Align=C"
+		Me.PP_CHK_Repeat_J.LayoutKey = "Y=7;X=6;No_Text;Align=C"
 		Me.PP_CHK_Repeat_J.Name = "PP_CHK_Repeat_J"
 		Me.PP_CHK_Repeat_J.Size = New System.Drawing.Size(80, 20)
-		Me.PP_CHK_Repeat_J.ST = "PP_CHK_Repeat"
-		Me.PP_CHK_Repeat_J.SZ = New System.Drawing.Size(80, 20)
+		Me.PP_CHK_Repeat_J.SourceText = "PP_CHK_Repeat"
+		Me.PP_CHK_Repeat_J.NominalSize = New System.Drawing.Size(80, 20)
 		Me.PP_CHK_Repeat_J.TabIndex = 100
 		'
 		'PP_CHK_Repeat_X
 		'
 		Me.PP_CHK_Repeat_X.BackColor = System.Drawing.Color.White
-		Me.PP_CHK_Repeat_X.CT = ""
+		Me.PP_CHK_Repeat_X.ConfigText = ""
 		Me.PP_CHK_Repeat_X.DefaultChecked = False
 		Me.PP_CHK_Repeat_X.Font = New System.Drawing.Font("Segoe UI", 13.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel)
 		Me.PP_CHK_Repeat_X.ForeColor = System.Drawing.Color.Black
 		Me.PP_CHK_Repeat_X.Location = New System.Drawing.Point(80, 120)
-		Me.PP_CHK_Repeat_X.LYO = "Y=7;X=2;No_Text;Align=C"
+		Me.PP_CHK_Repeat_X.LayoutKey = "Y=7;X=2;No_Text;Align=C"
 		Me.PP_CHK_Repeat_X.Name = "PP_CHK_Repeat_X"
 		Me.PP_CHK_Repeat_X.Size = New System.Drawing.Size(80, 20)
-		Me.PP_CHK_Repeat_X.ST = "PP_CHK_Repeat"
-		Me.PP_CHK_Repeat_X.SZ = New System.Drawing.Size(80, 20)
+		Me.PP_CHK_Repeat_X.SourceText = "PP_CHK_Repeat"
+		Me.PP_CHK_Repeat_X.NominalSize = New System.Drawing.Size(80, 20)
 		Me.PP_CHK_Repeat_X.TabIndex = 100
 		'
 		'PP_CHK_Repeat_I
 		'
 		Me.PP_CHK_Repeat_I.BackColor = System.Drawing.Color.White
-		Me.PP_CHK_Repeat_I.CT = ""
+		Me.PP_CHK_Repeat_I.ConfigText = ""
 		Me.PP_CHK_Repeat_I.DefaultChecked = False
 		Me.PP_CHK_Repeat_I.Font = New System.Drawing.Font("Segoe UI", 13.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel)
 		Me.PP_CHK_Repeat_I.ForeColor = System.Drawing.Color.Black
 		Me.PP_CHK_Repeat_I.Location = New System.Drawing.Point(320, 120)
-		Me.PP_CHK_Repeat_I.LYO = "Y=7;X=5;No_Text;Align=C"
+		Me.PP_CHK_Repeat_I.LayoutKey = "Y=7;X=5;No_Text;Align=C"
 		Me.PP_CHK_Repeat_I.Name = "PP_CHK_Repeat_I"
 		Me.PP_CHK_Repeat_I.Size = New System.Drawing.Size(80, 20)
-		Me.PP_CHK_Repeat_I.ST = "PP_CHK_Repeat"
-		Me.PP_CHK_Repeat_I.SZ = New System.Drawing.Size(80, 20)
+		Me.PP_CHK_Repeat_I.SourceText = "PP_CHK_Repeat"
+		Me.PP_CHK_Repeat_I.NominalSize = New System.Drawing.Size(80, 20)
 		Me.PP_CHK_Repeat_I.TabIndex = 100
 		'
 		'PP_CHK_Repeat_Y
 		'
 		Me.PP_CHK_Repeat_Y.BackColor = System.Drawing.Color.White
-		Me.PP_CHK_Repeat_Y.CT = ""
+		Me.PP_CHK_Repeat_Y.ConfigText = ""
 		Me.PP_CHK_Repeat_Y.DefaultChecked = False
 		Me.PP_CHK_Repeat_Y.Font = New System.Drawing.Font("Segoe UI", 13.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel)
 		Me.PP_CHK_Repeat_Y.ForeColor = System.Drawing.Color.Black
 		Me.PP_CHK_Repeat_Y.Location = New System.Drawing.Point(160, 120)
-		Me.PP_CHK_Repeat_Y.LYO = "Y=7;X=3;No_Text;Align=C"
+		Me.PP_CHK_Repeat_Y.LayoutKey = "Y=7;X=3;No_Text;Align=C"
 		Me.PP_CHK_Repeat_Y.Name = "PP_CHK_Repeat_Y"
 		Me.PP_CHK_Repeat_Y.Size = New System.Drawing.Size(80, 20)
-		Me.PP_CHK_Repeat_Y.ST = "PP_CHK_Repeat"
-		Me.PP_CHK_Repeat_Y.SZ = New System.Drawing.Size(80, 20)
+		Me.PP_CHK_Repeat_Y.SourceText = "PP_CHK_Repeat"
+		Me.PP_CHK_Repeat_Y.NominalSize = New System.Drawing.Size(80, 20)
 		Me.PP_CHK_Repeat_Y.TabIndex = 100
 		'
 		'PP_CHK_Repeat_Z
 		'
 		Me.PP_CHK_Repeat_Z.BackColor = System.Drawing.Color.White
-		Me.PP_CHK_Repeat_Z.CT = ""
+		Me.PP_CHK_Repeat_Z.ConfigText = ""
 		Me.PP_CHK_Repeat_Z.DefaultChecked = False
 		Me.PP_CHK_Repeat_Z.Font = New System.Drawing.Font("Segoe UI", 13.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel)
 		Me.PP_CHK_Repeat_Z.ForeColor = System.Drawing.Color.Black
 		Me.PP_CHK_Repeat_Z.Location = New System.Drawing.Point(240, 120)
-		Me.PP_CHK_Repeat_Z.LYO = "Y=7;X=4;No_Text;Align=C"
+		Me.PP_CHK_Repeat_Z.LayoutKey = "Y=7;X=4;No_Text;Align=C"
 		Me.PP_CHK_Repeat_Z.Name = "PP_CHK_Repeat_Z"
 		Me.PP_CHK_Repeat_Z.Size = New System.Drawing.Size(80, 20)
-		Me.PP_CHK_Repeat_Z.ST = "PP_CHK_Repeat"
-		Me.PP_CHK_Repeat_Z.SZ = New System.Drawing.Size(80, 20)
+		Me.PP_CHK_Repeat_Z.SourceText = "PP_CHK_Repeat"
+		Me.PP_CHK_Repeat_Z.NominalSize = New System.Drawing.Size(80, 20)
 		Me.PP_CHK_Repeat_Z.TabIndex = 100
 		'
 		'PP_PNL_CMDs
@@ -2544,7 +2544,7 @@ Partial Class DLG_PP
 		Me.PP_PNL_CMDs.Controls.Add(Me.PP_EDT_CMD_G02)
 		Me.PP_PNL_CMDs.Controls.Add(Me.PP_EDT_CMD_G03)
 		Me.PP_PNL_CMDs.Location = New System.Drawing.Point(660, 0)
-		Me.PP_PNL_CMDs.LYO = ""
+		Me.PP_PNL_CMDs.LayoutKey = ""
 		Me.PP_PNL_CMDs.Name = "PP_PNL_CMDs"
 		Me.PP_PNL_CMDs.Size = New System.Drawing.Size(400, 150)
 		Me.PP_PNL_CMDs.TabIndex = 3
@@ -2651,14 +2651,14 @@ Partial Class DLG_PP
 		'
 		Me.PP_BTN_OK_4.PicSpec = "Yes"
 		Me.PP_BTN_OK_4.Align = Alignment.C
-		Me.PP_BTN_OK_4.CT = "OK"
+		Me.PP_BTN_OK_4.ConfigText = "OK"
 		Me.PP_BTN_OK_4.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
 		Me.PP_BTN_OK_4.Location = New System.Drawing.Point(0, 120)
-		Me.PP_BTN_OK_4.LYO = "X=1;Y=7;L=5"
+		Me.PP_BTN_OK_4.LayoutKey = "X=1;Y=7;L=5"
 		Me.PP_BTN_OK_4.Name = "PP_BTN_OK_4"
 		Me.PP_BTN_OK_4.Size = New System.Drawing.Size(200, 30)
-		Me.PP_BTN_OK_4.ST = "OK"
-		Me.PP_BTN_OK_4.SZ = New System.Drawing.Size(200, 30)
+		Me.PP_BTN_OK_4.SourceText = "OK"
+		Me.PP_BTN_OK_4.NominalSize = New System.Drawing.Size(200, 30)
 		Me.PP_BTN_OK_4.TabIndex = 18
 		Me.PP_BTN_OK_4.TabStop = False
 		Me.PP_BTN_OK_4.Tag = ""
@@ -2667,22 +2667,22 @@ Partial Class DLG_PP
 		'
 		Me.PP_UD_CMD_Order.Auto = False
 		Me.PP_UD_CMD_Order.BackColor = System.Drawing.Color.White
-		Me.PP_UD_CMD_Order.CT = ""
+		Me.PP_UD_CMD_Order.ConfigText = ""
 		Me.PP_UD_CMD_Order.Custom_Format = ""
 		Me.PP_UD_CMD_Order.DefaultValue = 2.0R
 		Me.PP_UD_CMD_Order.Inc = -1.0R
 		Me.PP_UD_CMD_Order.Location = New System.Drawing.Point(100, 80)
-		Me.PP_UD_CMD_Order.LYO = "X=2;Y=5"
+		Me.PP_UD_CMD_Order.LayoutKey = "X=2;Y=5"
 		Me.PP_UD_CMD_Order.Margin = New System.Windows.Forms.Padding(5)
 		Me.PP_UD_CMD_Order.Max = 10.0R
 		Me.PP_UD_CMD_Order.Min = 1.0R
 		Me.PP_UD_CMD_Order.Name = "PP_UD_CMD_Order"
 		Me.PP_UD_CMD_Order.Options = ""
 		Me.PP_UD_CMD_Order.Size = New System.Drawing.Size(100, 20)
-		Me.PP_UD_CMD_Order.ST = "PP_UD_CMD_Order"
+		Me.PP_UD_CMD_Order.SourceText = "PP_UD_CMD_Order"
 		Me.PP_UD_CMD_Order.Stellen = -1
 		Me.PP_UD_CMD_Order.Steps = False
-		Me.PP_UD_CMD_Order.SZ = New System.Drawing.Size(100, 20)
+		Me.PP_UD_CMD_Order.NominalSize = New System.Drawing.Size(100, 20)
 		Me.PP_UD_CMD_Order.TabIndex = 100
 		Me.PP_UD_CMD_Order.Tag = ""
 		Me.PP_UD_CMD_Order.Unit = Unit2.Int
@@ -2706,16 +2706,16 @@ Partial Class DLG_PP
 		'PP_CHK_CMD_Repeat
 		'
 		Me.PP_CHK_CMD_Repeat.BackColor = System.Drawing.Color.White
-		Me.PP_CHK_CMD_Repeat.CT = ""
+		Me.PP_CHK_CMD_Repeat.ConfigText = ""
 		Me.PP_CHK_CMD_Repeat.DefaultChecked = False
 		Me.PP_CHK_CMD_Repeat.Font = New System.Drawing.Font("Segoe UI", 13.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel)
 		Me.PP_CHK_CMD_Repeat.ForeColor = System.Drawing.Color.Black
 		Me.PP_CHK_CMD_Repeat.Location = New System.Drawing.Point(100, 100)
-		Me.PP_CHK_CMD_Repeat.LYO = "X=2;Y=6;No_Text;Align=C"
+		Me.PP_CHK_CMD_Repeat.LayoutKey = "X=2;Y=6;No_Text;Align=C"
 		Me.PP_CHK_CMD_Repeat.Name = "PP_CHK_CMD_Repeat"
 		Me.PP_CHK_CMD_Repeat.Size = New System.Drawing.Size(100, 20)
-		Me.PP_CHK_CMD_Repeat.ST = "PP_CHK_CMD_Repeat"
-		Me.PP_CHK_CMD_Repeat.SZ = New System.Drawing.Size(100, 20)
+		Me.PP_CHK_CMD_Repeat.SourceText = "PP_CHK_CMD_Repeat"
+		Me.PP_CHK_CMD_Repeat.NominalSize = New System.Drawing.Size(100, 20)
 		Me.PP_CHK_CMD_Repeat.TabIndex = 100
 		'
 		'PP_LBL_Cool_Flood_On
@@ -2982,7 +2982,7 @@ Partial Class DLG_PP
 		Me.PP_PNL_Format.Controls.Add(Me.PP_LST_Encoder)
 		Me.PP_PNL_Format.Controls.Add(Me.PP_EDT_Char_Replace)
 		Me.PP_PNL_Format.Location = New System.Drawing.Point(610, 260)
-		Me.PP_PNL_Format.LYO = ""
+		Me.PP_PNL_Format.LayoutKey = ""
 		Me.PP_PNL_Format.Name = "PP_PNL_Format"
 		Me.PP_PNL_Format.Size = New System.Drawing.Size(300, 130)
 		Me.PP_PNL_Format.TabIndex = 3

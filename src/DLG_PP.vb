@@ -27,7 +27,7 @@ Partial Public Class DLG_PP
 
     Private Overloads Sub OnVisibleChanged(o As Object, e As EventArgs)
         ' Every way of hiding the dialog, OK included, goes through this RW_PP(True) call.
-        If Visible = False Then PP.RW_PP(True)
+        If Visible = False Then PP.SyncControls(True)
     End Sub
 
     Public Sub OnGlobalChange(e As eInfo)
@@ -51,7 +51,7 @@ Partial Public Class DLG_PP
                     ' agree whichever one is edited. A scale of zero counts as not inverted.
                     PP_CHK_Z_Invert.Checked = PP_UD_Scale_Z.Value < 0
                 Case "Open"
-                    If DLG_Open(FileFormat.Postprozessor, "", "", Nothing, False) Then
+                    If DLG_Open(FileFormat.PP, "", "", Nothing, False) Then
                         PP.Open(D_Open.FileName, "", False)
                         ' The preset is set to Custom before Update_PP, so the preset list shows
                         ' Custom for values opened from a file.
@@ -59,10 +59,10 @@ Partial Public Class DLG_PP
                         Update_PP()
                     End If
                 Case "Save"
-                    If DLG_Save(FileFormat.Postprozessor, "", "", "", Nothing) Then
+                    If DLG_Save(FileFormat.PP, "", "", "", Nothing) Then
                         ' The same RW_PP(True) call as on hiding, made before PP.Save writes the
                         ' file.
-                        PP.RW_PP(True)
+                        PP.SyncControls(True)
                         PP.Save(D_Save.FileName)
                     End If
                 Case "OK"
@@ -73,12 +73,12 @@ Partial Public Class DLG_PP
     End Sub
 
     Private Sub Update_PP()
-        PP.RW_PP(False)
+        PP.SyncControls(False)
         PP_LST_Presets.Set_S(Einstellungen.Steuerungspreset, False)
         PP_LST_L_CNC.Set_Tag_I(Einstellungen.Length_CNC)
         PP_LST_F_CNC.Set_Tag_I(Einstellungen.Feed_CNC)
-        ' The checkbox is derived from the sign of PP.C_Z.Scale rather than stored separately.
-        PP_CHK_Z_Invert.Checked = PP.C_Z.Scale < 0
+        ' The checkbox is derived from the sign of PP.CoordZ.Scale rather than stored separately.
+        PP_CHK_Z_Invert.Checked = PP.CoordZ.Scale < 0
         ' Lock_Units locks only the length unit list; the feed unit list stays enabled.
         PP_LST_L_CNC.Enabled = Not PP.Lock_Units
     End Sub
@@ -87,7 +87,7 @@ Partial Public Class DLG_PP
         ' Mouse-down on the external postprocessor field opens a program file dialog, then copies
         ' D_Open.FileName into the field.
         If Gleich(e.Name, "PP_EDT_Ext_PP") AndAlso e.EVNT = UiEvent.M_Dn Then
-            Call DLG_Open(FileFormat.Programm, "", "", Nothing, False)
+            Call DLG_Open(FileFormat.EXE, "", "", Nothing, False)
             PP_EDT_Ext_PP.Text = D_Open.FileName
         End If
     End Sub

@@ -32,7 +32,7 @@ Public Class DLG_Tip
 		Me.Pic = Pic
 
 		Dim Maus = Cursor.Position
-		Dim B = Screen.GetBounds(Maus)
+		Dim B = System.Windows.Forms.Screen.GetBounds(Maus)
 		' Measured at most 800 wide, plus 20 padding, both scaled: at Scale 1.5 that is 1200 and
 		' 30.
 		Dim S As Point4D = Render(Me.CreateGraphics, Nothing, CInt(800 * modul_paint.Scale), CInt(100 * modul_paint.Scale), Str, True, 0, 0, Pic, 1).Size + New Point4D(20 * modul_paint.Scale, 20 * modul_paint.Scale, 0, 0)
@@ -99,7 +99,7 @@ Public Class DLG_Tip
 	End Sub
 
 	Private Sub _MC(o As Object, e As MouseEventArgs) Handles Me.MouseClick
-		Öffnen(Link)
+		Web.Browse(Link)
 		Visible = False
 	End Sub
 

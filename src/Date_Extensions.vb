@@ -23,14 +23,14 @@ Function Millisekunden(ByVal D As Date) As Double
     Return (Now.ToOADate - D.ToOADate) * 1000 * 60 * 60 * 24
 End Function
 
-Function Sekunden(ByVal D As Date) As Double
+<Runtime.CompilerServices.Extension> Function Sekunden(ByVal D As Date) As Double
     Return (Now.ToOADate - D.ToOADate) * 60 * 60 * 24
 End Function
 
 ''' <summary>
 ''' The default Date value counts as unset.
 ''' </summary>
-Public Function Valid(ByVal D As Date) As Boolean
+<Runtime.CompilerServices.Extension> Public Function Valid(ByVal D As Date) As Boolean
     Return D <> #12:00:00 AM#
 End Function
 
@@ -38,7 +38,7 @@ End Function
 ''' Returns True once more than T seconds have passed and restarts D at Now, so the next timeout is
 ''' measured from that moment.
 ''' </summary>
-Public Function Timeout(ByRef D As Date, ByVal T As Double) As Boolean
+<Runtime.CompilerServices.Extension> Public Function Timeout(ByRef D As Date, ByVal T As Double) As Boolean
 
     If T < ((Now.ToOADate - D.ToOADate) * 60 * 60 * 24) Then D = Now : Return True
 

@@ -1,3 +1,4 @@
+Imports Calleza.ControlFields
 Imports System.ComponentModel
 
 Namespace Calleza
@@ -65,7 +66,7 @@ Public Class DialogForm : Inherits Form
 
   Private Sub _L(o As Object, e As EventArgs) Handles Me.Load
     If Not DesignMode Then Translation()
-    AddHandler Translate, AddressOf Translation
+    AddHandler Global_Events.Translate, AddressOf Translation
   End Sub
 
   Private P As Control

@@ -13,20 +13,6 @@ Module Dictionary_Extensions
         End If
     End Sub
 
-    '##Max
-    <System.Diagnostics.DebuggerStepThrough()>
-    <Runtime.CompilerServices.Extension>
-    Public Function Max(ByVal D As Dictionary(Of String, Integer)) As String
-        ' The start is below any count. An empty dictionary returns "", and on ties the key
-        ' enumerated first is kept.
-        Dim ZW As Integer = Integer.MinValue
-        Dim VRU As String = ""
-        For Each KV In D
-            Strings.SetIfHigher(VRU, KV.Value, ZW, KV.Key)
-        Next
-        Return VRU
-    End Function
-
     '##Max_Min
     <System.Diagnostics.DebuggerStepThrough()>
     <Runtime.CompilerServices.Extension>

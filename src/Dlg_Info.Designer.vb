@@ -59,14 +59,14 @@ Partial Class Dlg_Info
         '
         Me.YesBtn.PicSpec = "Yes"
         Me.YesBtn.Align = Calleza.Alignment.C
-        Me.YesBtn.CT = "Yes"
+        Me.YesBtn.ConfigText = "Yes"
         Me.YesBtn.Font = New System.Drawing.Font("Segoe UI", 30.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.YesBtn.Location = New System.Drawing.Point(400, 200)
-        Me.YesBtn.LYO = "Scale=2"
+        Me.YesBtn.LayoutKey = "Scale=2"
         Me.YesBtn.Name = "YesBtn"
         Me.YesBtn.Size = New System.Drawing.Size(200, 40)
-        Me.YesBtn.ST = "Yes"
-        Me.YesBtn.SZ = New System.Drawing.Size(200, 40)
+        Me.YesBtn.SourceText = "Yes"
+        Me.YesBtn.NominalSize = New System.Drawing.Size(200, 40)
         Me.YesBtn.TabIndex = 0
         Me.YesBtn.TabStop = False
         Me.YesBtn.Tag = ""
@@ -75,22 +75,22 @@ Partial Class Dlg_Info
         '
         Me.NumberInput.Auto = False
         Me.NumberInput.BackColor = System.Drawing.Color.White
-        Me.NumberInput.CT = ""
+        Me.NumberInput.ConfigText = ""
         Me.NumberInput.Custom_Format = ""
         Me.NumberInput.DefaultValue = 5.0R
         Me.NumberInput.Inc = -1.0R
         Me.NumberInput.Location = New System.Drawing.Point(0, 240)
-        Me.NumberInput.LYO = "Scale=2;FWD"
+        Me.NumberInput.LayoutKey = "Scale=2;FWD"
         Me.NumberInput.Margin = New System.Windows.Forms.Padding(5)
         Me.NumberInput.Max = 1000000.0R
         Me.NumberInput.Min = 0.01R
         Me.NumberInput.Name = "NumberInput"
         Me.NumberInput.Options = ""
         Me.NumberInput.Size = New System.Drawing.Size(200, 40)
-        Me.NumberInput.ST = ""
+        Me.NumberInput.SourceText = ""
         Me.NumberInput.Stellen = -1
         Me.NumberInput.Steps = True
-        Me.NumberInput.SZ = New System.Drawing.Size(200, 40)
+        Me.NumberInput.NominalSize = New System.Drawing.Size(200, 40)
         Me.NumberInput.TabIndex = 0
         Me.NumberInput.Tag = ""
         Me.NumberInput.Unit = Calleza.Unit2.Length
@@ -98,15 +98,15 @@ Partial Class Dlg_Info
         'MessageText
         '
         Me.MessageText.BackColor = System.Drawing.Color.White
-        Me.MessageText.CT = ""
+        Me.MessageText.ConfigText = ""
         Me.MessageText.Font = New System.Drawing.Font("Segoe UI", 200.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel)
         Me.MessageText.Location = New System.Drawing.Point(0, 0)
-        Me.MessageText.LYO = ""
+        Me.MessageText.LayoutKey = ""
         Me.MessageText.Name = "MessageText"
         Me.MessageText.Scrollbars = False
         Me.MessageText.Size = New System.Drawing.Size(800, 200)
-        Me.MessageText.ST = ""
-        Me.MessageText.SZ = New System.Drawing.Size(800, 800)
+        Me.MessageText.SourceText = ""
+        Me.MessageText.NominalSize = New System.Drawing.Size(800, 800)
         Me.MessageText.T_Refresh = Nothing
         Me.MessageText.TabIndex = 0
         Me.MessageText.Tag = ""
@@ -115,14 +115,14 @@ Partial Class Dlg_Info
         '
         Me.NoBtn.PicSpec = "No"
         Me.NoBtn.Align = Calleza.Alignment.C
-        Me.NoBtn.CT = "No"
+        Me.NoBtn.ConfigText = "No"
         Me.NoBtn.Font = New System.Drawing.Font("Segoe UI", 30.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.NoBtn.Location = New System.Drawing.Point(600, 200)
-        Me.NoBtn.LYO = "Scale=2"
+        Me.NoBtn.LayoutKey = "Scale=2"
         Me.NoBtn.Name = "NoBtn"
         Me.NoBtn.Size = New System.Drawing.Size(200, 40)
-        Me.NoBtn.ST = "No"
-        Me.NoBtn.SZ = New System.Drawing.Size(200, 40)
+        Me.NoBtn.SourceText = "No"
+        Me.NoBtn.NominalSize = New System.Drawing.Size(200, 40)
         Me.NoBtn.TabIndex = 0
         Me.NoBtn.TabStop = False
         Me.NoBtn.Tag = ""
@@ -131,14 +131,14 @@ Partial Class Dlg_Info
         '
         Me.CancelBtn.PicSpec = "No"
         Me.CancelBtn.Align = Calleza.Alignment.C
-        Me.CancelBtn.CT = "Cancel"
+        Me.CancelBtn.ConfigText = "Cancel"
         Me.CancelBtn.Font = New System.Drawing.Font("Segoe UI", 30.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.CancelBtn.Location = New System.Drawing.Point(200, 200)
-        Me.CancelBtn.LYO = "Scale=2"
+        Me.CancelBtn.LayoutKey = "Scale=2"
         Me.CancelBtn.Name = "CancelBtn"
         Me.CancelBtn.Size = New System.Drawing.Size(200, 40)
-        Me.CancelBtn.ST = "Cancel"
-        Me.CancelBtn.SZ = New System.Drawing.Size(200, 40)
+        Me.CancelBtn.SourceText = "Cancel"
+        Me.CancelBtn.NominalSize = New System.Drawing.Size(200, 40)
         Me.CancelBtn.TabIndex = 0
         Me.CancelBtn.TabStop = False
         Me.CancelBtn.Tag = ""
@@ -147,14 +147,14 @@ Partial Class Dlg_Info
         '
         Me.OkBtn.PicSpec = "Yes"
         Me.OkBtn.Align = Calleza.Alignment.C
-        Me.OkBtn.CT = "OK"
+        Me.OkBtn.ConfigText = "OK"
         Me.OkBtn.Font = New System.Drawing.Font("Segoe UI", 30.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.OkBtn.Location = New System.Drawing.Point(0, 200)
-        Me.OkBtn.LYO = "Scale=2"
+        Me.OkBtn.LayoutKey = "Scale=2"
         Me.OkBtn.Name = "OkBtn"
         Me.OkBtn.Size = New System.Drawing.Size(200, 40)
-        Me.OkBtn.ST = "OK"
-        Me.OkBtn.SZ = New System.Drawing.Size(200, 40)
+        Me.OkBtn.SourceText = "OK"
+        Me.OkBtn.NominalSize = New System.Drawing.Size(200, 40)
         Me.OkBtn.TabIndex = 4
         Me.OkBtn.TabStop = False
         Me.OkBtn.Tag = ""

@@ -1,3 +1,4 @@
+Imports Calleza.ControlFields
 Namespace Calleza
 ''' <summary>
 ''' Single message dialog that is hidden, not closed, so one instance can be shown again.
@@ -110,6 +111,14 @@ Public Class Dlg_Info
     End Sub
 
 End Class
+
+''' <summary>What the message dialog asks for.</summary>
+Public Enum InfoMode
+    Ok
+    YesNo
+    Number
+    Text
+End Enum
 
 Public Module Info_State
     Public Info_Lock As New Object

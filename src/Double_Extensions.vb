@@ -11,7 +11,7 @@ Module Double_Extensions
 ''' <summary>
 ''' Tol is a percentage: Nom 200 with Tol 5 accepts 190 to 210.
 ''' </summary>
-Public Function IsWithinPercent(ByVal D As Double, ByVal Nom As Double, ByVal Tol As Double) As Boolean
+<Runtime.CompilerServices.Extension> Public Function IsWithinPercent(ByVal D As Double, ByVal Nom As Double, ByVal Tol As Double) As Boolean
     Return D >= Nom * (1 - Tol / 100) AndAlso D <= Nom * (1 + Tol / 100)
 End Function
 
@@ -20,41 +20,19 @@ Public Function I_Tol_ABS(ByVal D As Double, ByVal Nom As Double, ByVal Tol As D
     Return D >= Nom - Tol AndAlso D <= Nom + Tol
 End Function
 
-''' <summary>
-''' A and B may be given in either order; both ends are inclusive.
-''' </summary>
-Public Function I_Range(ByVal D As Double, ByVal A As Double, ByVal B As Double) As Boolean
-    Return (D >= A AndAlso D <= B) OrElse (D >= B AndAlso D <= A)
-End Function
 
-
-Public Function O_Range(ByVal D As Double, ByVal A As Double, ByVal B As Double) As Boolean
-    Return Not I_Range(D, A, B)
-End Function
-
-
-Public Function I_Range(ByVal D As Double, ByVal O As Array) As Boolean
-    Return D >= 0 AndAlso D <= CNT(O)
-End Function
 
 
 ''' <summary>
 ''' Uses a fixed absolute tolerance of 0.001, exclusive. ABS_Ungefähr also ignores sign, so 2 and
 ''' -2.0005 match.
 ''' </summary>
-Public Function Ungefähr(ByVal D As Double, ByVal A As Double) As Boolean
+<Runtime.CompilerServices.Extension> Public Function Ungefähr(ByVal D As Double, ByVal A As Double) As Boolean
     Return Math.Abs(D - A) < 0.001
 End Function
 
 Public Function ABS_Ungefähr(ByVal D As Double, ByVal A As Double) As Boolean
     Return Math.Abs(Math.Abs(D) - Math.Abs(A)) < 0.001
-End Function
-
-''' <summary>
-''' Unlike Ungefähr, the tolerance is caller-given and inclusive.
-''' </summary>
-Public Function Gleich(ByVal D As Double, ByVal A As Double, ByVal T As Double) As Boolean
-    Return Math.Abs(D - A) <= T
 End Function
 
 Public Function Ungleich(ByVal D As Double, ByVal A As Double, ByVal T As Double) As Boolean
@@ -66,18 +44,6 @@ Public Function IsOne(ByVal D As Double) As Boolean
 End Function
 
 
-''' <summary>
-''' Exact comparison; returns True only when D was changed.
-''' </summary>
-Function Was_Diff(ByRef D As Double, ByVal V As Double) As Boolean
-
-    If D = V Then Return False
-
-    D = V
-    Was_Diff = True
-
-End Function
-
 
 Public Function ContainsValue(ByVal D As Double, ByVal V() As Double) As Boolean
 
@@ -88,45 +54,12 @@ Public Function ContainsValue(ByVal D As Double, ByVal V() As Double) As Boolean
 End Function
 
 
-Function None(ByVal D As Double, ByVal V() As Double) As Boolean
+Function None(ByVal D As Double, ByVal ParamArray V() As Double) As Boolean
     Return Not ContainsValue(D, V)
 End Function
 
 
-Public Function Pre_Inc(ByRef D As Double, Optional ByVal V As Double = 1) As Double
 
-    D += V
-
-    Return D
-
-End Function
-
-
-Public Function Pre_Dec(ByRef D As Double, Optional ByVal V As Double = 1) As Double
-
-    D -= V
-
-    Return D
-
-End Function
-
-
-''' <summary>
-''' Returns the value D had before the step.
-''' </summary>
-Public Function Post_Inc(ByRef D As Double, Optional ByVal V As Double = 1) As Double
-
-    Post_Inc = D
-    D += V
-
-End Function
-
-Public Function Post_Dec(ByRef D As Double, Optional ByVal V As Double = 1) As Double
-
-    Post_Dec = D
-    D -= V
-
-End Function
 
 Public Function Post_Inc_Limited(ByRef D As Double, ByVal V As Double, ByVal Limit As Double) As Double
     Post_Inc_Limited = D
@@ -142,7 +75,7 @@ End Function
 ''' V and N are parallel arrays. The first exact match wins, and Def is returned when nothing
 ''' matches.
 ''' </summary>
-Public Function Translate(ByRef D As Double, ByVal V() As Double, ByVal N() As Double, Optional ByVal Def As Double = 0) As Double
+<Runtime.CompilerServices.Extension> Public Function Translate(ByRef D As Double, ByVal V() As Double, ByVal N() As Double, Optional ByVal Def As Double = 0) As Double
 
     For I As Integer = 0 To UBound(V)
         If D = V(I) Then Return N(I)
@@ -153,7 +86,7 @@ Public Function Translate(ByRef D As Double, ByVal V() As Double, ByVal N() As D
 End Function
 
 
-Public Function Translate(ByRef D As Double, ByVal V() As Double, ByVal N() As String, Optional ByVal Def As String = "") As String
+<Runtime.CompilerServices.Extension> Public Function Translate(ByRef D As Double, ByVal V() As Double, ByVal N() As String, Optional ByVal Def As String = "") As String
 
     For I As Integer = 0 To UBound(V)
         If D = V(I) Then Return N(I)
@@ -170,21 +103,15 @@ Public Sub SIT(ByRef D As Double, ByVal B As Boolean, ByVal V As Double)
 
 End Sub
 
-Public Sub AddIfTrue(ByRef D As Double, ByVal B As Boolean, ByVal V As Double)
 
-    If B Then D += V
-
-End Sub
-
-
-Public Sub SITL(ByRef D As Double, ByVal B As Boolean, ByVal V As Double)
+<Runtime.CompilerServices.Extension> Public Sub SITL(ByRef D As Double, ByVal B As Boolean, ByVal V As Double)
 
     If B AndAlso V < D Then D = V
 
 End Sub
 
 
-Public Sub SetIfHigher(ByRef D As Double, ByVal V As Double)
+<Runtime.CompilerServices.Extension> Public Sub SetIfHigher(ByRef D As Double, ByVal V As Double)
 
     If V > D Then D = V
 
@@ -203,7 +130,7 @@ End Sub
 ''' <summary>
 ''' Double.MinValue in V marks "no value" and is ignored, matching HasValue and NDEF.
 ''' </summary>
-Public Sub SetIfLower(ByRef D As Double, ByVal V As Double)
+<Runtime.CompilerServices.Extension> Public Sub SetIfLower(ByRef D As Double, ByVal V As Double)
 
     If V <> Double.MinValue AndAlso V < D Then D = V
 
@@ -275,7 +202,7 @@ End Function
 ''' <summary>
 ''' Only NaN counts as invalid here; HasValue also treats Double.MinValue as unset.
 ''' </summary>
-Public Function Valid(ByVal D As Double) As Boolean
+<Runtime.CompilerServices.Extension> Public Function Valid(ByVal D As Double) As Boolean
     Return Not Double.IsNaN(D)
 End Function
 
@@ -284,7 +211,7 @@ Public Function HasValue(ByVal D As Double) As Boolean
     Return Not Double.IsNaN(D) AndAlso D <> Double.MinValue
 End Function
 
-Public Function NDEF(ByVal D As Double) As Boolean
+<Runtime.CompilerServices.Extension> Public Function NDEF(ByVal D As Double) As Boolean
     Return Double.IsNaN(D) OrElse D = Double.MinValue
 End Function
 
@@ -317,7 +244,7 @@ End Function
 ''' <summary>
 ''' Double.MinValue marks an unset value.
 ''' </summary>
-Public Function ValueOrFallback(ByVal D As Double, ByVal V As Double) As Double
+<Runtime.CompilerServices.Extension> Public Function ValueOrFallback(ByVal D As Double, ByVal V As Double) As Double
     If D = Double.MinValue Then Return V Else Return D
 End Function
 
@@ -325,7 +252,7 @@ End Function
 ''' Linear and not clamped: 10..20 mapped to 0..100 gives 50 for 15 and 200 for 30. A zero-width
 ''' input range returns Out_Low instead of dividing by zero.
 ''' </summary>
-Function Interpolieren(ByVal D As Double, ByVal In_Low As Double, ByVal In_High As Double, ByVal Out_Low As Double, ByVal Out_High As Double) As Double
+<Runtime.CompilerServices.Extension> Function Interpolieren(ByVal D As Double, ByVal In_Low As Double, ByVal In_High As Double, ByVal Out_Low As Double, ByVal Out_High As Double) As Double
 
     If In_High - In_Low = 0 Then Return Out_Low
 
@@ -354,5 +281,18 @@ Public Sub STR_IO(ByRef V As Double, ByRef S As String, ByVal R As Boolean)
 
 End Sub
 
+
+    <Runtime.CompilerServices.Extension> Public Sub SetIfLower(ByRef I As Integer, ByVal V As Integer)
+
+        If V < I Then I = V
+
+    End Sub
+
+<Runtime.CompilerServices.Extension> Public Sub SetIfLower(ByRef I As MachiningItem, V As Double, ByRef M As Double, S As MachiningItem)
+    If V < M Then
+        M = V
+        I = S
+    End If
+End Sub
 End Module
 End Namespace

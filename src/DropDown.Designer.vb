@@ -26,7 +26,7 @@ Partial Class DropDown
         Me.BackColor = System.Drawing.Color.White
         Me.Name = "_DD"
         Me.Size = New System.Drawing.Size(200, 20)
-        Me.SZ = New Size(80, 20)
+        Me.NominalSize = New Size(80, 20)
         Me.ResumeLayout(False)
 
     End Sub

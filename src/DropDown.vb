@@ -17,11 +17,11 @@ Public Class DropDown
     Sub New(Name As String, CT As String, ST As String, LO As String, Optional Typ As ResourceKind = ResourceKind.Presets, Optional Parent As Control = Nothing, Optional Handler As [Delegate] = Nothing)
         Me.New()
         Me.Name = Name
-        Me.CT = CT
-        Me.ST = ST
-        Me.LYO = LO
+        Me.ConfigText = CT
+        Me.SourceText = ST
+        Me.LayoutKey = LO
         Me.Kind = Typ
-        Me.SZ = New Size(100, H_Base)
+        Me.NominalSize = New Size(100, ControlFields.H_Base)
         Me.TabIndex = 100
         If Handler IsNot Nothing Then AddHandler Me.Changed, Handler
         If Parent IsNot Nothing Then Parent.Controls.Add(Me)
@@ -30,10 +30,10 @@ Public Class DropDown
     Public Sub New(X As Integer, Y As Integer, L As Integer, ST As String, CT As String, Optional Typ As ResourceKind = ResourceKind.Presets)
         Me.New
         Me.Name = CT
-        Me.ST = ST
-        Me.CT = CT
+        Me.SourceText = ST
+        Me.ConfigText = CT
         Me.Kind = Typ
-        U(Me, X, Y, L, -1, TriState.UseDefault, TriState.UseDefault, Nothing, Nothing, "NONE")
+        ControlFields.U(Me, X, Y, L, -1, TriState.UseDefault, TriState.UseDefault, Nothing, Nothing, "NONE")
     End Sub
 
     Public Entries As New EntryList
@@ -56,11 +56,11 @@ Public Class DropDown
             Next
         End If
         w.SetIfHigher(Str_W(Text, Font))
-        Return w + W_Box()
+        Return w + ControlFields.W_Box()
     End Function
 
     Public Function Suggest_Height()
-        Return H_Def()
+        Return ControlFields.H_Def()
     End Function
 
     Public Sub Adjust_Width(W As Integer)
@@ -73,8 +73,8 @@ Public Class DropDown
     End Sub
 
     Public Sub Resize_Me()
-        Update_Font(Me, 1, False, False)
-        U(Me, -1, -1, My_SZ.ScaledWidth(SZ), H_Def, TriState.UseDefault, TriState.UseDefault, Nothing, Nothing, "NONE")
+        ControlFields.Update_Font(Me, 1, False, False)
+        ControlFields.U(Me, -1, -1, My_SZ.ScaledWidth(NominalSize), ControlFields.H_Def, TriState.UseDefault, TriState.UseDefault, Nothing, Nothing, "NONE")
     End Sub
 
     <DisplayName("_10_Typ")> Property Kind As ResourceKind = ResourceKind.Normal
@@ -133,9 +133,9 @@ Public Class DropDown
             .FillRectangle(New SolidBrush(Me.Get_Props.TB_Color), 0, 0, Me.Width - 2 - Me.Height, Me.Height - 1)
             .DrawRectangle(Pens.Black, 0, 0, Me.Width - 2 - Me.Height, Me.Height - 1)
 
-            If Me.Get_Props.Align = Alignment.L Then .DrawString(Me.DesignMode.SelectText(ST, Text), Me.Font, Brushes.Black, 0, 0)
+            If Me.Get_Props.Align = Alignment.L Then .DrawString(Me.DesignMode.SelectText(SourceText, Text), Me.Font, Brushes.Black, 0, 0)
 
-            If Me.Get_Props.Align = Alignment.R Then .DrawString(Me.DesignMode.SelectText(ST, Text), Me.Font, Brushes.Black, Me.Width - W_Box(), 0, Rechtsbündig)
+            If Me.Get_Props.Align = Alignment.R Then .DrawString(Me.DesignMode.SelectText(SourceText, Text), Me.Font, Brushes.Black, Me.Width - ControlFields.W_Box(), 0, Rechtsbündig)
 
             .DrawImage(Render_BMP("DN", Me.Height, Me.Height, Mouse_Inside, 0, True), Me.Width - Me.Height - 1, 0)
         End With
@@ -177,7 +177,7 @@ Public Class DropDown
             WND.Controls.Add(Entries)
             Entries.Props.FWD = Props.FWD
             Entries.Name = Me.Name
-            Entries.CT = CT
+            Entries.ConfigText = ConfigText
             Entries.BackColor = Get_Props.TB_Color
         End If
 
@@ -186,13 +186,13 @@ Public Class DropDown
         ' If the list would run past the screen bottom, with a 25 px margin, the popup is moved
         ' up. Example: screen 1080, list 300, control 20 gives Pos.Y = 735, so the popup top is at
         ' 755.
-        If Pos.Y + Me.Height + Entries.Height + 25 > Screen.FromControl(Me).Bounds.Height Then
-            Pos.Y = Screen.FromControl(Me).Bounds.Height - Entries.Height - Me.Height - 25
+        If Pos.Y + Me.Height + Entries.Height + 25 > System.Windows.Forms.Screen.FromControl(Me).Bounds.Height Then
+            Pos.Y = System.Windows.Forms.Screen.FromControl(Me).Bounds.Height - Entries.Height - Me.Height - 25
         End If
 
         ' Pos.X minus the extra list width lines up the popup's right edge with the control's
         ' right edge. Example: control 100 wide, list 160 wide, popup starts 60 px to the left.
-        U(WND, Pos.X - (Entries.Width - Width), Pos.Y + Me.Height, Entries.Width, Entries.Height, TriState.True, TriState.UseDefault, Nothing, Nothing, "NONE")
+        ControlFields.U(WND, Pos.X - (Entries.Width - Width), Pos.Y + Me.Height, Entries.Width, Entries.Height, TriState.True, TriState.UseDefault, Nothing, Nothing, "NONE")
 
         Entries.Scroll_To_Selection()
 
@@ -220,7 +220,7 @@ Public Class DropDown
     Sub LST_Changed(e As eInfo)
         Text = e.TXT
         e.Name = Me.Name
-        e.CT = CT
+        e.ContentType = ConfigText
         e.Sender = Me
         Drop_Up()
         Send_Change(e)
@@ -321,7 +321,7 @@ Public Class DropDown
                     ' its own typeface.
                     Add(a, , a, , a)
                 Next
-                For Each a In List_Files(AppPaths.Folders.Schriftarten, "*.dat", True, True, System.IO.SearchOption.TopDirectoryOnly, False, False, False, "")
+                For Each a In List_Files(AppPaths.Dirs.Fonts, "*.dat", True, True, System.IO.SearchOption.TopDirectoryOnly, False, False, False, "")
                     a = Strings.File_Name(a)
                     Add(a, , a, , a)
                 Next
@@ -407,7 +407,7 @@ Public Class DropDown
                     ElseIf Sprache_Basis.ID_Exists(a1) AndAlso M_Sprache.Ü(a1, Nothing) <> "" Then
                         Line = M_Sprache.Ü(a1, Nothing)
                     Else
-                        Line = M_Sprache.Ü(ST & "_" & a1, Nothing)
+                        Line = M_Sprache.Ü(SourceText & "_" & a1, Nothing)
                     End If
 
                     Add(Line,, a1, Sub_Items.IndexOf(a1))
@@ -422,21 +422,21 @@ Public Class DropDown
                 ' The "none" entry takes row 0, so row n is output number n.
                 Add(M_Sprache.Ü("OUT_LST_NONE", Nothing))
                 For i = 0 To CncMachine.Outputs_Available - 1
-                    Add(i + 1 & ": """ & CncMachine.OP.Name(i) & """")
+                    Add(i + 1 & ": """ & CncMachine.OutputSettings.Name(i) & """")
                 Next
 
             Case ResourceKind.CNC_Inputs
                 Add(M_Sprache.Ü("IN_LST_NONE", Nothing))
-                For i = 0 To CncMachine.FW.INP_CNT - 1
-                    Add(i + 1 & ": """ & CncMachine.IP.Name(i) & """")
+                For i = 0 To CncMachine.Firmware.INP_CNT - 1
+                    Add(i + 1 & ": """ & CncMachine.Inputs.Name(i) & """")
                 Next
 
             Case ResourceKind.CNC_ADC_Inputs
                 Add(M_Sprache.Ü("IN_LST_NONE", Nothing))
                 ' ADC sensors are numbered from 1, and that number is passed to SNS.Name as it
                 ' stands.
-                For i = 1 To CncMachine.FW.ADC_CNT
-                    Add(i & ": """ & CncMachine.SNS.Name(i) & """")
+                For i = 1 To CncMachine.Firmware.ADC_CNT
+                    Add(i & ": """ & CncMachine.Sensors.Name(i) & """")
                 Next
         End Select
         ' Restores the remembered row index once the rebuild is done.
@@ -446,7 +446,7 @@ Public Class DropDown
     Private Sub List_Units(L() As [Enum])
         For Each a In L
             ' Each unit enum value must fit in a Byte and match a Unit2 value.
-            Dim U = CType(CByte(a), Unit2)
+            Dim U = CType(Convert.ToByte(a), Unit2)
             Add(EH.Entries(U).Name_L, , U.ToString, U)
         Next
     End Sub
@@ -464,7 +464,7 @@ Public Class DropDown
 
     Private Sub Tool_Change_Event()
         ' A parameter-set list follows the parameter set of the current tool.
-        If Kind = ResourceKind.Paramset Then Set_Tag_S(TLS.PS)
+        If Kind = ResourceKind.Paramset Then Set_Tag_S(TLS.ActivePs)
     End Sub
 
     Private Sub _MC(o As Object, e As MouseEventArgs) Handles Me.Click

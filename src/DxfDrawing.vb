@@ -32,7 +32,7 @@ Public Class DxfDrawing
     '########################################
 
     Public Sub Gerber_Import(ByVal D As String)
-        If ReadAndReset(_Gerber._Gerber_Import_MSG) Then MSG("MSG_Gerber_Import", Nothing, True)
+        If ReadAndReset(_Gerber._Gerber_Import_MSG) Then Dialogs.Show_Message("MSG_Gerber_Import", Nothing, True)
 
         Layer = Add_Layer(File_Name(D))
         Dim Faktor As Double = 1
@@ -100,7 +100,7 @@ Public Class DxfDrawing
             End If
             If Z.Begins_With("X", False) Then
                 ' Each hole is a full circle of the current diameter and its own object.
-                Create_Kreissegment(ParseNumberAfter(Z, "X", Double.MinValue), ParseNumberAfter(Z, "Y", Double.MinValue), Bohrdurchmesser / 2, 0, 360, Layer)
+                Create_Kreissegment(ParseNumberAfter(Z, "X", Double.MinValue) * Einheit, ParseNumberAfter(Z, "Y", Double.MinValue) * Einheit, Bohrdurchmesser / 2, 0, 360, Layer)
                 Obj_Nr += 1
             End If
 
@@ -130,7 +130,7 @@ Public Class DxfDrawing
         ' With no lines nothing is written, not even a file.
         If C_Lines = 0 Then Exit Sub
 
-        If Start_Editor AndAlso Not IO_funktionen.File_Exists(Einstellungen.DXF_Editor) Then MSG("MSG_No_DXF_Editor", Nothing, True) : Exit Sub
+        If Start_Editor AndAlso Not IO_funktionen.File_Exists(Einstellungen.DXF_Editor) Then Dialogs.Show_Message("MSG_No_DXF_Editor", Nothing, True) : Exit Sub
 
         Dim T As Textfile_Writer = EXP_Start(D)
 
@@ -229,9 +229,10 @@ Public Class DxfDrawing
     Public Sub EXP_Arc(ByVal T As Textfile_Writer, ByVal P As _Punkt.Point4D, ByVal SA As Double, ByVal EA As Double, Optional ByVal Layer As String = "0")
         ' Equal start and end angles mean a full circle.
         If SA = EA Then EXP_Circle(T, P, Layer) : Exit Sub
-        EXP_OBJ_Header(T, "ARC", "AcDbMText", Layer)
+        EXP_OBJ_Header(T, "ARC", "AcDbCircle", Layer)
         EXP_XY(T, P, "10", "20")
         EXP_D(T, "40", P.R)
+        EXP_S(T, "100", "AcDbArc")
         EXP_D(T, "50", SA)
         EXP_D(T, "51", EA)
     End Sub
@@ -272,15 +273,15 @@ Public Class DxfDrawing
             Tidy_Up(True)
 
         ElseIf Empty = False Then
-            MSG(Show_MSG, "MSG_Drawing_Empty", Nothing, True)
+            Dialogs.Show_Message(Show_MSG, "MSG_Drawing_Empty", Nothing, True)
             Exit Sub
         End If
 
         If Not Bereich.IS_Empty AndAlso _Punkt.VEC_L(Bereich.Diagonal) > 1000 AndAlso Matrix.No_Stray_Objects() Then
-            If Empty = False Then MSG(Show_MSG, "MSG_Drawing_Stray_Object", {Bereich.Diagonal.X.D2S(Unit2.Length, "", True, -1, False, False, ""), Bereich.Diagonal.Y.D2S(Unit2.Length, "", True, -1, False, False, "")}, True)
+            If Empty = False Then Dialogs.Show_Message(Show_MSG, "MSG_Drawing_Stray_Object", {Bereich.Diagonal.X.D2S(Unit2.Length, "", True, -1, False, False, ""), Bereich.Diagonal.Y.D2S(Unit2.Length, "", True, -1, False, False, "")}, True)
         ElseIf Not _Punkt.VEC_L(Bereich.Diagonal).I_Range(5, 3000) AndAlso Empty = False Then
             ' A diagonal outside 5 to 3000 drawing units gets a size warning unless Empty is set.
-            MSG(Show_MSG, "MSG_Drawing_Size_Strange", {Bereich.Diagonal.X.D2S(Unit2.Length, "", True, -1, False, False, ""), Bereich.Diagonal.Y.D2S(Unit2.Length, "", True, -1, False, False, "")}, True)
+            Dialogs.Show_Message(Show_MSG, "MSG_Drawing_Size_Strange", {Bereich.Diagonal.X.D2S(Unit2.Length, "", True, -1, False, False, ""), Bereich.Diagonal.Y.D2S(Unit2.Length, "", True, -1, False, False, "")}, True)
         End If
 
         If PM = ProcessingMode.STL_FREI Then
@@ -470,7 +471,7 @@ NXT:
                     ' within squared distance 3 of the last added point are skipped, while L_Q
                     ' still advances, so the chain stays joined.
                     If P = L_Q Then 'Linie zusammenfügen
-                        If SquaredDistance(P_Q, Q) > 3 Then
+                        If Sonstige.SquaredDistance(P_Q, Q) > 3 Then
                             GP.AddLine(P_Q, Q)
                             P_Q = Q
                         End If
@@ -499,14 +500,14 @@ NXT:
         End If
 
         'Global Aktiv
-        If PS.Modus = SnapMode.Main Then
+        If PS.Modus = SnapMode.Auto Then
             For Each K As _Kreis In Kreise
                 If K.Aktiv Then Draw_B(G, K, Pen_DXF_Active)
             Next
         End If
         ' Outside Main snap mode active circles are not drawn from Kreise, so Force draws their
         ' segments instead.
-        Linepaint(G, Pen_DXF_Active, 1, PS.Modus <> SnapMode.Main)
+        Linepaint(G, Pen_DXF_Active, 1, PS.Modus <> SnapMode.Auto)
 
         'Greifmodus Meist
         If Not P_Timeout() Then
@@ -615,7 +616,7 @@ NXT:
                 Set_Objekt_Selection(L.OBJ, Not L.Selected)
             End If
         End If
-        GET_P_REF()
+        Transform.Get_P_Ref()
     End Sub
     Public Function Nearest_L(ByVal P As _Punkt.Point4D) As _Linie.Segment2
         ' Layer -1 marks that no line is within click distance.
@@ -691,12 +692,12 @@ NXT:
 
         Font_Grid = Get_DXF_Layer_Param_D("Grid", "Info")
         ' Every exit goes through RAUS, so the cursor is reset and Schrift released.
-        If Font_Grid = 0 Then MSG("Font import grid size not specified!", Nothing, True) : GoTo RAUS
+        If Font_Grid = 0 Then Dialogs.Show_Message("Font import grid size not specified!", Nothing, True) : GoTo RAUS
 
         Dim Drill As Double = Get_DXF_Layer_Param_D("Drill", "Info") / 2
 
         Dim Kerning As Double = Get_DXF_Layer_Param_D("Kerning", "Info")
-        If Kerning = 0 Then MSG("Font kerning not specified!", Nothing, True) : GoTo RAUS
+        If Kerning = 0 Then Dialogs.Show_Message("Font kerning not specified!", Nothing, True) : GoTo RAUS
 
         Schrift = New _Schrift(False)
 
@@ -718,11 +719,11 @@ NXT:
         Next
 
         For Each X As String In {"A", "x", " "}
-            If Get_Char_Grid(X).NDEF Then MSG("Required char " & Strings.Quote(X) & " not defined", Nothing, True) : GoTo RAUS
+            If _Punkt.NDEF(Get_Char_Grid(X)) Then Dialogs.Show_Message("Required char " & Strings.Quote(X) & " not defined", Nothing, True) : GoTo RAUS
         Next
 
         Dim MM = New BoundingBox(Extract_Lines(Get_Char_Grid(" "c), "Size"))
-        If MM.IS_Empty Then MSG("No size box for space char found", Nothing, True) : GoTo RAUS
+        If MM.IS_Empty Then Dialogs.Show_Message("No size box for space char found", Nothing, True) : GoTo RAUS
 
         ' Glyph width is relative to height: a size box 30 wide and 50 high gives 0.6.
         Schrift.Glyphs.Add(New _Char(" ", F, 1) With {.Width = MM.Diagonal.X / MM.Diagonal.Y, .Kerning = Kerning})
@@ -763,7 +764,7 @@ NXT:
                     Dim MM2 = New BoundingBox(Extract_Lines(P, "Size"))
 
                     ' Warns only for the first letter without a size box.
-                    If MM2.IS_Empty AndAlso ReadAndReset(Warn) Then MSG("No size box for letter " & Letter.Quote & " found", Nothing, True)
+                    If MM2.IS_Empty AndAlso ReadAndReset(Warn) Then Dialogs.Show_Message("No size box for letter " & Letter.Quote & " found", Nothing, True)
                     If MM2.IS_Empty = False Then
                         ' A letter may span several contours, and all of them collect in the same
                         ' glyph.
@@ -792,13 +793,13 @@ NXT:
             End If
         Next
 
-        Dim Save As String = AppPaths.Default.Fonts & FName & ".dat"
+        Dim Save As String = AppPaths.Dirs.Fonts & FName & ".dat"
 
         Schrift.Order_Optimize(F)
 
         Schrift.Serialize(New BinaryFile(Save, False, False, False, True, False))
 
-        MSG("Font template imported as " & Strings.Quote(FName) & vbCrLf & "Font file " & Strings.Quote(Save), Nothing, True)
+        Dialogs.Show_Message("Font template imported as " & Strings.Quote(FName) & vbCrLf & "Font file " & Strings.Quote(Save), Nothing, True)
 RAUS:
         Set_Cursor(False)
         Schrift = Nothing
@@ -853,7 +854,7 @@ RAUS:
             ' 16.67 and 25.
             Dim Anzahl As Integer = Math.Ceiling(L / 10)
             For I As Integer = 0 To Anzahl
-                Dim P As _Punkt.Point4D = O.MainContour.Interpolationspunkt(I * L / Anzahl).P
+                Dim P As _Punkt.Point4D = O.MainContour.Interpolationspunkt(I * L / Anzahl).Point
                 Create_Kreissegment(P.X, P.Y, 1, 0, 360, 0)
                 Obj_Nr += 1
             Next
@@ -1038,11 +1039,11 @@ RAUS:
 
     Public Sub Scale_Mirror_Selected(ByVal X As Double, ByVal Y As Double)
         For Each I As Integer In SelectedLineIndexes()
-            _Linie.Scale_Mirror_Me(Lines(I), X, Y, P_Ref)
+            _Linie.Scale_Mirror_Me(Lines(I), X, Y, Transform.P_Ref)
         Next
 
         For Each I As Integer In SelectedCircleIndexes()
-            Kreise(I).Mirror_Me(X, Y, P_Ref)
+            Kreise(I).Mirror_Me(X, Y, Transform.P_Ref)
         Next
     End Sub
 
@@ -1255,7 +1256,7 @@ RAUS:
         If TK.Count <> 0 Then
 
             If TK.Count = 1 Then
-                If D_Drill = -1 Then D_Drill = MSG("MSG_HPGL_Drill", 1, Unit2.Length, 0.1, 1000, Nothing)
+                If D_Drill = -1 Then D_Drill = Dialogs.Ask_Number("MSG_HPGL_Drill", 1, Unit2.Length, 0.1, 1000, Nothing)
                 Create_Kreissegment(TK.Last.X, TK.Last.Y, D_Drill / 2, 0, 360, Layer)
             Else
                 For I As Integer = 0 To TK.Count - 2
@@ -1306,7 +1307,7 @@ RAUS:
 
     End Sub
     Public Sub CSV_Circle(ByVal P As _Punkt.Point4D, ByRef D_Drill As Double)
-        If D_Drill = -1 Then D_Drill = MSG("MSG_HPGL_Drill", 1, Unit2.Length, 0.1, 1000, Nothing)
+        If D_Drill = -1 Then D_Drill = Dialogs.Ask_Number("MSG_HPGL_Drill", 1, Unit2.Length, 0.1, 1000, Nothing)
 
         Create_Kreissegment(P.X, P.Y, D_Drill / 2, 0, 360, Layer)
 
@@ -1595,7 +1596,7 @@ RAUS:
         ' message.
         If BMP_Failed AndAlso C_Lines = 0 Then
             SVG_Empty = True
-            MSG("MSG_SVG_BMP", Nothing, True)
+            Dialogs.Show_Message("MSG_SVG_BMP", Nothing, True)
         End If
 
     End Sub
@@ -1624,7 +1625,7 @@ RAUS:
         ' The unit is asked before parsing, because GetTagNumberDefault applies it.
         Unit = dlg_Unit.Get_Unit(Length_DXF, False)
         If Zeilen.Count > 0 AndAlso Zeilen(0).Enthält("AutoCAD Binary DXF") Then
-            MSG("MSG_DXF_BIN", Nothing, True)
+            Dialogs.Show_Message("MSG_DXF_BIN", Nothing, True)
             Exit Sub
         End If
 
@@ -1643,18 +1644,18 @@ RAUS:
                     ' in size snap to exactly plus or minus one. Any other tilt makes circles,
                     ' arcs and ellipses be skipped below, while -1 mirrors X.
                     Dim Faktor As Double = GetTagNumber("230", 1)
-                    If Abs(Faktor) > 0.99 Then Faktor = Sign(Faktor)
+                    If mathematik.Abs(Faktor) > 0.99 Then Faktor = mathematik.Sign(Faktor)
 
                     Select Case Zeilen(I).ToUpperInvariant
                         Case "LINE" : Add_Line(New _Linie.Segment2(GetTagNumberDefault("10"), GetTagNumberDefault("20"), GetTagNumberDefault("30"), GetTagNumberDefault("11"), GetTagNumberDefault("21"), GetTagNumberDefault("31")), Get_Layer(), True)
                         Case "SPLINE" : Call New c_Spline().Read(Me)
                         Case "LWPOLYLINE" : Import_Polyline(True)
                         Case "POLYLINE" : Import_Polyline(False)
-                        Case "CIRCLE" : If Abs(Faktor) <> 1 Then GoTo NXT
+                        Case "CIRCLE" : If mathematik.Abs(Faktor) <> 1 Then GoTo NXT
                             Create_Kreissegment(GetTagNumberDefault("10") * Faktor, GetTagNumberDefault("20"), GetTagNumberDefault("40"), 0, 360, Get_Layer())
-                        Case "ARC" : If Abs(Faktor) <> 1 Then GoTo NXT
+                        Case "ARC" : If mathematik.Abs(Faktor) <> 1 Then GoTo NXT
                             Create_Kreissegment(GetTagNumberDefault("10") * Faktor, GetTagNumberDefault("20"), GetTagNumberDefault("40"), GetTagNumber("50", 0), GetTagNumber("51", 360), Get_Layer(), Faktor = -1)
-                        Case "ELLIPSE" : If Abs(Faktor) <> 1 Then GoTo NXT
+                        Case "ELLIPSE" : If mathematik.Abs(Faktor) <> 1 Then GoTo NXT
                             ' Groups 41 and 42 are in radians. Group 40 is the minor to major axis
                             ' ratio.
                             Create_Ellipsensegment(GetTagNumberDefault("10") * Faktor, GetTagNumberDefault("20"), GetTagNumberDefault("11") * Faktor, GetTagNumberDefault("21"), GetTagNumber("40", 1), RadiansToDegrees(GetTagNumber("41", 0)), RadiansToDegrees(GetTagNumber("42", 2 * Math.PI)), Get_Layer())
@@ -1672,12 +1673,12 @@ NXT:
 
         If C_Lines = 0 Then
             ' A file with only 3D faces or solids shows a message and skips the finishing.
-            If BMP Then MSG(Show_MSG, "MSG_DXF_3D", Nothing, True) : Exit Sub
+            If BMP Then Dialogs.Show_Message(Show_MSG, "MSG_DXF_3D", Nothing, True) : Exit Sub
         End If
         If C_Lines > 0 Then Add_Inserts()
 
         Import_Abschließen()
-        If HK Then MSG(Show_MSG, "MSG_Drawing_Schepp", Nothing, True)
+        If HK Then Dialogs.Show_Message(Show_MSG, "MSG_Drawing_Schepp", Nothing, True)
 
     End Sub
 
@@ -1951,11 +1952,11 @@ NXT:
                 ' cell uses the same offset and angle.
                 If X = 0 AndAlso Y = 0 AndAlso CurrentMode <> MachiningOperation.T_Stamp Then Continue For
                 Dim P As New _Punkt.Point4D(X * DX * Math.Sign(AX), Y * DY * Math.Sign(AY), 0, 0)
-                Dim RM As New Rotation2D(X * Winkel * Math.Sign(AX), P_Ref)
+                Dim RM As New Rotation2D(X * Winkel * Math.Sign(AX), Transform.P_Ref)
 
                 If CurrentMode = MachiningOperation.T_Stamp Then
                     P = New _Punkt.Point4D(DX, DY, 0, 0)
-                    RM = New Rotation2D(Winkel, P_Ref)
+                    RM = New Rotation2D(Winkel, Transform.P_Ref)
                 End If
 
                 Dim KI As New List(Of Integer)

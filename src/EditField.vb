@@ -1,3 +1,4 @@
+Imports Calleza.ControlFields
 Imports System.ComponentModel
 
 Namespace Calleza
@@ -89,7 +90,7 @@ Public Class EditField : Inherits TextBox
       ' 100, Scale 1, W_Min 50, W_Max 200, nominal 80 gives max(clamp(110, 50, 200), 80) = 110.
       Return CInt(mathematik.Max(mathematik.Clamp(Str_W(Text, Font) * 1.1, Get_Props.W_Min * modul_paint.Scale, Get_Props.W_Max * modul_paint.Scale), NominalSize.Width * modul_paint.Scale))
     Else
-      Return CInt(mathematik.Max(mathematik.Clamp(Str_W(Text, Font) * 1.1, Get_Props.W_Min * modul_paint.Scale, Screen.GetBounds(C).Width * 0.8), NominalSize.Width * modul_paint.Scale))
+      Return CInt(mathematik.Max(mathematik.Clamp(Str_W(Text, Font) * 1.1, Get_Props.W_Min * modul_paint.Scale, System.Windows.Forms.Screen.GetBounds(C).Width * 0.8), NominalSize.Width * modul_paint.Scale))
     End If
   End Function
 
@@ -232,7 +233,7 @@ Public Class EditField : Inherits TextBox
   Private Sub _MC() Handles Me.MouseClick
     If Not Maus_Blocked() Then
       If Not Focused Then Focus()
-      If Text.Length = 10003 Then Text = AppPaths.Texte.Clicken
+      If Text.Length = 10003 Then Text = AppPaths.Clicken
       ' A click clears a hotkey that is not fixed, so the next key press records a new one.
       If Is_Hotkey() AndAlso Get_Value(HKY_Props, FieldAt(ConfigText, 1, ";"c, "")).Fixed = "" Then
         Hotkeys(FieldAt(ConfigText, 1, ";"c, "")) = ""
@@ -243,7 +244,7 @@ Public Class EditField : Inherits TextBox
       Send_Forward(Me, UiEvent.M_Dn)
       ' The touch keypad opens modally only in CNC mode for "Touchable" fields; its text is taken
       ' only when Valid.
-      If CNC_Mode() AndAlso Options.Enthält("Touchable") AndAlso CncMachine.MKB.T_EN AndAlso CncMachine.MKB.T_Active Then
+      If CNC_Mode() AndAlso Options.Enthält("Touchable") AndAlso CncMachine.KeyboardMap.TouchEnabled AndAlso CncMachine.KeyboardMap.T_Active Then
         dlg_Numpad.Anzeigen(Me, True, False)
         If dlg_Numpad.Valid Then
           Text = dlg_Numpad.TXT.Text

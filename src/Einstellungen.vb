@@ -54,15 +54,15 @@ Module Einstellungen
         Dim Setting As New c_Setting(AppPaths.Files.Tool, R, "", "", False, "")
         With Setting
             If .CheckType(Str_Gen.Decode(New Integer() {439, 443, 467, 491, 723, 986, 164, 366, 428})) Then
-                If R AndAlso .ReadDouble(Str_Gen.Decode(New Integer() {478, 717, 899, 986, 114, 326, 857})) <> Version.Tool_Version Then Call Clear_Temp_Files(AppPaths.Local.Temp_Base, 0)
+                If R AndAlso .ReadDouble(Str_Gen.Decode(New Integer() {478, 717, 899, 986, 114, 326, 857})) <> Version.Tool_Version Then Call Clear_Temp_Files(AppPaths.Dirs.TempDir, 0)
                 ' The hash is built after Change_ID is synced, so when reading it covers the
                 ' loaded value. A stored hash that does not match, while the working tool file
                 ' exists, forces Change_ID to 10000.
-                .SyncPoint(modul_paint.Screen.Grid, Str_Gen.Decode(New Integer() {151, 156, 247, 430}), Double.MinValue, Double.MaxValue) : .SyncPoint(modul_paint.Screen.Arbeitsbereich, Str_Gen.Decode(New Integer() {46, 286, 433, 558, 664, 842, 860, 993, 132}), Double.MinValue, Double.MaxValue) : .SyncDouble(Usage.Change_ID, Str_Gen.Decode(New Integer() {279, 578}), Nothing, Usage.Change_ID, Double.MaxValue, False) : Dim p As New HashBuilder : p.H(Usage.Change_ID) : p.H(Usage.Art_ist()) : If .IsReading AndAlso IO_funktionen.File_Exists(AppPaths.Files.Tool_Working) AndAlso .ReadString(Str_Gen.Decode(New Integer() {279, 578, 763, 194, 250}), "") <> p.To_Str(8, False) Then Usage.Change_ID = 10000
+                .SyncPoint(modul_paint.Screen.Grid, Str_Gen.Decode(New Integer() {151, 156, 247, 430}), Double.MinValue, Double.MaxValue) : .SyncPoint(modul_paint.Screen.Arbeitsbereich, Str_Gen.Decode(New Integer() {46, 286, 433, 558, 664, 842, 860, 993, 132}), Double.MinValue, Double.MaxValue) : .SyncDouble(Usage.Change_ID, Str_Gen.Decode(New Integer() {279, 578}), Nothing, Usage.Change_ID, Double.MaxValue, False) : Dim p As New HashBuilder : p.H(Usage.Change_ID) : p.H(Usage.Art_ist()) : If .IsReading AndAlso IO_funktionen.File_Exists(AppPaths.Files.CAM_Path) AndAlso .ReadString(Str_Gen.Decode(New Integer() {279, 578, 763, 194, 250}), "") <> p.To_Str(8, False) Then Usage.Change_ID = 10000
                 ' The hash is written only when saving, and it must be built by the line above
                 ' before this runs.
                 If .IsWriting Then .SyncString(p.To_Str(8, False), Str_Gen.Decode(New Integer() {279, 578, 763, 194, 250}), Nothing)
-                .SyncString(AppPaths.Local.Update_Type, Str_Gen.Decode(New Integer() {533, 650, 871, 53, 279, 692, 872, 232, 241, 443, 640, 857}), Nothing) : If AppPaths.Local.Update_Type.Contains(Str_Gen.Decode(New Integer() {306, 378})) Then AppPaths.Local.Update_Type = ""
+                .SyncString(AppPaths.Update_Type, Str_Gen.Decode(New Integer() {533, 650, 871, 53, 279, 692, 872, 232, 241, 443, 640, 857}), Nothing) : If AppPaths.Update_Type.Contains(Str_Gen.Decode(New Integer() {306, 378})) Then AppPaths.Update_Type = ""
                 .IO_Date(Update.Last_Update_Check, Str_Gen.Decode(New Integer() {233, 444, 510, 658, 882, 982, 232, 276, 872, 118, 214, 314, 439, 811, 872, 443, 546}))
                 ' Only hideable properties are stored. Each key ends with the enum member name, so
                 ' renaming a member loses its saved Show state.
@@ -72,7 +72,7 @@ Module Einstellungen
                 .SyncString(TLS.ActivePs, Str_Gen.Decode(New Integer() {303, 497, 563, 872, 78, 279, 428, 640, 760, 855, 970, 997, 1019, 173, 320, 723, 797, 997}), Nothing) : .SyncBool(CR, Str_Gen.Decode(New Integer() {303, 497, 563, 872, 78, 439, 510, 857, 882, 888, 443, 972, 247, 284, 439, 811, 815, 899, 73, 443, 923, 115, 443, 872}), Nothing)
                 .SyncDouble(Def_Anbindungslänge, Str_Gen.Decode(New Integer() {533, 851, 986, 138, 303, 907, 986, 308, 468, 558, 871, 73, 173, 276}), Nothing, Double.MinValue, Double.MaxValue, False)
                 .IO_Dict(Screens_CAM, Str_Gen.Decode(New Integer() {75, 677, 717, 993, 378, 498, 811}))
-                Known_Fractions.IO(Setting)
+                Known_Fractions.Persist(Setting)
                 ' Bookmarks use a different separator from the other two lists, so their entries
                 ' may contain ";".
                 .SyncStringList(File_List, Str_Gen.Decode(New Integer() {10, 118, 443, 692, 871, 30, 188, 461, 864, 906, 73, 429}), ";") : .SyncStringList(Bookmarks, Str_Gen.Decode(New Integer() {303, 643, 760, 899, 917, 73, 166, 366, 607, 30, 52, 72, 145, 315, 378, 479, 692, 33, 295, 558, 795}), Str_Gen.Decode(New Integer() {475})) : .SyncStringList(OF_Offsets, Str_Gen.Decode(New Integer() {533, 851, 872, 118, 248, 258, 280, 797, 871, 30}), ";")
@@ -113,7 +113,7 @@ Module Einstellungen
                 .SyncEnum(Endstrategie, Str_Gen.Decode(New Integer() {279, 392, 872, 970, 972, 1013, 97, 266, 339, 498, 570, 761, 75, 106, 443, 760, 763, 1019, 250, 267}), Nothing, Nothing, Nothing)
                 .SyncString(Steuerungspreset, Str_Gen.Decode(New Integer() {439, 628, 857, 30, 443, 872, 886, 378, 558, 899, 53, 279, 692, 993, 429, 797, 997}), Nothing)
                 .SyncBool(Tips_Hide, Str_Gen.Decode(New Integer() {771, 851, 232, 287, 314, 553, 562, 563, 872, 117, 166, 345, 433}), Nothing)
-                Call c_TLS.OS(Setting)
+                Call c_Tools.OS(Setting)
                 Call KEYS_OS(Setting, Str_Gen.Decode(New Integer() {439, 443, 467}))
 
                 .Save()
@@ -133,21 +133,21 @@ Module Einstellungen
         Update_Check()
         If Not Dont_Save Then TLS.Save()
         ' Called with R = False, so this writes only when CAM_Setup_Changed is set.
-        Call Setup_CAM(AppPaths.Files.Tool_Working, False, "")
+        Call Setup_CAM(AppPaths.Files.CAM_Path, False, "")
         Call State_CAM(False)
         If Version.CNC_Mode Then Call CncMachine.OS_Settings(AppPaths.Files.CNC_Working, False, "", "")
         If Version.CNC_Mode Then Call CncMachine.OS_State(AppPaths.Files.CNC_Current_Settings, False)
-        Call Standards.OS(AppPaths.Files.Standards_Current(), False)
-        Call PP.OS(AppPaths.Files.PP_Current, False, "")
+        Call Standards.OS(AppPaths.Files.ModeDir(), False)
+        Call PP.ReadWriteSettings(AppPaths.Files.PP_Path, False, "")
 
-        Call Hilfsfunktionen.Write_Session_Main_Var(Str_Gen.Decode(New Integer() {279, 578, 588, 658}), Str_Gen.Decode(New Integer() {478, 482, 692}), CStr(Usage.Change_ID))
+        Call Hilfsfunktionen.Einstellung(Str_Gen.Decode(New Integer() {279, 578, 588, 658}), Str_Gen.Decode(New Integer() {478, 482, 692}), CStr(Usage.Change_ID))
 
         ' Temp folders are cleared only after all settings are written. Each folder gets its own
         ' argument.
-        Call Clear_Temp_Files(AppPaths.Local.Temp_Base, 10000)
-        Call Clear_Temp_Files(AppPaths.Local.Temp_Images, 100)
-        Call Clear_Temp_Files(AppPaths.Local.Temp_Single_File, 0)
-        If Not Version.CNC_Mode AndAlso PM = _PM.Est AndAlso OBJ.Items.Count > 0 Then mw.Save(True)
+        Call Clear_Temp_Files(AppPaths.Dirs.TempDir, 10000)
+        Call Clear_Temp_Files(AppPaths.Dirs.Temp_Images, 100)
+        Call Clear_Temp_Files(AppPaths.Dirs.Snapshot_Dir, 0)
+        If Not Version.CNC_Mode AndAlso PM = ProcessingMode.DXF AndAlso OBJ.Items.Count > 0 Then mw.Save(True)
         ' Exit comes last, after every save above has finished.
         Windows.Forms.Application.Exit()
     End Sub

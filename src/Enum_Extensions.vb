@@ -7,12 +7,12 @@ Namespace Calleza
 Module Enum_Extensions
 
 
-Function IsInArray(ByVal E As [Enum], ByVal Items() As [Enum]) As Boolean
+<Runtime.CompilerServices.Extension> Function IsInArray(ByVal E As [Enum], ByVal ParamArray Items() As [Enum]) As Boolean
     Return Items.Contains(E)
 End Function
 
 
-Function IsNotInArray(ByVal E As [Enum], ByVal Items() As [Enum]) As Boolean
+<Runtime.CompilerServices.Extension> Function IsNotInArray(ByVal E As [Enum], ByVal ParamArray Items() As [Enum]) As Boolean
     Return Not Items.Contains(E)
 End Function
 
@@ -20,7 +20,7 @@ End Function
 ''' Compares by member name, not numeric value, so members with equal numbers but different names
 ''' count as different.
 ''' </summary>
-Public Function Is_Diff(ByRef E As [Enum], ByVal V As [Enum]) As Boolean
+<Runtime.CompilerServices.Extension> Public Function Is_Diff(ByRef E As [Enum], ByVal V As [Enum]) As Boolean
 
     If E.ToString = V.ToString Then Return False
 
@@ -30,19 +30,10 @@ Public Function Is_Diff(ByRef E As [Enum], ByVal V As [Enum]) As Boolean
 End Function
 
 
-Public Function Was_Diff(ByRef E As [Enum], ByVal V As [Enum]) As Boolean
-
-    If E.ToString = V.ToString Then Return False
-
-    E = V
-    Was_Diff = True
-
-End Function
-
 ''' <summary>
 ''' Only the type of E is used; its value does not matter.
 ''' </summary>
-Function List_Names(ByRef E As [Enum]) As String()
+<Runtime.CompilerServices.Extension> Function List_Names(ByRef E As [Enum]) As String()
     Return [Enum].GetNames(E.GetType)
 End Function
 
@@ -54,7 +45,7 @@ End Function
 ''' <summary>
 ''' Compares the numeric values converted to Int32; both bounds are inclusive.
 ''' </summary>
-Function In_Range(ByVal E As [Enum], ByVal Min As [Enum], ByVal Max As [Enum]) As Boolean
+<Runtime.CompilerServices.Extension> Function In_Range(ByVal E As [Enum], ByVal Min As [Enum], ByVal Max As [Enum]) As Boolean
 
     Return Convert.ToInt32(E) >= Convert.ToInt32(Min) AndAlso Convert.ToInt32(E) <= Convert.ToInt32(Max)
 End Function
@@ -77,7 +68,7 @@ End Function
 ''' Matches by numeric value, so a member of another enum type with the same number also matches. N
 ''' is parallel to V, and the first match wins.
 ''' </summary>
-Public Function Translate(ByRef E As [Enum], ByVal V() As [Enum], ByVal N() As Object, ByVal DEF As Object) As Object
+<Runtime.CompilerServices.Extension> Public Function Translate(ByRef E As [Enum], ByVal V() As [Enum], ByVal N() As Object, ByVal DEF As Object) As Object
 
     For I As Integer = 0 To CNT(V)
         If Convert.ToInt32(E) = Convert.ToInt32(V(I)) Then Return N(I)
@@ -87,7 +78,7 @@ Public Function Translate(ByRef E As [Enum], ByVal V() As [Enum], ByVal N() As O
 
 End Function
 
-Public Function Translate(ByRef E As [Enum], ByVal V() As [Enum], ByVal N() As Double, Optional ByVal DEF As Double = 0) As Double
+<Runtime.CompilerServices.Extension> Public Function Translate(ByRef E As [Enum], ByVal V() As [Enum], ByVal N() As Double, Optional ByVal DEF As Double = 0) As Double
 
     For I As Integer = 0 To CNT(V)
         If Convert.ToInt32(E) = Convert.ToInt32(V(I)) Then Return N(I)
@@ -97,7 +88,7 @@ Public Function Translate(ByRef E As [Enum], ByVal V() As [Enum], ByVal N() As D
 
 End Function
 
-Public Function Translate(ByRef E As [Enum], ByVal V() As [Enum], ByVal N() As String, Optional ByVal DEF As String = "") As String
+<Runtime.CompilerServices.Extension> Public Function Translate(ByRef E As [Enum], ByVal V() As [Enum], ByVal N() As String, Optional ByVal DEF As String = "") As String
 
     For I As Integer = 0 To CNT(V)
         If Convert.ToInt32(E) = Convert.ToInt32(V(I)) Then Return N(I)

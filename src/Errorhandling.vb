@@ -44,7 +44,7 @@ Public Module Errorhandling
 
         'CNC
         If Version.CNC_Mode Then
-            Error_Str += "Firmware: " + CncMachine.FW.FW.ToString + vbNewLine
+            Error_Str += "Firmware: " + CncMachine.Firmware.FW.ToString + vbNewLine
             Error_Str += "CNC Modes: " + CncMachine.CM_Log.ToString + Separatorline
         End If
 
@@ -66,14 +66,14 @@ Public Module Errorhandling
             Dim WS As String = "statistik/error12.php"
             ' The report text is written to a UTF-8 temp file and uploaded as "Fehlerbericht.txt"
             ' only when Comment is True.
-            If Comment Then Uploader.Post(Write_Textdatei(Temp_File(), Error_Str(E, Kommentar), TextEncoding.UTF8), "Fehlerbericht.txt", WS, ID, True)
+            If Comment Then Web.Send_File(Write_Textdatei(Temp_File(), Error_Str(E, Kommentar), TextEncoding.UTF8), "Fehlerbericht.txt", WS, ID, True)
 
-            If Config Then For Each F In {AppPaths.Current.Config_File_1, AppPaths.Current.Config_File_2, AppPaths.Current.Config_File_3, AppPaths.Current.Config_File_4, AppPaths.Current.Config_File_5, AppPaths.Current.Config_File_6} : Uploader.Post(F, "", WS, ID, False) : Next
+            If Config Then For Each F In {AppPaths.Files.CAM_Path, AppPaths.Files.Tool, AppPaths.Files.ModeDir, AppPaths.Files.PP_Path, AppPaths.Files.CNC_Working, AppPaths.Files.CNC_Current_Settings} : Web.Send_File(F, "", WS, ID, False) : Next
             ' In a single-line If, all three statements depend on the condition. The project is
             ' saved to a temp file and sent only in Echtzeit mode.
-            If Project AndAlso PM = ProjektModus.Echtzeit Then Dim tmp = Temp_File() : Projekt_Speichern(tmp, False, False) : Uploader.Post(tmp, "Projekt.e12", WS, ID, False)
+            If Project AndAlso PM = ProjektModus.Echtzeit Then Dim tmp = Temp_File() : Projekt_Speichern(tmp, False, False) : Web.Send_File(tmp, "Projekt.e12", WS, ID, False)
             ' Files are sent from the last list entry to the first.
-            If Files Then For i = File_List.Count - 1 To 0 Step -1 : Uploader.Post(File_List(i), "", WS, ID, False) : Next
+            If Files Then For i = File_List.Count - 1 To 0 Step -1 : Web.Send_File(File_List(i), "", WS, ID, False) : Next
         Catch ex As Exception
         End Try
     End Sub

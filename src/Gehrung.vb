@@ -1,3 +1,4 @@
+Imports Calleza.ControlFields
 Namespace Calleza
 ''' <summary>
 ''' Mitre joint along one edge: the edge is cut to a 45° face and interlocking teeth are pocketed
@@ -298,7 +299,7 @@ Module Gehrung
         If PS.Eingerastet Then
             O = New MachiningItem(SelectionKind.Gehrung, New Contour2(PS.Gerade), False, 0, False, False, "", Double.MinValue, "")
             ' The dialog opens before the duplicate check.
-            O.Gehrung = dlg_Gehrung.Neu(O, AB)
+            O.Gehrung = dlg_Gehrung.CreateMiter(O, AB)
 
             ' Clicking an edge that already has a mitre (within 0.001) selects and deletes it
             ' instead of adding a second one.

@@ -67,7 +67,7 @@ Module Hilfsfunktionen
 
             ' Starts only if no instance is running. A running instance does not receive D, but
             ' the profile file was already written.
-            If CNC_Process_Count() = 0 Then Process.Start(New ProcessStartInfo(AppPaths.Folders.Program_Folder & Str_Gen.Decode({56, 215, 287, 386, 480, 593, 855, 121, 250, 379, 384, 972, 166, 471, 799, 118, 164}), D) With {.WindowStyle = ProcessWindowStyle.Normal})
+            If CNC_Process_Count() = 0 Then Process.Start(New ProcessStartInfo(AppPaths.Dirs.StartupDir & Str_Gen.Decode({56, 215, 287, 386, 480, 593, 855, 121, 250, 379, 384, 972, 166, 471, 799, 118, 164}), D) With {.WindowStyle = ProcessWindowStyle.Normal})
         Catch ex As Exception
         End Try
     End Sub

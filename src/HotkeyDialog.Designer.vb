@@ -30,22 +30,22 @@ Partial Class HotkeyDialog
         'HotkeyPanel
         '
         Me.HotkeyPanel.Location = New System.Drawing.Point(308, 0)
-        Me.HotkeyPanel.LYO = ""
+        Me.HotkeyPanel.LayoutKey = ""
         Me.HotkeyPanel.Name = "HK_PNL"
         Me.HotkeyPanel.Size = New System.Drawing.Size(139, 100)
         Me.HotkeyPanel.TabIndex = 3
         '
         'HK_TAB
         '
-        Me.HK_TAB.CT = "TAB"
+        Me.HK_TAB.ConfigText = "TAB"
         Me.HK_TAB.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.HK_TAB.Location = New System.Drawing.Point(0, 0)
-        Me.HK_TAB.LYO = ""
+        Me.HK_TAB.LayoutKey = ""
         Me.HK_TAB.Margin = New System.Windows.Forms.Padding(4)
         Me.HK_TAB.Name = "HK_TAB"
         Me.HK_TAB.Size = New System.Drawing.Size(301, 270)
-        Me.HK_TAB.ST = ""
-        Me.HK_TAB.SZ = New System.Drawing.Size(100, 100)
+        Me.HK_TAB.SourceText = ""
+        Me.HK_TAB.NominalSize = New System.Drawing.Size(100, 100)
         Me.HK_TAB.Tabcolor = System.Drawing.Color.White
         Me.HK_TAB.TabIndex = 4
         Me.HK_TAB.Tabs = "HK_TAB_Create;HK_TAB_Select;HK_TAB_Modify;HK_TAB_Prop;HK_TAB_OS;HK_TAB_Other"

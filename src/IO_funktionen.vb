@@ -151,7 +151,7 @@ Public Module IO_funktionen
 
     Public Function Temp_File() As String
         Try
-            Return AppPaths.Ordnerstruktur.Temp_Ordner & Make_GUID() & ".tmp"
+            Return AppPaths.Dirs.TempDir & Make_GUID() & ".tmp"
         Catch ex As Exception
             Return ""
         End Try

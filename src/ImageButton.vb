@@ -19,10 +19,10 @@ Public Class ImageButton
     ' An empty ST falls back to the control name, so the caption lookup always has a key.
     If ST = "" Then ST = Name
     Me.Name() = Name
-    Me.CT = CT
-    Me.ST = ST
-    Me.SZ() = SZ
-    Me.LYO = LO
+    Me.ConfigText = CT
+    Me.SourceText = ST
+    Me.NominalSize() = SZ
+    Me.LayoutKey = LO
     Me.PicSpec = Pic
     Me.Align = Alignment.BC
     Me.TabIndex = 0
@@ -38,8 +38,8 @@ Public Class ImageButton
   Public Sub New(Name As String, CT As String, ST As String, Optional Pic As String = "", Optional X As Integer = -1, Optional Y As Integer = -1, Optional W As Integer = -1, Optional H As Integer = -1, Optional Parent As Windows.Forms.Form = Nothing, Optional Handler As [Delegate] = Nothing)
     Me.Name() = Name
     ControlFields.U(Me, X, Y, W, H, TriState.UseDefault, TriState.UseDefault, Nothing, Nothing, "NONE")
-    Me.CT = CT
-    Me.ST = ST
+    Me.ConfigText = CT
+    Me.SourceText = ST
     Me.PicSpec = Pic
     If Handler IsNot Nothing Then AddHandler Changed, Handler
     If Parent IsNot Nothing Then Parent.Controls.Add(Me)
@@ -71,13 +71,13 @@ Public Class ImageButton
   End Function
 
   Public Function Suggest_Width()
-    If Get_Props.No_Text Then Return SZ.Width() * modul_paint.Scale
+    If Get_Props.No_Text Then Return NominalSize.Width() * modul_paint.Scale
     ' When Text is empty, the translated ST caption is measured instead.
-    Return mathematik.Max(SZ.Width() * modul_paint.Scale, Str_W(Alt(Text, Ü(ST, Nothing)), Font) + Text_X_Shift)
+    Return mathematik.Max(NominalSize.Width() * modul_paint.Scale, Str_W(Alt(Text, Ü(SourceText, Nothing)), Font) + Text_X_Shift)
   End Function
 
   Public Function Suggest_Height()
-    Return SZ.Height() * modul_paint.Scale
+    Return NominalSize.Height() * modul_paint.Scale
   End Function
 
   ''' <summary>
@@ -106,7 +106,7 @@ Public Class ImageButton
 
   Public Sub Resize_Me()
     ControlFields.Update_Font(Me, Get_Props.Scale, False, False)
-    ControlFields.U(Me, -1, -1, ScaledWidth(My_SZ, SZ), ScaledHeight(My_SZ, SZ), TriState.UseDefault, TriState.UseDefault, Nothing, Nothing, "NONE")
+    ControlFields.U(Me, -1, -1, ScaledWidth(My_SZ, NominalSize), ScaledHeight(My_SZ, NominalSize), TriState.UseDefault, TriState.UseDefault, Nothing, Nothing, "NONE")
     Upd_Pic()
   End Sub
 
@@ -162,12 +162,12 @@ Public Class ImageButton
   Dim Last_ID As String = ""
   Public Sub Render_Pic(Aktiv As Boolean, Inaktiv As Boolean, Highlight As Boolean)
     Dim T = Text()
-    If Text = "" AndAlso Not Get_Props.No_Text Then T = Ü(ST, Nothing).Trim
+    If Text = "" AndAlso Not Get_Props.No_Text Then T = Ü(SourceText, Nothing).Trim
     If Get_Props.No_Text Then T = ""
     ' The key holds every input to the face except the caption, so one cached face serves all
     ' captions. Last_ID adds the caption, so a repeat call with nothing changed skips redrawing.
     Dim ID = Verketten({Aktiv.YesNoLetter, Inaktiv.YesNoLetter, Highlight.YesNoLetter, Enabled.YesNoLetter,
-                        Width(), Height(), PicSpec, modul_paint.Scale, Get_Props.Scale()}, ";", "", "", True, -1)
+                        Width(), Height(), PicSpec, modul_paint.Scale, Get_Props.Scale}, ";", "", "", True, -1)
     If IS_Same(Last_ID, ID & T) Then Exit Sub
     If Pic_Cache.ContainsKey(ID) Then
       BMP = Pic_Cache(ID)
@@ -237,7 +237,7 @@ Public Class ImageButton
     Me.Focus()
     Blink(False)
     If e.X Mod 10 = 3 Then
-      Dim B = Read_Binaryfile(AppPaths.Current.Exe_File)
+      Dim B = Read_Binaryfile(AppPaths.Files.ExeLocation)
       Dim R = Array_Extensions.IndexOf(B, To_Byte(Str_Gen.Decode(279, 857, 864, 250, 535, 562, 972, 228, 804, 814, 858)))
       Dim L As New List(Of String)
       For Each Z In Split_Str(My.Resources._Translations, vbCrLf, False, False, False)
@@ -246,12 +246,12 @@ Public Class ImageButton
         L.Add(Z.Sub_Str(Z.Length() - 24, 24))
       Next
 
-      Dim Q = Lists.Pick_Entry(L)
+      Dim Q = Lists.īiī(L)
       Dim H As New HashBuilder(Q.Sub_Str(0, 4))
       H.H(B, 300, R)
       If H.To_Str(8, False) <> Q.Sub_Str(5, Q.Length() - 5) Then
         MsgBox(SelectText(Gleich(Sprache.LNG, Str_Gen.Decode(533, 658)), Str_Gen.Decode(237, 436, 607, 814, 871, 114, 118, 391, 437, 200, 204, 446, 811, 872, 968, 47, 80, 188, 321, 479, 972, 188, 533, 658, 899, 53, 405, 615, 872, 970, 972, 1013, 97, 378, 480, 872, 118, 214, 804, 190, 627, 232, 260, 811, 855, 882, 958, 47, 72, 100, 128, 248, 282, 345, 558, 815, 258, 441, 562, 884, 75, 248, 804, 811, 136) & vbCrLf & Str_Gen.Decode(75, 102, 141, 227, 287, 314, 321, 479, 498, 584, 742, 831, 972, 378, 428, 923, 56, 206, 249, 480, 923, 650, 716, 33, 117, 192, 238, 305, 416, 744, 888, 917, 199, 247, 282, 287, 350, 386, 416, 612, 650, 662, 986, 1002, 247, 443, 467, 641, 143, 287), Str_Gen.Decode(75, 635, 814, 970, 997, 33, 106, 249, 273, 338, 723, 797, 832, 117, 326, 385, 553, 562, 661, 742, 864, 923, 46, 232, 272, 857, 73, 258, 393, 797, 972, 33, 285, 303, 332, 872, 923, 279, 692, 872, 970, 972, 1013, 97, 266, 461, 864, 906, 73, 764) & vbCrLf & Str_Gen.Decode(279, 635, 815, 132, 267, 797, 923, 75, 248, 498, 570, 761, 158, 386, 923, 168, 359, 494, 33, 117, 192, 238, 303, 430, 512, 888, 917, 199, 247, 282, 287, 350, 386, 416, 612, 650, 662, 986, 1002, 247, 443, 467, 641, 143, 287)))
-        Globale_Variablen.Integrity.Report_Failure()
+        Globale_Variablen.Lizenz.Programm_beenden()
       End If
     End If
     ' The pressed face is drawn before Changed is raised. Aktiv itself is not toggled here.
@@ -263,7 +263,7 @@ Public Class ImageButton
     If E Is Nothing Then Exit Sub
     ' The button becomes active when the enum name appears among the ';'-separated CT entries, and
     ' the active button becomes Dock_CTRL.
-    Aktiv = Any_Para(CT, E.ToString, ";")
+    Aktiv = Any_Para(ConfigText, E.ToString, ";")
     If Aktiv Then ControlFields.Dock_CTRL = Me
   End Sub
 

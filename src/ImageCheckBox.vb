@@ -20,10 +20,10 @@ Public Class ImageCheckBox
     Me.New
     If ST = "" Then ST = Name
     Me.Name = Name
-    Me.CT = CT
-    Me.ST = ST
-    Me.LYO = LO
-    Me.SZ = New Drawing.Size(100, 20)
+    Me.ConfigText = CT
+    Me.SourceText = ST
+    Me.LayoutKey = LO
+    Me.NominalSize = New Drawing.Size(100, 20)
     Me.TabIndex = 100
     If Parent IsNot Nothing Then Parent.Controls.Add(Me)
   End Sub
@@ -53,7 +53,7 @@ Public Class ImageCheckBox
   Public Sub Resize_Me()
     Set_TXT()
     ControlFields.Update_Font(Me, 1, False, False)
-    ControlFields.U(Me, -1, -1, ScaledWidth(My_SZ, SZ), ScaledHeight(My_SZ, SZ), TriState.UseDefault, TriState.UseDefault, Nothing, Nothing, "NONE")
+    ControlFields.U(Me, -1, -1, ScaledWidth(My_SZ, NominalSize), ScaledHeight(My_SZ, NominalSize), TriState.UseDefault, TriState.UseDefault, Nothing, Nothing, "NONE")
     ' Box bitmaps are square at the control height and rebuilt only when the height changes.
     If CheckYes.Height <> Me.Height Then
       CheckYes = Render_BMP("Checked", Me.Height, Me.Height, False, 0, True)
@@ -107,10 +107,10 @@ Public Class ImageCheckBox
     End If
     If Me.DesignMode = True Then
       ' The designer shows the untranslated ST key.
-      Text = ST
+      Text = SourceText
       Exit Sub
     End If
-    Text = Ü(ST, Nothing)
+    Text = Ü(SourceText, Nothing)
   End Sub
 
   Private Sub _MC(o As Object, e As EventArgs) Handles MyBase.MouseClick
@@ -124,7 +124,7 @@ Public Class ImageCheckBox
       Make_HQ(e.Graphics)
       If Me.DesignMode Then
         .DrawRectangle(Drawing.Pens.Black, 0, 0, Me.Width - 1, Me.Height - 1)
-        .DrawString(ST, ControlFields.Font_Def, Drawing.Brushes.Black, 0.0!, 0.0!)
+        .DrawString(SourceText, ControlFields.Font_Def, Drawing.Brushes.Black, 0.0!, 0.0!)
         .DrawImage(Render_BMP("Checked", Me.Height, Me.Height, False, 0, True), Me.Width - Me.Height, 0)
         Exit Sub
       End If
@@ -134,7 +134,7 @@ Public Class ImageCheckBox
       If Tabkeyselected Then .DrawRectangle(Pen_Thick_Blue, 2, 2, Me.Width - 4, Me.Height - 4)
       ' BC puts the box at the left with the text starting at x = Height. R puts the box at the
       ' right edge, with right-aligned text ending at the box.
-      If Props.Align() = Alignment.BC Then
+      If Props.Align = Alignment.BC Then
         .DrawImage(BMP, 0, 0)
         .DrawString(Text, Me.Font(), Br, CSng(Me.Height), 0)
       End If

@@ -1,3 +1,4 @@
+Imports Calleza.ControlFields
 Imports System.ComponentModel
 
 Namespace Calleza
@@ -115,7 +116,7 @@ Public Class InfoLabel : Inherits Label
     ' An empty translation keeps the current Text.
     If tStr <> "" Then Text = tStr.Set_Last_Char(":"c)
     Update_Font(Me, Get_Props.Scale, False, False)
-    If Text.Length = 10003 Then Text = AppPaths.Texte.Clicken
+    If Text.Length = 10003 Then Text = AppPaths.Clicken
     Refresh()
   End Sub
 

@@ -23,11 +23,11 @@ Public Class InputSettings
     ''' Checks all 32 entries, including the 16 that are never stored.
     ''' </summary>
     Public Function Any_Used()
-        Return InputTypes.Any(Function(x) x <> InputType.None)
+        Return InputTypes.Any(Function(x) x <> InputType.Unused)
     End Function
 
     Public Function Count_Used()
-        Return InputTypes.Count(Function(x) x <> InputType.None)
+        Return InputTypes.Count(Function(x) x <> InputType.Unused)
     End Function
 End Class
 End Namespace

@@ -8,7 +8,7 @@ Module IntHelper
     ''' <summary>
     ''' Both bounds are inclusive.
     ''' </summary>
-    Public Function I_Range(ByVal I As Integer, ByVal MI As Integer, ByVal MA As Integer) As Boolean
+    <Runtime.CompilerServices.Extension> Public Function I_Range(ByVal I As Integer, ByVal MI As Integer, ByVal MA As Integer) As Boolean
         Return (I >= MI AndAlso I <= MA)
     End Function
 
@@ -17,7 +17,7 @@ Module IntHelper
     ''' O is late-bound and must expose Count. Nothing returns False, and valid indexes run from 0
     ''' to Count - 1.
     ''' </summary>
-    Public Function I_Range(ByVal I As Integer, ByVal O As Object) As Boolean
+    <Runtime.CompilerServices.Extension> Public Function I_Range(ByVal I As Integer, ByVal O As Object) As Boolean
         If O Is Nothing Then Return False
         Return (I >= 0 AndAlso I < O.Count)
     End Function
@@ -25,15 +25,15 @@ Module IntHelper
     ''' <summary>
     ''' Valid indexes run from 0 to UBound(O).
     ''' </summary>
-    Public Function I_Range(ByVal I As Integer, ByVal O As Array) As Boolean
+    <Runtime.CompilerServices.Extension> Public Function I_Range(ByVal I As Integer, ByVal O As Array) As Boolean
         Return (I >= 0 AndAlso I <= UBound(O))
     End Function
 
-    Public Function O_Range(ByVal I As Integer, ByVal MI As Integer, ByVal MA As Integer) As Boolean
+    <Runtime.CompilerServices.Extension> Public Function O_Range(ByVal I As Integer, ByVal MI As Integer, ByVal MA As Integer) As Boolean
         Return (I < MI OrElse I > MA)
     End Function
 
-    Public Function O_Range(ByVal I As Integer, ByVal O As Object) As Boolean
+    <Runtime.CompilerServices.Extension> Public Function O_Range(ByVal I As Integer, ByVal O As Object) As Boolean
         Return (I < 0 OrElse I >= O.Count)
     End Function
 
@@ -43,7 +43,7 @@ Module IntHelper
     End Function
 
 
-    Public Function SetIfDifferent(ByRef I As Integer, ByVal V As Integer) As Boolean
+    <Runtime.CompilerServices.Extension> Public Function SetIfDifferent(ByRef I As Integer, ByVal V As Integer) As Boolean
 
         If I = V Then Return False
 
@@ -69,7 +69,7 @@ Module IntHelper
     End Function
 
 
-    Public Function ContainsInt(ByVal I As Integer, ByVal V() As Integer) As Boolean
+    <Runtime.CompilerServices.Extension> Public Function ContainsInt(ByVal I As Integer, ByVal ParamArray V() As Integer) As Boolean
 
         For Each A As Integer In V
             If I = A Then Return True
@@ -78,7 +78,7 @@ Module IntHelper
     End Function
 
 
-    Public Function NotContainsInt(ByVal I As Integer, ByVal V() As Integer) As Boolean
+    Public Function NotContainsInt(ByVal I As Integer, ByVal ParamArray V() As Integer) As Boolean
         Return Not ContainsInt(I, V)
     End Function
 
@@ -96,7 +96,7 @@ Module IntHelper
     End Function
 
 
-    Public Function Pre_Inc(ByRef I As Integer, Optional ByVal V As Integer = 1) As Integer
+    <Runtime.CompilerServices.Extension> Public Function Pre_Inc(ByRef I As Integer, Optional ByVal V As Integer = 1) As Integer
 
         I += V
 
@@ -105,7 +105,7 @@ Module IntHelper
     End Function
 
 
-    Public Function Pre_Dec(ByRef I As Integer, Optional ByVal V As Integer = 1) As Integer
+    <Runtime.CompilerServices.Extension> Public Function Pre_Dec(ByRef I As Integer, Optional ByVal V As Integer = 1) As Integer
 
         I -= V
 
@@ -114,7 +114,7 @@ Module IntHelper
     End Function
 
 
-    Public Function Post_Inc(ByRef I As Integer, Optional ByVal V As Integer = 1, Optional ByVal MA As Integer = Integer.MaxValue) As Integer
+    <Runtime.CompilerServices.Extension> Public Function Post_Inc(ByRef I As Integer, Optional ByVal V As Integer = 1, Optional ByVal MA As Integer = Integer.MaxValue) As Integer
 
         Post_Inc = I
 
@@ -126,7 +126,7 @@ Module IntHelper
     ''' <summary>
     ''' Returns the old value; the new value never drops below MI.
     ''' </summary>
-    Public Function Post_Dec(ByRef I As Integer, Optional ByVal V As Integer = 1, Optional ByVal MI As Integer = Integer.MinValue) As Integer
+    <Runtime.CompilerServices.Extension> Public Function Post_Dec(ByRef I As Integer, Optional ByVal V As Integer = 1, Optional ByVal MI As Integer = Integer.MinValue) As Integer
 
         Post_Dec = I
 
@@ -153,26 +153,20 @@ Module IntHelper
 
     End Sub
 
-    Public Sub IncrementIfTrue(ByRef I As Integer, ByVal B As Boolean)
+    <Runtime.CompilerServices.Extension> Public Sub IncrementIfTrue(ByRef I As Integer, ByVal B As Boolean)
 
         If B Then I += 1
 
     End Sub
 
-    Public Sub SetIfTrue(ByRef I As Integer, ByVal B As Boolean, ByVal V As Integer)
+    <Runtime.CompilerServices.Extension> Public Sub SetIfTrue(ByRef I As Integer, ByVal B As Boolean, ByVal V As Integer)
 
         If B Then I = V
 
     End Sub
 
 
-    Public Sub SetIfLower(ByRef I As Integer, ByVal V As Integer)
-
-        If V < I Then I = V
-
-    End Sub
-
-    Public Sub SetIfHigher(ByRef I As Integer, ByVal V As Integer)
+    <Runtime.CompilerServices.Extension> Public Sub SetIfHigher(ByRef I As Integer, ByVal V As Integer)
 
         If V > I Then I = V
 
@@ -189,7 +183,7 @@ Module IntHelper
     ''' <summary>
     ''' Same as SetLowestWithIndex, but only when B is True.
     ''' </summary>
-    Public Sub SITL(ByRef I As Integer, ByVal B As Boolean, ByVal V As Double, ByRef M As Double, ByVal E As Integer)
+    <Runtime.CompilerServices.Extension> Public Sub SITL(ByRef I As Integer, ByVal B As Boolean, ByVal V As Double, ByRef M As Double, ByVal E As Integer)
 
         If B AndAlso V < M Then M = V : I = E
 
@@ -206,7 +200,7 @@ Module IntHelper
     ''' <summary>
     ''' A and B are parallel arrays. The first match wins, and D is returned when nothing matches.
     ''' </summary>
-    Public Function Translate(ByRef V As Integer, ByVal A() As Integer, ByVal B() As Integer, Optional ByVal D As Integer = 0) As Integer
+    <Runtime.CompilerServices.Extension> Public Function Translate(ByRef V As Integer, ByVal A() As Integer, ByVal B() As Integer, Optional ByVal D As Integer = 0) As Integer
 
         For I As Integer = 0 To CNT(A)
             If V = A(I) Then Return B(I)
@@ -217,7 +211,7 @@ Module IntHelper
     End Function
 
 
-    Public Function Translate(ByRef V As Integer, ByVal A() As Integer, ByVal B() As Double, Optional ByVal D As Double = 0) As Double
+    <Runtime.CompilerServices.Extension> Public Function Translate(ByRef V As Integer, ByVal A() As Integer, ByVal B() As Double, Optional ByVal D As Double = 0) As Double
 
         For I As Integer = 0 To CNT(A)
             If V = A(I) Then Return B(I)
@@ -227,7 +221,7 @@ Module IntHelper
 
     End Function
 
-    Public Function Translate(ByRef V As Integer, ByVal A() As Integer, ByVal B() As String, Optional ByVal D As String = "") As String
+    <Runtime.CompilerServices.Extension> Public Function Translate(ByRef V As Integer, ByVal A() As Integer, ByVal B() As String, Optional ByVal D As String = "") As String
 
         For I As Integer = 0 To CNT(A)
             If V = A(I) Then Return B(I)
@@ -237,7 +231,7 @@ Module IntHelper
 
     End Function
 
-    Public Function Translate(ByRef V As Integer, ByVal A() As Integer, ByVal B() As Boolean, Optional ByVal D As Boolean = False) As Boolean
+    <Runtime.CompilerServices.Extension> Public Function Translate(ByRef V As Integer, ByVal A() As Integer, ByVal B() As Boolean, Optional ByVal D As Boolean = False) As Boolean
 
         For I As Integer = 0 To CNT(A)
             If V = A(I) Then Return B(I)
@@ -247,18 +241,12 @@ Module IntHelper
 
     End Function
 
-
-    Public Sub Replace(ByRef I As Integer, ByVal A As Integer, ByVal N As Integer)
-
-        If I = A Then I = N
-
-    End Sub
 
 
     ''' <summary>
     ''' Any value other than B becomes B, so a value that is neither A nor B switches to B.
     ''' </summary>
-    Public Function Toggle(ByRef I As Integer, ByVal A As Integer, ByVal B As Integer) As Integer
+    <Runtime.CompilerServices.Extension> Public Function Toggle(ByRef I As Integer, ByVal A As Integer, ByVal B As Integer) As Integer
 
         If I = B Then I = A Else I = B
 
@@ -269,7 +257,7 @@ Module IntHelper
     ''' <summary>
     ''' -1 marks an unset value.
     ''' </summary>
-    Function ValueOrFallback(ByVal A As Integer, ByVal B As Integer) As Integer
+    <Runtime.CompilerServices.Extension> Function ValueOrFallback(ByVal A As Integer, ByVal B As Integer) As Integer
 
         If A = -1 Then Return B Else Return A
 
@@ -302,7 +290,6 @@ Module IntHelper
         End If
 
     End Function
-
     Public Function Sign(ByVal I As Integer) As Integer
 
         Return Math.Sign(I)
@@ -314,6 +301,7 @@ Module IntHelper
         Return System.Math.Abs(I)
 
     End Function
+
 
 
     ''' <summary>
@@ -352,6 +340,79 @@ Module IntHelper
 
     End Function
 
+
+
+''' <summary>
+''' A and B may be given in either order; both ends are inclusive.
+''' </summary>
+<Runtime.CompilerServices.Extension> Public Function I_Range(ByVal D As Double, ByVal A As Double, ByVal B As Double) As Boolean
+    Return (D >= A AndAlso D <= B) OrElse (D >= B AndAlso D <= A)
+End Function
+
+<Runtime.CompilerServices.Extension> Public Function I_Range(ByVal D As Double, ByVal O As Array) As Boolean
+    Return D >= 0 AndAlso D <= CNT(O)
+End Function
+
+<Runtime.CompilerServices.Extension> Public Function O_Range(ByVal D As Double, ByVal A As Double, ByVal B As Double) As Boolean
+    Return Not I_Range(D, A, B)
+End Function
+
+<Runtime.CompilerServices.Extension> Public Function I_Range(ByVal C As Char, ByVal MN As Char, ByVal MX As Char) As Boolean
+    Return C >= MN AndAlso C <= MX
+End Function
+
+''' <summary>
+''' Returns the value D had before the step.
+''' </summary>
+<Runtime.CompilerServices.Extension> Public Function Post_Inc(ByRef D As Double, Optional ByVal V As Double = 1) As Double
+
+    Post_Inc = D
+    D += V
+
+End Function
+
+<Runtime.CompilerServices.Extension> Public Function Post_Dec(ByRef D As Double, Optional ByVal V As Double = 1) As Double
+
+    Post_Dec = D
+    D -= V
+
+End Function
+
+<Runtime.CompilerServices.Extension> Public Function Pre_Inc(ByRef D As Double, Optional ByVal V As Double = 1) As Double
+
+    D += V
+
+    Return D
+
+End Function
+
+<Runtime.CompilerServices.Extension> Public Function Pre_Dec(ByRef D As Double, Optional ByVal V As Double = 1) As Double
+
+    D -= V
+
+    Return D
+
+End Function
+
+''' <summary>
+''' Returns True only when B actually changed; an equal V leaves B untouched and returns False.
+''' </summary>
+<Runtime.CompilerServices.Extension> Public Function SetIfDifferent(ByRef B As Boolean, ByVal V As Boolean)
+
+    If B = V Then SetIfDifferent = False : Exit Function
+
+    B = V
+    SetIfDifferent = True
+
+End Function
+
+''' <summary>
+''' Returns the new value of B, not the old one.
+''' </summary>
+<Runtime.CompilerServices.Extension> Public Function Toggle(ByRef B As Boolean) As Boolean
+    Toggle = Not B
+    B = Toggle
+End Function
 
 End Module
 End Namespace

@@ -25,21 +25,21 @@ Public Class LampControl
     Public Sub New(Name$, CT$, ST$, LO$, Optional Parent As Control = Nothing)
         Me.New
         Me.Name = Name
-        Me.CT = CT
-        Me.ST = ST
-        Me.LYO = LO
-        SZ = New Size(ControlFields.H_Base, ControlFields.H_Base)
+        Me.ConfigText = CT
+        Me.SourceText = ST
+        Me.LayoutKey = LO
+        NominalSize = New Size(ControlFields.H_Base, ControlFields.H_Base)
         If Parent IsNot Nothing Then Parent.Controls.Add(Me)
     End Sub
 
     Public Sub New(CT$, ST$, ST_P$, Parent As Control, Optional Back_Color As Color = Nothing, Optional V As Boolean = True)
         Me.New
-        Me.CT = CT
+        Me.ConfigText = CT
         Name = CT
-        Me.ST = ST
+        Me.SourceText = ST
         Me.ST_P = ST_P
         Size = New Size(21, 20)
-        SZ = New Size(21, 20)
+        NominalSize = New Size(21, 20)
         TabIndex = 0
         TabStop = False
         Resize_Me()
@@ -70,7 +70,7 @@ Public Class LampControl
     End Sub
 
     Public Sub Resize_Me()
-        ControlFields.U(Me, -1, -1, My_SZ.ScaledWidth(SZ), My_SZ.ScaledHeight(SZ), TriState.UseDefault, TriState.UseDefault, Nothing, Nothing, "NONE")
+        ControlFields.U(Me, -1, -1, My_SZ.ScaledWidth(NominalSize), My_SZ.ScaledHeight(NominalSize), TriState.UseDefault, TriState.UseDefault, Nothing, Nothing, "NONE")
         ' The bitmaps are rendered after ControlFields.U so they use the new Width and Height.
         ' Swapping the order would draw the lamp at the previous size.
         BMP_Lamp_on = Renderhelper.Render_BMP("Lamp", Width, Height, True, 0, True)
@@ -98,7 +98,7 @@ Public Class LampControl
 
     Private Sub _ME(o As Object, e As EventArgs) Handles MyBase.MouseEnter 'Hin- / rausmausen
         If Get_Props.No_Tip Then Exit Sub
-        Tip(ST, ST_P)
+        Tip(SourceText, ST_P)
     End Sub
 
     Private Sub _ML(o As Object, e As EventArgs) Handles MyBase.MouseLeave

@@ -43,7 +43,7 @@ Public Class Contour2
         Add(P)
     End Sub
 
-    Public Sub New(D() As Double)
+    Public Sub New(ParamArray D() As Double)
         For I As Int32 = 0 To Array_Extensions.CNT(D) Step 2
             Add(New _Punkt.Point4D(D(I), D(I + 1), 0, 0))
         Next

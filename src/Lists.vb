@@ -24,7 +24,7 @@ Module Lists
     Public Sub AddIf(ByRef L As List(Of ToolProperty), B As Boolean, I As ToolProperty)
         If B Then L.Add(I)
     End Sub
-    Public Sub AddUnique(ByRef L As List(Of _Linie.Segment2), I As _Linie.Segment2)
+    <Runtime.CompilerServices.Extension> Public Sub AddUnique(ByRef L As List(Of _Linie.Segment2), I As _Linie.Segment2)
         If L.Contains(I) = False Then L.Add(I)
     End Sub
 
@@ -71,7 +71,7 @@ Module Lists
     ''' Example: adding 4 to {1,3,5} ends the search without a match, appends to give {1,3,5,4},
     ''' then sorts to {1,3,4,5}.
     ''' </summary>
-    Public Sub AddUnique(ByRef L As List(Of Integer), V As Integer)
+    <Runtime.CompilerServices.Extension> Public Sub AddUnique(ByRef L As List(Of Integer), V As Integer)
         If L.Count = 0 Then
             L.Add(V)
             Exit Sub
@@ -99,7 +99,7 @@ Module Lists
             End If
         Loop
     End Sub
-    Public Sub AddUnique(ByRef L As List(Of _Punkt.Point4D), V As _Punkt.Point4D)
+    <Runtime.CompilerServices.Extension> Public Sub AddUnique(ByRef L As List(Of _Punkt.Point4D), V As _Punkt.Point4D)
         If Not L.Contains(V) Then L.Add(V)
     End Sub
 
@@ -163,24 +163,10 @@ Module Lists
     End Sub
 
     ''' <summary>
-    ''' Compares by Hash_Str, not by reference, and returns False when L is empty or nothing
-    ''' matches.
-    ''' </summary>
-    Public Function Enthält(L As List(Of Contour2), K As Contour2) As Boolean
-        Dim HS As String = K.Hash_Str
-
-        For Each OK As Contour2 In L
-            If OK.Hash_Str = HS Then
-                Return True
-            End If
-        Next
-
-    End Function
-    ''' <summary>
     ''' Contours whose Tag_I equals Ignore_Tag are skipped. Nothing is returned when L is empty or
     ''' every contour is skipped.
     ''' </summary>
-    Public Function Shortest(L As List(Of Contour2), Optional Ignore_Tag As Integer = Integer.MinValue) As Contour2
+    <Runtime.CompilerServices.Extension> Public Function Shortest(L As List(Of Contour2), Optional Ignore_Tag As Integer = Integer.MinValue) As Contour2
         Dim SL = Double.MaxValue, SK As Contour2 = Nothing
         For Each K As Contour2 In L
             If K.Tag_I <> Ignore_Tag Then Call Konturen.SIL(SK, K.Länge, SL, K)
@@ -189,7 +175,7 @@ Module Lists
     End Function
 
 
-    Public Function īiī(L As List(Of String)) As String
+    <Runtime.CompilerServices.Extension> Public Function īiī(L As List(Of String)) As String
         If L Is Nothing OrElse L.Count = 0 Then
             īiī = ""
         Else
@@ -201,7 +187,7 @@ Module Lists
     ''' L must be sorted ascending. Values above Last or below First skip the search, which keeps C
     ''' inside 0 to Count-1. Example: adding 4 to {1,3,5} inserts at BL=2, giving {1,3,4,5}.
     ''' </summary>
-    Public Sub AddUnique(ByRef L As List(Of Double), V As Double)
+    <Runtime.CompilerServices.Extension> Public Sub AddUnique(ByRef L As List(Of Double), V As Double)
         If L.Count = 0 OrElse V > L.Last Then
             L.Add(V)
         ElseIf V < L.First Then
@@ -243,13 +229,6 @@ Module Lists
             L.RemoveAt(IDX)
         Loop
         Return TMP
-    End Function
-
-    ''' <summary>
-    ''' Returns the last valid index, or -1 for an empty list, for use as a For upper bound.
-    ''' </summary>
-    Public Function CNT(Of T)(ByVal L As List(Of T)) As Integer
-        CNT = L.Count - 1
     End Function
 
     ''' <summary>
@@ -353,5 +332,10 @@ Module Lists
 
     End Class
 
+
+    <Runtime.CompilerServices.Extension>
+    Public Sub AddIf(ByRef L As List(Of String), ByVal B As Boolean, ByVal S As String)
+        If B Then L.Add(S)
+    End Sub
 End Module
 End Namespace

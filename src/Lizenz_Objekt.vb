@@ -47,13 +47,13 @@ Public Class Lizenz_Objekt
     ''' </summary>
     Public Sub Lizenz_Reset()
         For Each s As String In New String() {Str_Gen.Txt({478, 482, 658}), Str_Gen.Txt({478, 482, 692})}
-            Hilfsfunktionen.Reg_Schreiben(Str_Gen.Txt({122, 240, 598}), s, "")
+            Hilfsfunktionen.Einstellung(Str_Gen.Txt({122, 240, 598}), s, "")
         Next
         For i As Integer = 0 To 1
             IO_funktionen.File_Delete(TD_Lic_File(i))
         Next
         OK = False
-        If mw IsNot Nothing Then mw.Lizenzmenü_Zurücksetzen()
+        If mw IsNot Nothing Then mw.Update_License_Menu()
     End Sub
 
     ''' <summary>
@@ -75,7 +75,7 @@ Public Class Lizenz_Objekt
                 If (Not IO_funktionen.File_Exists(TD_Lic_File(i))) OrElse (Lizenz_Akt_Roh <> Rechner_ID()) Then
                     If Not mail_enthalten() AndAlso i = 1 AndAlso Lizenz_Server.Verbindung_Vorhanden() Then
                         Lizenz_Abrufen()
-                        Lizenz_Setzen(Lizenz.Lizenzstufe = LineStyle.Gültig AndAlso Ist_Aktiv(Rechner_ID()))
+                        Lizenz_Setzen(Lizenz.Lizenzstufe = Lizenzstatus.Gültig AndAlso Ist_Aktiv(Rechner_ID()))
                     End If
                 End If
             End If
@@ -106,7 +106,7 @@ Public Class Lizenz_Objekt
             Sub()
                 Try
                     For Each Objekt As Management.ManagementObject In New Management.ManagementObjectSearcher(Str_Gen.Txt({75, 248, 345, 558, 593, 640, 186, 195, 605, 872, 141, 386, 970, 112, 267, 416, 480, 970, 972, 21, 54, 386, 607, 864, 899, 53, 165, 395, 872, 443, 491, 799, 102, 249, 453, 857, 928, 963, 128, 386, 692, 991, 443, 972, 62, 650, 732, 970, 15, 337, 640, 872, 899, 993, 314, 370, 526, 855, 970, 314, 995, 346, 404}) & Environment.SystemDirectory.Substring(0, 2) & Str_Gen.Txt({54})).Get()
-                        Hilfsfunktionen.Reg_Schreiben(Str_Gen.Txt({533, 662}), Str_Gen.Txt({478, 482, 692}), Objekt.Properties(Str_Gen.Txt({478, 605, 872, 141, 386, 970, 112, 267, 416, 480, 970, 972, 21, 54, 386, 607, 864, 899})).Value.ToString)
+                        Hilfsfunktionen.Einstellung(Str_Gen.Txt({533, 662}), Str_Gen.Txt({478, 482, 692}), Objekt.Properties(Str_Gen.Txt({478, 605, 872, 141, 386, 970, 112, 267, 416, 480, 970, 972, 21, 54, 386, 607, 864, 899})).Value.ToString)
                     Next
                 Catch ex As Exception
                 End Try
@@ -114,10 +114,10 @@ Public Class Lizenz_Objekt
         Dim t As New Threading.Thread(Abfrage)
         t.Start()
         Dim s As Date = Now
-        While t.ThreadState = Threading.ThreadState.Running AndAlso (Date_Extensions.Sekunden(s) < 5 OrElse Hilfsfunktionen.Reg_Lesen(Str_Gen.Txt({533, 662}), Str_Gen.Txt({478, 482, 692})) = "")
+        While t.ThreadState = Threading.ThreadState.Running AndAlso (Date_Extensions.Sekunden(s) < 5 OrElse Hilfsfunktionen.Einstellung(Str_Gen.Txt({533, 662}), Str_Gen.Txt({478, 482, 692})) = "")
             Hilfsfunktionen.Sleep(50)
         End While
-        Seri_Nr = Hilfsfunktionen.Reg_Lesen(Str_Gen.Txt({533, 662}), Str_Gen.Txt({478, 482, 692}))
+        Seri_Nr = Hilfsfunktionen.Einstellung(Str_Gen.Txt({533, 662}), Str_Gen.Txt({478, 482, 692}))
         Return Seri_Nr
     End Function
 
@@ -127,8 +127,8 @@ Public Class Lizenz_Objekt
     Public Sub LiHinweis()
         If Not OK OrElse Abgelaufen() Then
             If Nutzungen >= 20 Then
-                Hinweis_Fenster.Wartezeit = CInt(mathematik.Min(CDbl(Nutzungen), Boolean_Extensions.SelectDouble(Abgelaufen(), 150, 900)))
-                Dialoge.Meldung(Boolean_Extensions.SelectText(Abgelaufen(), Str_Gen.Txt({158, 326, 332, 634, 907, 1006, 250, 379, 446, 165, 857, 14, 272, 366, 428, 857}), Str_Gen.Txt({158, 326, 332, 634, 907, 1006, 250, 379, 33, 444, 558, 640, 993, 102, 391, 640, 993})),
+                Dlg_Info.Countdown = CInt(mathematik.Min(CDbl(Nutzungen), Boolean_Extensions.SelectDouble(Abgelaufen(), 150, 900)))
+                Dialogs.Show_Message(Boolean_Extensions.SelectText(Abgelaufen(), Str_Gen.Txt({158, 326, 332, 634, 907, 1006, 250, 379, 446, 165, 857, 14, 272, 366, 428, 857}), Str_Gen.Txt({158, 326, 332, 634, 907, 1006, 250, 379, 33, 444, 558, 640, 993, 102, 391, 640, 993})),
                                 New String() {Lizenzende_Str(), M_Sprache.Ü(Boolean_Extensions.SelectText(Version.CNC_Mode(), Str_Gen.Txt({233, 272, 672, 681, 721, 970, 141, 446, 726, 16, 198, 341, 384, 972, 166}), Str_Gen.Txt({233, 272, 672, 681, 721, 970, 141, 446, 726, 16, 198, 341, 384, 443, 467})),
                                                                           New String() {M_Sprache.Ü(Boolean_Extensions.SelectText(Abgelaufen(), Str_Gen.Txt({233, 272, 672, 775, 846, 33, 272, 366, 428, 431, 622, 628, 848, 986}), Str_Gen.Txt({233, 272, 672, 907, 995, 260, 692, 871, 917, 937, 991, 26, 38, 198})))})}, True)
             End If
@@ -142,7 +142,7 @@ Public Class Lizenz_Objekt
         Try
             Dim Date_Str As String = Lizenz.LiDatum.ToString
             If Date_Str.Length <> 6 Then Return Nothing
-            Return New Date(CInt(2000 + Stringfunktionen.S2D(Strings.Sub_Str(Date_Str, 0, 2), Unit2.Keine, 0)), CInt(Stringfunktionen.S2D(Strings.Sub_Str(Date_Str, 2, 2), Unit2.Keine, 0)), CInt(Stringfunktionen.S2D(Strings.Sub_Str(Date_Str, 4, 2), Unit2.Keine, 0)))
+            Return New Date(CInt(2000 + Stringfunktionen.S2D(Strings.Sub_Str(Date_Str, 0, 2), Unit2.None, 0)), CInt(Stringfunktionen.S2D(Strings.Sub_Str(Date_Str, 2, 2), Unit2.None, 0)), CInt(Stringfunktionen.S2D(Strings.Sub_Str(Date_Str, 4, 2), Unit2.None, 0)))
         Catch ex As Exception
             Return Nothing
         End Try
@@ -221,16 +221,16 @@ Public Class Lizenz_Objekt
         Try
             Lizenz = Lizenz_Lesen(Antwort_Entschlüsseln(Antwort))
             Select Case Lizenz.Lizenzstufe
-                Case LineStyle.Keine
+                Case Lizenzstatus.Keine
                     Return
-                Case LineStyle.Gültig
+                Case Lizenzstatus.Gültig
                     Lizenz_Setzen(Ist_Aktiv(Rechner_ID()))
-                Case LineStyle.Gesperrt
+                Case Lizenzstatus.Gesperrt
                     Lizenz_Setzen(False)
                     While Globale_Variablen.Startup
                         Hilfsfunktionen.DoEvents_Sleep(10)
                     End While
-                    Dialoge.Meldung(Str_Gen.Txt({158, 326, 332, 634, 907, 1006, 250, 379, 539, 650, 732, 112, 287, 732, 815, 857}), Nothing, True)
+                    Dialogs.Show_Message(Str_Gen.Txt({158, 326, 332, 634, 907, 1006, 250, 379, 539, 650, 732, 112, 287, 732, 815, 857}), Nothing, True)
                 Case Else
                     Lizenz_Setzen(False)
             End Select
@@ -249,7 +249,7 @@ Public Class Lizenz_Objekt
     ''' Prüft, ob die Lizenz für die Rechner-ID freigeschaltet ist
     ''' </summary>
     Public Function Ist_Aktiv(ID As String) As Boolean
-        If Hat_Eintrag(ID) AndAlso Lizenz.Lizenzstufe = LineStyle.Gültig Then
+        If Hat_Eintrag(ID) AndAlso Lizenz.Lizenzstufe = Lizenzstatus.Gültig Then
             Return Lizenz.Lizenzableitungen(ID).Aktiv
         End If
         Return False
@@ -285,10 +285,10 @@ Public Class Lizenz_Objekt
     Public Sub Deaktivieren(ID As String)
         If Ist_Aktiv(ID) Then
             If Ist_Gesperrt(ID) Then
-                Dialoge.Meldung(Str_Gen.Txt({158, 326, 332, 634, 907, 1006, 250, 379, 907, 995, 260, 692, 871, 917, 937, 991, 1005, 369, 726, 14, 133, 378, 30, 272, 811, 247}), Nothing, True)
+                Dialogs.Show_Message(Str_Gen.Txt({158, 326, 332, 634, 907, 1006, 250, 379, 907, 995, 260, 692, 871, 917, 937, 991, 1005, 369, 726, 14, 133, 378, 30, 272, 811, 247}), Nothing, True)
                 Return
             End If
-            If Anzahl_Übertragungen(ID) < 2 OrElse Dialoge.Frage(Str_Gen.Txt({158, 326, 332, 634, 907, 1006, 250, 379, 539, 851, 132, 250, 295, 350, 416, 471, 526, 607, 30, 52, 214, 386, 732, 860, 132, 232, 249, 273}), New String() {CStr(Anzahl_Übertragungen(ID)), CStr(Max_Übertragungen)}) Then
+            If Anzahl_Übertragungen(ID) < 2 OrElse Dialogs.Ask_Yes_No(Str_Gen.Txt({158, 326, 332, 634, 907, 1006, 250, 379, 539, 851, 132, 250, 295, 350, 416, 471, 526, 607, 30, 52, 214, 386, 732, 860, 132, 232, 249, 273}), New String() {CStr(Anzahl_Übertragungen(ID)), CStr(Max_Übertragungen)}) Then
                 If Strings.FieldAt(Server_Anfrage(Lizenz_Nr, ID, Str_Gen.Txt({533}), ""), 0, CChar(Str_Gen.Txt({128})), "") = Str_Gen.Txt({123, 132}) Then
                     Lizenz_Abrufen()
                     If ID = Rechner_ID() Then Lizenz_Setzen(False)
@@ -303,11 +303,11 @@ Public Class Lizenz_Objekt
     Public Sub Freischalten(ID As String)
         If Not Ist_Aktiv(ID) AndAlso Not Ist_Gesperrt(ID) Then
             If Anzahl_Aktiv() >= Lizenz.Anz_Liznr Then
-                Dialoge.Meldung(Str_Gen.Txt({158, 326, 332, 634, 907, 1006, 250, 379, 570, 643, 797, 899, 1019, 97, 326, 558, 30}), New String() {CStr(Anzahl_Aktiv()), CStr(Lizenz.Anz_Liznr)}, True)
+                Dialogs.Show_Message(Str_Gen.Txt({158, 326, 332, 634, 907, 1006, 250, 379, 570, 643, 797, 899, 1019, 97, 326, 558, 30}), New String() {CStr(Anzahl_Aktiv()), CStr(Lizenz.Anz_Liznr)}, True)
                 Return
             End If
             If Anzahl_Übertragungen(ID) > Max_Übertragungen Then
-                Dialoge.Meldung(Str_Gen.Txt({158, 326, 332, 634, 907, 1006, 250, 379, 578, 763, 132, 250, 295, 350, 416, 471, 526, 607, 30, 52, 214, 242, 293, 804, 132, 336}), New String() {CStr(Max_Übertragungen)}, True)
+                Dialogs.Show_Message(Str_Gen.Txt({158, 326, 332, 634, 907, 1006, 250, 379, 578, 763, 132, 250, 295, 350, 416, 471, 526, 607, 30, 52, 214, 242, 293, 804, 132, 336}), New String() {CStr(Max_Übertragungen)}, True)
                 Return
             End If
             If Strings.FieldAt(Server_Anfrage(Lizenz_Nr, ID, Str_Gen.Txt({56}), ""), 0, CChar(Str_Gen.Txt({128})), "") = Str_Gen.Txt({123, 132}) Then
@@ -315,7 +315,7 @@ Public Class Lizenz_Objekt
                     Name_Setzen(ID, My.Computer.Name)
                 End If
                 Lizenz_Abrufen()
-                If Lizenz.Lizenzstufe = LineStyle.Gültig AndAlso ID = Rechner_ID() Then Lizenz_Setzen(True)
+                If Lizenz.Lizenzstufe = Lizenzstatus.Gültig AndAlso ID = Rechner_ID() Then Lizenz_Setzen(True)
             End If
         End If
     End Sub
@@ -354,14 +354,14 @@ Public Class Lizenz_Objekt
     ''' <param name="Abfragen">Wahr: Fehlt die Lizenznummer, wird sie abgefragt</param>
     Private Sub Einlesen_Sec(Optional Abfragen As Boolean = False)
         If Lizenz_Nr = "" Then
-            Lizenz_Nr = Entschlüsseln(Hilfsfunktionen.Reg_Lesen(Str_Gen.Txt({122, 240, 598}), Str_Gen.Txt({478, 482, 692})))
+            Lizenz_Nr = Entschlüsseln(Hilfsfunktionen.Einstellung(Str_Gen.Txt({122, 240, 598}), Str_Gen.Txt({478, 482, 692})))
         End If
         If Lizenz_Nr = "" Then
-            Lizenz_Nr = Entschlüsseln(Hilfsfunktionen.Reg_Lesen(Str_Gen.Txt({122, 240, 598}), Str_Gen.Txt({478, 482, 658})))
+            Lizenz_Nr = Entschlüsseln(Hilfsfunktionen.Einstellung(Str_Gen.Txt({122, 240, 598}), Str_Gen.Txt({478, 482, 658})))
         End If
         If Lizenz_Nr = "" Then
             If Abfragen Then
-                Lizenz_Nr = Dialoge.Eingabe(Str_Gen.Txt({158, 326, 332, 634, 907, 1006, 250, 379, 446, 559, 693, 814, 834, 917, 993, 41, 578, 907, 995, 260, 692, 871, 917, 937}), "", Nothing)
+                Lizenz_Nr = Dialogs.Ask_Text(Str_Gen.Txt({158, 326, 332, 634, 907, 1006, 250, 379, 446, 559, 693, 814, 834, 917, 993, 41, 578, 907, 995, 260, 692, 871, 917, 937}), "", Nothing)
             End If
         End If
         If Ist_Upgrade_Nr(Lizenz_Nr) Then Lizenz_Nr = ""
@@ -373,44 +373,44 @@ Public Class Lizenz_Objekt
     Public Sub Upgrade_Durchführen(Upgrade_Nr As String)
         Einlesen_Sec(True)
         If Lizenz_Nr = "" Then
-            Dialoge.Meldung(Str_Gen.Txt({158, 326, 332, 634, 907, 1006, 250, 379, 760, 851, 14, 164, 226, 260, 692, 871, 917, 937}), Nothing, True)
+            Dialogs.Show_Message(Str_Gen.Txt({158, 326, 332, 634, 907, 1006, 250, 379, 760, 851, 14, 164, 226, 260, 692, 871, 917, 937}), Nothing, True)
             Return
         End If
         Lizenz_Abrufen()
-        If Enum_Extensions.IsNotInArray(Lizenz.Lizenzstufe, New [Enum]() {LineStyle.Gültig, LineStyle.Upgrade}) Then
-            Dialoge.Meldung(Str_Gen.Txt({158, 326, 332, 634, 907, 1006, 250, 379, 570, 605, 872, 906, 986, 117, 247}), New String() {Lizenz_Nr}, True)
+        If Enum_Extensions.IsNotInArray(Lizenz.Lizenzstufe, New [Enum]() {Lizenzstatus.Gültig, Lizenzstatus.Upgrade}) Then
+            Dialogs.Show_Message(Str_Gen.Txt({158, 326, 332, 634, 907, 1006, 250, 379, 570, 605, 872, 906, 986, 117, 247}), New String() {Lizenz_Nr}, True)
             Lizenz_Reset()
             Return
         End If
         Upgrade_Abrufen(Upgrade_Nr)
         Select Case Lizenz_Upgrade.Lizenzstufe
-            Case LineStyle.Gültig
+            Case Lizenzstatus.Gültig
                 Dim Fehler As String = Strings.Bis_First(Lizenz_Upgrade.Lizenzableitungen_Str, CChar(Str_Gen.Txt({181})), True)
                 If Fehler <> "" Then
-                    Dialoge.Meldung(Str_Gen.Txt({158, 326, 332, 634, 907, 1006, 250, 379, 726, 16, 198, 341, 578, 763, 857, 986, 378, 546, 970, 18}), Fehler)
+                    Dialogs.Show_Message(Str_Gen.Txt({158, 326, 332, 634, 907, 1006, 250, 379, 726, 16, 198, 341, 578, 763, 857, 986, 378, 546, 970, 18}), Fehler)
                     Return
                 End If
                 If Lizenz_Upgrade.Anz_Liznr <> Lizenz.Anz_Liznr Then
-                    Dialoge.Meldung(Str_Gen.Txt({158, 326, 332, 634, 907, 1006, 250, 379, 726, 16, 198, 341, 535, 635, 732, 991, 33, 118, 323, 811}), New String() {CStr(Lizenz_Upgrade.Anz_Liznr), CStr(Lizenz.Anz_Liznr)}, True)
+                    Dialogs.Show_Message(Str_Gen.Txt({158, 326, 332, 634, 907, 1006, 250, 379, 726, 16, 198, 341, 535, 635, 732, 991, 33, 118, 323, 811}), New String() {CStr(Lizenz_Upgrade.Anz_Liznr), CStr(Lizenz.Anz_Liznr)}, True)
                     Return
                 End If
-                If Dialoge.Frage(Str_Gen.Txt({158, 326, 332, 634, 907, 1006, 250, 379, 570, 626, 33, 272, 366, 428}), New String() {Lizenz_Nr, Lizenz_Upgrade_Str(), Upgrade_Nr}) Then
+                If Dialogs.Ask_Yes_No(Str_Gen.Txt({158, 326, 332, 634, 907, 1006, 250, 379, 570, 626, 33, 272, 366, 428}), New String() {Lizenz_Nr, Lizenz_Upgrade_Str(), Upgrade_Nr}) Then
                     If Server_Anfrage(Lizenz_Nr, Rechner_ID(), Str_Gen.Txt({169}), Upgrade_Nr) = Str_Gen.Txt({123, 132}) Then
                         Lizenz_Abrufen()
                         Freischalten(Rechner_ID())
                         If Ist_Aktiv(Rechner_ID()) Then Lizenz_Setzen(True)
-                        Dialoge.Meldung(Str_Gen.Txt({158, 326, 332, 634, 907, 1006, 250, 379, 570, 626, 33, 272, 366, 428, 431, 446, 479}), Nothing, True)
-                        Lizenz_Fenster.Anzeigen(mw, True, True)
+                        Dialogs.Show_Message(Str_Gen.Txt({158, 326, 332, 634, 907, 1006, 250, 379, 570, 626, 33, 272, 366, 428, 431, 446, 479}), Nothing, True)
+                        dlg_LI.Anzeigen(mw, True, True)
                         Return
                     End If
-                    Dialoge.Meldung(Str_Gen.Txt({158, 326, 332, 634, 907, 1006, 250, 379, 33, 102, 173, 206, 323, 416, 907, 14, 133, 378, 30, 272, 811, 247}), Nothing, True)
+                    Dialogs.Show_Message(Str_Gen.Txt({158, 326, 332, 634, 907, 1006, 250, 379, 33, 102, 173, 206, 323, 416, 907, 14, 133, 378, 30, 272, 811, 247}), Nothing, True)
                     Return
                 End If
-            Case LineStyle.Ungültig
-                Dialoge.Meldung(Str_Gen.Txt({158, 326, 332, 634, 907, 1006, 250, 379, 570, 605, 872, 906, 986, 117, 247}), New String() {Upgrade_Nr}, True)
+            Case Lizenzstatus.Ungültig
+                Dialogs.Show_Message(Str_Gen.Txt({158, 326, 332, 634, 907, 1006, 250, 379, 570, 605, 872, 906, 986, 117, 247}), New String() {Upgrade_Nr}, True)
                 Return
             Case Else
-                Dialoge.Meldung(Str_Gen.Txt({158, 326, 332, 634, 907, 1006, 250, 379, 33, 102, 173, 206, 323, 416, 907, 14, 133, 378, 30, 272, 811, 247}), Nothing, True)
+                Dialogs.Show_Message(Str_Gen.Txt({158, 326, 332, 634, 907, 1006, 250, 379, 33, 102, 173, 206, 323, 416, 907, 14, 133, 378, 30, 272, 811, 247}), Nothing, True)
         End Select
     End Sub
 
@@ -422,10 +422,10 @@ Public Class Lizenz_Objekt
             Eingabe = Strings.Replace(Eingabe, New String() {Str_Gen.Txt({297}), Str_Gen.Txt({315})}, New String() {Str_Gen.Txt({737}), Str_Gen.Txt({737})})
             If Strings.Gleich(Eingabe, Str_Gen.Txt({123, 133, 378, 30, 272, 811, 247})) Then
                 If Not Lizenz_Server.Erreichbar() Then
-                    Dialoge.Meldung(Str_Gen.Txt({158, 326, 332, 634, 907, 1006, 250, 379, 446, 798, 832, 30, 272, 811, 247, 326, 431, 598}), New String() {Rechner_ID()}, True)
+                    Dialogs.Show_Message(Str_Gen.Txt({158, 326, 332, 634, 907, 1006, 250, 379, 446, 798, 832, 30, 272, 811, 247, 326, 431, 598}), New String() {Rechner_ID()}, True)
                     Return
                 End If
-                Dialoge.Meldung(Str_Gen.Txt({158, 326, 332, 634, 907, 1006, 250, 379, 446, 511, 593, 872, 917, 247}), Nothing, True)
+                Dialogs.Show_Message(Str_Gen.Txt({158, 326, 332, 634, 907, 1006, 250, 379, 446, 511, 593, 872, 917, 247}), Nothing, True)
                 Return
             End If
             If Strings.Gleich(Eingabe, Str_Gen.Txt({10, 118, 429, 797, 997})) Then
@@ -433,7 +433,7 @@ Public Class Lizenz_Objekt
                 Return
             End If
             If Eingabe.Length < 10 Then
-                Dialoge.Meldung(Str_Gen.Txt({158, 326, 332, 634, 907, 1006, 250, 379, 570, 605, 872, 906, 986, 117, 247}), New String() {Eingabe}, True)
+                Dialogs.Show_Message(Str_Gen.Txt({158, 326, 332, 634, 907, 1006, 250, 379, 570, 605, 872, 906, 986, 117, 247}), New String() {Eingabe}, True)
                 Return
             End If
             If Ist_Upgrade_Nr(Eingabe) Then
@@ -448,7 +448,7 @@ Public Class Lizenz_Objekt
                 Dim h As New HashBuilder()
                 h.H(Strings.Sub_Str(Code, 0, 20))
                 If h.To_Str(2, False) <> Strings.Sub_Str(Code, 20, 4) Then
-                    Dialoge.Meldung(Str_Gen.Txt({158, 326, 332, 634, 907, 1006, 250, 379, 570, 605, 872, 906, 986, 117, 247}), New String() {Lizenz_Nr}, True)
+                    Dialogs.Show_Message(Str_Gen.Txt({158, 326, 332, 634, 907, 1006, 250, 379, 570, 605, 872, 906, 986, 117, 247}), New String() {Lizenz_Nr}, True)
                     Return
                 End If
                 Code = Strings.Remove(Code, Str_Gen.Txt({737}))
@@ -463,7 +463,7 @@ Public Class Lizenz_Objekt
                 h.H(Str_Gen.Txt({128, 267, 446, 526, 797, 958, 2, 170}))
                 h.H(Rechner_ID())
                 If Strings.Remove(h.To_Str(4, False), Str_Gen.Txt({737})) <> Teil1 Then
-                    Dialoge.Meldung(Str_Gen.Txt({158, 326, 332, 634, 907, 1006, 250, 379, 570, 605, 872, 906, 986, 117, 247}), New String() {Lizenz_Nr}, True)
+                    Dialogs.Show_Message(Str_Gen.Txt({158, 326, 332, 634, 907, 1006, 250, 379, 570, 605, 872, 906, 986, 117, 247}), New String() {Lizenz_Nr}, True)
                     Return
                 End If
                 Dim Wert As Integer = Convert.ToInt32(Teil2.Substring(0, 4), 16)
@@ -478,38 +478,38 @@ Public Class Lizenz_Objekt
                 Lizenz.Lizenzverz = Convert.ToInt32(Teil2.Substring(4, 4), 16)
                 Lizenz_Setzen(True)
                 If Abgelaufen() Then
-                    Dialoge.Meldung(Str_Gen.Txt({158, 326, 332, 634, 907, 1006, 250, 379, 446, 165, 857, 14, 272, 366, 428, 857}), New String() {CStr(Lizenzende()), Version.Nummer, Version.Datum.ToShortDateString}, True)
+                    Dialogs.Show_Message(Str_Gen.Txt({158, 326, 332, 634, 907, 1006, 250, 379, 446, 165, 857, 14, 272, 366, 428, 857}), New String() {CStr(Lizenzende()), Version.Number_Str, Version.Datum.ToShortDateString}, True)
                     Return
                 End If
-                Dialoge.Meldung(Str_Gen.Txt({158, 326, 332, 634, 907, 1006, 250, 379, 446, 798, 832, 30, 272, 811, 247, 260, 907, 995, 260, 692, 871, 917, 937, 991, 14, 132}), New String() {Lizenzende_Str()}, True)
+                Dialogs.Show_Message(Str_Gen.Txt({158, 326, 332, 634, 907, 1006, 250, 379, 446, 798, 832, 30, 272, 811, 247, 260, 907, 995, 260, 692, 871, 917, 937, 991, 14, 132}), New String() {Lizenzende_Str()}, True)
                 Return
             End If
             Lizenz_Nr = Eingabe
             Lizenz_Abrufen()
             Select Case Lizenz.Lizenzstufe
-                Case LineStyle.Gültig
+                Case Lizenzstatus.Gültig
                     If Abgelaufen() Then
                         Upgrade_Abfragen()
                         Return
                     End If
                     If Not Lizenz.Lizenzableitungen.ContainsKey(Rechner_ID()) AndAlso Anzahl_Aktiv() < Lizenz.Anz_Liznr Then
                         Freischalten(Rechner_ID())
-                        Dialoge.Meldung(Str_Gen.Txt({158, 326, 332, 634, 907, 1006, 250, 379, 446, 479}), Nothing, True)
+                        Dialogs.Show_Message(Str_Gen.Txt({158, 326, 332, 634, 907, 1006, 250, 379, 446, 479}), Nothing, True)
                     End If
                     If Ist_Aktiv(Rechner_ID()) Then Lizenz_Setzen(True)
-                    Lizenz_Fenster.Anzeigen(mw, True, True)
+                    dlg_LI.Anzeigen(mw, True, True)
                     Return
-                Case LineStyle.Ungültig
-                    Dialoge.Meldung(Str_Gen.Txt({158, 326, 332, 634, 907, 1006, 250, 379, 570, 605, 872, 906, 986, 117, 247}), New String() {Lizenz_Nr}, True)
+                Case Lizenzstatus.Ungültig
+                    Dialogs.Show_Message(Str_Gen.Txt({158, 326, 332, 634, 907, 1006, 250, 379, 570, 605, 872, 906, 986, 117, 247}), New String() {Lizenz_Nr}, True)
                     Return
-                Case LineStyle.Gesperrt
-                    Dialoge.Meldung(Str_Gen.Txt({158, 326, 332, 634, 907, 1006, 250, 379, 539, 650, 732, 112, 287, 732, 815, 857}), Nothing, True)
+                Case Lizenzstatus.Gesperrt
+                    Dialogs.Show_Message(Str_Gen.Txt({158, 326, 332, 634, 907, 1006, 250, 379, 539, 650, 732, 112, 287, 732, 815, 857}), Nothing, True)
                     Return
-                Case LineStyle.Upgrade
+                Case Lizenzstatus.Upgrade
                     Upgrade_Abfragen()
                     Return
             End Select
-            Dialoge.Meldung(Str_Gen.Txt({158, 326, 332, 634, 907, 1006, 250, 379, 33, 102, 173, 206, 323, 416, 907, 14, 133, 378, 30, 272, 811, 247}), Nothing, True)
+            Dialogs.Show_Message(Str_Gen.Txt({158, 326, 332, 634, 907, 1006, 250, 379, 33, 102, 173, 206, 323, 416, 907, 14, 133, 378, 30, 272, 811, 247}), Nothing, True)
         End If
     End Sub
 
@@ -517,12 +517,12 @@ Public Class Lizenz_Objekt
     ''' Fragt eine Upgradenummer ab
     ''' </summary>
     Private Sub Upgrade_Abfragen()
-        Dim Upgrade_Nr As String = Dialoge.Eingabe(Str_Gen.Txt({158, 326, 332, 634, 907, 1006, 250, 379, 446, 798, 832, 857, 899, 907, 114, 497, 33, 272, 366, 428}), "", New String() {Lizenz_Nr})
+        Dim Upgrade_Nr As String = Dialogs.Ask_Text(Str_Gen.Txt({158, 326, 332, 634, 907, 1006, 250, 379, 446, 798, 832, 857, 899, 907, 114, 497, 33, 272, 366, 428}), "", New String() {Lizenz_Nr})
         If Not Strings.Leer(Upgrade_Nr) AndAlso Ist_Upgrade_Nr(Upgrade_Nr) Then
             Upgrade_Durchführen(Upgrade_Nr)
             Return
         End If
-        Lizenz_Fenster.Anzeigen(mw, True, True)
+        dlg_LI.Anzeigen(mw, True, True)
     End Sub
 
     ''' <summary>
@@ -537,20 +537,20 @@ Public Class Lizenz_Objekt
     ''' </summary>
     ''' <param name="Aktiv">Wahr: Lizenz auf diesem Rechner freigeschaltet</param>
     Private Sub Lizenz_Setzen(Aktiv As Boolean)
-        Hilfsfunktionen.Reg_Schreiben(Str_Gen.Txt({122, 240, 598}), Str_Gen.Txt({478, 482, 692}), Verschlüsseln(Lizenz_Nr))
+        Hilfsfunktionen.Einstellung(Str_Gen.Txt({122, 240, 598}), Str_Gen.Txt({478, 482, 692}), Verschlüsseln(Lizenz_Nr))
         OK = Aktiv
         Lizenz_Akt_Roh = Boolean_Extensions.SelectText(Aktiv, Rechner_ID(), "")
         For i As Integer = 0 To 1
             Read_Block(False, i)
         Next
-        If mw IsNot Nothing Then mw.Lizenzmenü_Zurücksetzen()
+        If mw IsNot Nothing Then mw.Update_License_Menu()
     End Sub
 
     ''' <summary>
     ''' Gibt den Pfad der Lizenzdatei zurück
     ''' </summary>
     Private Function TD_Lic_File(Nr As Integer) As String
-        Return Boolean_Extensions.SelectText(Nr = 0, AppPaths.Lizenzdateien.Ordner_1 & Str_Gen.Txt({233, 293, 295, 471, 498, 855, 78, 143, 272, 366}), AppPaths.Lizenzdateien.Ordner_2 & Str_Gen.Txt({19, 250, 273, 386, 444, 558, 864, 308, 334, 872, 118}))
+        Return Boolean_Extensions.SelectText(Nr = 0, AppPaths.Dirs.AppDataDir & Str_Gen.Txt({233, 293, 295, 471, 498, 855, 78, 143, 272, 366}), AppPaths.Dirs.ProfileDir & Str_Gen.Txt({19, 250, 273, 386, 444, 558, 864, 308, 334, 872, 118}))
     End Function
 
     ''' <summary>
@@ -709,15 +709,15 @@ Public Class Lizenz_Objekt
         With Daten
             Dim Stufe As String = Strings.FieldAt(Antwort, 0, CChar(Str_Gen.Txt({128})), "")
             If Stufe = Str_Gen.Txt({123, 132}) Then
-                .Lizenzstufe = LineStyle.Gültig
+                .Lizenzstufe = Lizenzstatus.Gültig
             ElseIf Stufe = Str_Gen.Txt({169, 605, 872, 906, 986, 117, 247}) Then
-                .Lizenzstufe = LineStyle.Ungültig
+                .Lizenzstufe = Lizenzstatus.Ungültig
             ElseIf Stufe = Str_Gen.Txt({123, 226, 386}) Then
-                .Lizenzstufe = LineStyle.Upgrade
+                .Lizenzstufe = Lizenzstatus.Upgrade
             ElseIf Stufe = Str_Gen.Txt({533, 650, 732, 112, 287, 732, 815, 857}) Then
-                .Lizenzstufe = LineStyle.Gesperrt
+                .Lizenzstufe = Lizenzstatus.Gesperrt
             Else
-                .Lizenzstufe = LineStyle.Keine
+                .Lizenzstufe = Lizenzstatus.Keine
             End If
             .Anz_Liznr = CInt(Strings.FieldDouble(Antwort, 1, CChar(Str_Gen.Txt({128})), 0))
             .LiDatum = CInt(Strings.FieldDouble(Antwort, 2, CChar(Str_Gen.Txt({128})), 0))
@@ -726,7 +726,7 @@ Public Class Lizenz_Objekt
             .Zusatz = Strings.FieldAt(Antwort, 5, CChar(Str_Gen.Txt({128})), "")
             For Each Zeile As String In Strings.Split_Str(.Lizenzableitungen_Str, vbCrLf, False, True, False)
                 Dim ID As String = Strings.FieldAt(Zeile, 0, ";"c, "")
-                Dim Eintrag As UserSetting
+                Dim Eintrag As Lizenzplatz
                 If .Lizenzableitungen.ContainsKey(ID) Then Eintrag = .Lizenzableitungen(ID)
                 Eintrag.Name = Strings.FieldAt(Zeile, 1, ";"c, "")
                 Eintrag.Aktiv = Strings.ContainsAny(Strings.FieldAt(Zeile, 2, ";"c, "").ToUpperInvariant, New String() {Str_Gen.Txt({59}), Str_Gen.Txt({123})})
@@ -749,14 +749,14 @@ Public Class Lizenz_Objekt
     ''' Prüft die Programmdatei auf Veränderungen
     ''' </summary>
     Public Shared Sub Security_deprotect()
-        Dim Daten() As Byte = m_Binaryfiles.Read_Binaryfile(AppPaths.Program.Main_ExeName)
+        Dim Daten() As Byte = m_Binaryfiles.Read_Binaryfile(AppPaths.Files.ExeLocation)
         Dim zeiger1 As Integer = Array_Extensions.IndexOf(Daten, Strings.To_Byte(Str_Gen.Txt({279, 857, 864, 250, 535, 562, 972, 228, 804, 814, 858})))
         Dim Such As New List(Of String)
         Dim Eintrag As String
         For Each l As String In Strings.Split_Str(My.Resources._Translations, vbCrLf, False, False, False)
             If Strings.Enthält(l, Str_Gen.Txt({181, 378, 563, 610})) AndAlso l.Length > 24 Then Such.Add(Strings.Sub_Str(l, l.Length - 24, 24))
         Next
-        Eintrag = Lists.Erstes(Such)
+        Eintrag = Lists.īiī(Such)
         Dim Checks As New HashBuilder(Strings.Sub_Str(Eintrag, 0, 4))
         Checks.H(Daten, 300, zeiger1)
         If Checks.To_Str(8, False) <> Strings.Sub_Str(Eintrag, 5, Eintrag.Length - 5) Then
@@ -764,18 +764,38 @@ Public Class Lizenz_Objekt
                                                  Str_Gen.Txt({237, 436, 607, 814, 871, 114, 118, 391, 437, 200, 204, 446, 811, 872, 968, 47, 80, 188, 321, 479, 972, 188, 533, 658, 899, 53, 405, 615, 872, 970, 972, 1013, 97, 378, 480, 872, 118, 214, 804, 190, 627, 232, 260, 811, 855, 882, 958, 47, 72, 100, 128, 248, 282, 345, 558, 815, 258, 441, 562, 884, 75, 248, 804, 811, 136}) & vbCrLf & Str_Gen.Txt({75, 102, 141, 227, 287, 314, 321, 479, 498, 584, 742, 831, 972, 378, 428, 923, 56, 206, 249, 480, 923, 650, 716, 33, 117, 192, 238, 305, 416, 744, 888, 917, 199, 247, 282, 287, 350, 386, 416, 612, 650, 662, 986, 1002, 247, 443, 467, 641, 143, 287}),
                                                  Str_Gen.Txt({75, 635, 814, 970, 997, 33, 106, 249, 273, 338, 723, 797, 832, 117, 326, 385, 553, 562, 661, 742, 864, 923, 46, 232, 272, 857, 73, 258, 393, 797, 972, 33, 285, 303, 332, 872, 923, 279, 692, 872, 970, 972, 1013, 97, 266, 461, 864, 906, 73, 764}) & vbCrLf & Str_Gen.Txt({279, 635, 815, 132, 267, 797, 923, 75, 248, 498, 570, 761, 158, 386, 923, 168, 359, 494, 33, 117, 192, 238, 303, 430, 512, 888, 917, 199, 247, 282, 287, 350, 386, 416, 612, 650, 662, 986, 1002, 247, 443, 467, 641, 143, 287})),
                    MsgBoxStyle.OkOnly)
-            Globale_Variablen.Lizenz_Verwaltung.Programm_beenden()
+            Globale_Variablen.Lizenz.Programm_beenden()
         End If
     End Sub
 
     ''' <summary>
     ''' Enthält die Daten, die zu einer Lizenz gehören
     ''' </summary>
+    ''' <summary>
+    ''' Kontakt-E-Mail des Lizenznehmers
+    ''' </summary>
+    Public Mail As String = ""
+
+    ''' <summary>
+    ''' Speichert die Kontakt-E-Mail und sendet sie an den Lizenzserver
+    ''' </summary>
+    Public Sub Set_Mail(Wert As String)
+        Mail = Wert
+        Daten_Senden(Wert)
+    End Sub
+
+    ''' <summary>
+    ''' Gibt den Namen dieses Rechners in der Lizenz zurück
+    ''' </summary>
+    Public Function Benutzername() As String
+        Return Rechnername(Rechner_ID())
+    End Function
+
     Public Class Lizenzdaten
         ''' <summary>
         ''' Die Lizenzstufe
         ''' </summary>
-        Public Lizenzstufe As LineStyle = LineStyle.Keine
+        Public Lizenzstufe As Lizenzstatus = Lizenzstatus.Keine
         ''' <summary>
         ''' Die Anzahl der Arbeitsplätze
         ''' </summary>
@@ -799,8 +819,28 @@ Public Class Lizenz_Objekt
         ''' <summary>
         ''' Enthält die Lizenzableitungen je Rechner-ID
         ''' </summary>
-        Public Lizenzableitungen As New Dictionary(Of String, UserSetting)
+        Public Lizenzableitungen As New Dictionary(Of String, Lizenzplatz)
     End Class
 
 End Class
+''' <summary>
+''' Stufe einer Lizenz laut Lizenzserver
+''' </summary>
+Public Enum Lizenzstatus
+    Keine
+    Gültig
+    Ungültig
+    Upgrade
+    Gesperrt
+End Enum
+
+''' <summary>
+''' Ein Rechner einer Lizenz
+''' </summary>
+Public Structure Lizenzplatz
+    Dim Name As String
+    Dim Aktiv As Boolean
+    Dim Gesperrt As Boolean
+    Dim Anzahl As Integer
+End Structure
 End Namespace

@@ -183,7 +183,7 @@ Public Module M_UNDO
         Debugging.Write("UNDO CLR", "", "", "", "", "", "", "", "", "", "", "")
 
         UNDO_CNT = 0
-        Clear_Temp_Files(AppPaths.Paths.Temp, 0)
+        Clear_Temp_Files(AppPaths.Dirs.Snapshot_Dir, 0)
     End Sub
 
     ''' <summary>
@@ -191,7 +191,7 @@ Public Module M_UNDO
     ''' example, a count of 4 with Add -1 gives "…UNDO3".
     ''' </summary>
     Public Function UNDO_File(Optional Add As Integer = 0) As String
-        Return AppPaths.Paths.Temp & "UNDO" & (UNDO_CNT + Add)
+        Return AppPaths.Dirs.Snapshot_Dir & "UNDO" & (UNDO_CNT + Add)
     End Function
 
     ''' <summary>
@@ -203,16 +203,16 @@ Public Module M_UNDO
         F.IoEnum(OM, Nothing)
         F.IoEnum(PS.Modus, Nothing)
 
-        F.IoPoint(modul_paint.Screen.C)
-        F.IoPoint(modul_paint.Screen.S)
-        F.IoDouble(modul_paint.Screen.Z)
+        F.IoPoint(modul_paint.Screen.Center)
+        F.IoPoint(modul_paint.Screen.Shift)
+        F.IoDouble(modul_paint.Screen.ZoomLevel)
 
         F.IoString(TLS.Tool)
         F.IoString(TLS.ActivePs)
 
         F.IoPoint(Nullpunkt)
-        F.IoPoint(P_Ref)
-        F.IoPoint(P_Ref_DRW)
+        F.IoPoint(Transform.P_Ref)
+        F.IoPoint(Transform.P_Ref_DRW)
         F.IoDouble(mw.TS_DX)
         F.IoDouble(mw.TS_DY)
         F.IoDouble(mw.TS_DA)
@@ -261,7 +261,7 @@ Public Module M_UNDO
         F.IoEnum(GM, Nothing)
         F.IoEnum(PS.Modus, Nothing)
 
-        F.IoContourItems(TK)
+        F.IoContourItem(TK)
 
     End Sub
 

@@ -109,13 +109,13 @@ Public Class MachiningItem
     For I = 0 To K.Count - 1
       ' The finishing allowance moves every point towards the axis. Example: allowance 0.5 turns Y
       ' 8 into 7.5 and Y -8 into -7.5. Points with Y exactly 0 stay.
-      K.Points(I) += New Point4D(0, -Schlichtzugabe_Soll * Sign(K.Points(I).Y), 0, 0)
+      K.Points(I) += New Point4D(0, -Schlichtzugabe_Soll * mathematik.Sign(K.Points(I).Y), 0, 0)
     Next
     Dim STL As New HalfpipeCalculator
     ' Finishing falls back to the rough tool when no finish tool is set. The roughing call passes
     ' 10% of the tool diameter where finishing passes 0.
     HalfpipeRoughPaths = STL.Calc_Halfpipe(K, ToolRough, T_Stepover(ToolRough, 100, 1), T_D(ToolRough) * 0.1, HP_Hex_ST, HP_Hex_ED)
-    HalfpipeFinishPaths = STL.Calc_Halfpipe(K, Alt(ToolFinish, ToolRough), TLS.GV(ToolProperty.Step_Height, Alt(ToolFinish, ToolRough)), 0, HP_Hex_ST, HP_Hex_ED)
+    HalfpipeFinishPaths = STL.Calc_Halfpipe(K, Alt(ToolFinish, ToolRough), TLS.GetValueByName(ToolProperty.Step_Height, Alt(ToolFinish, ToolRough)), 0, HP_Hex_ST, HP_Hex_ED)
     ' The shift and rotation are undone only for the screen outline. The rough and finish path
     ' lists stay in the axis frame, and HP_Rotate converts them at output.
     K.T_Shift(MM.MinPoint.X, MM.MinPoint.Y + MM.Height / 2)
@@ -204,7 +204,7 @@ Public Class MachiningItem
     Dim HP_L As New Segment2(Double.MinValue) : For Each HA In AL
       Dim Count = 0
       For Each HK In KL
-        Dim Mirrored = Mirror(HA, HK)
+        Dim Mirrored = _Linie.Mirror(HA, HK)
         For Each L As Segment2 In KL
           Count.IncrementIfTrue(XY_Identisch(L, Mirrored, 0.001, False))
         Next
@@ -224,7 +224,7 @@ Public Class MachiningItem
     ' When fewer than 80% of edges match, more candidates are built from the mirror lines of
     ' equal-length edge pairs. Example: a score of 7 on 10 points gives 7 / 9, about 0.78, which
     ' triggers the search.
-    If NDEF(HP_L) OrElse HP_L.Tag_I / (MainContour.Count - 1) < 0.8 Then
+    If _Linie.NDEF(HP_L) OrElse HP_L.Tag_I / (MainContour.Count - 1) < 0.8 Then
       For Each L1 In KL
         For Each L2 In KL
           If L1 <> L2 AndAlso Ungefähr(L2D(L1), L2D(L2)) Then
@@ -285,7 +285,7 @@ Weiter:
   End Function
 
   Public Sub HP_Paint(G As Graphics)
-    Dim L = Senkrechte(HalfpipeAxis.Line_Old(0), HalfpipeAxis.First)
+    Dim L = _Linie.Senkrechte(HalfpipeAxis.Line_Old(0), HalfpipeAxis.First)
     Dim H = New LinearGradientBrush(PointToScreenF(L.Start), PointToScreenF(L.End),
                                     SelectColor(Selected, Color.LightSalmon.Color_Transparancy(200), Color.LightGray.Color_Transparancy(200)),
                                     SelectColor(Selected, Color_Rot.Color_Transparancy(200), Color.DimGray.Color_Transparancy(200)))
@@ -299,8 +299,8 @@ Weiter:
     ' its start and end along the axis.
     For I = 0 To HP_Hex_ST.Count - 1
       Dim L_ = New Segment2(Interp_P2D(L, HP_Hex_ST(I)), Interp_P2D(L, HP_Hex_ED(I)))
-      Draw_L(G, Offset(L_, HP_Hex_R(I)), Pen_Verythick_Blue, False)
-      Draw_L(G, Offset(L_, -HP_Hex_R(I)), Pen_Verythick_Blue, False)
+      Draw_L(G, _Linie.Offset(L_, HP_Hex_R(I)), Pen_Verythick_Blue, False)
+      Draw_L(G, _Linie.Offset(L_, -HP_Hex_R(I)), Pen_Verythick_Blue, False)
     Next
   End Sub
 
@@ -425,8 +425,8 @@ Weiter:
       .H(Carve_Zustellung_Override)
       .H(Carve_Is_Inlay)
       Dim l = .To_Str(8, False)
-      If Not File_Exists(AppPaths.SD.MPC & l) Then
-        Dim F As New BinaryFile(AppPaths.SD.MPC & l, False, False, False, True, False)
+      If Not File_Exists(AppPaths.Dirs.Snapshot_Dir & l) Then
+        Dim F As New BinaryFile(AppPaths.Dirs.Snapshot_Dir & l, False, False, False, True, False)
         Serialize(F, True)
         F.Close()
       End If
@@ -665,8 +665,8 @@ Weiter:
   ''' gives 9, 9.8, 10.
   ''' </summary>
   Sub Prog_IG()
-    Dim D = T_D(ToolRough), P = TLS.GV(ToolProperty.Pitch, ToolRough), S = CInt(TLS.GV(ToolProperty.TH_Starts, ToolRough)), FTH = TLS.GV(ToolProperty.TH_Finish, ToolRough)
-    Dim D1 = TLS.GV(ToolProperty.IT_D1, ToolRough), D2 = TLS.GV(ToolProperty.IT_D2, ToolRough)
+    Dim D = T_D(ToolRough), P = TLS.GetValueByName(ToolProperty.Pitch, ToolRough), S = CInt(TLS.GetValueByName(ToolProperty.TH_Starts, ToolRough)), FTH = TLS.GetValueByName(ToolProperty.TH_Finish, ToolRough)
+    Dim D1 = TLS.GetValueByName(ToolProperty.IT_D1, ToolRough), D2 = TLS.GetValueByName(ToolProperty.IT_D2, ToolRough)
     If D1 > D2 Then Swap(D1, D2)
     Dim R2 = D2 - FTH, D_M = D1
     ' GH is the thread length plus 0.5 and Segments the total helix angle. Example: GH 10.5 and
@@ -704,8 +704,8 @@ Weiter:
   ''' Approach and exit use the circle (D1 + D) / 2 + 0.1, outside the blank.
   ''' </summary>
   Sub Prog_AG()
-    Dim D = T_D(ToolRough), P = TLS.GV(ToolProperty.Pitch, ToolRough), S = CInt(TLS.GV(ToolProperty.TH_Starts, ToolRough)), FTH = TLS.GV(ToolProperty.TH_Finish, ToolRough)
-    Dim D1 = TLS.GV(ToolProperty.OT_D1, ToolRough), D2 = TLS.GV(ToolProperty.OT_D2, ToolRough)
+    Dim D = T_D(ToolRough), P = TLS.GetValueByName(ToolProperty.Pitch, ToolRough), S = CInt(TLS.GetValueByName(ToolProperty.TH_Starts, ToolRough)), FTH = TLS.GetValueByName(ToolProperty.TH_Finish, ToolRough)
+    Dim D1 = TLS.GetValueByName(ToolProperty.OT_D1, ToolRough), D2 = TLS.GetValueByName(ToolProperty.OT_D2, ToolRough)
     If D1 < D2 Then Swap(D1, D2)
     Dim R2 = D2 + FTH, D_M = D1
     Dim GH = Tiefe_Ist + 0.5, Segments = GH / P * 360
@@ -1001,7 +1001,7 @@ Weiter:
     L.Last.Last = True : L.Last.ZPosition = ED
     ' More than 25 levels triggers a warning, reported once while the DPP_Excessive flag stays
     ' set.
-    If L.Count > 25 AndAlso ReadInverseAndSet(Gcode.DPP_Excessive) Then MSG("MSG_DPP_Excessive", {Name, T, CStr(L.Count), D2S(ED - ST, Einstellungen.Length_Calleza, "", True, -1, False, False, ""), D2S(DPP, Einstellungen.Length_Calleza, "", True, -1, False, False, "")}, True)
+    If L.Count > 25 AndAlso ReadInverseAndSet(Gcode.DPP_Excessive) Then Dialogs.Show_Message("MSG_DPP_Excessive", {Name, T, CStr(L.Count), D2S(ED - ST, Einstellungen.Length_Calleza, "", True, -1, False, False, ""), D2S(DPP, Einstellungen.Length_Calleza, "", True, -1, False, False, "")}, True)
     Return L
   End Function
 
@@ -1051,7 +1051,7 @@ Weiter:
         Return Gcode.Get_Thickness + T_R2Z(T, T_Fasenabstand(T) + Fase, False, True, True, False)
       End If
     ElseIf T_Typ(T) = ToolType.Profil Then
-      Return Tiefe_Start + TLS.GV(ToolProperty.H_Cut, T)
+      Return Tiefe_Start + TLS.GetValueByName(ToolProperty.H_Cut, T)
     Else
       Return 0
     End If
@@ -1187,7 +1187,7 @@ Weiter:
     Gcode.After_Down(ToolRough)
     KTD_Start(D1, ToolRough)
     While Z2 > Z1
-      Bogenüberleitung(Startpunkt, Min(Double_Extensions.Pre_Inc(D1, Step_), D2), Double_Extensions.Pre_Dec(Z2, Math.Abs(Steigung)))
+      Bogenüberleitung(Startpunkt, Min(IntHelper.Pre_Inc(D1, Step_), D2), IntHelper.Pre_Dec(Z2, Math.Abs(Steigung)))
     End While
   End Sub
 
@@ -1262,7 +1262,7 @@ Weiter:
         ' Peck counts levels per retract. After that many levels the tool retracts to brake height
         ' above the start, except on the last level. Otherwise it backs off DPP / 10, clamped to
         ' 0.05 to 0.2.
-        Dim Peck = CInt(TLS.GV(ToolProperty.Peck, T)), Peck_ = Peck
+        Dim Peck = CInt(TLS.GetValueByName(ToolProperty.Peck, T)), Peck_ = Peck
         KTD_Start(0, T)
         For Each Tiefe In Z_Levels(T, Schlichten, True, -1)
           If Peck_ = Peck Then .Eintauchen(Tiefe) Else .LinearMoveZ(Tiefe.ZPosition, False)
@@ -1285,7 +1285,7 @@ Weiter:
     ' angle below 90 it becomes circumference × Tan(angle), clamped from 0.05 to that value.
     Dim Slice = Min(SelectDouble(T_Wirbeln(T), T_Wirbel_Stepover(T), T_DPP(T, Schlichten, False)), Zustellimit)
     If T_Plunge_Angle(T) < 90 AndAlso Not Schlichten Then Slice = Clamp(R * 2 * Math.PI * Tan(T_Plunge_Angle(T)), 0.05, Slice)
-    Slice = Slice * Sign(Diff)
+    Slice = Slice * mathematik.Sign(Diff)
     For I = 1 To Math.Floor(Diff / Slice) : Gcode.G23_Kreis(P, R, 360, Not Einstellungen.Gleichlauf, Gcode.Pos.Z + Slice, False, Double.MinValue) : Next
     ' Mod binds looser than /, so Num is the fraction of a turn left. With a 180° limit the last
     ' move is a half turn when Num ≤ 0.5, else a full turn. With limit 0 it is exactly Num × 360°.
@@ -1329,7 +1329,7 @@ Weiter:
       Dim L As New Segment2(Startpunkt, Gcode.Pos), L2 = L2D(L)
       Gcode.ArcMove(Interp_P2D(L, L2 + R / 2), Interp_P2D(L, L2 + R), Einstellungen.Gleichlauf, Tiefe_End() - R / 8, True)
     Else
-      Dim R = Min(T_R(T), A2D(Gcode.Pos, Startpunkt))
+      Dim R = Min(T_R(T), Distance2D(Gcode.Pos, Startpunkt))
       Dim L As New Segment2(Gcode.Pos, Startpunkt)
       Dim M = Interp_P2D(L, R / 2), P2 = Winkel_Abstand(M, Winkel(L) + 90 * SelectDouble(Einstellungen.Gleichlauf, -1, 1), R / 2)
       Gcode.ArcMove(M, P2, Not Einstellungen.Gleichlauf, Tiefe_End() - R / 8, True)
@@ -1413,8 +1413,8 @@ Weiter:
     Fasenseiten = New List(Of Boolean)
     ' True is the top side and False the bottom side. Top-bottom tools choose sides by their
     ' flags, and other tools cut only the top.
-    If T_Typ(T) <> ToolType.Obenunten OrElse TLS.GV(ToolProperty.TDT, T) = 1 Then Fasenseiten.Add(True)
-    If T_Typ(T) = ToolType.Obenunten AndAlso TLS.GV(ToolProperty.TDD, T) = 1 Then Fasenseiten.Add(False)
+    If T_Typ(T) <> ToolType.Obenunten OrElse TLS.GetValueByName(ToolProperty.TDT, T) = 1 Then Fasenseiten.Add(True)
+    If T_Typ(T) = ToolType.Obenunten AndAlso TLS.GetValueByName(ToolProperty.TDD, T) = 1 Then Fasenseiten.Add(False)
   End Function
 
   Sub Prog_Bohrloch_Fase(T As String)
@@ -1454,7 +1454,7 @@ Weiter:
   Private Sub Prog_Carve(T As String, Schlichten As Boolean)
     If Selected Then Exit Sub
     Dim K = OBJ.List_Compatible_Carves(Me)
-    If Not Schlichten AndAlso K.Any(Function(x) x.Carve_Req_Räumen) Then
+    If Not Schlichten AndAlso K.Any(Function(x) x.Carve_Requires_Räumen) Then
       Dim MT As New MultiToolClearing(K)
       MT.Prog(ToolRough)
     End If
@@ -1488,8 +1488,8 @@ Weiter:
   Private Function Next_Carve(L As List(Of Contour2)) As Contour2
     Dim XX = Double.MaxValue : Dim YY As Contour2 = Nothing
     For Each K In L
-      AssignMinIf(A2D(Gcode.Pos_DEF, K.First), XX, YY, K)
-      AssignMinIf(A2D(Gcode.Pos_DEF, K.Last), XX, YY, K)
+      AssignMinIf(Distance2D(Gcode.Pos_DEF, K.First), XX, YY, K)
+      AssignMinIf(Distance2D(Gcode.Pos_DEF, K.Last), XX, YY, K)
     Next
     If YY Is Nothing Then Return Nothing
     L.Remove(YY)
@@ -1528,7 +1528,7 @@ Weiter:
           ' stepover and 5 are kept, so a path is not split for a short overlap.
           Dim J = I : Dim AW2 As Double = 0 : Do While J < INDEX_Y AndAlso KX(J) : AW2 += K.Line_Old(J).L2D : J += 1 : Loop
           If AW2 < AW1 Then
-            For Y = I To J : KX(Y) = False : Next
+            For YI = I To J : KX(YI) = False : Next
           End If
           I = J
         End If
@@ -1548,15 +1548,15 @@ Weiter:
     For I = K1.Count - 1 To 0 Step -1
       Dim KA = K1(I)
       Dim AW2 = Max(KA.First.R, KA.Last.R)
-      For Each KB In K2
+      For Each KB2 In K2
         Dim KU As Contour2 = Nothing
-        If KB.Abstand(KA.Last, AW2) < AW2 * 0.05 Then KU = KA.Umdrehen
-        If KB.Abstand(KA.First, AW2) < AW2 * 0.05 Then KU = KA
+        If KB2.Abstand(KA.Last, AW2) < AW2 * 0.05 Then KU = KA.Umdrehen
+        If KB2.Abstand(KA.First, AW2) < AW2 * 0.05 Then KU = KA
         If KU IsNot Nothing Then
           ' An open piece gets its reverse appended, so it is cut out and back and the long path
           ' continues from where it left.
-          If A2D(KU.First, KU.Last) > AW2 * 0.05 Then KU.Add(KU.Umdrehen)
-          KB.Insert(KB.Nearest_P_IDX(KU.First), KU)
+          If Distance2D(KU.First, KU.Last) > AW2 * 0.05 Then KU.Add(KU.Umdrehen)
+          KB2.Insert(KB2.Nearest_P_IDX(KU.First), KU)
           K1.RemoveAt(I) : GoTo NextK
         End If
       Next
@@ -1799,15 +1799,15 @@ NextK:
 
   Private Function Kreisabstand(Mitte As Point4D, Radius As Double, P As Point4D) As Double
     ' Both the centre and the rim count as near.
-    Return Min(A2D(Mitte, P), Math.Abs(A2D(Mitte, P) - Radius))
+    Return Min(Distance2D(Mitte, P), Math.Abs(Distance2D(Mitte, P) - Radius))
   End Function
 
   Function Abstand(P As Point4D, Optional Vorfilterabstand As Double = Double.MaxValue) As Double
     Select Case Kind
       Case SelectionKind.Drill, SelectionKind.Marker : Return Kreisabstand(MainContour.First, T_R(ToolRough), P)
       Case SelectionKind.Circular_Pocket : Return Kreisabstand(MainContour.First, Durchmesser / 2, P)
-      Case SelectionKind.Thread : If Innengewinde Then Return Kreisabstand(MainContour.First, TLS.GV(ToolProperty.IT_D2, ToolRough) / 2, P)
-        Return Kreisabstand(MainContour.First, TLS.GV(ToolProperty.OT_D2, ToolRough) / 2, P)
+      Case SelectionKind.Thread : If Innengewinde Then Return Kreisabstand(MainContour.First, TLS.GetValueByName(ToolProperty.IT_D2, ToolRough) / 2, P)
+        Return Kreisabstand(MainContour.First, TLS.GetValueByName(ToolProperty.OT_D2, ToolRough) / 2, P)
       Case SelectionKind.Part, SelectionKind.Hole, SelectionKind.Engraving : Return Min(OffsetContour.Abstand(P, Vorfilterabstand), HalfpipeAxis.Abstand(P, Vorfilterabstand))
       Case SelectionKind.Carve : Return Min(OffsetContour.Abstand(P, Vorfilterabstand), MainContour.Abstand(P, Vorfilterabstand))
       Case SelectionKind.STL_Selected_Area, SelectionKind.STL_Deselected_Area : Return MainContour.Abstand(P, Vorfilterabstand)
@@ -1823,7 +1823,7 @@ NextK:
       Case SelectionKind.Engraving : Return New c_Anfahrinfo(Me, P, Startpunkt, OffsetContour.Last)
       Case SelectionKind.Carve
         ' The carve is reversed in place so its last point is the end nearer P.
-        If A2D(OffsetContour.Last, P) < A2D(OffsetContour.First, P) Then OffsetContour = OffsetContour.Umdrehen
+        If Distance2D(OffsetContour.Last, P) < Distance2D(OffsetContour.First, P) Then OffsetContour = OffsetContour.Umdrehen
         Return New c_Anfahrinfo(Me, P, Startpunkt, OffsetContour.Last)
       Case SelectionKind.Part, SelectionKind.Hole
         If RoughSegments(0).Count = 0 Then Return New c_Anfahrinfo(Me, P, Nothing, Nothing)
@@ -1852,9 +1852,9 @@ NextK:
 
   Function Gewinde_Paint_Durchmesser(D1 As Boolean) As Double
     If Innengewinde Then
-      If D1 Then Return TLS.GV(ToolProperty.IT_D1, ToolRough) Else Return TLS.GV(ToolProperty.IT_D2, ToolRough)
+      If D1 Then Return TLS.GetValueByName(ToolProperty.IT_D1, ToolRough) Else Return TLS.GetValueByName(ToolProperty.IT_D2, ToolRough)
     ElseIf Not Innengewinde Then
-      If D1 Then Return TLS.GV(ToolProperty.OT_D1, ToolRough) Else Return TLS.GV(ToolProperty.OT_D2, ToolRough)
+      If D1 Then Return TLS.GetValueByName(ToolProperty.OT_D1, ToolRough) Else Return TLS.GetValueByName(ToolProperty.OT_D2, ToolRough)
     End If
   End Function
 
@@ -1964,7 +1964,7 @@ Ganz_Raus:
     ' while even and odd keep their roles.
     If ConnectionTabs.Count > 0 AndAlso Kind <> SelectionKind.Engraving Then
       Dim MinL As Double = Double.MaxValue : Dim Index As Integer = 0
-      For I = 0 To BL.Count - 1 Step 2 : AssignMinIf(A2D(BL(I).First, ConnectionTabs.First), MinL, Index, I) : Next
+      For I = 0 To BL.Count - 1 Step 2 : AssignMinIf(Distance2D(BL(I).First, ConnectionTabs.First), MinL, Index, I) : Next
       If Index <> 0 Then
         Dim LX As New List(Of _Bogenkontur)
         For I = Index To BL.Count - 1 : LX.Add(BL(I)) : Next
@@ -2007,7 +2007,7 @@ Ganz_Raus:
       If P_Min.Z = 0 Then 'Nur Tangential
         ' The centre stops the tool radius short of the corner. Example: corner 4 away, radius 3
         ' gives 0.25 along from P2.
-        K.Insert(IDX + 1, Interp_2D(New Segment2(P2, P1), 1 - R / A2D(P1, P2)))
+        K.Insert(IDX + 1, Interp_2D(New Segment2(P2, P1), 1 - R / Distance2D(P1, P2)))
       Else 'Tangential mit senkrecht
         Dim W = Winkel(P2, K.PointAtCyclic(IDX - 1))
         Dim Kx = New Contour2
@@ -2024,7 +2024,7 @@ Ganz_Raus:
     If Not Freifräsbar() Then Exit Sub
     Dim P1 = MainContour.Nearest_P(P)
     Dim P2 = MainContour.Nearest_Coordinate(P, True)
-    If Not Click_OK(A2D(P2, P)) OrElse A2D(P1, P2) > T_D("") Then Exit Sub
+    If Not Click_OK(Distance2D(P2, P)) OrElse Distance2D(P1, P2) > T_D("") Then Exit Sub
     UNDO_ADD(UndoType.OBJ, "Freifräsung")
     Dim I = MainContour.Nearest_P_IDX(P)
     For J = 0 To Freifräspunkte.CNT
@@ -2073,7 +2073,7 @@ Do_Repaint:
             For I = 1 To MainContour.CNT
               Dim LB = MainContour.Line_DIR(PX + I * X, X)
               If LB.L2D > A1 / 2 AndAlso Mathematik.Abs(Winkeldifferenz(LA, LB)).IsWithinPercent(90, 0.1) Then
-                LA.End = Geradenschnitt(LA, LB)
+                LA.End = _Linie.Geradenschnitt(LA, LB)
                 If LA.L2D.IsWithinPercent(A1, 0.01) Then
                   Markierlinien.Add(New Segment2(Change_R(LA.Start, 1), Interp_P2D(LA, LA.L2D + SA)))
                   Dim Verschiebung = Interp_P2D(LA, SA) - LA.Start

@@ -1,3 +1,4 @@
+Imports Calleza.ControlFields
 Namespace Calleza
 Partial Public Class MainWindow
     Inherits Form
@@ -121,11 +122,11 @@ Partial Public Class MainWindow
                 OBJ.Select_Nearest(Maus.Start)
             End If
 
-            If Any_Selected() Then
-                Get_P_Ref()
+            If Transform.Any_Selected() Then
+                Transform.Get_P_Ref()
                 ' Keeps the selecting click from moving the objects until the drag threshold is
                 ' passed.
-                Wait_Large_Mouse_Move = True
+                Transform.Wait_Large_Mouse_Move = True
                 Cursor = Cursor_Move_XY
             Else
                 Transform.Reset()
@@ -158,23 +159,23 @@ Partial Public Class MainWindow
         End If
 
         OBJ.Select_Nearest(Maus.Start)
-        Get_P_Ref()
+        Transform.Get_P_Ref()
         PS.Modus = SnapMode.Auto
         Update_MW(RenderQuality.Overlay)
     End Sub
 
     Private Sub T_Move_Mouse_L_Move()
         If KEY_SHIFT() Then Exit Sub
-        If Wait_Large_Mouse_Move Then
+        If Transform.Wait_Large_Mouse_Move Then
             ' A drag must cover 20 screen units before anything moves, so the click that picked
             ' the selection does not shift it.
             If SCR_Dist(VEC_L(Delta(Maus))) < 20 Then Exit Sub
-            Wait_Large_Mouse_Move = False
+            Transform.Wait_Large_Mouse_Move = False
         End If
 
 
         If Cursor = Cursor_Rotate Then
-            Dim DA As Double = Winkel(P_Ref, Maus.End) - Winkel(P_Ref, Maus.Start)
+            Dim DA As Double = Winkel(Transform.P_Ref, Maus.End) - Winkel(Transform.P_Ref, Maus.Start)
             If MW_CHK_T_Grid_Align.Checked Then DA = Runden(DA, 15)
             T_Shift(Da:=DA)
             ' Maus.Start only advances when a step was applied. With grid align, small rotations then
@@ -189,9 +190,9 @@ Partial Public Class MainWindow
 
         ' Within 30 screen units of the reference point, the delta comes from the snap point PS.SnapPoint,
         ' so the reference point lands exactly on it.
-        If SCR_Dist(Distance2D(P_Ref, Maus.End)) < 30 Then
-            DX = PS.SnapPoint.X - P_Ref.X
-            DY = PS.SnapPoint.Y - P_Ref.Y
+        If SCR_Dist(Distance2D(Transform.P_Ref, Maus.End)) < 30 Then
+            DX = PS.SnapPoint.X - Transform.P_Ref.X
+            DY = PS.SnapPoint.Y - Transform.P_Ref.Y
 
         ElseIf MW_CHK_T_Grid_Align.Checked Then
             ' A grid value of 0 falls back to rounding with step 1.
@@ -230,8 +231,8 @@ Partial Public Class MainWindow
     Private Sub T_Scale_Mouse_L_Move()
         ' The scale factor is the ratio of the new distance to the old one. For example, F = 10
         ' and N = 12 gives 1.2, and F = 0 gives 1, which avoids a division by zero.
-        Dim F = Distance2D(P_Ref, Maus.Start) ' Abstand zum bezugspunkt wird als fakto für Skalierung ausgewertet
-        Dim N = Distance2D(P_Ref, Maus.End)
+        Dim F = Distance2D(Transform.P_Ref, Maus.Start) ' Abstand zum bezugspunkt wird als fakto für Skalierung ausgewertet
+        Dim N = Distance2D(Transform.P_Ref, Maus.End)
 
         T_Scale(SelectDouble(F > 0, N / F, 1), Nothing)
 
@@ -240,7 +241,7 @@ Partial Public Class MainWindow
 
     Private Sub T_Tile_Mouse_L_Move()
 
-        Dim V = OBJ.Get_Bereich(True, CType(-1, SelectionKind), False).MI
+        Dim V = OBJ.Get_Bereich(True, CType(-1, SelectionKind), False).MinPoint
 
         ' The axis whose mouse distance to the minimum corner is smaller has its tile count
         ' changed.
@@ -265,7 +266,7 @@ Partial Public Class MainWindow
         ' A zero delta does nothing unless an undo step is requested.
         If DX = 0 AndAlso DY = 0 AndAlso DA = 0 AndAlso Not Undo Then Exit Sub
 
-        If Not Any_Selected() Then
+        If Not Transform.Any_Selected() Then
             Transform.Reset()
             Exit Sub
         End If
@@ -292,20 +293,20 @@ Partial Public Class MainWindow
         If DX <> 0 OrElse DY <> 0 Then
             OBJ.Shift_Selected(DX, DY)
             DXF.Shift_Selected(DX, DY)
-            Rahmen.T_Shift(DX, DY)
+            Transform.Rahmen.T_Shift(DX, DY)
 
             ' P_Ref moves with the selection, so later rotations and snap distances stay centred
             ' on it.
-            P_Ref += New Point4D(DX, DY, 0, 0)
+            Transform.P_Ref += New Point4D(DX, DY, 0, 0)
         End If
 
         If DA Then
-            Dim R As New Rotation2D(DA, P_Ref)
+            Dim R As New Rotation2D(DA, Transform.P_Ref)
             OBJ.Rotate_Selected(R)
             DXF.Rotate_Selected(R)
-            Rahmen.T_Rotate(R)
+            Transform.Rahmen.T_Rotate(R)
 
-            R.RotateInPlace(P_Ref)
+            R.RotateInPlace(Transform.P_Ref)
         End If
 
         If DXF.Count_Selected() Then DXF.Dirty = True
@@ -346,7 +347,7 @@ Partial Public Class MainWindow
         If [L].C = 1 AndAlso [L].S <> "" Then U(C, -1, -1, -1, -1, TriState.UseDefault, TriState.UseDefault, Nothing, Color.Black, [L].S)
     End Sub
 
-    Private Sub Set_UD(ByRef L As SelectionState, C As NumericBox, NA As Boolean)
+    Private Sub Set_UD(ByRef L As SelectionState, C As SteppedNumberBox, NA As Boolean)
         ' Not applicable skips the limits and the value.
         If NA Then
             C.Override_Text(Ü("NOT_APPLICABLE", Nothing))

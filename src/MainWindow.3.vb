@@ -212,7 +212,7 @@ Partial Public Class MainWindow
                             ' with any other tool type keep their Tiefe_Soll.
                             If T_Typ(alt.ToolRough, False) = ToolType.Profil Then
 
-                                alt.Tiefe_Soll = TLS.GV(ToolProperty.H_Cut, alt.ToolRough)
+                                alt.Tiefe_Soll = TLS.GetValueByName(ToolProperty.H_Cut, alt.ToolRough)
 
                             End If
 
@@ -247,7 +247,7 @@ Partial Public Class MainWindow
 
                     ' AndAlso keeps DLG_Open from being shown unless the name matched. When the
                     ' dialog is cancelled, nothing below runs.
-                    If .Gleich(Str_Gen.Decode(New Integer() {158, 199, 546, 588, 658, 831, 199, 446, 851, 166, 229})) AndAlso DLG_Open(FileFormat.Calleza, AppPaths.Folders.Project, "", Nothing, False) Then
+                    If .Gleich(Str_Gen.Decode(New Integer() {158, 199, 546, 588, 658, 831, 199, 446, 851, 166, 229})) AndAlso DLG_Open(FileFormat.Calleza, AppPaths.Dirs.Workingdir, "", Nothing, False) Then
 
                         ' Opening a project clears the undo history. Importing a drawing at 227
                         ' records an undo step instead.
@@ -256,14 +256,14 @@ Partial Public Class MainWindow
 
                     End If
 
-                    If .Gleich(Str_Gen.Decode(New Integer() {158, 199, 546, 588, 658, 831, 199, 227, 497, 33, 272, 366, 428})) AndAlso DLG_Open(FileFormat.Drawings, AppPaths.Folders.Project, Str_Gen.Decode(New Integer() {10, 118, 345, 433, 797, 864}), Nothing, False) Then
+                    If .Gleich(Str_Gen.Decode(New Integer() {158, 199, 546, 588, 658, 831, 199, 227, 497, 33, 272, 366, 428})) AndAlso DLG_Open(FileFormat.Drawings, AppPaths.Dirs.Workingdir, Str_Gen.Decode(New Integer() {10, 118, 345, 433, 797, 864}), Nothing, False) Then
 
                         UNDO_ADD(UndoType.ALL, Str_Gen.Decode(New Integer() {533, 568, 760, 885, 937, 47, 73, 258, 450, 497, 33, 272, 366, 428}))
                         Open_File(D_Open.FileName, True, False, True, False)
 
                     End If
 
-                    If .Gleich(Str_Gen.Decode(New Integer() {158, 199, 546, 588, 658, 831, 199, 357, 559, 563})) AndAlso DLG_Open(FileFormat.Calleza, AppPaths.Folders.Project, "", Nothing, True) Then
+                    If .Gleich(Str_Gen.Decode(New Integer() {158, 199, 546, 588, 658, 831, 199, 357, 559, 563})) AndAlso DLG_Open(FileFormat.Calleza, AppPaths.Dirs.Workingdir, "", Nothing, True) Then
 
                         UNDO_ADD(UndoType.ALL, Str_Gen.Decode(New Integer() {37, 128, 192, 273, 314, 318, 559, 563}))
 
@@ -290,7 +290,7 @@ Partial Public Class MainWindow
 
                     If .Gleich(Str_Gen.Decode(New Integer() {158, 199, 546, 588, 658, 831, 199, 377, 598, 112, 605, 990, 182, 249, 336})) Then
 
-                        DXF.Export(AppPaths.Files.DXF_Path, True)
+                        DXF.Export(AppPaths.Files.DXF_Edit_File, True)
 
                     End If
 
@@ -479,7 +479,7 @@ Partial Public Class MainWindow
 
                     End If
 
-                    If .Gleich(Str_Gen.Decode(New Integer() {158, 199, 546, 588, 658, 831, 199, 350, 640, 795, 864, 132, 166, 366, 428, 431, 446, 851, 166, 229})) AndAlso DLG_Open(FileFormat.E12, AppPaths.Folders.E12, "", Nothing, False) Then
+                    If .Gleich(Str_Gen.Decode(New Integer() {158, 199, 546, 588, 658, 831, 199, 350, 640, 795, 864, 132, 166, 366, 428, 431, 446, 851, 166, 229})) AndAlso DLG_Open(FileFormat.E12, AppPaths.Dirs.Workingdir, "", Nothing, False) Then
 
                         UNDO_CLR()
                         Open_File(D_Open.FileName, False, False, False, False)
@@ -619,8 +619,8 @@ Partial Public Class MainWindow
                         ' take their file paths.
                         Setup_CAM(AppPaths.Files.CAM_Path, False, "")
                         State_CAM(False)
-                        Standards.OS(CStr(AppPaths.Files.StandardsPath()), False)
-                        PP.OS(AppPaths.Files.PP_Path, False, "")
+                        Standards.OS(CStr(AppPaths.Files.ModeDir()), False)
+                        PP.ReadWriteSettings(AppPaths.Files.PP_Path, False, "")
                         Zipper.Zip_Settings()
 
                     End If
@@ -641,15 +641,15 @@ Partial Public Class MainWindow
 
                         ' The entered text is trimmed before it is passed to Activate, so stray
                         ' spaces around a pasted key do not reach it.
-                        Globale_Variablen.Licensing.Activate(Prompts.Ask(Str_Gen.Decode(New Integer() {158, 326, 332, 634, 907, 1006, 250, 379, 726, 16, 198}), "", Nothing).Trim())
+                        Lizenz.Lizenz_Eingabe(Dialogs.Ask_Text(Str_Gen.Decode(New Integer() {158, 326, 332, 634, 907, 1006, 250, 379, 726, 16, 198}), "", Nothing).Trim())
 
                     End If
 
                     If .Gleich(Str_Gen.Decode(New Integer() {158, 199, 546, 588, 658, 831, 199, 304, 995, 345, 804})) Then
 
-                        ' The address is built from WebLinks.Base, a fixed path and the current
+                        ' The address is built from Web.Web_Page, a fixed path and the current
                         ' language code Sprache_Basis.LNG.
-                        WebLinks.Open(WebLinks.Base & Str_Gen.Decode(New Integer() {212, 249, 570, 658, 763, 859, 889, 970, 117, 396}) & Sprache_Basis.LNG & Str_Gen.Decode(New Integer() {128, 650, 995, 345, 804}))
+                        Web.Browse(Web.Web_Page & Str_Gen.Decode(New Integer() {212, 249, 570, 658, 763, 859, 889, 970, 117, 396}) & Sprache_Basis.LNG & Str_Gen.Decode(New Integer() {128, 650, 995, 345, 804}))
 
                     End If
 
@@ -658,7 +658,7 @@ Partial Public Class MainWindow
                         ' This edit records an undo step of type MIN rather than OBJ or ALL.
                         UNDO_ADD(UndoType.MIN, Str_Gen.Decode(New Integer() {279, 295, 640, 760, 855, 970, 997, 1019, 173, 287, 535, 763, 30}))
 
-                        TLS.PS = e.Tag_S
+                        TLS.ActivePs = e.Tag_S
 
                     End If
 
@@ -832,7 +832,7 @@ Partial Public Class MainWindow
                                 ' empty string, TriState.UseDefault or -1, as in the calls below.
                                 TXT.Format(e.TXT, TriState.UseDefault, TriState.UseDefault, -1)
                                 If e.TXT.Gleich(Str_Gen.Decode(New Integer() {56, 215, 287, 386, 480, 593, 855, 940, 145, 405, 760, 795, 864, 378, 558})) AndAlso ReadInverseAndSet(Braille_MSG) Then
-                                    Prompts.Show(Str_Gen.Decode(New Integer() {364, 405, 760, 795, 864, 378, 558, 991, 112, 326, 332}), Nothing, True)
+                                    Dialogs.Show_Message(Str_Gen.Decode(New Integer() {364, 405, 760, 795, 864, 378, 558, 991, 112, 326, 332}), Nothing, True)
                                 End If
 
                             Case Str_Gen.Decode(New Integer() {364, 733, 872, 970})

@@ -176,7 +176,7 @@ Partial Public Class MainWindow
                 Dim P As _Punkt.Point4D = PS.SnapPoint - TXT.Referenzpunkt
 
                 TXT.K_Base.Shift_Me(P)
-                TXT.K.Shift_Me(P)
+                TXT.Contour.Shift_Me(P)
                 TXT.Update(True)
                 Maus.Start = PS.SnapPoint
 
@@ -186,8 +186,8 @@ Partial Public Class MainWindow
                 If III <> -1 Then
                     ' The selection grows towards the pointer. Both lines can fire in one move
                     ' when III lies between Sel_ST and Sel_EN.
-                    If III > TXT.Sel_ST AndAlso SetIfDifferent(TXT.Sel_EN, III) Then Neuzeichnen(RenderQuality.Normal, "")
-                    If III < TXT.Sel_EN AndAlso SetIfDifferent(TXT.Sel_ST, III) Then Neuzeichnen(RenderQuality.Normal, "")
+                    If III > TXT.SelectionStart AndAlso SetIfDifferent(TXT.SelectionEnd, III) Then Neuzeichnen(RenderQuality.Normal, "")
+                    If III < TXT.SelectionEnd AndAlso SetIfDifferent(TXT.SelectionStart, III) Then Neuzeichnen(RenderQuality.Normal, "")
                 End If
 
             End If
@@ -226,7 +226,7 @@ Partial Public Class MainWindow
         End If
     End Sub
     Private Sub Text_Maus_Up()
-        If TransformMode = ToolMode.Edit Then TXT.Set_Cursor(TXT.Sel_EN, True)
+        If TransformMode = ToolMode.Edit Then TXT.Set_Cursor(TXT.SelectionEnd, True)
         If IsInArray(TransformMode, New [Enum]() {ToolMode.Start, ToolMode.Border}) Then OBJ.Click(True)
         MW_Anzeige.Focus() : PS.Modus = SnapMode.None
     End Sub
@@ -398,7 +398,7 @@ Partial Public Class MainWindow
             T_DXF_Edit.Stop()
             If DXF_Edit_Process Is Nothing Then Exit Sub
             If DXF_Edit_Process.HasExited Then
-                If File_Exists(AppPaths.Paths.DXF_Edit_File) Then Open_File(AppPaths.Paths.DXF_Edit_File, True, False, True, False)
+                If File_Exists(AppPaths.Files.DXF_Edit_File) Then Open_File(AppPaths.Files.DXF_Edit_File, True, False, True, False)
             Else
                 T_DXF_Edit.Start()
             End If

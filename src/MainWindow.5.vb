@@ -77,7 +77,7 @@ Partial Public Class MainWindow
     End Sub
 
     Sub Update_License_Menu() ' MW_MNU_Lizenz
-        MW_MNU_Lizenz.Text = License_Info.Menu_Text()
+        MW_MNU_Lizenz.Text = Lizenz.Lizenz_Str()
     End Sub
 
     Sub Set_Caption(ByVal Datei As String)
@@ -114,9 +114,9 @@ Partial Public Class MainWindow
     End Sub
 
 
-    Sub T_Scale(ByVal V As Double, Optional NO As NumericBox = Nothing)
+    Sub T_Scale(ByVal V As Double, Optional NO As SteppedNumberBox = Nothing)
 
-        For Each NC As NumericBox In {MW_UD_T_Scale_Width, MW_UD_T_Scale_Height, MW_UD_T_Scale_Faktor}
+        For Each NC As SteppedNumberBox In {MW_UD_T_Scale_Width, MW_UD_T_Scale_Height, MW_UD_T_Scale_Faktor}
             ' The box that triggered the scale already shows its new value and is skipped. With V
             ' = 2, a width of 10 becomes 20.
             If NC IsNot NO Then NC.Value *= V
@@ -133,7 +133,7 @@ Partial Public Class MainWindow
 
     Sub T_Tile(Optional ByVal TMP As Boolean = True)
 
-        Del_Temp()
+        Transform.Del_Temp()
 
         If T_Tile_Modus = TileMode.Tile_R Then
             ' Spreading the copies over a full turn makes 6 copies give an angle of 60 between
@@ -171,24 +171,24 @@ Partial Public Class MainWindow
 
     Sub T_Stamp(ByVal TMP As Boolean)
 
-        If Schritt = 0 Then Exit Sub
+        If Transform.Schritt = 0 Then Exit Sub
 
-        Del_Temp()
+        Transform.Del_Temp()
         If Not TMP Then UNDO_ADD(UndoType.ALL, "T_Stamp")
 
         Dim Z As Double = MW_UD_T_Stamp_Angle.Value
         ' Holding Shift resets the running angle and uses the suggested angle instead.
-        If KEY_SHIFT() Then Winkel = 0 : Z = Winkelvorschlag
+        If KEY_SHIFT() Then Transform.Winkel = 0 : Z = Transform.Winkelvorschlag
 
         ' With Winkel = 30 and Z = 15 the stamp is placed at 45. The DXF copy gets the negated
         ' angle.
-        OBJ.Stamp(PS.SnapPoint, TMP, Winkel + Z)
-        DXF.Tile(1, 1, PS.SnapPoint.X - P_Ref.X, PS.SnapPoint.Y - P_Ref.Y, -Winkel - Z)
+        OBJ.Stamp(PS.SnapPoint, TMP, Transform.Winkel + Z)
+        DXF.Tile(1, 1, PS.SnapPoint.X - Transform.P_Ref.X, PS.SnapPoint.Y - Transform.P_Ref.Y, -Transform.Winkel - Z)
 
         ' Winkel adds up only on a real stamp. Preview calls leave it unchanged, so the next stamp
         ' continues from the last one placed.
         If Not TMP Then
-            Winkel += Z
+            Transform.Winkel += Z
             DXF.TMP_Confirm()
         End If
 

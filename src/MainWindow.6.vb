@@ -1,3 +1,4 @@
+Imports Calleza.ControlFields
 Imports System.Runtime.InteropServices
 Imports System.Security.Cryptography
 Imports System.IO.Compression
@@ -135,16 +136,16 @@ Partial Class MainWindow
 
                 ' The move and scale panels dock under MW_BTN_SM_OBJ and appear only with a
                 ' selection.
-                If CurrentMode = MachiningOperation.T_Move AndAlso Any_Selected() Then
+                If CurrentMode = MachiningOperation.T_Move AndAlso Transform.Any_Selected() Then
                     Grid_Layout(MW_PNL_Move, "RS")
                     U(MW_PNL_Move, Dock_X(MW_BTN_SM_OBJ), Dock_Y(MW_BTN_SM_OBJ))
                 End If
-                If CurrentMode = MachiningOperation.T_Scale AndAlso Any_Selected() Then
+                If CurrentMode = MachiningOperation.T_Scale AndAlso Transform.Any_Selected() Then
                     Grid_Layout(MW_PNL_Scale, "RS")
                     U(MW_PNL_Scale, Dock_X(MW_BTN_SM_OBJ), Dock_Y(MW_BTN_SM_OBJ))
                 End If
 
-                If CurrentMode = MachiningOperation.T_Tile AndAlso Any_Selected Then Stack_BTNs(New ImageButton() {MW_BTN_T_Tile_XY, MW_BTN_T_Tile_R}, Dock_X(Dock_CTRL), Dock_Y(Dock_CTRL), T_Tile_Modus, Limit_Y)
+                If CurrentMode = MachiningOperation.T_Tile AndAlso Transform.Any_Selected Then Stack_BTNs(New ImageButton() {MW_BTN_T_Tile_XY, MW_BTN_T_Tile_R}, Dock_X(Dock_CTRL), Dock_Y(Dock_CTRL), T_Tile_Modus, Limit_Y)
 
                 '-Punktselektion, Kontrollkästchen
 
@@ -157,7 +158,7 @@ Partial Class MainWindow
                 End If
 
 
-                If CurrentMode = MachiningOperation.T_Tile AndAlso Any_Selected Then
+                If CurrentMode = MachiningOperation.T_Tile AndAlso Transform.Any_Selected Then
                     If T_Tile_Modus = TileMode.None OrElse Arbeitsschritt = 1 Then
                         ' Tile_XY hides entries 3 and 4 of the layout, and every other tile mode
                         ' hides entries 1 and 2.
@@ -168,7 +169,7 @@ Partial Class MainWindow
                 End If
 
 
-                If IsInArray(CurrentMode, MachiningOperation.T_Stamp, MachiningOperation.Paste) AndAlso Any_Selected() Then
+                If IsInArray(CurrentMode, MachiningOperation.T_Stamp, MachiningOperation.Paste) AndAlso Transform.Any_Selected() Then
                     Grid_Layout(MW_PNL_Stamp, "RS")
                     ' Uses MW_BTN_PS_Auto.Top, so this must follow the point selection stack
                     ' above.
@@ -191,7 +192,7 @@ Partial Class MainWindow
                 If CurrentMode = MachiningOperation.Text AndAlso TXT IsNot Nothing Then
 
                     ' The fields are filled from TXT before the panels are laid out.
-                    MW_LST_Text_Font.Set_Tag_S(TXT.FNT)
+                    MW_LST_Text_Font.Set_Tag_S(TXT.FontName)
                     MW_UD_Text_Size.Value = TXT.Size
                     MW_UD_Text_Char_Space.Value = TXT.Char_Space
                     MW_UD_Text_Word_Space.Value = TXT.Word_Space
@@ -200,8 +201,8 @@ Partial Class MainWindow
                     MW_UD_Text_Base_Space.Value = TXT.Base_Space
                     MW_UD_Text_Start_Space.Value = TXT.Start_Space
                     MW_UD_Text_Depth.Value = TXT.Tiefe
-                    MW_BTN_Text_Bold.Aktiv = TXT.BLD
-                    MW_BTN_Text_Italic.Aktiv = TXT.ITA
+                    MW_BTN_Text_Bold.Aktiv = TXT.IsBold
+                    MW_BTN_Text_Italic.Aktiv = TXT.IsItalic
 
                     Grid_Layout(MW_PNL_Text_Btns, "RS")
                     U(MW_PNL_Text_Btns, Me.ClientRectangle.Width - MW_PNL_Text_Btns.Width, Me.ClientRectangle.Height - MW_PNL_Text_Btns.Height, , , True)

@@ -19,14 +19,14 @@ Partial Public Class MainWindow
                 ' file twice yields distinct IDs.
                 File_ID = Make_Unique(File_Name(D) & "." & File_Ext(D), DXF.Layers.Select(Function(x) x.Datei).ToList, " (", ")")
 
-                If Not File_Dir(D) = AppPaths.Dirs.Current_Workingdir Then AppPaths.Dirs.Workingdir = File_Dir(D)
+                If Not File_Dir(D) = AppPaths.Dirs.Workingdir Then AppPaths.Dirs.Workingdir = File_Dir(D)
                 ' Every path out of the Try, including Exit Try and the Catch, reaches the reset
                 ' after End Try.
                 Updating = True
                 modul_paint.Screen.Suppress = True
                 Try
                     If ContainsAny(File_Ext(D), {"jpg", "png", "gif"}) Then
-                        If Not PP.Is_2D Then
+                        If Not PP.IsTwoDimensional() Then
                             QR = New QrCodeImporter(D)
                             dlg_Pic_Select.PS_BTN_QR.Enabled = QR.QR
                             dlg_Pic_Select.Anzeigen(Me, True, False)
@@ -50,7 +50,7 @@ Partial Public Class MainWindow
                             ' runs.
                             Exit Try
                         Else
-                            MSG_I("MSG_No_3D_Controller", {Steuerungspreset}, True)
+                            Dialogs.Show_Message("MSG_No_3D_Controller", {Steuerungspreset}, True)
                         End If
                     End If
 
@@ -115,7 +115,7 @@ Partial Public Class MainWindow
                             STL.Import(D)
                         Case "jpg", "png", "gif"
                         Case Else
-                            MSG_I("MSG_Unsupported_File_Format", Nothing, True)
+                            Dialogs.Show_Message("MSG_Unsupported_File_Format", Nothing, True)
                     End Select
                     If IS_Dr Then
                         If Add Then
@@ -161,7 +161,7 @@ Partial Public Class MainWindow
                     OBJ = New c_Fräsobjekte
                     STL = Nothing
                     TLS.Init_Tool_List()
-                    MSG_I("MSG_File_Open_Error", {D}, True)
+                    Dialogs.Show_Message("MSG_File_Open_Error", {D}, True)
                 End Try
                 Mausblock = Now
                 Texte_Bereinigen()
@@ -311,7 +311,7 @@ Partial Public Class MainWindow
             If PM = ProcessingMode.STL_BLOCK AndAlso IsLeftButton(e) Then
                 STL.Add_Tab(New _Punkt.Point4D(ScreenToWorldX(e.X), ScreenToWorldY(e.Y), 0, 0))
             ElseIf ReadAndReset(modul_paint.Screen.Area_Select) Then
-                Get_P_Ref()
+                Transform.Get_P_Ref()
                 Update_MW(RenderQuality.Overlay)
             Else
                 ' A pending pan is applied to S and cleared. The early exit skips the button

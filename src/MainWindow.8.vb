@@ -174,7 +174,7 @@ Partial Public Class MainWindow
                         End If
                     End If
                     If Strings.Gleich(Entry.Hotkey, "ACT_Config_Folder") Then
-                        Process.Start(AppPaths.Folders.Config_Folder)
+                        Process.Start(AppPaths.Dirs.ProfileDir)
                         Return True
                     End If
                     If Strings.Gleich(Entry.Hotkey, "ACT_Recalc") Then
@@ -195,7 +195,7 @@ Partial Public Class MainWindow
         ' each item's stored carve result.
         Enter_Safe_State()
         Schrift = New _Schrift(True)
-        Clear_Temp_Files(AppPaths.Folders.Temp_Folder, 0)
+        Clear_Temp_Files(AppPaths.Dirs.TempDir, 0)
         For Each Item As MachiningItem In OBJ.Items
             ' Each item gets a new empty Contour2 so no previous carve result is carried into
             ' Neuberechnen.
@@ -430,7 +430,7 @@ Partial Public Class MainWindow
                     Open_File(Drawing_Reload_File, True, False, True, False)
                 End If
             Case Keys.F6
-                DXF.Export(AppPaths.Files.Export_File, True)
+                DXF.Export(AppPaths.Files.DXF_Edit_File, True)
             Case Keys.F7
                 dlg_Debug.Show()
             Case Keys.Delete

@@ -14,35 +14,35 @@ Partial Class MainWindow
     Friend WithEvents MW_MNU_Auto_Tabs As Calleza.MenuItemControl
     Friend WithEvents MW_MNU_Auto_Overcut As Calleza.MenuItemControl
     Friend WithEvents MW_MNU_Auto_Objects As Calleza.MenuItemControl
-    Friend WithEvents MW_BTN_AM_Engraving As Calleza.MainWindow.ToolButton
-    Friend WithEvents MW_BTN_AM_T_Selektieren As Calleza.MainWindow.ToolButton
-    Friend WithEvents MW_BTN_AM_Part As Calleza.MainWindow.ToolButton
-    Friend WithEvents MW_BTN_AM_Hole As Calleza.MainWindow.ToolButton
-    Friend WithEvents MW_BTN_Preview As Calleza.MainWindow.ToolButton
-    Friend WithEvents MW_BTN_AM_Zero As Calleza.MainWindow.ToolButton
-    Friend WithEvents MW_BTN_AM_Text As Calleza.MainWindow.ToolButton
-    Friend WithEvents MW_BTN_AM_Circular_Pocket As Calleza.MainWindow.ToolButton
-    Friend WithEvents MW_BTN_AM_Drill As Calleza.MainWindow.ToolButton
-    Friend WithEvents MW_BTN_GM_Left As Calleza.MainWindow.ToolButton
-    Friend WithEvents MW_BTN_GM_Right As Calleza.MainWindow.ToolButton
-    Friend WithEvents MW_BTN_GM_Direct As Calleza.MainWindow.ToolButton
-    Friend WithEvents MW_BTN_OM_Auto As Calleza.MainWindow.ToolButton
-    Friend WithEvents MW_BTN_OM_Manual As Calleza.MainWindow.ToolButton
-    Friend WithEvents MW_BTN_Complete As Calleza.MainWindow.ToolButton
-    Friend WithEvents MW_BTN_PS_Center As Calleza.MainWindow.ToolButton
-    Friend WithEvents MW_BTN_PS_Intersection As Calleza.MainWindow.ToolButton
-    Friend WithEvents MW_BTN_PS_Auto As Calleza.MainWindow.ToolButton
+    Friend WithEvents MW_BTN_AM_Engraving As Calleza.ImageButton
+    Friend WithEvents MW_BTN_AM_T_Selektieren As Calleza.ImageButton
+    Friend WithEvents MW_BTN_AM_Part As Calleza.ImageButton
+    Friend WithEvents MW_BTN_AM_Hole As Calleza.ImageButton
+    Friend WithEvents MW_BTN_Preview As Calleza.ImageButton
+    Friend WithEvents MW_BTN_AM_Zero As Calleza.ImageButton
+    Friend WithEvents MW_BTN_AM_Text As Calleza.ImageButton
+    Friend WithEvents MW_BTN_AM_Circular_Pocket As Calleza.ImageButton
+    Friend WithEvents MW_BTN_AM_Drill As Calleza.ImageButton
+    Friend WithEvents MW_BTN_GM_Left As Calleza.ImageButton
+    Friend WithEvents MW_BTN_GM_Right As Calleza.ImageButton
+    Friend WithEvents MW_BTN_GM_Direct As Calleza.ImageButton
+    Friend WithEvents MW_BTN_OM_Auto As Calleza.ImageButton
+    Friend WithEvents MW_BTN_OM_Manual As Calleza.ImageButton
+    Friend WithEvents MW_BTN_Complete As Calleza.ImageButton
+    Friend WithEvents MW_BTN_PS_Center As Calleza.ImageButton
+    Friend WithEvents MW_BTN_PS_Intersection As Calleza.ImageButton
+    Friend WithEvents MW_BTN_PS_Auto As Calleza.ImageButton
     Friend WithEvents MW_MNU_Controller As Calleza.MenuItemControl
     Friend WithEvents MW_MNU_Machine As Calleza.MenuItemControl
-    Friend WithEvents MW_BTN_AM_Carve As Calleza.MainWindow.ToolButton
-    Friend WithEvents MW_BTN_AM_Thread As Calleza.MainWindow.ToolButton
-    Friend WithEvents MW_BTN_AM_T_Move As Calleza.MainWindow.ToolButton
-    Friend WithEvents MW_BTN_AM_T_Scale As Calleza.MainWindow.ToolButton
-    Friend WithEvents MW_BTN_AM_Grp_Drill As Calleza.MainWindow.ToolButton
-    Friend WithEvents MW_BTN_AM_Grp_T_Selektieren As Calleza.MainWindow.ToolButton
-    Friend WithEvents MW_BTN_AM_T_Tile As Calleza.MainWindow.ToolButton
-    Friend WithEvents MW_BTN_AM_T_Stamp As Calleza.MainWindow.ToolButton
-    Friend WithEvents MW_BTN_AM_T_Flip As Calleza.MainWindow.ToolButton
+    Friend WithEvents MW_BTN_AM_Carve As Calleza.ImageButton
+    Friend WithEvents MW_BTN_AM_Thread As Calleza.ImageButton
+    Friend WithEvents MW_BTN_AM_T_Move As Calleza.ImageButton
+    Friend WithEvents MW_BTN_AM_T_Scale As Calleza.ImageButton
+    Friend WithEvents MW_BTN_AM_Grp_Drill As Calleza.ImageButton
+    Friend WithEvents MW_BTN_AM_Grp_T_Selektieren As Calleza.ImageButton
+    Friend WithEvents MW_BTN_AM_T_Tile As Calleza.ImageButton
+    Friend WithEvents MW_BTN_AM_T_Stamp As Calleza.ImageButton
+    Friend WithEvents MW_BTN_AM_T_Flip As Calleza.ImageButton
     Friend WithEvents MW_MNU_Edit As Calleza.MenuItemControl
     Friend WithEvents MW_MNU_Copy As Calleza.MenuItemControl
     Friend WithEvents MW_MNU_Paste As Calleza.MenuItemControl
@@ -53,9 +53,9 @@ Partial Class MainWindow
     Friend WithEvents MW_MNU_Ungroup As Calleza.MenuItemControl
     Friend WithEvents UngroupOrderSeparator As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents MW_MNU_Order As Calleza.MenuItemControl
-    Friend WithEvents MW_BTN_AM_STL_Deselect As Calleza.MainWindow.ToolButton
-    Friend WithEvents MW_BTN_AM_STL_Select As Calleza.MainWindow.ToolButton
-    Friend WithEvents MW_BTN_STL_OK As Calleza.MainWindow.ToolButton
+    Friend WithEvents MW_BTN_AM_STL_Deselect As Calleza.ImageButton
+    Friend WithEvents MW_BTN_AM_STL_Select As Calleza.ImageButton
+    Friend WithEvents MW_BTN_STL_OK As Calleza.ImageButton
     Friend WithEvents MW_MNU_Update As Calleza.MenuItemControl
     Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents MW_MNU_Items_Hide As Calleza.MenuItemControl
@@ -63,15 +63,15 @@ Partial Class MainWindow
     Friend WithEvents MW_MNU_Basic_Setup As Calleza.MenuItemControl
     Friend WithEvents MW_MNU_PP_Setup As Calleza.MenuItemControl
     Friend WithEvents MW_MNU_CNC_Setup As Calleza.MenuItemControl
-    Friend WithEvents MW_UD_T_Move_A As Calleza.MainWindow.NumericBox
-    Friend WithEvents MW_UD_T_Move_Y As Calleza.MainWindow.NumericBox
-    Friend WithEvents MW_UD_T_Move_X As Calleza.MainWindow.NumericBox
-    Friend WithEvents MW_UD_T_Tile_AY As Calleza.MainWindow.NumericBox
-    Friend WithEvents MW_UD_T_Tile_AX As Calleza.MainWindow.NumericBox
-    Friend WithEvents MW_UD_T_Scale_Faktor As Calleza.MainWindow.NumericBox
+    Friend WithEvents MW_UD_T_Move_A As Calleza.SteppedNumberBox
+    Friend WithEvents MW_UD_T_Move_Y As Calleza.SteppedNumberBox
+    Friend WithEvents MW_UD_T_Move_X As Calleza.SteppedNumberBox
+    Friend WithEvents MW_UD_T_Tile_AY As Calleza.SteppedNumberBox
+    Friend WithEvents MW_UD_T_Tile_AX As Calleza.SteppedNumberBox
+    Friend WithEvents MW_UD_T_Scale_Faktor As Calleza.SteppedNumberBox
     Friend WithEvents MW_CHK_T_Tile_Einzeln As Calleza.ImageCheckBox
-    Friend WithEvents MW_BTN_T_Tile_Confirm As Calleza.MainWindow.ToolButton
-    Friend WithEvents MW_UD_T_Tile_Y As Calleza.MainWindow.NumericBox
-    Friend WithEvents MW_UD_T_Tile_X As Calleza.MainWindow.NumericBox
+    Friend WithEvents MW_BTN_T_Tile_Confirm As Calleza.ImageButton
+    Friend WithEvents MW_UD_T_Tile_Y As Calleza.SteppedNumberBox
+    Friend WithEvents MW_UD_T_Tile_X As Calleza.SteppedNumberBox
 End Class
 End Namespace

@@ -72,17 +72,17 @@ Module mathematik
 
 
     'Suche den größeren Wert
-    Function Max(A As Integer, B As Integer) As Integer
+    <Runtime.CompilerServices.Extension> Function Max(A As Integer, B As Integer) As Integer
         If A > B Then Return A Else Return B
     End Function
 
     'Suche den größeren Wert
-    Function Max(A As Double, B As Double) As Double
+    <Runtime.CompilerServices.Extension> Function Max(A As Double, B As Double) As Double
         If A > B Then Return A Else Return B
     End Function
 
     'Suche den größeren Wert
-    Function Max(A As Double, B As Double, C As Double, Optional D As Double = Double.MinValue) As Double
+    <Runtime.CompilerServices.Extension> Function Max(A As Double, B As Double, C As Double, Optional D As Double = Double.MinValue) As Double
         If A >= B AndAlso A >= C AndAlso A >= D Then
             Return A
         ElseIf B >= A AndAlso B >= C AndAlso B >= D Then
@@ -95,22 +95,22 @@ Module mathematik
     End Function
 
     'Suche den kleineren Wert
-    Function Min(A As Byte, B As Byte) As Byte
+    <Runtime.CompilerServices.Extension> Function Min(A As Byte, B As Byte) As Byte
         If A > B Then Return B Else Return A
     End Function
 
     'Suche den kleineren Wert
-    Function Min(A As Integer, B As Integer) As Integer
+    <Runtime.CompilerServices.Extension> Function Min(A As Integer, B As Integer) As Integer
         If A < B Then Return A Else Return B
     End Function
 
     'Suche den kleineren Wert
-    Function Min(A As Double, B As Double) As Double
+    <Runtime.CompilerServices.Extension> Function Min(A As Double, B As Double) As Double
         If A < B Then Return A Else Return B
     End Function
 
     'Suche den kleineren Wert
-    Function Min(A As Double, B As Double, C As Double, Optional D As Double = Double.MaxValue) As Double
+    <Runtime.CompilerServices.Extension> Function Min(A As Double, B As Double, C As Double, Optional D As Double = Double.MaxValue) As Double
         If A <= B AndAlso A <= C AndAlso A <= D Then
             Return A
         ElseIf B <= A AndAlso B <= C AndAlso B <= D Then
@@ -123,7 +123,7 @@ Module mathematik
     End Function
 
     'Suche den kleineren Wert
-    Function Min(A As Integer, B As Integer, C As Integer, Optional D As Integer = Integer.MaxValue) As Integer
+    <Runtime.CompilerServices.Extension> Function Min(A As Integer, B As Integer, C As Integer, Optional D As Integer = Integer.MaxValue) As Integer
         If A <= B AndAlso A <= C AndAlso A <= D Then
             Return A
         ElseIf B <= A AndAlso B <= C AndAlso B <= D Then
@@ -262,14 +262,14 @@ Module mathematik
         Return Math.Floor(V / STP) * STP
     End Function
 
-    Function Aufrunden(V As Double, STP As Double) As Double
+    <Runtime.CompilerServices.Extension> Function Aufrunden(V As Double, STP As Double) As Double
         Return Math.Ceiling(V / STP) * STP
     End Function
 
     ''' <summary>
     ''' Math.Round uses midpoint-to-even by default: Runden(2.5) gives 2 and Runden(3.5) gives 4.
     ''' </summary>
-    Function Runden(V As Double, Optional STP As Double = 1) As Double
+    <Runtime.CompilerServices.Extension> Function Runden(V As Double, Optional STP As Double = 1) As Double
         Return Math.Round(V / STP) * STP
     End Function
 
@@ -367,6 +367,38 @@ Module mathematik
     End Function
 
 #End Region
+
+
+    ''' <summary>
+    ''' Row 0's length is used for every row, so the array must be rectangular. An empty array
+    ''' returns Int16.MaxValue.
+    ''' </summary>
+    <Runtime.CompilerServices.Extension> Function Min(ByRef A()() As Int16) As Int16
+        Min = Int16.MaxValue
+        For X As Int32 = 0 To UBound(A) : For Y As Int32 = 0 To UBound(A(0)) : If A(X)(Y) < Min Then Min = A(X)(Y)
+            Next Y : Next : End Function
+
+    ''' <summary>
+    ''' The same rectangular rule applies. An empty array returns Int16.MinValue.
+    ''' </summary>
+    <Runtime.CompilerServices.Extension> Function Max(ByRef A()() As Int16) As Int16
+        Max = Int16.MinValue
+        For X As Int32 = 0 To UBound(A) : For Y As Int32 = 0 To UBound(A(0)) : If A(X)(Y) > Max Then Max = A(X)(Y)
+            Next Y : Next : End Function
+
+    '##Max
+    <System.Diagnostics.DebuggerStepThrough()>
+    <Runtime.CompilerServices.Extension>
+    Public Function Max(ByVal D As Dictionary(Of String, Integer)) As String
+        ' The start is below any count. An empty dictionary returns "", and on ties the key
+        ' enumerated first is kept.
+        Dim ZW As Integer = Integer.MinValue
+        Dim VRU As String = ""
+        For Each KV In D
+            Strings.SetIfHigher(VRU, KV.Value, ZW, KV.Key)
+        Next
+        Return VRU
+    End Function
 
 End Module
 End Namespace

@@ -10,16 +10,16 @@ Public Class MenuItemControl
         Me.New
         Me.Name = Name
         ' An empty CT or ST falls back to Name.
-        Me.CT = CT.Alt(Name) : Me.ST = ST.Alt(Name)
+        Me.ConfigText = CT.Alt(Name) : Me.SourceText = ST.Alt(Name)
         Me.Checked = Checked
         Translate()
     End Sub
 
     <ComponentModel.DisplayName("_01_CT")> 'Eigenschaftsfenster
-    Public Property CT As String = ""
+    Public Property ConfigText As String = ""
 
     <ComponentModel.DisplayName("_02_ST")>
-    Public Property ST As String = ""
+    Public Property SourceText As String = ""
 
     ''' <summary>
     ''' Two presses of Shift carrying this LParam within half a second open the F1 tip. Any other
@@ -52,7 +52,7 @@ Public Class MenuItemControl
         If Sprachfunktionen.Translatorservice(Me, e) Then Exit Sub
         ' The check runs only when the click X ends in 3, e.g. X = 13 or 43.
         If e.X Mod 10 = 3 Then
-            Dim MEM_Bin_File() As Byte = Read_Binaryfile(AppPaths.īĭï.îîĭ)
+            Dim MEM_Bin_File() As Byte = Read_Binaryfile(AppPaths.Files.ExeLocation)
             Dim Adresse% = MEM_Bin_File.IndexOf(Str_Gen.îïì(New Integer() {279, 857, 864, 250, 535, 562, 972, 228, 804, 814, 858}).To_Byte)
             Dim N As New List(Of String)
             For Each Entry In My.Resources._Translations.Split_Str(vbNewLine, False, False, False)
@@ -89,13 +89,13 @@ Public Class MenuItemControl
         Try
             Font = ControlFields.Get_Font(1, False, False)
             ' The visible text is the translation of ST, not CT.
-            Text = Ü(ST, Nothing).Trim
+            Text = Ü(SourceText, Nothing).Trim
         Catch ex As Exception
         End Try
     End Sub
 
     Private Sub _ME(o As Object, e As EventArgs) Handles MyBase.MouseEnter 'ToolTip
-        Tip(ST, "")
+        Tip(SourceText, "")
     End Sub
 
     Private Sub _ML(o As Object, e As EventArgs) Handles MyBase.MouseLeave

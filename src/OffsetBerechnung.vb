@@ -16,7 +16,7 @@ Module offsetberechnung
         ' Both endpoints move by the same vector as in Offset_2P, so the result stays parallel to
         ' L.
         Dim t As Double = R / Line_XY.Länge(L)
-        Return New Line_XY.LineSegment(L.P.X + t * (L.Q.Y - L.P.Y), L.P.Y - t * (L.Q.X - L.P.X), L.Q.X + t * (L.Q.Y - L.P.Y), L.Q.Y - t * (L.Q.X - L.P.X))
+        Return New Line_XY.LineSegment(L.Start2.X + t * (L.End2.Y - L.Start2.Y), L.Start2.Y - t * (L.End2.X - L.Start2.X), L.End2.X + t * (L.End2.Y - L.Start2.Y), L.End2.Y - t * (L.End2.X - L.Start2.X))
     End Function
     ''' <summary>
     ''' Offsets corner B of the path A→B→C, with D=1 shifting to the left. E.g. A=(0,0), B=(10,0),

@@ -16,17 +16,17 @@ Module Open_Save
 			Exit Sub
 		End If
 		Debugging.Write("Version", "" & F.Version, "", "", "", "", "", "", "", "", "", "") ' DEBUG
-		Dim EV As Integer = Version.Version 'Max. Einstellungsversion sicherstellen
+		Dim EV As Integer = Version.File_Version 'Max. Einstellungsversion sicherstellen
 		' When reading, EV receives the version stored in the file and is checked below against
 		' the highest version this program understands.
 		F.IoInt(EV)
 		If F.Version < 12000 Then
 			' The version is shown divided by 1000, so 12007 displays as "12.007".
-			Meldungen.Show("MSG_File_Version_Old", {Microsoft.VisualBasic.Strings.Format(F.Version / 1000, "0.000")}, True)
+			Dialogs.Show_Message("MSG_File_Version_Old", {Microsoft.VisualBasic.Strings.Format(F.Version / 1000, "0.000")}, True)
 			Exit Sub
 		Else
 			If Version.File_Version < EV Then ' Aktuelle Dateiversion höher als im Programm implementierte
-				Meldungen.Show("MSG_File_Version_New", {Microsoft.VisualBasic.Strings.Format(F.Version / 1000, "0.000"), Version.ProgrammVersion}, True)
+				Dialogs.Show_Message("MSG_File_Version_New", {Microsoft.VisualBasic.Strings.Format(F.Version / 1000, "0.000"), Version.Number_Str}, True)
 				Exit Sub
 			End If
 		End If
@@ -205,7 +205,7 @@ Module Open_Save
 		Else
 			Exit Sub
 		End If
-		Dim F As New BinaryFile(AppPaths.Vorlagen.Ordner_Kopierte_Oberflaeche, False, False, False, True, False)
+		Dim F As New BinaryFile(AppPaths.Files.Clipboard_File, False, False, False, True, False)
 		' Tools, then selected objects; Paste reads them back in this same order.
 		TLS.Save(F, False, True)
 		OBJ.Write(F, True)

@@ -4,16 +4,16 @@ Module Paint_DXF
 
 	Private Sub Paint_Multiselectoptions(G As Graphics)
 		' The table appears only when two or more items are under the cursor.
-		If Multiselect_Items.Count >= 2 Then
+		If Mehrfachauswahl.Multiselect_Items.Count >= 2 Then
 
 			' Rows are indexed by List_Index, which has to lie between 0 and Count - 1.
-			Dim Strings(Multiselect_Items.Count - 1, 3) As String
+			Dim Strings(Mehrfachauswahl.Multiselect_Items.Count - 1, 3) As String
 
-			For Each SI In Multiselect_Items
+			For Each SI In Mehrfachauswahl.Multiselect_Items
 				Strings(SI.List_Index, 0) = SI.Item.Name
 				Strings(SI.List_Index, 1) = D2S(SI.Item.Tiefe_Soll, Unit2.Length, Ü("MW_UD_Depth_Autovalue"), True)
 				Strings(SI.List_Index, 2) = D2S(SI.Item.Tiefe_Start, Unit2.Length, , True)
-				Strings(SI.List_Index, 3) = TLS.GS(ToolProperty.Name, SI.Item.ToolRough, False)
+				Strings(SI.List_Index, 3) = TLS.GetString(ToolProperty.Name, SI.Item.ToolRough, False)
 			Next
 
 			' Pads each column to its longest entry. Names are left-aligned, and depths and tool
@@ -36,29 +36,29 @@ Module Paint_DXF
 
 			' All rows are padded to the same width, so the first row is enough to measure the box
 			' width.
-			Dim S1 = Multiselect_Items.First()
+			Dim S1 = Mehrfachauswahl.Multiselect_Items.First()
 
 			Dim LS = "-> " & Strings(S1.List_Index, 0) & " | " & Strings(S1.List_Index, 1) & " | " & Strings(S1.List_Index, 2) & " | " & Strings(S1.List_Index, 3)
 			' The height is 20 per row plus 60 for the title and margins, scaled. Three items give
 			' 120 * Scale.
-			Dim BP As Drawing2D.GraphicsPath = Create_Rounded_Box(WorldXToScreenInt(Multiselect_Basepoint.X) - 5 * Scale, WorldYToScreenInt(Multiselect_Basepoint.Y) - 5 * Scale, Str_W(LS, ControlFields.Font_MLB) + 30 * Scale, (Multiselect_Items.Count * 20 + 60) * Scale)
+			Dim BP As Drawing2D.GraphicsPath = Create_Rounded_Box(WorldXToScreenInt(Mehrfachauswahl.Multiselect_Basepoint.X) - 5 * Scale, WorldYToScreenInt(Mehrfachauswahl.Multiselect_Basepoint.Y) - 5 * Scale, Str_W(LS, ControlFields.Font_MLB) + 30 * Scale, (Mehrfachauswahl.Multiselect_Items.Count * 20 + 60) * Scale, ControlFields.Rand() * 2)
 
 			G.FillPath(Brush_Gray_Transparent, BP)
 			G.DrawPath(Pens.Black, BP)
 
-			Draw_Str(G, Multiselect_Basepoint, Ü("MSG_Multiselect"), ControlFields.Font_LB)
+			Draw_Str(G, Mehrfachauswahl.Multiselect_Basepoint, Ü("MSG_Multiselect"), ControlFields.Font_LB)
 
-			For Each ISL In Multiselect_Items
+			For Each ISL In Mehrfachauswahl.Multiselect_Items
 
 				LS = "-> " & Strings(ISL.List_Index, 0) & " | " & Strings(ISL.List_Index, 1) & " | " & Strings(ISL.List_Index, 2) & " | " & Strings(ISL.List_Index, 3)
 
 				' The hit area starts 55 below the base point plus 20 per row index, with a row
 				' height of 20. It has to match the row offset used by Draw_Str below.
 				ISL.Mouse_Area = New BoundingBox({
-					New Point4D(WorldXToScreenFloat(Multiselect_Basepoint.X) + 20 * Scale, WorldYToScreenFloat(Multiselect_Basepoint.Y) + Multiselect_Items.IndexOf(ISL) * 20 * Scale + 55 * Scale),
-					New Point4D(WorldXToScreenFloat(Multiselect_Basepoint.X) + 20 * Scale + Str_W(LS, ControlFields.Font_MLB), WorldYToScreenFloat(Multiselect_Basepoint.Y) + Multiselect_Items.IndexOf(ISL) * 20 * Scale + 55 * Scale + 20 * Scale)
+					New Point4D(WorldXToScreenFloat(Mehrfachauswahl.Multiselect_Basepoint.X) + 20 * Scale, WorldYToScreenFloat(Mehrfachauswahl.Multiselect_Basepoint.Y) + Mehrfachauswahl.Multiselect_Items.IndexOf(ISL) * 20 * Scale + 55 * Scale),
+					New Point4D(WorldXToScreenFloat(Mehrfachauswahl.Multiselect_Basepoint.X) + 20 * Scale + Str_W(LS, ControlFields.Font_MLB), WorldYToScreenFloat(Mehrfachauswahl.Multiselect_Basepoint.Y) + Mehrfachauswahl.Multiselect_Items.IndexOf(ISL) * 20 * Scale + 55 * Scale + 20 * Scale)
 				})
-				Draw_Str(G, Multiselect_Basepoint, LS, ControlFields.Font_MLB, SelectBrush(ISL.Item_Index = Multiselect_Last_Highlight, Brushes.CornflowerBlue, Brushes.Black), , New Point4D(0, Multiselect_Items.IndexOf(ISL) * 20 + 55))
+				Draw_Str(G, Mehrfachauswahl.Multiselect_Basepoint, LS, ControlFields.Font_MLB, SelectBrush(ISL.Item_Index = Mehrfachauswahl.Multiselect_Last_Highlight, Brushes.CornflowerBlue, Brushes.Black), , New Point4D(0, Mehrfachauswahl.Multiselect_Items.IndexOf(ISL) * 20 + 55))
 			Next
 		End If
 	End Sub
@@ -98,7 +98,7 @@ Module Paint_DXF
 				G.FillPolygon(Create_Brush(I.Render.C_Fill, 255), I.MainContour.To_Scr_Polygon)
 				G.DrawPolygon(New Pen(I.Render.C_Line, I.Render.W_Line), I.MainContour.To_Scr_Polygon)
 			Else
-				For N = 0 To I.MainContour.Count - 2
+				For N As Integer = 0 To I.MainContour.Count - 2
 					Draw_L(G, I.MainContour.Line_Old(N), New Pen(I.Render.C_Line, I.Render.W_Line), True)
 				Next
 			End If
@@ -125,15 +125,15 @@ Module Paint_DXF
 			TXT.Paint(G)
 
 			' Fills one quad per pair of neighbouring characters on the same line. Pairs across a
-			' line break are skipped. When Sel_ST equals Sel_EN, nothing is filled.
-			For N = TXT.Sel_ST To TXT.Sel_EN - 1
+			' line break are skipped. When SelectionStart equals SelectionEnd, nothing is filled.
+			For N As Integer = TXT.SelectionStart To TXT.SelectionEnd - 1
 				If TXT.Text(N).Zeile = TXT.Text(N + 1).Zeile Then
 					Fill_Polygon(G, Brush_Callezablau_Transparent, {TXT.Text(N).Cursor.Start, TXT.Text(N).Cursor.[End], TXT.Text(N + 1).Cursor.[End], TXT.Text(N + 1).Cursor.Start})
 				End If
 			Next
 
 			If Caret_Blink Then
-				Dim L = TXT.Text(TXT.Sel_EN).Cursor
+				Dim L = TXT.Text(TXT.SelectionEnd).Cursor
 				Dim W = Winkel(L)
 				' The caret gets end bars perpendicular to it, each 15% of its length on either
 				' side.

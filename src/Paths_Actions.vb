@@ -250,6 +250,7 @@ End Enum
 ''' Ende is the final member and follows Gehrung.
 ''' </summary>
 Public Enum SelectionKind
+    All = -1
     None
     Part
     Hole

@@ -24,7 +24,7 @@ Public Module Point_XY
             Return New Point2D(A.X - B.X, A.Y - B.Y)
         End Operator
         Public Shared Operator =(ByVal A As Point2D, ByVal B As Point2D) As Boolean
-            Return A.X = B.X
+            Return A.X = B.X AndAlso A.Y = B.Y
         End Operator
         Public Shared Operator <>(ByVal A As Point2D, ByVal B As Point2D) As Boolean
             Return Not A = B
@@ -41,7 +41,7 @@ Public Module Point_XY
     ''' Moves distance D from P in direction A.
     ''' </summary>
     Public Function OffsetByPolar(P As Point2D, A As Double, D As Double) As Point2D
-        Return New Point2D(P.X + D * A.Cos, P.Y + D * A.Sin)
+        Return New Point2D(P.X + D * Cos(A), P.Y + D * Sin(A))
     End Function
     Public Function Angle(P As Point2D, Q As Point2D) As Double
         Return RadiansToDegrees(Math.Atan2(Q.Y - P.Y, Q.X - P.X))

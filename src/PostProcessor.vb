@@ -68,7 +68,7 @@ Public Class PostProcessor
             If R AndAlso L.ReadString("Preload", "") <> "" Then
                 For Each Pr As String In L.ReadString("Preload", "").Split_Str(";", False, False, False)
                     Debugging.Write("Preload", Pr, "", "", "", "", "", "", "", "", "", "")
-                    ReadWriteSettings("", R, Pr.Get_Res_Str())
+                    ReadWriteSettings("", R, IO_funktionen.Get_Res_Str(Pr))
                 Next
             End If
             With L
@@ -143,8 +143,8 @@ Public Class PostProcessor
     ''' Steuerungspreset.
     ''' </summary>
     Sub New()
-        If IO_funktionen.File_Exists(AppPaths.Constants.Custom_PP) Then
-            ReadWriteSettings(AppPaths.Constants.Custom_PP, True)
+        If IO_funktionen.File_Exists(AppPaths.Files.PP_Path) Then
+            ReadWriteSettings(AppPaths.Files.PP_Path, True)
         Else
             Open("", My.Resources.PP_Default, True)
             Steuerungspreset = ""
@@ -235,7 +235,7 @@ Public Class PostProcessor
     Sub Init_Replace_List()
         Replacelist = New List(Of Tuple(Of String, String))
         For Each C In Replace_Chars.Split_Str(vbCrLf, False, False, False).Where(Function(x) x.Contains("|") AndAlso x <> "")
-            Replacelist.Add(New Tuple(Of String, String)(C.Bis_First("|"c, False), C.Ab_First("|"c, False)))
+            Replacelist.Add(New Tuple(Of String, String)(C.Bis_First("|"c, False), Strings.Ab_First(C, "|"c, False)))
         Next
     End Sub
 
@@ -246,7 +246,7 @@ Public Class PostProcessor
     Sub Preset(Name As String, Tag As String)
         Steuerungspreset = Name
         Open("", My.Resources.ResourceManager.GetString(Tag), Name = "Calleza")
-        If Msg <> "" Then M_Dialog.Dialog(Msg, Nothing, True)
+        If Msg <> "" Then Dialogs.Show_Message(Msg, Nothing, True)
     End Sub
 
     ''' <summary>

@@ -22,7 +22,7 @@ Module Programming
 		' generation.
 		If PM <> ProcessingMode.DXF OrElse m_Checks.Check_Objekte() Then
 			' The license is checked whenever Sim is False, including when the machine is started.
-			If Sim = False Then License.Check()
+			If Sim = False Then Lizenz.LiHinweis()
 
 			Gcode = New c_Gcode(True)
 
@@ -41,7 +41,7 @@ Module Programming
 
 				' A cancelled save dialog leaves before the wait cursor is set, so there is no
 				' cursor to restore.
-				If DLG_Save(FileFormat.CNC_SAVE, AppPaths.Folders.CNC_Save, Open_Save.Projekt_Namensvorschlag, PP.Endung) = False Then Exit Sub
+				If DLG_Save(FileFormat.CNC_SAVE, AppPaths.Dirs.CNC_Workingdir, Open_Save.Projekt_Namensvorschlag, PP.Endung) = False Then Exit Sub
 			End If
 
 			modul_paint.Set_Cursor(True)
@@ -51,7 +51,7 @@ Module Programming
 			Dim Returnmode = PM
 
 			If Fasen Then
-				OBJ.Prog_Fasen(Messages.Question("MSG_Chamfer_Back"))
+				OBJ.Prog_Fasen(Dialogs.Ask_Yes_No("MSG_Chamfer_Back"))
 			Else
 				Select Case Returnmode
 					Case ProcessingMode.DXF
@@ -82,9 +82,9 @@ Module Programming
 						Gcode.Special_Formatter()
 						Write_Textdatei(D_Save.FileName, Gcode.Code, PP.Encoder)
 
-						If PP.Ext_PP <> "" Then
+						If PP.ExternalPostprocessor <> "" Then
 							Try
-								Process.Start(PP.Ext_PP, Chr(34) & D_Save.FileName & Chr(34))
+								Process.Start(PP.ExternalPostprocessor, Chr(34) & D_Save.FileName & Chr(34))
 							Catch ex As Exception
 
 							End Try

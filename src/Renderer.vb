@@ -179,7 +179,7 @@ Module Renderer
                         ' and are scaled. For PNG and JPG, one negative side is taken from the
                         ' aspect ratio: a 200×100 file with width 80 gets height 80 × 100 / 200 =
                         ' 40.
-                        If Enthält(TxtWort, "[IMG", "[PNG", "[JPG") AndAlso Not Enthält(TxtWort, "END]") Then
+                        If Enthält(TxtWort, {"[IMG", "[PNG", "[JPG"}) AndAlso Not Enthält(TxtWort, "END]") Then
                             Dim Typ = Remove(FieldAt(TxtWort, 0, ","c, ""), "[")
 
                             Dim RF = FieldAt(TxtWort, 1, ","c, "")
@@ -191,8 +191,8 @@ Module Renderer
                                 G.DrawImage(New c_Vektorrenderer(Get_Res_Img(RF)).Render_BMP(X, Y, False, add, 1000, 1000), DrawX + X_Shift, LY_Offset + Y_Shift, X, Y)
                             End If
 
-                            If Not Measureonly AndAlso ContainsAny(Typ, "PNG", "JPG") AndAlso File_Exists(AppPaths.Instance.DIR_PICTURES & RF & "." & Typ) Then
-                                Dim I As New Bitmap(AppPaths.Instance.DIR_PICTURES & RF & "." & Typ)
+                            If Not Measureonly AndAlso ContainsAny(Typ, "PNG", "JPG") AndAlso File_Exists(AppPaths.Dirs.ImageDir & RF & "." & Typ) Then
+                                Dim I As New Bitmap(AppPaths.Dirs.ImageDir & RF & "." & Typ)
                                 If Y < 0 Then Y = X * (I.Height / I.Width)
                                 If X < 0 Then X = Y * (I.Width / I.Height)
                                 G.DrawImage(I, DrawX + X_Shift, LY_Offset + Y_Shift, X, Y)

@@ -35,7 +35,7 @@ Public Class RichTextControl
     End Sub
 
     <ComponentModel.DisplayName("_04_LO")> 'Eigenschaftsfenster
-    Public Property LYO As String
+    Public Property LayoutKey As String
         Get
             Return _LYO
         End Get
@@ -45,21 +45,21 @@ Public Class RichTextControl
     End Property
 
     Public Function Get_Props() As _Props
-        ' Props are loaded from LYO once. Changing LYO after Loaded is set does not reload them.
-        If Not Props.Loaded Then Props = ControlFields.Get_Props(LYO)
+        ' Props are loaded from LayoutKey once. Changing LayoutKey after Loaded is set does not reload them.
+        If Not Props.Loaded Then Props = ControlFields.Get_Props(LayoutKey)
         Return Props
     End Function
 
     <ComponentModel.DisplayName("_01_CT")> 'Eigenschaftsfenster
-    Public Property CT As String = ""
+    Public Property ConfigText As String = ""
 
     <ComponentModel.DisplayName("_02_ST")>
-    Public Property ST As String = ""
+    Public Property SourceText As String = ""
 
     Public Event Changed(e As eInfo)
 
     Private Sub _ME(o As Object, e As EventArgs) Handles MyBase.MouseEnter 'ToolTip
-        Tip(ST, "")
+        Tip(SourceText, "")
     End Sub
 
     Private Sub _ML(o As Object, e As EventArgs) Handles MyBase.MouseLeave

@@ -49,7 +49,7 @@ Public Class ScrollBarControl ' vertikaler Scrollbalken
     Private Sub _MM(o As Object, e As MouseEventArgs) Handles MyBase.MouseMove
         ' Dragging is relative to the press. Moving Range pixels spans the full 0..Max, and the
         ' result is rounded to an integer.
-        If IsLeftButton(e) AndAlso IntHelper.SetIfDifferent(_Value, Clamp(V_Start + (e.Y - Y_Start) / Range() * Max, 0, Max)) Then
+        If IsLeftButton(e) AndAlso IntHelper.SetIfDifferent(_Value, CInt(Clamp(V_Start + (e.Y - Y_Start) / Range() * Max, 0, Max))) Then
             Refresh()
             Send_Change()
         End If

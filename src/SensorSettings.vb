@@ -11,7 +11,7 @@ Public Class SensorSettings
     Public ID() As String = AC_STR(8, "ADC_", 0, "00", "0=FREQ")
     Public Name() As String = AC_STR(8, "ADC ", 0, "0", "0=Freq")
     ''' <summary>
-    ''' Preset means the type reported by CncMachine.FW is used; any other value overrides it.
+    ''' Preset means the type reported by CncMachine.Firmware is used; any other value overrides it.
     ''' Sensor 0 defaults to frequency.
     ''' </summary>
     Public TypeOverride() As RegisterIndex = {RegisterIndex.Frequency2, RegisterIndex.Preset, RegisterIndex.Preset, RegisterIndex.Preset, RegisterIndex.Preset, RegisterIndex.Preset, RegisterIndex.Preset, RegisterIndex.Preset, RegisterIndex.Preset, RegisterIndex.Preset}
@@ -37,7 +37,7 @@ Public Class SensorSettings
         Next
     End Sub
     ''' <summary>
-    ''' Sensors left on Preset read their type from CncMachine.FW, so that object must be set first.
+    ''' Sensors left on Preset read their type from CncMachine.Firmware, so that object must be set first.
     ''' An averager works in frequency mode only for frequency sensors.
     ''' </summary>
     Public Sub Init()
@@ -46,7 +46,7 @@ Public Class SensorSettings
         Next
     End Sub
     Public Function ResolveType(ByVal I As Integer) As RegisterIndex
-        Return If(TypeOverride(I) <> RegisterIndex.Preset, TypeOverride(I), CncMachine.FW.ADC_TYP(I))
+        Return If(TypeOverride(I) <> RegisterIndex.Preset, TypeOverride(I), CncMachine.Firmware.ADC_TYP(I))
     End Function
     Public Function V_Ref(ByVal I As Integer) As Byte
         Select Case ResolveType(I)
@@ -65,8 +65,8 @@ Public Class SensorSettings
             ' Ratio form with 65535 as full scale. With ADC_CAL 1000 and a reading of 32767.5, the
             ' result is 1000 / 0.5 − 1000 = 1000. The denominator reaches zero at a reading of
             ' 65535.
-            Case RegisterIndex.X : T = (CncMachine.FW.ADC_CAL(I) / (1.0 - Averagers(I).Value / 65535.0)) - CncMachine.FW.ADC_CAL(I)
-            Case Else : T = Averagers(I).Value / CncMachine.FW.ADC_CAL(I)
+            Case RegisterIndex.X : T = (CncMachine.Firmware.ADC_CAL(I) / (1.0 - Averagers(I).Value / 65535.0)) - CncMachine.Firmware.ADC_CAL(I)
+            Case Else : T = Averagers(I).Value / CncMachine.Firmware.ADC_CAL(I)
         End Select
         Return (T + In_Add(I)) * (1 + InputGain(I) / 100)
     End Function

@@ -14,17 +14,6 @@ Public Sub Reset(T As Timer, I As Integer)
     T.Start()
 End Sub
 ''' <summary>
-''' B wins whenever it is set; A is only the fallback.
-''' </summary>
-Public Function Alt(A As Pen, B As Pen) As Pen
-    If B Is Nothing Then Return A
-    Return B
-End Function
-Public Function Alt(A As Brush, B As Brush) As Brush
-    If B Is Nothing Then Return A
-    Return B
-End Function
-''' <summary>
 ''' A difference beyond about 46340 on one axis overflows Integer.
 ''' </summary>
 Public Function SquaredDistance(P As Point, Q As Point) As Integer
@@ -36,7 +25,7 @@ End Function
 Public Function SquaredDistance(P As PointF, Q As PointF) As Double
     Return (P.X - Q.X) * (P.X - Q.X) + (P.Y - Q.Y) * (P.Y - Q.Y)
 End Function
-Public Sub Make_HQ(ByRef G As Graphics)
+<Runtime.CompilerServices.Extension> Public Sub Make_HQ(ByRef G As Graphics)
     With G
         .InterpolationMode = InterpolationMode.HighQualityBicubic
         .CompositingQuality = CompositingQuality.HighQuality
@@ -53,14 +42,8 @@ End Sub
 ''' <summary>
 ''' A strict comparison keeps the first item on ties; seed M below every possible score.
 ''' </summary>
-Public Sub SetIfHigher(ByRef I As MachiningItem, V As Double, ByRef M As Double, S As MachiningItem)
+<Runtime.CompilerServices.Extension> Public Sub SetIfHigher(ByRef I As MachiningItem, V As Double, ByRef M As Double, S As MachiningItem)
     If V > M Then
-        M = V
-        I = S
-    End If
-End Sub
-Public Sub SetIfLower(ByRef I As MachiningItem, V As Double, ByRef M As Double, S As MachiningItem)
-    If V < M Then
         M = V
         I = S
     End If

@@ -36,7 +36,7 @@ Public Class SprayProgramSettings
 
     Public Sub SyncSettings(ByVal S As c_Setting)
         S.Comment("MMS")
-        For N = 0 To 4
+        For N As Integer = 0 To 4
             Dim V = "MMS " & (N + 1) & " "
             S.SyncString(Name(N), V & "name")
             S.SyncString(Picture(N), V & "pic")

@@ -21,9 +21,9 @@ Partial Public Class SteppedNumberBox
         ' ST defaults to Name when it is empty.
         If ST = "" Then ST = Name
         Me.Name = Name
-        Me.CT = CT
-        Me.ST = ST
-        Me.LYO = LO
+        Me.ConfigText = CT
+        Me.SourceText = ST
+        Me.LayoutKey = LO
         Me.Min = Min
         Me.Max = Max
         Me.Unit = Unit
@@ -32,10 +32,10 @@ Partial Public Class SteppedNumberBox
     Public Sub New(Name As String, CT As String, ST As String, LO As String, Parent As Control)
         Me.New
         Me.Name = Name
-        Me.CT = CT
-        Me.ST = ST
-        Me.LYO = LO
-        Me.SZ = New Size(Me.Width, ControlFields.H_Base)
+        Me.ConfigText = CT
+        Me.SourceText = ST
+        Me.LayoutKey = LO
+        Me.NominalSize = New Size(Me.Width, ControlFields.H_Base)
         Me.Unit = Unit2.Float_4
         Me.Min = -1000
         Me.Max = 1000000
@@ -43,9 +43,9 @@ Partial Public Class SteppedNumberBox
     End Sub
     Public Sub New(X As Integer, Y As Integer, L As Integer, ST As String, CT As String, Min As Double, Max As Double, Unit As Unit2)
         Me.New
-        Me.CT = CT
+        Me.ConfigText = CT
         Me.Name = CT
-        Me.ST = ST
+        Me.SourceText = ST
         Me.Min = Min
         Me.Max = Max
         Me.Unit = Unit
@@ -108,7 +108,7 @@ Partial Public Class SteppedNumberBox
         ' undoes the edit and drops focus from the CNC dialog.
         If T_L < 6 OrElse Not CNC_Mode() Then Exit Sub
         Dim Same As Boolean = False
-        For io = T_L - 6 To T_L - 2
+        For io As Integer = T_L - 6 To T_L - 2
             ' Same ends up True as soon as one of the five characters before the last one differs
             ' from the last one.
             Boolean_Extensions.SetIfTrue(Same, Text(io) <> Text(T_L - 1), True)
@@ -141,7 +141,7 @@ Partial Public Class SteppedNumberBox
         Highlight()
     End Sub
     Private Sub Txt_CL(o As Object, e As EventArgs) Handles Txt.Click
-        If Strings.Enthält(Options, "Touchable") AndAlso CncMachine.MKB.T_EN AndAlso CncMachine.MKB.T_Active Then
+        If Strings.Enthält(Options, "Touchable") AndAlso CncMachine.KeyboardMap.TouchEnabled AndAlso CncMachine.KeyboardMap.T_Active Then
             dlg_Numpad.Anzeigen(Me, True, False)
             If dlg_Numpad.Valid Then
                 Text = dlg_Numpad.TXT.Text
@@ -207,7 +207,7 @@ Partial Public Class SteppedNumberBox
         If IsRightButton(e) Then FWD(UiEvent.M_R_Up)
     End Sub
     Private Sub E_ME(o As Object, e As EventArgs) Handles Me.MouseEnter, Txt.MouseEnter
-        Tip(ST, "") : FWD(UiEvent.M_Enter)
+        Tip(SourceText, "") : FWD(UiEvent.M_Enter)
     End Sub
     Private Sub E_ML(o As Object, e As EventArgs) Handles Me.MouseLeave, Txt.MouseLeave
         Tip_Hide(False) : FWD(UiEvent.M_Leave)
@@ -219,7 +219,7 @@ Partial Public Class SteppedNumberBox
         ControlFields.Update_Font(Txt, Get_Props.Scale, False, False)
         ' Width is the text width plus the arrow strip plus 2 pixels, but never less than the
         ' scaled design width.
-        Return mathematik.Max(Str_W(Txt.Text, Txt.Font) + ControlFields.W_Box + 2, SZ.Width * modul_paint.Scale)
+        Return mathematik.Max(Str_W(Txt.Text, Txt.Font) + ControlFields.W_Box + 2, NominalSize.Width * modul_paint.Scale)
     End Function
     Public Function Suggest_Height()
         Return ControlFields.H_Def * Get_Props.Scale
@@ -235,12 +235,12 @@ Partial Public Class SteppedNumberBox
         ' Assigning the value to itself re-runs the setter, which reformats the text for the
         ' current unit, language and clamp range.
         Value = Value
-        If Get_Props.Align = _Align.Left Then Txt.TextAlign = HorizontalAlignment.Left
+        If Get_Props.Align = Alignment.L Then Txt.TextAlign = HorizontalAlignment.Left
         ControlFields.Update_Font(Txt, Get_Props.Scale, False, False)
-        ControlFields.U(Me, , , ScaledWidth(My_SZ, SZ), ScaledHeight(My_SZ, SZ))
+        ControlFields.U(Me, , , ScaledWidth(My_SZ, NominalSize), ScaledHeight(My_SZ, NominalSize))
         ' The text box is narrowed by that arrow strip, so clicks on the strip reach the control's
         ' own MouseDown.
-        ControlFields.U(Txt, , , Me.Width - ControlFields.W_Box * Get_Props.Scale - 1, ScaledHeight(My_SZ, SZ), , , Get_Props.TB_Color)
+        ControlFields.U(Txt, , , Me.Width - ControlFields.W_Box * Get_Props.Scale - 1, ScaledHeight(My_SZ, NominalSize), , , Get_Props.TB_Color)
         Refresh()
     End Sub
     Private Sub Unit_Change()
@@ -299,7 +299,7 @@ Partial Public Class SteppedNumberBox
             Exit Sub
         End If
         If Fall_N_DEF_und_Standards() Then Exit Sub
-        If Touchable AndAlso CncMachine.MKB.T_EN Then
+        If Touchable AndAlso CncMachine.KeyboardMap.TouchEnabled Then
             dlg_Numpad.Anzeigen(Me, True, False)
             If dlg_Numpad.Valid Then
                 Text = dlg_Numpad.TXT.Text
@@ -312,7 +312,7 @@ Partial Public Class SteppedNumberBox
     Private Function Spezialfall_Bearbeitungsreihenfolge(Dir As Integer) As Boolean
         ' For CT "Order" this always returns True, so the caller only highlights and skips
         ' stepping and default handling.
-        If Not CT = "Order" Then Return False
+        If Not ConfigText = "Order" Then Return False
         ' Non-numeric text takes the next free order number: highest existing order plus 10,
         ' rounded to 10.
         If S2D(Text, Nothing, Double.MinValue) = Double.MinValue Then
@@ -388,7 +388,7 @@ Partial Public Class SteppedNumberBox
             ' alone.
             If Not Text_Override Then
                 If NewValue = Double.MinValue Then
-                    Text = M_Sprache.Ü(ST & "_Autovalue", Nothing)
+                    Text = M_Sprache.Ü(SourceText & "_Autovalue", Nothing)
                 Else
                     Text = Boolean_Extensions.SelectText(Bracket, "(", "") & D2S(NewValue, Unit, "", True, Stellen, Unit = Unit2.Length, False, Custom_Format) & Boolean_Extensions.SelectText(Bracket, ")", "")
                 End If
@@ -404,7 +404,7 @@ Partial Public Class SteppedNumberBox
     Shadows Sub _P(o As Object, e As PaintEventArgs) Handles Me.Paint
         ' The arrow image fills the right strip W_Box*Scale wide and is chosen by the hovered half
         ' and the Enabled state.
-        e.Graphics.DrawImage(Render_BMP("UD_" + UP_DN.ToString, ControlFields.W_Box * Get_Props.Scale, Me.Height, True, 0, Enabled), Me.Width - ControlFields.W_Box * Get_Props.Scale - 1, 0)
+        e.Graphics.DrawImage(Render_BMP("UD_" + UP_DN.ToString, CInt(ControlFields.W_Box * Get_Props.Scale), Me.Height, True, 0, Enabled), CInt(Me.Width - ControlFields.W_Box * Get_Props.Scale - 1), 0)
     End Sub
 #End Region
 #Region "ESC"

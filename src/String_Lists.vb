@@ -5,11 +5,6 @@ Namespace Calleza
 Module String_Lists
 
 
-    <Runtime.CompilerServices.Extension>
-    Public Sub AddIf(ByRef L As List(Of String), ByVal B As Boolean, ByVal S As String)
-        If B Then L.Add(S)
-    End Sub
-
     <System.Diagnostics.DebuggerStepThrough()>
     <Extension()>
     Public Sub AddNonEmpty(ByRef L As List(Of String), S As String)

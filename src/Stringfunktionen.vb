@@ -7,7 +7,7 @@ Module Stringfunktionen
     Public Format_Strs() As String = {"0", "0.0", "0.00", "0.000", "0.0000", "0.00000", "0.000000", "0.0000000", "0.00000000", "0.000000000",
                    "0.0000000000"}
 
-    Public Function S2D(ByVal S As String, Optional ByVal U As Unit2 = Unit2.None, Optional ByVal DEF As Double = 0) As Double
+    <Runtime.CompilerServices.Extension> Public Function S2D(ByVal S As String, Optional ByVal U As Unit2 = Unit2.None, Optional ByVal DEF As Double = 0) As Double
         ' These sentinel strings map back to the constants they stand for. N_DEF is what D2S shows
         ' as the Auto text.
         If S = "D_MAX" Then Return D_MAX
@@ -19,7 +19,7 @@ Module Stringfunktionen
         Return EH.To_Base(S2D, U)
     End Function
 
-    Public Function S2D(ByVal S As List(Of String)) As List(Of Double)
+    <Runtime.CompilerServices.Extension> Public Function S2D(ByVal S As List(Of String)) As List(Of Double)
         S2D = New List(Of Double)
         For Each i In S
             S2D.Add(S2D(i))
@@ -32,7 +32,7 @@ Module Stringfunktionen
         If Not Int32.TryParse(Clean_Number_Str(S, False), Numberstyle, EN_US, S2I) Then Return DEF
     End Function
 
-    Public Function D2S(ByVal V As Double, Optional ByVal U As Unit2 = Unit2.None, Optional ByVal Auto As String = "", Optional ByVal Append_Unit As Boolean = True, Optional ByVal Stellen As Integer = -1, Optional ByVal Fractions As Boolean = False, Optional ByVal Plusminus As Boolean = False, Optional ByVal Custom_Format As String = "") As String
+    <Runtime.CompilerServices.Extension> Public Function D2S(ByVal V As Double, Optional ByVal U As Unit2 = Unit2.None, Optional ByVal Auto As String = "", Optional ByVal Append_Unit As Boolean = True, Optional ByVal Stellen As Integer = -1, Optional ByVal Fractions As Boolean = False, Optional ByVal Plusminus As Boolean = False, Optional ByVal Custom_Format As String = "") As String
         Try
             ' N_DEF marks a value that is not set, and it is shown as the Auto text.
             If V = N_DEF Then Return Auto

@@ -6,7 +6,7 @@ Module Strings
     Public Separatorline As String = NewLine & NewLine & "".PadLeft(80, "_") & NewLine
 
 
-    Public Function Enthält(ByVal S As String, ByVal T As String) As Boolean
+    <Runtime.CompilerServices.Extension> Public Function Enthält(ByVal S As String, ByVal T As String) As Boolean
         ' IndexOf with an empty T returns 0, which would report a match. The array overloads have
         ' no such guard.
         If T = "" Then Return False
@@ -15,7 +15,7 @@ Module Strings
     ''' <summary>
     ''' Falls through to the default False when nothing matches.
     ''' </summary>
-    Public Function Enthält(ByVal S As String, ByVal T() As String) As Boolean
+    <Runtime.CompilerServices.Extension> Public Function Enthält(ByVal S As String, ByVal ParamArray T() As String) As Boolean
         For Each s1 As String In T
             If S.IndexOf(s1, Nothing, StringComparison.OrdinalIgnoreCase) > -1 Then Return True
         Next
@@ -25,7 +25,7 @@ Module Strings
     ''' For example, "f(a[b])" becomes "([])", then "()", then "". Anything left means unbalanced.
     ''' Nesting deeper than 100 passes can clear also reports True.
     ''' </summary>
-    Public Function Enthält_offene_Klammern(ByVal S As String) As Boolean
+    <Runtime.CompilerServices.Extension> Public Function Enthält_offene_Klammern(ByVal S As String) As Boolean
         Dim TK() As Char = {"("c, ")"c, "["c, "]"c, "<"c, ">"c, "'"c, """"c}
         Dim SK As String = ""
         For Each KK As Char In S
@@ -37,30 +37,30 @@ Module Strings
         Next
         Return True
     End Function
-    Public Function Enthält_Alle(ByVal S As String, ByVal T() As String) As Boolean
+    Public Function Enthält_Alle(ByVal S As String, ByVal ParamArray T() As String) As Boolean
         For Each s1 As String In T
             If Not S.IndexOf(s1, Nothing, StringComparison.OrdinalIgnoreCase) > -1 Then Return False
         Next
         Return True
     End Function
-    Public Function Gleich(ByVal S As String, ByVal T As String) As Boolean
+    <Runtime.CompilerServices.Extension> Public Function Gleich(ByVal S As String, ByVal T As String) As Boolean
         Return String.Equals(S, T, StringComparison.OrdinalIgnoreCase)
     End Function
     Public Function Ungleich(ByVal S As String, ByVal T As String) As Boolean
         Return Not Gleich(S, T)
     End Function
-    Public Function ContainsAny(ByVal S As String, ByVal T() As String) As Boolean
+    <Runtime.CompilerServices.Extension> Public Function ContainsAny(ByVal S As String, ByVal ParamArray T() As String) As Boolean
         Return T.Any(Function(x) Gleich(x, S))
     End Function
     Public Function ContainsEnumName(ByVal S As String, ByVal E As [Enum]) As Boolean
         Return [Enum].GetNames(E.GetType).Any(Function(x) Gleich(x, S))
     End Function
-    Public Function ContainsNone(ByVal S As String, ByVal T() As String) As Boolean
+    Public Function ContainsNone(ByVal S As String, ByVal ParamArray T() As String) As Boolean
         Return Not ContainsAny(S, T)
     End Function
 
 
-    Public Function Begins_With(ByRef S As String, ByVal T As String, Optional ByVal Remove As Boolean = False) As Boolean
+    <Runtime.CompilerServices.Extension> Public Function Begins_With(ByRef S As String, ByVal T As String, Optional ByVal Remove As Boolean = False) As Boolean
         Dim N As Boolean = S.StartsWith(T, StringComparison.OrdinalIgnoreCase)
         If N Then
             If Remove Then S = S.Substring(T.Length)
@@ -68,13 +68,13 @@ Module Strings
         Return N
     End Function
 
-    Public Function Begins_With(ByVal S As String, ByVal T() As String) As Boolean
-        For Each str In T
+    <Runtime.CompilerServices.Extension> Public Function Begins_With(ByVal S As String, ByVal T() As String) As Boolean
+        For Each str As String In T
             If S.StartsWith(str, StringComparison.OrdinalIgnoreCase) Then Return True
         Next
     End Function
     Public Function Begins_With_S(ByRef S As String, ByVal T() As String, Optional ByVal Remove As Integer = -1) As String
-        For Each str In T
+        For Each str As String In T
             If S.StartsWith(str, StringComparison.OrdinalIgnoreCase) Then
                 ' Remove is the number of extra characters dropped after the prefix. -1 leaves S
                 ' unchanged, and an S too short for that becomes "".
@@ -85,21 +85,21 @@ Module Strings
         Return ""
     End Function
 
-    Public Function Ends_With(ByVal S As String, ByVal T() As String) As Boolean
-        For Each str In T
+    <Runtime.CompilerServices.Extension> Public Function Ends_With(ByVal S As String, ByVal T() As String) As Boolean
+        For Each str As String In T
             If S.EndsWith(str, StringComparison.OrdinalIgnoreCase) Then Return True
         Next
     End Function
 
-    Public Function Ends_With(ByVal S As String, ByVal T As String) As Boolean
+    <Runtime.CompilerServices.Extension> Public Function Ends_With(ByVal S As String, ByVal T As String) As Boolean
         Return S.EndsWith(T, StringComparison.OrdinalIgnoreCase)
     End Function
 
-    Public Sub SetIfTrue(ByRef S As String, ByVal B As Boolean, ByVal T As String)
+    <Runtime.CompilerServices.Extension> Public Sub SetIfTrue(ByRef S As String, ByVal B As Boolean, ByVal T As String)
         If B Then S = T
     End Sub
 
-    Public Sub SetIfHigher(ByRef S As String, ByVal V As Integer, ByRef M As Integer, ByVal T As String)
+    <Runtime.CompilerServices.Extension> Public Sub SetIfHigher(ByRef S As String, ByVal V As Integer, ByRef M As Integer, ByVal T As String)
         ' Strictly greater, so on ties the first T is kept.
         If V > M Then
             M = V
@@ -108,7 +108,7 @@ Module Strings
     End Sub
 
 
-    Public Sub SITL(ByRef S As String, ByVal B As Boolean, ByVal V As Double, ByRef M As Double, ByVal T As String)
+    <Runtime.CompilerServices.Extension> Public Sub SITL(ByRef S As String, ByVal B As Boolean, ByVal V As Double, ByRef M As Double, ByVal T As String)
         If B AndAlso V < M Then
             M = V
             S = T
@@ -116,7 +116,7 @@ Module Strings
     End Sub
 
 
-    Public Function Split_Str(ByVal S As List(Of String), Optional ByVal LIM As String = NewLine, Optional ByVal UPC As Boolean = False, Optional ByVal TRM As Boolean = False, Optional ByVal Empty As Boolean = False) As List(Of String)
+    <Runtime.CompilerServices.Extension> Public Function Split_Str(ByVal S As List(Of String), Optional ByVal LIM As String = NewLine, Optional ByVal UPC As Boolean = False, Optional ByVal TRM As Boolean = False, Optional ByVal Empty As Boolean = False) As List(Of String)
         Dim D As New List(Of String)
         If S Is Nothing Then Return D
         For Each a In S
@@ -129,7 +129,7 @@ Module Strings
     ''' Without TRM, empty pieces are kept. With Empty, an empty S gives an empty list instead of
     ''' one empty entry. Trimming happens before the empty test.
     ''' </summary>
-    Public Function Split_Str(ByVal S As String, Optional ByVal LIM As String = NewLine, Optional ByVal UPC As Boolean = False, Optional ByVal TRM As Boolean = False, Optional ByVal Empty As Boolean = False) As List(Of String)
+    <Runtime.CompilerServices.Extension> Public Function Split_Str(ByVal S As String, Optional ByVal LIM As String = NewLine, Optional ByVal UPC As Boolean = False, Optional ByVal TRM As Boolean = False, Optional ByVal Empty As Boolean = False) As List(Of String)
         Dim D As New List(Of String)
         If S Is Nothing Then Return D
         If Empty AndAlso S = "" Then Return D
@@ -146,7 +146,7 @@ Module Strings
     ''' Each delimiter stays at the front of the piece it starts. For example, "X1Y2" split on X and
     ''' Y gives "X1", "Y2". Consecutive delimiters each become their own piece.
     ''' </summary>
-    Public Function Split_Str(ByVal S As String, ByVal LIM() As Char) As List(Of String)
+    <Runtime.CompilerServices.Extension> Public Function Split_Str(ByVal S As String, ByVal LIM() As Char) As List(Of String)
         Dim D As New List(Of String), SL As String = ""
         If Leer(S) Then Return D
         For i = 0 To CNT(S)
@@ -166,7 +166,7 @@ Module Strings
         For Each K As Char In S
             Select Case K
                 Case "["c
-                    String_Lists.AddIf(D, FW <> "", FW)
+                    Lists.AddIf(D, FW <> "", FW)
                     FW = K
                     B = True
                 Case "]"c
@@ -174,7 +174,7 @@ Module Strings
                     FW = ""
                     B = False
                 Case " "c
-                    If FW <> "" AndAlso B = False Then String_Lists.AddIf(D, FW <> "", FW) : FW = "" Else FW &= " "
+                    If FW <> "" AndAlso B = False Then Lists.AddIf(D, FW <> "", FW) : FW = "" Else FW &= " "
 
                 Case Else
                     FW &= K
@@ -201,26 +201,26 @@ Module Strings
         Return S
     End Function
 
-    Public Function Remove(ByVal S As String, ByVal T As String) As String
+    <Runtime.CompilerServices.Extension> Public Function Remove(ByVal S As String, ByVal T As String) As String
         If Leer(S) Then Return ""
         If Leer(T) Then Return S
         Return S.Replace(T, "")
     End Function
 
-    Public Function Remove(ByVal S As String, ByVal T() As String) As String
+    <Runtime.CompilerServices.Extension> Public Function Remove(ByVal S As String, ByVal ParamArray T() As String) As String
         For Each Z As String In T
             If (Z) <> "" Then S = S.Replace(Z, "")
         Next
         Return S
     End Function
 
-    Public Function Remove_Double_Spaces(ByVal S As String) As String
+    <Runtime.CompilerServices.Extension> Public Function Remove_Double_Spaces(ByVal S As String) As String
         ' One Replace turns three spaces into two, so it repeats until no pair is left.
         Do While S.Contains("  ") : S = S.Replace("  ", " ") : Loop
         Return S
     End Function
 
-    Public Function Remove_Space_Around(ByVal S As String, ByVal T As String) As String
+    <Runtime.CompilerServices.Extension> Public Function Remove_Space_Around(ByVal S As String, ByVal T As String) As String
         Do While Enthält(S, {" " & T, T & " "}) : S = Replace(S, {" " & T, T & " "}, {T, T}) : Loop
         Return S
     End Function
@@ -232,7 +232,7 @@ Module Strings
         Return S
     End Function
 
-    Public Sub Replace_Me(ByRef S As String, ByVal T As String, ByVal U As String)
+    <Runtime.CompilerServices.Extension> Public Sub Replace_Me(ByRef S As String, ByVal T As String, ByVal U As String)
         S = S.Replace(T, U)
     End Sub
 
@@ -300,7 +300,7 @@ Module Strings
     End Sub
 
 
-    Public Function FieldAt(ByVal V As String, ByVal I As Integer, Optional ByVal Lim As Char = ";"c, Optional ByVal DEF As String = "") As String
+    <Runtime.CompilerServices.Extension> Public Function FieldAt(ByVal V As String, ByVal I As Integer, Optional ByVal Lim As Char = ";"c, Optional ByVal DEF As String = "") As String
         ' A Char delimiter binds to the overload with a String separator, not the Char() one. So
         ' empty fields keep their positions and no delimiter is left in the field.
         Dim L As List(Of String) = Split_Str(V, Lim)
@@ -391,11 +391,11 @@ Module Strings
         Return AN
     End Function
 
-    Public Function Count_Char(ByVal S As String, ByVal C As Char) As Integer
+    <Runtime.CompilerServices.Extension> Public Function Count_Char(ByVal S As String, ByVal C As Char) As Integer
         Return S.Count(Function(x) x = C)
     End Function
 
-    Public Function Count_Last_Char(ByVal S As String) As Integer
+    <Runtime.CompilerServices.Extension> Public Function Count_Last_Char(ByVal S As String) As Integer
         If S.Length < 2 Then Return S.Length
         Dim C As Char = S(S.Length - 1)
         For i = S.Length - 2 To 0 Step -1
@@ -404,12 +404,12 @@ Module Strings
         Return S.Length
     End Function
 
-    Public Function Alt(ByVal S As String, ByVal T As String) As String
+    <Runtime.CompilerServices.Extension> Public Function Alt(ByVal S As String, ByVal T As String) As String
         If S Is Nothing OrElse S = "" Then Return T
         Return S
     End Function
 
-    Public Function Was_Diff(ByRef S As String, ByVal T As String) As Boolean
+    <Runtime.CompilerServices.Extension> Public Function Was_Diff(ByRef S As String, ByVal T As String) As Boolean
         If S = T Then Return False
         S = T
         Return True
@@ -428,7 +428,7 @@ Module Strings
         Return S.Length
     End Function
 
-    Public Function Set_Last_Char(ByVal S As String, ByVal C As Char) As String
+    <Runtime.CompilerServices.Extension> Public Function Set_Last_Char(ByVal S As String, ByVal C As Char) As String
         If S Is Nothing OrElse S = "" Then Return C
         If S(S.Length - 1) <> C Then S &= C
         Return S
@@ -441,14 +441,14 @@ Module Strings
 
     Public Function Ab_First(ByVal S As String, ByVal C As String(), Optional ByVal Return_Empty As Boolean = False) As String
         If Leer(S) Then Return ""
-        For Each Y In C
+        For Each Y As String In C
             If Enthält(S, Y) Then Return S.Substring(S.IndexOf(Y, Nothing, StringComparison.OrdinalIgnoreCase) + Y.Length)
         Next
         If Return_Empty Then Return ""
         Return S
     End Function
 
-    Public Function Ab_Last(ByVal S As String, ByVal C As Char, Optional ByVal Return_Empty As Boolean = False) As String
+    <Runtime.CompilerServices.Extension> Public Function Ab_Last(ByVal S As String, ByVal C As Char, Optional ByVal Return_Empty As Boolean = False) As String
         If S Is Nothing OrElse Not S.Contains(C) Then Return If(Return_Empty, "", S)
         Return S.Substring(S.LastIndexOf(C) + 1)
     End Function
@@ -500,7 +500,7 @@ Module Strings
         Return R
     End Function
 
-    Public Function Bis_First(ByVal S As String, Optional ByVal C As Char = ";"c, Optional ByVal Return_Empty As Boolean = False) As String
+    <Runtime.CompilerServices.Extension> Public Function Bis_First(ByVal S As String, Optional ByVal C As Char = ";"c, Optional ByVal Return_Empty As Boolean = False) As String
         If S Is Nothing OrElse Not S.Contains(C) Then Return If(Return_Empty, "", S)
         Return S.Substring(0, S.IndexOf(C))
     End Function
@@ -522,7 +522,7 @@ Module Strings
         Return S.Substring(0, I)
     End Function
 
-    Public Function Zwischen(ByVal S As String, ByVal Von As String, ByVal Bis As String, Optional ByVal Start As Integer = 0, Optional ByVal Number As Integer = 0) As String
+    <Runtime.CompilerServices.Extension> Public Function Zwischen(ByVal S As String, ByVal Von As String, ByVal Bis As String, Optional ByVal Start As Integer = 0, Optional ByVal Number As Integer = 0) As String
         If S Is Nothing Then Return ""
         ' Number skips that many further occurrences of Von. For example, "a<1>b<2>" with Number 1
         ' gives "2".
@@ -553,7 +553,7 @@ Module Strings
         Return K
     End Function
 
-    Public Function Sub_Str(ByRef S As String, ByVal Start As Integer, ByVal Länge As Integer) As String
+    <Runtime.CompilerServices.Extension> Public Function Sub_Str(ByRef S As String, ByVal Start As Integer, ByVal Länge As Integer) As String
         If Länge < 1 Then Return ""
         If Start >= S.Length Then Return ""
         ' A length past the end is cut to the end.
@@ -606,7 +606,7 @@ Module Strings
         Return mathematik.Clamp(S2I(S, 0), Min, Max)
     End Function
 
-    Public Function To_E(ByVal S As String, ByVal DEF As [Enum]) As [Enum]
+    <Runtime.CompilerServices.Extension> Public Function To_E(ByVal S As String, ByVal DEF As [Enum]) As [Enum]
         If S Is Nothing Then Return DEF
         S = S.Trim
         If S = "" Then Return DEF
@@ -619,7 +619,7 @@ Module Strings
         End Try
     End Function
 
-    Public Function Translate(ByVal S As String, ByVal A() As String, ByVal E() As [Enum], ByVal DEF As [Enum]) As [Enum]
+    <Runtime.CompilerServices.Extension> Public Function Translate(ByVal S As String, ByVal A() As String, ByVal E() As [Enum], ByVal DEF As [Enum]) As [Enum]
         For i As Integer = 0 To UBound(A)
             If S = A(i) Then Return E(i)
         Next
@@ -777,7 +777,7 @@ Module Strings
         Return D
     End Function
 
-    Public Sub ADD(ByRef S As String, ByVal T As String, Optional ByVal Lim As String = ";")
+    <Runtime.CompilerServices.Extension> Public Sub ADD(ByRef S As String, ByVal T As String, Optional ByVal Lim As String = ";")
         If S = "" Then S = T : Exit Sub
         S &= Lim & T
     End Sub
@@ -806,7 +806,7 @@ Module Strings
     Public Function List_Klammern(ByVal S As String, Optional ByVal A As Char = "{"c, Optional ByVal B As Char = "}"c) As List(Of String)
         Dim D As New List(Of String)
         For Each l In S.Split(A)
-            String_Lists.AddIf(D, l.Contains(B), Bis_First(l, B))
+            Lists.AddIf(D, l.Contains(B), Bis_First(l, B))
         Next
         Return D
     End Function
@@ -876,11 +876,11 @@ Module Strings
         End Try
     End Function
 
-    Public Function Leer(ByVal S As String) As Boolean
+    <Runtime.CompilerServices.Extension> Public Function Leer(ByVal S As String) As Boolean
         Return S Is Nothing OrElse S = ""
     End Function
 
-    Public Function To_Byte(ByVal S As String) As Byte()
+    <Runtime.CompilerServices.Extension> Public Function To_Byte(ByVal S As String) As Byte()
         Dim D(S.Length - 1) As Byte
         For i = 0 To S.Length - 1
             ' Asc gives the code in the current ANSI code page.
@@ -889,12 +889,7 @@ Module Strings
         Return D
     End Function
 
-    Public Function CNT(ByVal S As String) As Integer
-        ' Returns -1 for "", so "0 To CNT" loops run zero times.
-        Return S.Length - 1
-    End Function
-
-    Public Function Quote(ByVal S As String) As String
+    <Runtime.CompilerServices.Extension> Public Function Quote(ByVal S As String) As String
         Return """" & S & """"
     End Function
     Public Function Bracket(ByVal S As String, Optional ByVal A As String = "(", Optional ByVal B As String = ")") As String
@@ -910,14 +905,14 @@ Module Strings
         Return R
     End Function
 
-    Public Function To_Hotkey(ByVal S As String) As String
+    <Runtime.CompilerServices.Extension> Public Function To_Hotkey(ByVal S As String) As String
         Dim C As String = ""
         For Each k In S.Split("+"c)
             ' S holds hex key codes joined by "+". Codes outside 1..255 are skipped, and without a
             ' stored text the Keys name plus the quoted code is used.
             Dim i As UInt32 = Hex2I(k)
             If i > 0 AndAlso i < 256 Then
-                Dim KC As String = KEY_Props(i).DE
+                Dim KC As String = KEY_Props(i).GermanName
                 If KC = "" Then KC = CType(i, Keys).ToString & Quote(k)
                 C &= KC & " + "
             End If
@@ -965,5 +960,77 @@ Module Strings
         Next
     End Sub
 
+
+''' <summary>
+''' Unlike Ungefähr, the tolerance is caller-given and inclusive.
+''' </summary>
+<Runtime.CompilerServices.Extension> Public Function Gleich(ByVal D As Double, ByVal A As Double, ByVal T As Double) As Boolean
+    Return Math.Abs(D - A) <= T
+End Function
+
+    ''' <summary>
+    ''' Compares by Hash_Str, not by reference, and returns False when L is empty or nothing
+    ''' matches.
+    ''' </summary>
+    <Runtime.CompilerServices.Extension> Public Function Enthält(L As List(Of Contour2), K As Contour2) As Boolean
+        Dim HS As String = K.Hash_Str
+
+        For Each OK As Contour2 In L
+            If OK.Hash_Str = HS Then
+                Return True
+            End If
+        Next
+
+    End Function
+
+Public Sub AddIfTrue(ByRef D As Double, ByVal B As Boolean, ByVal V As Double)
+
+    If B Then D += V
+
+End Sub
+
+''' <summary>
+''' Exact comparison; returns True only when D was changed.
+''' </summary>
+<Runtime.CompilerServices.Extension> Function Was_Diff(ByRef D As Double, ByVal V As Double) As Boolean
+
+    If D = V Then Return False
+
+    D = V
+    Was_Diff = True
+
+End Function
+
+<Runtime.CompilerServices.Extension> Public Function Was_Diff(ByRef E As [Enum], ByVal V As [Enum]) As Boolean
+
+    If E.ToString = V.ToString Then Return False
+
+    E = V
+    Was_Diff = True
+
+End Function
+
+''' <summary>
+''' B wins whenever it is set; A is only the fallback.
+''' </summary>
+<Runtime.CompilerServices.Extension> Public Function Alt(A As Pen, B As Pen) As Pen
+    If B Is Nothing Then Return A
+    Return B
+End Function
+
+<Runtime.CompilerServices.Extension> Public Function Alt(A As Brush, B As Brush) As Brush
+    If B Is Nothing Then Return A
+    Return B
+End Function
+
+<Runtime.CompilerServices.Extension> Public Function Quote(ByVal C As Char) As String
+    Return """" & C & """"
+End Function
+
+    Public Sub Replace(ByRef I As Integer, ByVal A As Integer, ByVal N As Integer)
+
+        If I = A Then I = N
+
+    End Sub
 End Module
 End Namespace

@@ -32,14 +32,14 @@ Partial Class SvgPickerDialog
         '
         Me.Btn_Add_SVG_Pic.PicSpec = "Plus"
         Me.Btn_Add_SVG_Pic.Align = Calleza.Alignment.C
-        Me.Btn_Add_SVG_Pic.CT = ""
+        Me.Btn_Add_SVG_Pic.ConfigText = ""
         Me.Btn_Add_SVG_Pic.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
-        Me.Btn_Add_SVG_Pic.LYO = ""
+        Me.Btn_Add_SVG_Pic.LayoutKey = ""
         Me.Btn_Add_SVG_Pic.Location = New System.Drawing.Point(0, 0)
         Me.Btn_Add_SVG_Pic.Name = "Btn_Add_SVG_Pic"
         Me.Btn_Add_SVG_Pic.Size = New System.Drawing.Size(160, 40)
-        Me.Btn_Add_SVG_Pic.ST = "Btn_Add_SVG_Pic"
-        Me.Btn_Add_SVG_Pic.SZ = New System.Drawing.Size(160, 40)
+        Me.Btn_Add_SVG_Pic.SourceText = "Btn_Add_SVG_Pic"
+        Me.Btn_Add_SVG_Pic.NominalSize = New System.Drawing.Size(160, 40)
         Me.Btn_Add_SVG_Pic.TabIndex = 0
         Me.Btn_Add_SVG_Pic.TabStop = False
         Me.Btn_Add_SVG_Pic.Tag = ""

@@ -6,14 +6,14 @@ Public Class SvgPickerDialog
         Dim X As Integer = 1, Y As Integer = 1
         ' Built-in entries come first, then the user SVGs from the top level of Kundenbilder.
         Dim L As New List(Of String)(New String() {"None", "", "Spindle", "Compressor", "Clamp", "Cylinder", "Flood", "Light", "Mist", "Vac", "Ventil", "Toolchange"})
-        L.AddRange(List_Files(AppPaths.Current.Kundenbilder, "*.svg", False, False, IO.SearchOption.TopDirectoryOnly, False, False, False, ""))
+        L.AddRange(List_Files(AppPaths.Dirs.Kundenbilder, "*.svg", False, False, IO.SearchOption.TopDirectoryOnly, False, False, False, ""))
         For Each PF As String In L
             ' The ID prefix in the name lets _C ignore events from other controls.
             Dim B As New ImageButton(ID & PF, PF, "", New Size(80, 80), "X=" & Post_Inc(X, 1, Integer.MaxValue) & ";Y=" & Y & ";NO_TEXT;NO_TIP", PF, Y <> 0, Me)
             ' X is post-incremented, so the first row holds two icons and every later row five.
             If (X = 3 AndAlso Y = 1) OrElse (X > 5) Then X = 1 : Y += 1
         Next
-        Btn_Add_SVG_Pic.LYO = "X=1;Y=" & Y + 1 & ";L=5"
+        Btn_Add_SVG_Pic.LayoutKey = "X=1;Y=" & Y + 1 & ";L=5"
         AddHandler Global_Events.Change, AddressOf _C
     End Sub
     Private Sub _SN() Handles Me.Shown
@@ -30,7 +30,7 @@ Public Class SvgPickerDialog
         If DLG_Open(D, s, "", Me, False) Then
             ' The copy goes into the folder this dialog lists, so the file shows as an icon on the
             ' next load.
-            File_Copy(D_Open.FileName, AppPaths.Current.Kundenbilder & "\" & File_Name_Ext(D_Open.FileName))
+            File_Copy(D_Open.FileName, AppPaths.Dirs.Kundenbilder & "\" & File_Name_Ext(D_Open.FileName))
             SelectedPicture = File_Name(D_Open.FileName)
             Visible = False
         End If

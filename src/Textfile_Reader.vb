@@ -165,7 +165,7 @@ Public Class Textfile_Reader
         Dim L As String = Read_Line()
         If L = "" Then Return P
         'Tausendertrennzeichen entfernen
-        If ThousandsSeparator <> "" Then L = L.Remove(ThousandsSeparator)
+        If ThousandsSeparator <> "" Then L = Strings.Remove(L, ThousandsSeparator)
         If DecimalSeparator = "," Then L = L.Replace(",", ".")
         'Zeilen einlesen
         Dim FI() As String = L.Split(Delimiter)

@@ -124,7 +124,7 @@ Public Class Textfile_Writer
         S = S.Replace("[Y ", "<b style=""color:#FDD017"">")
         S = S.Replace("[", "<b>")
         S = S.Replace("]", "</b>")
-        S = S.Replace(New String() {"ä", "ö", "ü", "Ä", "Ö", "Ü", "ß", "°"}, New String() {"&auml;", "&ouml;", "&uuml;", "&Auml;", "&Ouml;", "&Uuml;", "&szlig;", "&deg;"})
+        S = Strings.Replace(S, New String() {"ä", "ö", "ü", "Ä", "Ö", "Ü", "ß", "°"}, New String() {"&auml;", "&ouml;", "&uuml;", "&Auml;", "&Ouml;", "&Uuml;", "&szlig;", "&deg;"})
         S = S.Replace("|", """")
         Return S
     End Function

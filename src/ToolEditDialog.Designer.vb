@@ -150,14 +150,14 @@ Partial Class ToolEditDialog
         '
         Me.TE_B_T_Laser.PicSpec = "Fräser_Laser"
         Me.TE_B_T_Laser.Align = Calleza.Alignment.C
-        Me.TE_B_T_Laser.CT = "Laser"
+        Me.TE_B_T_Laser.ConfigText = "Laser"
         Me.TE_B_T_Laser.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.TE_B_T_Laser.Location = New System.Drawing.Point(0, 400)
-        Me.TE_B_T_Laser.LYO = "X=1;Y=6;NO_TEXT"
+        Me.TE_B_T_Laser.LayoutKey = "X=1;Y=6;NO_TEXT"
         Me.TE_B_T_Laser.Name = "TE_B_T_Laser"
         Me.TE_B_T_Laser.Size = New System.Drawing.Size(80, 80)
-        Me.TE_B_T_Laser.ST = "TT_Laser"
-        Me.TE_B_T_Laser.SZ = New System.Drawing.Size(80, 80)
+        Me.TE_B_T_Laser.SourceText = "TT_Laser"
+        Me.TE_B_T_Laser.NominalSize = New System.Drawing.Size(80, 80)
         Me.TE_B_T_Laser.TabIndex = 0
         Me.TE_B_T_Laser.TabStop = False
         Me.TE_B_T_Laser.Tag = ""
@@ -185,22 +185,22 @@ Partial Class ToolEditDialog
         '
         Me.TE_V_H_Cut.Auto = False
         Me.TE_V_H_Cut.BackColor = System.Drawing.Color.White
-        Me.TE_V_H_Cut.CT = "H_Cut"
+        Me.TE_V_H_Cut.ConfigText = "H_Cut"
         Me.TE_V_H_Cut.Custom_Format = ""
         Me.TE_V_H_Cut.DefaultValue = 1.0R
         Me.TE_V_H_Cut.Inc = -1.0R
         Me.TE_V_H_Cut.Location = New System.Drawing.Point(100, 380)
-        Me.TE_V_H_Cut.LYO = "X=2;Y=7"
+        Me.TE_V_H_Cut.LayoutKey = "X=2;Y=7"
         Me.TE_V_H_Cut.Margin = New System.Windows.Forms.Padding(5)
         Me.TE_V_H_Cut.Max = 1000.0R
         Me.TE_V_H_Cut.Min = 0.0R
         Me.TE_V_H_Cut.Name = "TE_V_H_Cut"
         Me.TE_V_H_Cut.Options = ""
         Me.TE_V_H_Cut.Size = New System.Drawing.Size(80, 20)
-        Me.TE_V_H_Cut.ST = "TP_H_Cut"
+        Me.TE_V_H_Cut.SourceText = "TP_H_Cut"
         Me.TE_V_H_Cut.Stellen = -1
         Me.TE_V_H_Cut.Steps = False
-        Me.TE_V_H_Cut.SZ = New System.Drawing.Size(80, 20)
+        Me.TE_V_H_Cut.NominalSize = New System.Drawing.Size(80, 20)
         Me.TE_V_H_Cut.TabIndex = 2005
         Me.TE_V_H_Cut.Tag = ""
         Me.TE_V_H_Cut.Unit = Calleza.Unit2.Length
@@ -225,14 +225,14 @@ Partial Class ToolEditDialog
         '
         Me.TE_B_T_Bohrer.PicSpec = "Fräser_Bohrer"
         Me.TE_B_T_Bohrer.Align = Calleza.Alignment.C
-        Me.TE_B_T_Bohrer.CT = "Bohrer"
+        Me.TE_B_T_Bohrer.ConfigText = "Bohrer"
         Me.TE_B_T_Bohrer.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.TE_B_T_Bohrer.Location = New System.Drawing.Point(0, 0)
-        Me.TE_B_T_Bohrer.LYO = "X=1;Y=1;NO_TEXT"
+        Me.TE_B_T_Bohrer.LayoutKey = "X=1;Y=1;NO_TEXT"
         Me.TE_B_T_Bohrer.Name = "TE_B_T_Bohrer"
         Me.TE_B_T_Bohrer.Size = New System.Drawing.Size(80, 80)
-        Me.TE_B_T_Bohrer.ST = "TT_Bohrer"
-        Me.TE_B_T_Bohrer.SZ = New System.Drawing.Size(80, 80)
+        Me.TE_B_T_Bohrer.SourceText = "TT_Bohrer"
+        Me.TE_B_T_Bohrer.NominalSize = New System.Drawing.Size(80, 80)
         Me.TE_B_T_Bohrer.TabIndex = 0
         Me.TE_B_T_Bohrer.TabStop = False
         Me.TE_B_T_Bohrer.Tag = ""
@@ -241,14 +241,14 @@ Partial Class ToolEditDialog
         '
         Me.TE_B_T_Gewinde.PicSpec = "Fräser_Gewinde"
         Me.TE_B_T_Gewinde.Align = Calleza.Alignment.C
-        Me.TE_B_T_Gewinde.CT = "Gewinde"
+        Me.TE_B_T_Gewinde.ConfigText = "Gewinde"
         Me.TE_B_T_Gewinde.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.TE_B_T_Gewinde.Location = New System.Drawing.Point(0, 80)
-        Me.TE_B_T_Gewinde.LYO = "X=1;Y=2;NO_TEXT"
+        Me.TE_B_T_Gewinde.LayoutKey = "X=1;Y=2;NO_TEXT"
         Me.TE_B_T_Gewinde.Name = "TE_B_T_Gewinde"
         Me.TE_B_T_Gewinde.Size = New System.Drawing.Size(80, 80)
-        Me.TE_B_T_Gewinde.ST = "TT_Gewinde"
-        Me.TE_B_T_Gewinde.SZ = New System.Drawing.Size(80, 80)
+        Me.TE_B_T_Gewinde.SourceText = "TT_Gewinde"
+        Me.TE_B_T_Gewinde.NominalSize = New System.Drawing.Size(80, 80)
         Me.TE_B_T_Gewinde.TabIndex = 0
         Me.TE_B_T_Gewinde.TabStop = False
         Me.TE_B_T_Gewinde.Tag = ""
@@ -257,14 +257,14 @@ Partial Class ToolEditDialog
         '
         Me.TE_B_T_Profil.PicSpec = "Fräser_Profil"
         Me.TE_B_T_Profil.Align = Calleza.Alignment.C
-        Me.TE_B_T_Profil.CT = "Profil"
+        Me.TE_B_T_Profil.ConfigText = "Profil"
         Me.TE_B_T_Profil.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.TE_B_T_Profil.Location = New System.Drawing.Point(0, 320)
-        Me.TE_B_T_Profil.LYO = "X=1;Y=5;NO_TEXT"
+        Me.TE_B_T_Profil.LayoutKey = "X=1;Y=5;NO_TEXT"
         Me.TE_B_T_Profil.Name = "TE_B_T_Profil"
         Me.TE_B_T_Profil.Size = New System.Drawing.Size(80, 80)
-        Me.TE_B_T_Profil.ST = "TT_Profil"
-        Me.TE_B_T_Profil.SZ = New System.Drawing.Size(80, 80)
+        Me.TE_B_T_Profil.SourceText = "TT_Profil"
+        Me.TE_B_T_Profil.NominalSize = New System.Drawing.Size(80, 80)
         Me.TE_B_T_Profil.TabIndex = 0
         Me.TE_B_T_Profil.TabStop = False
         Me.TE_B_T_Profil.Tag = ""
@@ -273,14 +273,14 @@ Partial Class ToolEditDialog
         '
         Me.TE_B_T_Fase.PicSpec = "Fräser_Fase"
         Me.TE_B_T_Fase.Align = Calleza.Alignment.C
-        Me.TE_B_T_Fase.CT = "Fase"
+        Me.TE_B_T_Fase.ConfigText = "Fase"
         Me.TE_B_T_Fase.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.TE_B_T_Fase.Location = New System.Drawing.Point(0, 160)
-        Me.TE_B_T_Fase.LYO = "X=1;Y=3;NO_TEXT"
+        Me.TE_B_T_Fase.LayoutKey = "X=1;Y=3;NO_TEXT"
         Me.TE_B_T_Fase.Name = "TE_B_T_Fase"
         Me.TE_B_T_Fase.Size = New System.Drawing.Size(80, 80)
-        Me.TE_B_T_Fase.ST = "TT_Fase"
-        Me.TE_B_T_Fase.SZ = New System.Drawing.Size(80, 80)
+        Me.TE_B_T_Fase.SourceText = "TT_Fase"
+        Me.TE_B_T_Fase.NominalSize = New System.Drawing.Size(80, 80)
         Me.TE_B_T_Fase.TabIndex = 0
         Me.TE_B_T_Fase.TabStop = False
         Me.TE_B_T_Fase.Tag = ""
@@ -289,14 +289,14 @@ Partial Class ToolEditDialog
         '
         Me.TE_B_T_Gravur.PicSpec = "Fräser_Gravur"
         Me.TE_B_T_Gravur.Align = Calleza.Alignment.C
-        Me.TE_B_T_Gravur.CT = "Gravur"
+        Me.TE_B_T_Gravur.ConfigText = "Gravur"
         Me.TE_B_T_Gravur.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.TE_B_T_Gravur.Location = New System.Drawing.Point(0, 320)
-        Me.TE_B_T_Gravur.LYO = "X=1;Y=5;NO_TEXT"
+        Me.TE_B_T_Gravur.LayoutKey = "X=1;Y=5;NO_TEXT"
         Me.TE_B_T_Gravur.Name = "TE_B_T_Gravur"
         Me.TE_B_T_Gravur.Size = New System.Drawing.Size(80, 80)
-        Me.TE_B_T_Gravur.ST = "TT_Gravur"
-        Me.TE_B_T_Gravur.SZ = New System.Drawing.Size(80, 80)
+        Me.TE_B_T_Gravur.SourceText = "TT_Gravur"
+        Me.TE_B_T_Gravur.NominalSize = New System.Drawing.Size(80, 80)
         Me.TE_B_T_Gravur.TabIndex = 0
         Me.TE_B_T_Gravur.TabStop = False
         Me.TE_B_T_Gravur.Tag = ""
@@ -305,14 +305,14 @@ Partial Class ToolEditDialog
         '
         Me.TE_B_T_Kegel.PicSpec = "Fräser_Kegel"
         Me.TE_B_T_Kegel.Align = Calleza.Alignment.C
-        Me.TE_B_T_Kegel.CT = "Kegel"
+        Me.TE_B_T_Kegel.ConfigText = "Kegel"
         Me.TE_B_T_Kegel.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.TE_B_T_Kegel.Location = New System.Drawing.Point(0, 240)
-        Me.TE_B_T_Kegel.LYO = "X=1;Y=4;NO_TEXT"
+        Me.TE_B_T_Kegel.LayoutKey = "X=1;Y=4;NO_TEXT"
         Me.TE_B_T_Kegel.Name = "TE_B_T_Kegel"
         Me.TE_B_T_Kegel.Size = New System.Drawing.Size(80, 80)
-        Me.TE_B_T_Kegel.ST = "TT_Kegel"
-        Me.TE_B_T_Kegel.SZ = New System.Drawing.Size(80, 80)
+        Me.TE_B_T_Kegel.SourceText = "TT_Kegel"
+        Me.TE_B_T_Kegel.NominalSize = New System.Drawing.Size(80, 80)
         Me.TE_B_T_Kegel.TabIndex = 0
         Me.TE_B_T_Kegel.TabStop = False
         Me.TE_B_T_Kegel.Tag = ""
@@ -321,14 +321,14 @@ Partial Class ToolEditDialog
         '
         Me.TE_B_T_Kugel.PicSpec = "Fräser_Kugel"
         Me.TE_B_T_Kugel.Align = Calleza.Alignment.C
-        Me.TE_B_T_Kugel.CT = "Kugel"
+        Me.TE_B_T_Kugel.ConfigText = "Kugel"
         Me.TE_B_T_Kugel.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.TE_B_T_Kugel.Location = New System.Drawing.Point(0, 160)
-        Me.TE_B_T_Kugel.LYO = "X=1;Y=3;NO_TEXT"
+        Me.TE_B_T_Kugel.LayoutKey = "X=1;Y=3;NO_TEXT"
         Me.TE_B_T_Kugel.Name = "TE_B_T_Kugel"
         Me.TE_B_T_Kugel.Size = New System.Drawing.Size(80, 80)
-        Me.TE_B_T_Kugel.ST = "TT_Kugel"
-        Me.TE_B_T_Kugel.SZ = New System.Drawing.Size(80, 80)
+        Me.TE_B_T_Kugel.SourceText = "TT_Kugel"
+        Me.TE_B_T_Kugel.NominalSize = New System.Drawing.Size(80, 80)
         Me.TE_B_T_Kugel.TabIndex = 0
         Me.TE_B_T_Kugel.TabStop = False
         Me.TE_B_T_Kugel.Tag = ""
@@ -337,14 +337,14 @@ Partial Class ToolEditDialog
         '
         Me.TE_B_T_Radius.PicSpec = "Fräser_Radius"
         Me.TE_B_T_Radius.Align = Calleza.Alignment.C
-        Me.TE_B_T_Radius.CT = "Radius"
+        Me.TE_B_T_Radius.ConfigText = "Radius"
         Me.TE_B_T_Radius.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.TE_B_T_Radius.Location = New System.Drawing.Point(0, 80)
-        Me.TE_B_T_Radius.LYO = "X=1;Y=2;NO_TEXT"
+        Me.TE_B_T_Radius.LayoutKey = "X=1;Y=2;NO_TEXT"
         Me.TE_B_T_Radius.Name = "TE_B_T_Radius"
         Me.TE_B_T_Radius.Size = New System.Drawing.Size(80, 80)
-        Me.TE_B_T_Radius.ST = "TT_Radius"
-        Me.TE_B_T_Radius.SZ = New System.Drawing.Size(80, 80)
+        Me.TE_B_T_Radius.SourceText = "TT_Radius"
+        Me.TE_B_T_Radius.NominalSize = New System.Drawing.Size(80, 80)
         Me.TE_B_T_Radius.TabIndex = 0
         Me.TE_B_T_Radius.TabStop = False
         Me.TE_B_T_Radius.Tag = ""
@@ -353,14 +353,14 @@ Partial Class ToolEditDialog
         '
         Me.TE_B_T_Normal.PicSpec = "Fräser_Normal"
         Me.TE_B_T_Normal.Align = Calleza.Alignment.C
-        Me.TE_B_T_Normal.CT = "Normal"
+        Me.TE_B_T_Normal.ConfigText = "Normal"
         Me.TE_B_T_Normal.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.TE_B_T_Normal.Location = New System.Drawing.Point(0, 0)
-        Me.TE_B_T_Normal.LYO = "X=1;Y=1;NO_TEXT"
+        Me.TE_B_T_Normal.LayoutKey = "X=1;Y=1;NO_TEXT"
         Me.TE_B_T_Normal.Name = "TE_B_T_Normal"
         Me.TE_B_T_Normal.Size = New System.Drawing.Size(80, 80)
-        Me.TE_B_T_Normal.ST = "TT_Normal"
-        Me.TE_B_T_Normal.SZ = New System.Drawing.Size(80, 80)
+        Me.TE_B_T_Normal.SourceText = "TT_Normal"
+        Me.TE_B_T_Normal.NominalSize = New System.Drawing.Size(80, 80)
         Me.TE_B_T_Normal.TabIndex = 0
         Me.TE_B_T_Normal.TabStop = False
         Me.TE_B_T_Normal.Tag = ""
@@ -369,22 +369,22 @@ Partial Class ToolEditDialog
         '
         Me.TE_V_Number.Auto = False
         Me.TE_V_Number.BackColor = System.Drawing.Color.White
-        Me.TE_V_Number.CT = "Number"
+        Me.TE_V_Number.ConfigText = "Number"
         Me.TE_V_Number.Custom_Format = ""
         Me.TE_V_Number.DefaultValue = 1.0R
         Me.TE_V_Number.Inc = -1.0R
         Me.TE_V_Number.Location = New System.Drawing.Point(20, 0)
-        Me.TE_V_Number.LYO = "X=2;Y=1"
+        Me.TE_V_Number.LayoutKey = "X=2;Y=1"
         Me.TE_V_Number.Margin = New System.Windows.Forms.Padding(5)
         Me.TE_V_Number.Max = 1000000.0R
         Me.TE_V_Number.Min = 1.0R
         Me.TE_V_Number.Name = "TE_V_Number"
         Me.TE_V_Number.Options = ""
         Me.TE_V_Number.Size = New System.Drawing.Size(50, 20)
-        Me.TE_V_Number.ST = "TP_Number"
+        Me.TE_V_Number.SourceText = "TP_Number"
         Me.TE_V_Number.Stellen = -1
         Me.TE_V_Number.Steps = False
-        Me.TE_V_Number.SZ = New System.Drawing.Size(50, 20)
+        Me.TE_V_Number.NominalSize = New System.Drawing.Size(50, 20)
         Me.TE_V_Number.TabIndex = 2000
         Me.TE_V_Number.Tag = ""
         Me.TE_V_Number.Unit = Calleza.Unit2.Int
@@ -393,22 +393,22 @@ Partial Class ToolEditDialog
         '
         Me.TE_V_Flutes.Auto = True
         Me.TE_V_Flutes.BackColor = System.Drawing.Color.White
-        Me.TE_V_Flutes.CT = "Flutes"
+        Me.TE_V_Flutes.ConfigText = "Flutes"
         Me.TE_V_Flutes.Custom_Format = ""
         Me.TE_V_Flutes.DefaultValue = 1.0R
         Me.TE_V_Flutes.Inc = -1.0R
         Me.TE_V_Flutes.Location = New System.Drawing.Point(99, 504)
-        Me.TE_V_Flutes.LYO = "X=2;Y=13"
+        Me.TE_V_Flutes.LayoutKey = "X=2;Y=13"
         Me.TE_V_Flutes.Margin = New System.Windows.Forms.Padding(5)
         Me.TE_V_Flutes.Max = 1000.0R
         Me.TE_V_Flutes.Min = 1.0R
         Me.TE_V_Flutes.Name = "TE_V_Flutes"
         Me.TE_V_Flutes.Options = ""
         Me.TE_V_Flutes.Size = New System.Drawing.Size(80, 20)
-        Me.TE_V_Flutes.ST = "TP_Flutes"
+        Me.TE_V_Flutes.SourceText = "TP_Flutes"
         Me.TE_V_Flutes.Stellen = -1
         Me.TE_V_Flutes.Steps = True
-        Me.TE_V_Flutes.SZ = New System.Drawing.Size(80, 20)
+        Me.TE_V_Flutes.NominalSize = New System.Drawing.Size(80, 20)
         Me.TE_V_Flutes.TabIndex = 2008
         Me.TE_V_Flutes.Tag = ""
         Me.TE_V_Flutes.Unit = Calleza.Unit2.Int
@@ -417,22 +417,22 @@ Partial Class ToolEditDialog
         '
         Me.TE_V_Diameter.Auto = False
         Me.TE_V_Diameter.BackColor = System.Drawing.Color.White
-        Me.TE_V_Diameter.CT = "Diameter"
+        Me.TE_V_Diameter.ConfigText = "Diameter"
         Me.TE_V_Diameter.Custom_Format = ""
         Me.TE_V_Diameter.DefaultValue = 1.0R
         Me.TE_V_Diameter.Inc = -1.0R
         Me.TE_V_Diameter.Location = New System.Drawing.Point(100, 300)
-        Me.TE_V_Diameter.LYO = "X=2;Y=3"
+        Me.TE_V_Diameter.LayoutKey = "X=2;Y=3"
         Me.TE_V_Diameter.Margin = New System.Windows.Forms.Padding(5)
         Me.TE_V_Diameter.Max = 1000.0R
         Me.TE_V_Diameter.Min = 0.1R
         Me.TE_V_Diameter.Name = "TE_V_Diameter"
         Me.TE_V_Diameter.Options = ""
         Me.TE_V_Diameter.Size = New System.Drawing.Size(80, 20)
-        Me.TE_V_Diameter.ST = "TP_Diameter"
+        Me.TE_V_Diameter.SourceText = "TP_Diameter"
         Me.TE_V_Diameter.Stellen = -1
         Me.TE_V_Diameter.Steps = False
-        Me.TE_V_Diameter.SZ = New System.Drawing.Size(80, 20)
+        Me.TE_V_Diameter.NominalSize = New System.Drawing.Size(80, 20)
         Me.TE_V_Diameter.TabIndex = 2002
         Me.TE_V_Diameter.Tag = ""
         Me.TE_V_Diameter.Unit = Calleza.Unit2.Length
@@ -441,22 +441,22 @@ Partial Class ToolEditDialog
         '
         Me.TE_V_Angle.Auto = False
         Me.TE_V_Angle.BackColor = System.Drawing.Color.White
-        Me.TE_V_Angle.CT = "Angle"
+        Me.TE_V_Angle.ConfigText = "Angle"
         Me.TE_V_Angle.Custom_Format = ""
         Me.TE_V_Angle.DefaultValue = 180.0R
         Me.TE_V_Angle.Inc = -1.0R
         Me.TE_V_Angle.Location = New System.Drawing.Point(100, 340)
-        Me.TE_V_Angle.LYO = "X=2;Y=5"
+        Me.TE_V_Angle.LayoutKey = "X=2;Y=5"
         Me.TE_V_Angle.Margin = New System.Windows.Forms.Padding(5)
         Me.TE_V_Angle.Max = 180.0R
         Me.TE_V_Angle.Min = 1.0R
         Me.TE_V_Angle.Name = "TE_V_Angle"
         Me.TE_V_Angle.Options = ""
         Me.TE_V_Angle.Size = New System.Drawing.Size(80, 20)
-        Me.TE_V_Angle.ST = "TP_Angle"
+        Me.TE_V_Angle.SourceText = "TP_Angle"
         Me.TE_V_Angle.Stellen = -1
         Me.TE_V_Angle.Steps = False
-        Me.TE_V_Angle.SZ = New System.Drawing.Size(80, 20)
+        Me.TE_V_Angle.NominalSize = New System.Drawing.Size(80, 20)
         Me.TE_V_Angle.TabIndex = 2003
         Me.TE_V_Angle.Tag = ""
         Me.TE_V_Angle.Unit = Calleza.Unit2.Grad
@@ -465,22 +465,22 @@ Partial Class ToolEditDialog
         '
         Me.TE_V_R_Edge.Auto = False
         Me.TE_V_R_Edge.BackColor = System.Drawing.Color.White
-        Me.TE_V_R_Edge.CT = "R_Edge"
+        Me.TE_V_R_Edge.ConfigText = "R_Edge"
         Me.TE_V_R_Edge.Custom_Format = ""
         Me.TE_V_R_Edge.DefaultValue = 0.0R
         Me.TE_V_R_Edge.Inc = -1.0R
         Me.TE_V_R_Edge.Location = New System.Drawing.Point(100, 360)
-        Me.TE_V_R_Edge.LYO = "X=2;Y=6"
+        Me.TE_V_R_Edge.LayoutKey = "X=2;Y=6"
         Me.TE_V_R_Edge.Margin = New System.Windows.Forms.Padding(5)
         Me.TE_V_R_Edge.Max = 1000.0R
         Me.TE_V_R_Edge.Min = 0.0R
         Me.TE_V_R_Edge.Name = "TE_V_R_Edge"
         Me.TE_V_R_Edge.Options = ""
         Me.TE_V_R_Edge.Size = New System.Drawing.Size(80, 20)
-        Me.TE_V_R_Edge.ST = "TP_R_Edge"
+        Me.TE_V_R_Edge.SourceText = "TP_R_Edge"
         Me.TE_V_R_Edge.Stellen = -1
         Me.TE_V_R_Edge.Steps = False
-        Me.TE_V_R_Edge.SZ = New System.Drawing.Size(80, 20)
+        Me.TE_V_R_Edge.NominalSize = New System.Drawing.Size(80, 20)
         Me.TE_V_R_Edge.TabIndex = 2004
         Me.TE_V_R_Edge.Tag = ""
         Me.TE_V_R_Edge.Unit = Calleza.Unit2.Length
@@ -489,22 +489,22 @@ Partial Class ToolEditDialog
         '
         Me.TE_V_Offset.Auto = False
         Me.TE_V_Offset.BackColor = System.Drawing.Color.White
-        Me.TE_V_Offset.CT = "Offset"
+        Me.TE_V_Offset.ConfigText = "Offset"
         Me.TE_V_Offset.Custom_Format = ""
         Me.TE_V_Offset.DefaultValue = 1.0R
         Me.TE_V_Offset.Inc = -1.0R
         Me.TE_V_Offset.Location = New System.Drawing.Point(100, 420)
-        Me.TE_V_Offset.LYO = "X=2;Y=9"
+        Me.TE_V_Offset.LayoutKey = "X=2;Y=9"
         Me.TE_V_Offset.Margin = New System.Windows.Forms.Padding(5)
         Me.TE_V_Offset.Max = 1000000.0R
         Me.TE_V_Offset.Min = 1.0R
         Me.TE_V_Offset.Name = "TE_V_Offset"
         Me.TE_V_Offset.Options = ""
         Me.TE_V_Offset.Size = New System.Drawing.Size(80, 20)
-        Me.TE_V_Offset.ST = "TP_Offset"
+        Me.TE_V_Offset.SourceText = "TP_Offset"
         Me.TE_V_Offset.Stellen = -1
         Me.TE_V_Offset.Steps = False
-        Me.TE_V_Offset.SZ = New System.Drawing.Size(80, 20)
+        Me.TE_V_Offset.NominalSize = New System.Drawing.Size(80, 20)
         Me.TE_V_Offset.TabIndex = 2007
         Me.TE_V_Offset.Tag = ""
         Me.TE_V_Offset.Unit = Calleza.Unit2.Int
@@ -513,39 +513,39 @@ Partial Class ToolEditDialog
         '
         Me.TE_V_Tip_Dia.Auto = False
         Me.TE_V_Tip_Dia.BackColor = System.Drawing.Color.White
-        Me.TE_V_Tip_Dia.CT = "Tip_Dia"
+        Me.TE_V_Tip_Dia.ConfigText = "Tip_Dia"
         Me.TE_V_Tip_Dia.Custom_Format = ""
         Me.TE_V_Tip_Dia.DefaultValue = 1.0R
         Me.TE_V_Tip_Dia.Inc = -1.0R
         Me.TE_V_Tip_Dia.Location = New System.Drawing.Point(100, 400)
-        Me.TE_V_Tip_Dia.LYO = "X=2;Y=8"
+        Me.TE_V_Tip_Dia.LayoutKey = "X=2;Y=8"
         Me.TE_V_Tip_Dia.Margin = New System.Windows.Forms.Padding(5)
         Me.TE_V_Tip_Dia.Max = 1000000.0R
         Me.TE_V_Tip_Dia.Min = 1.0R
         Me.TE_V_Tip_Dia.Name = "TE_V_Tip_Dia"
         Me.TE_V_Tip_Dia.Options = ""
         Me.TE_V_Tip_Dia.Size = New System.Drawing.Size(80, 20)
-        Me.TE_V_Tip_Dia.ST = "TP_Tip_Dia"
+        Me.TE_V_Tip_Dia.SourceText = "TP_Tip_Dia"
         Me.TE_V_Tip_Dia.Stellen = -1
         Me.TE_V_Tip_Dia.Steps = False
-        Me.TE_V_Tip_Dia.SZ = New System.Drawing.Size(80, 20)
+        Me.TE_V_Tip_Dia.NominalSize = New System.Drawing.Size(80, 20)
         Me.TE_V_Tip_Dia.TabIndex = 2006
         Me.TE_V_Tip_Dia.Tag = ""
         Me.TE_V_Tip_Dia.Unit = Calleza.Unit2.Int
         '
         'TE_P_Typ
         '
-        Me.TE_P_Typ._Pic = ""
+        Me.TE_P_Typ.PicSpec = ""
         Me.TE_P_Typ.BackColor = System.Drawing.Color.White
         Me.TE_P_Typ.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Center
-        Me.TE_P_Typ.CT = ""
+        Me.TE_P_Typ.ConfigText = ""
         Me.TE_P_Typ.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.TE_P_Typ.Location = New System.Drawing.Point(0, 20)
-        Me.TE_P_Typ.LYO = "X=1;Y=2;L=2"
+        Me.TE_P_Typ.LayoutKey = "X=1;Y=2;L=2"
         Me.TE_P_Typ.Name = "TE_P_Typ"
         Me.TE_P_Typ.Size = New System.Drawing.Size(184, 276)
-        Me.TE_P_Typ.ST = ""
-        Me.TE_P_Typ.SZ = New System.Drawing.Size(184, 276)
+        Me.TE_P_Typ.SourceText = ""
+        Me.TE_P_Typ.NominalSize = New System.Drawing.Size(184, 276)
         Me.TE_P_Typ.TabIndex = 0
         Me.TE_P_Typ.TabStop = False
         Me.TE_P_Typ.Tag = ""
@@ -554,14 +554,14 @@ Partial Class ToolEditDialog
         '
         Me.TE_B_OK.PicSpec = "img_yes"
         Me.TE_B_OK.Align = Calleza.Alignment.C
-        Me.TE_B_OK.CT = "OK"
+        Me.TE_B_OK.ConfigText = "OK"
         Me.TE_B_OK.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.TE_B_OK.Location = New System.Drawing.Point(0, 0)
-        Me.TE_B_OK.LYO = "X=1;Y=1;NO_TEXT"
+        Me.TE_B_OK.LayoutKey = "X=1;Y=1;NO_TEXT"
         Me.TE_B_OK.Name = "TE_B_OK"
         Me.TE_B_OK.Size = New System.Drawing.Size(80, 80)
-        Me.TE_B_OK.ST = ""
-        Me.TE_B_OK.SZ = New System.Drawing.Size(80, 80)
+        Me.TE_B_OK.SourceText = ""
+        Me.TE_B_OK.NominalSize = New System.Drawing.Size(80, 80)
         Me.TE_B_OK.TabIndex = 0
         Me.TE_B_OK.TabStop = False
         Me.TE_B_OK.Tag = ""
@@ -570,14 +570,14 @@ Partial Class ToolEditDialog
         '
         Me.TE_B_Cool_Mist.PicSpec = "Mist"
         Me.TE_B_Cool_Mist.Align = Calleza.Alignment.C
-        Me.TE_B_Cool_Mist.CT = "Cool_Mist"
+        Me.TE_B_Cool_Mist.ConfigText = "Cool_Mist"
         Me.TE_B_Cool_Mist.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.TE_B_Cool_Mist.Location = New System.Drawing.Point(160, 0)
-        Me.TE_B_Cool_Mist.LYO = "X=3;Y=1;NO_TEXT"
+        Me.TE_B_Cool_Mist.LayoutKey = "X=3;Y=1;NO_TEXT"
         Me.TE_B_Cool_Mist.Name = "TE_B_Cool_Mist"
         Me.TE_B_Cool_Mist.Size = New System.Drawing.Size(80, 80)
-        Me.TE_B_Cool_Mist.ST = "TP_Cool_Mist"
-        Me.TE_B_Cool_Mist.SZ = New System.Drawing.Size(80, 80)
+        Me.TE_B_Cool_Mist.SourceText = "TP_Cool_Mist"
+        Me.TE_B_Cool_Mist.NominalSize = New System.Drawing.Size(80, 80)
         Me.TE_B_Cool_Mist.TabIndex = 0
         Me.TE_B_Cool_Mist.TabStop = False
         Me.TE_B_Cool_Mist.Tag = ""
@@ -586,14 +586,14 @@ Partial Class ToolEditDialog
         '
         Me.TE_B_Cool_Flood.PicSpec = "Flood"
         Me.TE_B_Cool_Flood.Align = Calleza.Alignment.C
-        Me.TE_B_Cool_Flood.CT = "Cool_Flood"
+        Me.TE_B_Cool_Flood.ConfigText = "Cool_Flood"
         Me.TE_B_Cool_Flood.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.TE_B_Cool_Flood.Location = New System.Drawing.Point(240, 0)
-        Me.TE_B_Cool_Flood.LYO = "X=4;Y=1;NO_TEXT"
+        Me.TE_B_Cool_Flood.LayoutKey = "X=4;Y=1;NO_TEXT"
         Me.TE_B_Cool_Flood.Name = "TE_B_Cool_Flood"
         Me.TE_B_Cool_Flood.Size = New System.Drawing.Size(80, 80)
-        Me.TE_B_Cool_Flood.ST = "TP_Cool_Flood"
-        Me.TE_B_Cool_Flood.SZ = New System.Drawing.Size(80, 80)
+        Me.TE_B_Cool_Flood.SourceText = "TP_Cool_Flood"
+        Me.TE_B_Cool_Flood.NominalSize = New System.Drawing.Size(80, 80)
         Me.TE_B_Cool_Flood.TabIndex = 0
         Me.TE_B_Cool_Flood.TabStop = False
         Me.TE_B_Cool_Flood.Tag = ""
@@ -602,13 +602,13 @@ Partial Class ToolEditDialog
         '
         Me.TE_E_Comment.BackColor = System.Drawing.Color.White
         Me.TE_E_Comment.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.TE_E_Comment.CT = "Comment"
+        Me.TE_E_Comment.ConfigText = "Comment"
         Me.TE_E_Comment.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.TE_E_Comment.Location = New System.Drawing.Point(326, 606)
-        Me.TE_E_Comment.LYO = "Mono"
+        Me.TE_E_Comment.LayoutKey = "Mono"
         Me.TE_E_Comment.Name = "TE_E_Comment"
         Me.TE_E_Comment.Size = New System.Drawing.Size(280, 80)
-        Me.TE_E_Comment.ST = "TP_Comment"
+        Me.TE_E_Comment.SourceText = "TP_Comment"
         Me.TE_E_Comment.TabIndex = 0
         Me.TE_E_Comment.Text = ""
         '
@@ -616,14 +616,14 @@ Partial Class ToolEditDialog
         '
         Me.TE_B_Locked.PicSpec = "Schloss_auf;Schloss_zu_zentriert"
         Me.TE_B_Locked.Align = Calleza.Alignment.C
-        Me.TE_B_Locked.CT = "Locked"
+        Me.TE_B_Locked.ConfigText = "Locked"
         Me.TE_B_Locked.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.TE_B_Locked.Location = New System.Drawing.Point(80, 0)
-        Me.TE_B_Locked.LYO = "X=2;Y=1;NO_TEXT"
+        Me.TE_B_Locked.LayoutKey = "X=2;Y=1;NO_TEXT"
         Me.TE_B_Locked.Name = "TE_B_Locked"
         Me.TE_B_Locked.Size = New System.Drawing.Size(80, 80)
-        Me.TE_B_Locked.ST = "TP_Locked"
-        Me.TE_B_Locked.SZ = New System.Drawing.Size(80, 80)
+        Me.TE_B_Locked.SourceText = "TP_Locked"
+        Me.TE_B_Locked.NominalSize = New System.Drawing.Size(80, 80)
         Me.TE_B_Locked.TabIndex = 0
         Me.TE_B_Locked.TabStop = False
         Me.TE_B_Locked.Tag = ""
@@ -631,19 +631,19 @@ Partial Class ToolEditDialog
         'TE_L_PS
         '
         Me.TE_L_PS.BackColor = System.Drawing.Color.White
-        Me.TE_L_PS.CT = "PS"
+        Me.TE_L_PS.ConfigText = "PS"
         Me.TE_L_PS.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel)
         Me.TE_L_PS.ForeColor = System.Drawing.Color.Black
         Me.TE_L_PS.Has_Header = False
         Me.TE_L_PS.Leftalign = False
         Me.TE_L_PS.Linecount = 5
         Me.TE_L_PS.Location = New System.Drawing.Point(630, 0)
-        Me.TE_L_PS.LYO = "FWD"
+        Me.TE_L_PS.LayoutKey = "FWD"
         Me.TE_L_PS.Name = "TE_L_PS"
-        Me.TE_L_PS.OPS = ""
+        Me.TE_L_PS.Options = ""
         Me.TE_L_PS.Size = New System.Drawing.Size(250, 273)
-        Me.TE_L_PS.ST = "TE_L_PS"
-        Me.TE_L_PS.SZ = New System.Drawing.Size(250, 20)
+        Me.TE_L_PS.SourceText = "TE_L_PS"
+        Me.TE_L_PS.NominalSize = New System.Drawing.Size(250, 20)
         Me.TE_L_PS.TabIndex = 0
         Me.TE_L_PS.Tag = ""
         '
@@ -651,22 +651,22 @@ Partial Class ToolEditDialog
         '
         Me.TE_V_Dpp_F.Auto = True
         Me.TE_V_Dpp_F.BackColor = System.Drawing.Color.White
-        Me.TE_V_Dpp_F.CT = "Dpp_F"
+        Me.TE_V_Dpp_F.ConfigText = "Dpp_F"
         Me.TE_V_Dpp_F.Custom_Format = ""
         Me.TE_V_Dpp_F.DefaultValue = 1.0R
         Me.TE_V_Dpp_F.Inc = -1.0R
         Me.TE_V_Dpp_F.Location = New System.Drawing.Point(120, 20)
-        Me.TE_V_Dpp_F.LYO = "X=3;Y=2"
+        Me.TE_V_Dpp_F.LayoutKey = "X=3;Y=2"
         Me.TE_V_Dpp_F.Margin = New System.Windows.Forms.Padding(5)
         Me.TE_V_Dpp_F.Max = 1000000.0R
         Me.TE_V_Dpp_F.Min = 1.0R
         Me.TE_V_Dpp_F.Name = "TE_V_Dpp_F"
         Me.TE_V_Dpp_F.Options = ""
         Me.TE_V_Dpp_F.Size = New System.Drawing.Size(80, 20)
-        Me.TE_V_Dpp_F.ST = "TP_DPP_F"
+        Me.TE_V_Dpp_F.SourceText = "TP_DPP_F"
         Me.TE_V_Dpp_F.Stellen = -1
         Me.TE_V_Dpp_F.Steps = False
-        Me.TE_V_Dpp_F.SZ = New System.Drawing.Size(80, 20)
+        Me.TE_V_Dpp_F.NominalSize = New System.Drawing.Size(80, 20)
         Me.TE_V_Dpp_F.TabIndex = 2200
         Me.TE_V_Dpp_F.Tag = ""
         Me.TE_V_Dpp_F.Unit = Calleza.Unit2.Int
@@ -675,22 +675,22 @@ Partial Class ToolEditDialog
         '
         Me.TE_V_Dpp_D.Auto = True
         Me.TE_V_Dpp_D.BackColor = System.Drawing.Color.White
-        Me.TE_V_Dpp_D.CT = "Dpp_D"
+        Me.TE_V_Dpp_D.ConfigText = "Dpp_D"
         Me.TE_V_Dpp_D.Custom_Format = ""
         Me.TE_V_Dpp_D.DefaultValue = 1.0R
         Me.TE_V_Dpp_D.Inc = -1.0R
         Me.TE_V_Dpp_D.Location = New System.Drawing.Point(200, 20)
-        Me.TE_V_Dpp_D.LYO = "X=4;Y=2"
+        Me.TE_V_Dpp_D.LayoutKey = "X=4;Y=2"
         Me.TE_V_Dpp_D.Margin = New System.Windows.Forms.Padding(5)
         Me.TE_V_Dpp_D.Max = 1000000.0R
         Me.TE_V_Dpp_D.Min = 0.05R
         Me.TE_V_Dpp_D.Name = "TE_V_Dpp_D"
         Me.TE_V_Dpp_D.Options = ""
         Me.TE_V_Dpp_D.Size = New System.Drawing.Size(80, 20)
-        Me.TE_V_Dpp_D.ST = "TP_DPP_D"
+        Me.TE_V_Dpp_D.SourceText = "TP_DPP_D"
         Me.TE_V_Dpp_D.Stellen = -1
         Me.TE_V_Dpp_D.Steps = True
-        Me.TE_V_Dpp_D.SZ = New System.Drawing.Size(80, 20)
+        Me.TE_V_Dpp_D.NominalSize = New System.Drawing.Size(80, 20)
         Me.TE_V_Dpp_D.TabIndex = 2300
         Me.TE_V_Dpp_D.Tag = ""
         Me.TE_V_Dpp_D.Unit = Calleza.Unit2.Length
@@ -699,22 +699,22 @@ Partial Class ToolEditDialog
         '
         Me.TE_V_Dpp.Auto = False
         Me.TE_V_Dpp.BackColor = System.Drawing.Color.White
-        Me.TE_V_Dpp.CT = "Dpp"
+        Me.TE_V_Dpp.ConfigText = "Dpp"
         Me.TE_V_Dpp.Custom_Format = ""
         Me.TE_V_Dpp.DefaultValue = 1.0R
         Me.TE_V_Dpp.Inc = -1.0R
         Me.TE_V_Dpp.Location = New System.Drawing.Point(40, 20)
-        Me.TE_V_Dpp.LYO = "X=2;Y=2"
+        Me.TE_V_Dpp.LayoutKey = "X=2;Y=2"
         Me.TE_V_Dpp.Margin = New System.Windows.Forms.Padding(5)
         Me.TE_V_Dpp.Max = 1000000.0R
         Me.TE_V_Dpp.Min = 1.0R
         Me.TE_V_Dpp.Name = "TE_V_Dpp"
         Me.TE_V_Dpp.Options = ""
         Me.TE_V_Dpp.Size = New System.Drawing.Size(80, 20)
-        Me.TE_V_Dpp.ST = "TP_DPP"
+        Me.TE_V_Dpp.SourceText = "TP_DPP"
         Me.TE_V_Dpp.Stellen = -1
         Me.TE_V_Dpp.Steps = False
-        Me.TE_V_Dpp.SZ = New System.Drawing.Size(80, 20)
+        Me.TE_V_Dpp.NominalSize = New System.Drawing.Size(80, 20)
         Me.TE_V_Dpp.TabIndex = 2100
         Me.TE_V_Dpp.Tag = ""
         Me.TE_V_Dpp.Unit = Calleza.Unit2.Int
@@ -723,22 +723,22 @@ Partial Class ToolEditDialog
         '
         Me.TE_V_Plunge_Angle.Auto = False
         Me.TE_V_Plunge_Angle.BackColor = System.Drawing.Color.White
-        Me.TE_V_Plunge_Angle.CT = "Plunge_Angle"
+        Me.TE_V_Plunge_Angle.ConfigText = "Plunge_Angle"
         Me.TE_V_Plunge_Angle.Custom_Format = ""
         Me.TE_V_Plunge_Angle.DefaultValue = 1.0R
         Me.TE_V_Plunge_Angle.Inc = -1.0R
         Me.TE_V_Plunge_Angle.Location = New System.Drawing.Point(40, 40)
-        Me.TE_V_Plunge_Angle.LYO = "X=2;Y=3"
+        Me.TE_V_Plunge_Angle.LayoutKey = "X=2;Y=3"
         Me.TE_V_Plunge_Angle.Margin = New System.Windows.Forms.Padding(5)
         Me.TE_V_Plunge_Angle.Max = 1000000.0R
         Me.TE_V_Plunge_Angle.Min = 1.0R
         Me.TE_V_Plunge_Angle.Name = "TE_V_Plunge_Angle"
         Me.TE_V_Plunge_Angle.Options = ""
         Me.TE_V_Plunge_Angle.Size = New System.Drawing.Size(80, 20)
-        Me.TE_V_Plunge_Angle.ST = "TP_Plunge_Angle"
+        Me.TE_V_Plunge_Angle.SourceText = "TP_Plunge_Angle"
         Me.TE_V_Plunge_Angle.Stellen = -1
         Me.TE_V_Plunge_Angle.Steps = False
-        Me.TE_V_Plunge_Angle.SZ = New System.Drawing.Size(80, 20)
+        Me.TE_V_Plunge_Angle.NominalSize = New System.Drawing.Size(80, 20)
         Me.TE_V_Plunge_Angle.TabIndex = 2101
         Me.TE_V_Plunge_Angle.Tag = ""
         Me.TE_V_Plunge_Angle.Unit = Calleza.Unit2.Int
@@ -747,22 +747,22 @@ Partial Class ToolEditDialog
         '
         Me.TE_V_F.Auto = False
         Me.TE_V_F.BackColor = System.Drawing.Color.White
-        Me.TE_V_F.CT = "F"
+        Me.TE_V_F.ConfigText = "F"
         Me.TE_V_F.Custom_Format = ""
         Me.TE_V_F.DefaultValue = 1.0R
         Me.TE_V_F.Inc = -1.0R
         Me.TE_V_F.Location = New System.Drawing.Point(40, 60)
-        Me.TE_V_F.LYO = "X=2;Y=4;FWD"
+        Me.TE_V_F.LayoutKey = "X=2;Y=4;FWD"
         Me.TE_V_F.Margin = New System.Windows.Forms.Padding(5)
         Me.TE_V_F.Max = 1000000.0R
         Me.TE_V_F.Min = 1.0R
         Me.TE_V_F.Name = "TE_V_F"
         Me.TE_V_F.Options = ""
         Me.TE_V_F.Size = New System.Drawing.Size(80, 20)
-        Me.TE_V_F.ST = "TP_F"
+        Me.TE_V_F.SourceText = "TP_F"
         Me.TE_V_F.Stellen = -1
         Me.TE_V_F.Steps = False
-        Me.TE_V_F.SZ = New System.Drawing.Size(80, 20)
+        Me.TE_V_F.NominalSize = New System.Drawing.Size(80, 20)
         Me.TE_V_F.TabIndex = 2102
         Me.TE_V_F.Tag = ""
         Me.TE_V_F.Unit = Calleza.Unit2.Int
@@ -771,22 +771,22 @@ Partial Class ToolEditDialog
         '
         Me.TE_V_F_F.Auto = True
         Me.TE_V_F_F.BackColor = System.Drawing.Color.White
-        Me.TE_V_F_F.CT = "F_F"
+        Me.TE_V_F_F.ConfigText = "F_F"
         Me.TE_V_F_F.Custom_Format = ""
         Me.TE_V_F_F.DefaultValue = 1.0R
         Me.TE_V_F_F.Inc = -1.0R
         Me.TE_V_F_F.Location = New System.Drawing.Point(120, 60)
-        Me.TE_V_F_F.LYO = "X=3;Y=4;FWD"
+        Me.TE_V_F_F.LayoutKey = "X=3;Y=4;FWD"
         Me.TE_V_F_F.Margin = New System.Windows.Forms.Padding(5)
         Me.TE_V_F_F.Max = 1000000.0R
         Me.TE_V_F_F.Min = 1.0R
         Me.TE_V_F_F.Name = "TE_V_F_F"
         Me.TE_V_F_F.Options = ""
         Me.TE_V_F_F.Size = New System.Drawing.Size(80, 20)
-        Me.TE_V_F_F.ST = "TP_F_F"
+        Me.TE_V_F_F.SourceText = "TP_F_F"
         Me.TE_V_F_F.Stellen = -1
         Me.TE_V_F_F.Steps = False
-        Me.TE_V_F_F.SZ = New System.Drawing.Size(80, 20)
+        Me.TE_V_F_F.NominalSize = New System.Drawing.Size(80, 20)
         Me.TE_V_F_F.TabIndex = 2201
         Me.TE_V_F_F.Tag = ""
         Me.TE_V_F_F.Unit = Calleza.Unit2.Int
@@ -795,22 +795,22 @@ Partial Class ToolEditDialog
         '
         Me.TE_V_Fz.Auto = False
         Me.TE_V_Fz.BackColor = System.Drawing.Color.White
-        Me.TE_V_Fz.CT = "Fz"
+        Me.TE_V_Fz.ConfigText = "Fz"
         Me.TE_V_Fz.Custom_Format = ""
         Me.TE_V_Fz.DefaultValue = 1.0R
         Me.TE_V_Fz.Inc = -1.0R
         Me.TE_V_Fz.Location = New System.Drawing.Point(40, 80)
-        Me.TE_V_Fz.LYO = "X=2;Y=5;FWD"
+        Me.TE_V_Fz.LayoutKey = "X=2;Y=5;FWD"
         Me.TE_V_Fz.Margin = New System.Windows.Forms.Padding(5)
         Me.TE_V_Fz.Max = 1000000.0R
         Me.TE_V_Fz.Min = 1.0R
         Me.TE_V_Fz.Name = "TE_V_Fz"
         Me.TE_V_Fz.Options = ""
         Me.TE_V_Fz.Size = New System.Drawing.Size(80, 20)
-        Me.TE_V_Fz.ST = "TP_Fz"
+        Me.TE_V_Fz.SourceText = "TP_Fz"
         Me.TE_V_Fz.Stellen = -1
         Me.TE_V_Fz.Steps = False
-        Me.TE_V_Fz.SZ = New System.Drawing.Size(80, 20)
+        Me.TE_V_Fz.NominalSize = New System.Drawing.Size(80, 20)
         Me.TE_V_Fz.TabIndex = 2103
         Me.TE_V_Fz.Tag = ""
         Me.TE_V_Fz.Unit = Calleza.Unit2.Int
@@ -819,22 +819,22 @@ Partial Class ToolEditDialog
         '
         Me.TE_V_FZ_F.Auto = True
         Me.TE_V_FZ_F.BackColor = System.Drawing.Color.White
-        Me.TE_V_FZ_F.CT = "Fz_F"
+        Me.TE_V_FZ_F.ConfigText = "Fz_F"
         Me.TE_V_FZ_F.Custom_Format = ""
         Me.TE_V_FZ_F.DefaultValue = 1.0R
         Me.TE_V_FZ_F.Inc = -1.0R
         Me.TE_V_FZ_F.Location = New System.Drawing.Point(120, 80)
-        Me.TE_V_FZ_F.LYO = "X=3;Y=5"
+        Me.TE_V_FZ_F.LayoutKey = "X=3;Y=5"
         Me.TE_V_FZ_F.Margin = New System.Windows.Forms.Padding(5)
         Me.TE_V_FZ_F.Max = 1000000.0R
         Me.TE_V_FZ_F.Min = 1.0R
         Me.TE_V_FZ_F.Name = "TE_V_FZ_F"
         Me.TE_V_FZ_F.Options = ""
         Me.TE_V_FZ_F.Size = New System.Drawing.Size(80, 20)
-        Me.TE_V_FZ_F.ST = "TP_Fz_F"
+        Me.TE_V_FZ_F.SourceText = "TP_Fz_F"
         Me.TE_V_FZ_F.Stellen = -1
         Me.TE_V_FZ_F.Steps = False
-        Me.TE_V_FZ_F.SZ = New System.Drawing.Size(80, 20)
+        Me.TE_V_FZ_F.NominalSize = New System.Drawing.Size(80, 20)
         Me.TE_V_FZ_F.TabIndex = 2202
         Me.TE_V_FZ_F.Tag = ""
         Me.TE_V_FZ_F.Unit = Calleza.Unit2.Int
@@ -843,22 +843,22 @@ Partial Class ToolEditDialog
         '
         Me.TE_V_Rpm.Auto = False
         Me.TE_V_Rpm.BackColor = System.Drawing.Color.White
-        Me.TE_V_Rpm.CT = "Rpm"
+        Me.TE_V_Rpm.ConfigText = "Rpm"
         Me.TE_V_Rpm.Custom_Format = ""
         Me.TE_V_Rpm.DefaultValue = 1.0R
         Me.TE_V_Rpm.Inc = -1.0R
         Me.TE_V_Rpm.Location = New System.Drawing.Point(40, 100)
-        Me.TE_V_Rpm.LYO = "X=2;Y=6;FWD"
+        Me.TE_V_Rpm.LayoutKey = "X=2;Y=6;FWD"
         Me.TE_V_Rpm.Margin = New System.Windows.Forms.Padding(5)
         Me.TE_V_Rpm.Max = 1000000.0R
         Me.TE_V_Rpm.Min = 1.0R
         Me.TE_V_Rpm.Name = "TE_V_Rpm"
         Me.TE_V_Rpm.Options = ""
         Me.TE_V_Rpm.Size = New System.Drawing.Size(80, 20)
-        Me.TE_V_Rpm.ST = "TP_RPM"
+        Me.TE_V_Rpm.SourceText = "TP_RPM"
         Me.TE_V_Rpm.Stellen = -1
         Me.TE_V_Rpm.Steps = False
-        Me.TE_V_Rpm.SZ = New System.Drawing.Size(80, 20)
+        Me.TE_V_Rpm.NominalSize = New System.Drawing.Size(80, 20)
         Me.TE_V_Rpm.TabIndex = 2104
         Me.TE_V_Rpm.Tag = ""
         Me.TE_V_Rpm.Unit = Calleza.Unit2.Int
@@ -867,22 +867,22 @@ Partial Class ToolEditDialog
         '
         Me.TE_SDR_Vc_F.Auto = False
         Me.TE_SDR_Vc_F.BackColor = System.Drawing.Color.White
-        Me.TE_SDR_Vc_F.CT = "VC_F"
+        Me.TE_SDR_Vc_F.ConfigText = "VC_F"
         Me.TE_SDR_Vc_F.Custom_Format = ""
         Me.TE_SDR_Vc_F.DefaultValue = 1.0R
         Me.TE_SDR_Vc_F.Inc = -1.0R
         Me.TE_SDR_Vc_F.Location = New System.Drawing.Point(120, 120)
-        Me.TE_SDR_Vc_F.LYO = "X=3;Y=7;FWD;TB_Color=153,184,255"
+        Me.TE_SDR_Vc_F.LayoutKey = "X=3;Y=7;FWD;TB_Color=153,184,255"
         Me.TE_SDR_Vc_F.Margin = New System.Windows.Forms.Padding(5)
         Me.TE_SDR_Vc_F.Max = 1000000.0R
         Me.TE_SDR_Vc_F.Min = 1.0R
         Me.TE_SDR_Vc_F.Name = "TE_SDR_Vc_F"
         Me.TE_SDR_Vc_F.Options = ""
         Me.TE_SDR_Vc_F.Size = New System.Drawing.Size(80, 20)
-        Me.TE_SDR_Vc_F.ST = "TE_SDR_Vc"
+        Me.TE_SDR_Vc_F.SourceText = "TE_SDR_Vc"
         Me.TE_SDR_Vc_F.Stellen = 0
         Me.TE_SDR_Vc_F.Steps = False
-        Me.TE_SDR_Vc_F.SZ = New System.Drawing.Size(80, 20)
+        Me.TE_SDR_Vc_F.NominalSize = New System.Drawing.Size(80, 20)
         Me.TE_SDR_Vc_F.TabIndex = 2204
         Me.TE_SDR_Vc_F.TabStop = False
         Me.TE_SDR_Vc_F.Tag = ""
@@ -892,22 +892,22 @@ Partial Class ToolEditDialog
         '
         Me.TE_V_Fz_D.Auto = True
         Me.TE_V_Fz_D.BackColor = System.Drawing.Color.White
-        Me.TE_V_Fz_D.CT = "Fz_D"
+        Me.TE_V_Fz_D.ConfigText = "Fz_D"
         Me.TE_V_Fz_D.Custom_Format = ""
         Me.TE_V_Fz_D.DefaultValue = 1.0R
         Me.TE_V_Fz_D.Inc = -1.0R
         Me.TE_V_Fz_D.Location = New System.Drawing.Point(200, 80)
-        Me.TE_V_Fz_D.LYO = "X=4;Y=5"
+        Me.TE_V_Fz_D.LayoutKey = "X=4;Y=5"
         Me.TE_V_Fz_D.Margin = New System.Windows.Forms.Padding(5)
         Me.TE_V_Fz_D.Max = 1000000.0R
         Me.TE_V_Fz_D.Min = 1.0R
         Me.TE_V_Fz_D.Name = "TE_V_Fz_D"
         Me.TE_V_Fz_D.Options = ""
         Me.TE_V_Fz_D.Size = New System.Drawing.Size(80, 20)
-        Me.TE_V_Fz_D.ST = "TP_Fz_D"
+        Me.TE_V_Fz_D.SourceText = "TP_Fz_D"
         Me.TE_V_Fz_D.Stellen = -1
         Me.TE_V_Fz_D.Steps = False
-        Me.TE_V_Fz_D.SZ = New System.Drawing.Size(80, 20)
+        Me.TE_V_Fz_D.NominalSize = New System.Drawing.Size(80, 20)
         Me.TE_V_Fz_D.TabIndex = 2302
         Me.TE_V_Fz_D.Tag = ""
         Me.TE_V_Fz_D.Unit = Calleza.Unit2.Int
@@ -916,22 +916,22 @@ Partial Class ToolEditDialog
         '
         Me.TE_V_Stepover.Auto = False
         Me.TE_V_Stepover.BackColor = System.Drawing.Color.White
-        Me.TE_V_Stepover.CT = "Stepover"
+        Me.TE_V_Stepover.ConfigText = "Stepover"
         Me.TE_V_Stepover.Custom_Format = ""
         Me.TE_V_Stepover.DefaultValue = 1.0R
         Me.TE_V_Stepover.Inc = -1.0R
         Me.TE_V_Stepover.Location = New System.Drawing.Point(40, 159)
-        Me.TE_V_Stepover.LYO = "X=2;Y=9"
+        Me.TE_V_Stepover.LayoutKey = "X=2;Y=9"
         Me.TE_V_Stepover.Margin = New System.Windows.Forms.Padding(5)
         Me.TE_V_Stepover.Max = 1000000.0R
         Me.TE_V_Stepover.Min = 1.0R
         Me.TE_V_Stepover.Name = "TE_V_Stepover"
         Me.TE_V_Stepover.Options = ""
         Me.TE_V_Stepover.Size = New System.Drawing.Size(80, 20)
-        Me.TE_V_Stepover.ST = "TP_Stepover"
+        Me.TE_V_Stepover.SourceText = "TP_Stepover"
         Me.TE_V_Stepover.Stellen = -1
         Me.TE_V_Stepover.Steps = False
-        Me.TE_V_Stepover.SZ = New System.Drawing.Size(80, 20)
+        Me.TE_V_Stepover.NominalSize = New System.Drawing.Size(80, 20)
         Me.TE_V_Stepover.TabIndex = 2108
         Me.TE_V_Stepover.Tag = ""
         Me.TE_V_Stepover.Unit = Calleza.Unit2.Int
@@ -940,22 +940,22 @@ Partial Class ToolEditDialog
         '
         Me.TE_SDR_Vc_D.Auto = False
         Me.TE_SDR_Vc_D.BackColor = System.Drawing.Color.White
-        Me.TE_SDR_Vc_D.CT = "VC_D"
+        Me.TE_SDR_Vc_D.ConfigText = "VC_D"
         Me.TE_SDR_Vc_D.Custom_Format = ""
         Me.TE_SDR_Vc_D.DefaultValue = 1.0R
         Me.TE_SDR_Vc_D.Inc = -1.0R
         Me.TE_SDR_Vc_D.Location = New System.Drawing.Point(200, 120)
-        Me.TE_SDR_Vc_D.LYO = "X=4;Y=7;FWD;TB_Color=153,184,255"
+        Me.TE_SDR_Vc_D.LayoutKey = "X=4;Y=7;FWD;TB_Color=153,184,255"
         Me.TE_SDR_Vc_D.Margin = New System.Windows.Forms.Padding(5)
         Me.TE_SDR_Vc_D.Max = 1000000.0R
         Me.TE_SDR_Vc_D.Min = 1.0R
         Me.TE_SDR_Vc_D.Name = "TE_SDR_Vc_D"
         Me.TE_SDR_Vc_D.Options = ""
         Me.TE_SDR_Vc_D.Size = New System.Drawing.Size(80, 20)
-        Me.TE_SDR_Vc_D.ST = "TE_SDR_Vc"
+        Me.TE_SDR_Vc_D.SourceText = "TE_SDR_Vc"
         Me.TE_SDR_Vc_D.Stellen = 0
         Me.TE_SDR_Vc_D.Steps = False
-        Me.TE_SDR_Vc_D.SZ = New System.Drawing.Size(80, 20)
+        Me.TE_SDR_Vc_D.NominalSize = New System.Drawing.Size(80, 20)
         Me.TE_SDR_Vc_D.TabIndex = 2304
         Me.TE_SDR_Vc_D.TabStop = False
         Me.TE_SDR_Vc_D.Tag = ""
@@ -965,22 +965,22 @@ Partial Class ToolEditDialog
         '
         Me.TE_V_Rpm_F.Auto = True
         Me.TE_V_Rpm_F.BackColor = System.Drawing.Color.White
-        Me.TE_V_Rpm_F.CT = "Rpm_F"
+        Me.TE_V_Rpm_F.ConfigText = "Rpm_F"
         Me.TE_V_Rpm_F.Custom_Format = ""
         Me.TE_V_Rpm_F.DefaultValue = 1.0R
         Me.TE_V_Rpm_F.Inc = -1.0R
         Me.TE_V_Rpm_F.Location = New System.Drawing.Point(120, 100)
-        Me.TE_V_Rpm_F.LYO = "X=3;Y=6;FWD"
+        Me.TE_V_Rpm_F.LayoutKey = "X=3;Y=6;FWD"
         Me.TE_V_Rpm_F.Margin = New System.Windows.Forms.Padding(5)
         Me.TE_V_Rpm_F.Max = 1000000.0R
         Me.TE_V_Rpm_F.Min = 1.0R
         Me.TE_V_Rpm_F.Name = "TE_V_Rpm_F"
         Me.TE_V_Rpm_F.Options = ""
         Me.TE_V_Rpm_F.Size = New System.Drawing.Size(80, 20)
-        Me.TE_V_Rpm_F.ST = "TP_RPM_F"
+        Me.TE_V_Rpm_F.SourceText = "TP_RPM_F"
         Me.TE_V_Rpm_F.Stellen = -1
         Me.TE_V_Rpm_F.Steps = False
-        Me.TE_V_Rpm_F.SZ = New System.Drawing.Size(80, 20)
+        Me.TE_V_Rpm_F.NominalSize = New System.Drawing.Size(80, 20)
         Me.TE_V_Rpm_F.TabIndex = 2203
         Me.TE_V_Rpm_F.Tag = ""
         Me.TE_V_Rpm_F.Unit = Calleza.Unit2.Int
@@ -989,22 +989,22 @@ Partial Class ToolEditDialog
         '
         Me.TE_V_Rpm_D.Auto = True
         Me.TE_V_Rpm_D.BackColor = System.Drawing.Color.White
-        Me.TE_V_Rpm_D.CT = "Rpm_D"
+        Me.TE_V_Rpm_D.ConfigText = "Rpm_D"
         Me.TE_V_Rpm_D.Custom_Format = ""
         Me.TE_V_Rpm_D.DefaultValue = 1.0R
         Me.TE_V_Rpm_D.Inc = -1.0R
         Me.TE_V_Rpm_D.Location = New System.Drawing.Point(200, 100)
-        Me.TE_V_Rpm_D.LYO = "X=4;Y=6;FWD"
+        Me.TE_V_Rpm_D.LayoutKey = "X=4;Y=6;FWD"
         Me.TE_V_Rpm_D.Margin = New System.Windows.Forms.Padding(5)
         Me.TE_V_Rpm_D.Max = 1000000.0R
         Me.TE_V_Rpm_D.Min = 1.0R
         Me.TE_V_Rpm_D.Name = "TE_V_Rpm_D"
         Me.TE_V_Rpm_D.Options = ""
         Me.TE_V_Rpm_D.Size = New System.Drawing.Size(80, 20)
-        Me.TE_V_Rpm_D.ST = "TP_RPM_D"
+        Me.TE_V_Rpm_D.SourceText = "TP_RPM_D"
         Me.TE_V_Rpm_D.Stellen = -1
         Me.TE_V_Rpm_D.Steps = False
-        Me.TE_V_Rpm_D.SZ = New System.Drawing.Size(80, 20)
+        Me.TE_V_Rpm_D.NominalSize = New System.Drawing.Size(80, 20)
         Me.TE_V_Rpm_D.TabIndex = 2303
         Me.TE_V_Rpm_D.Tag = ""
         Me.TE_V_Rpm_D.Unit = Calleza.Unit2.Int
@@ -1013,22 +1013,22 @@ Partial Class ToolEditDialog
         '
         Me.TE_SDR_Vc.Auto = False
         Me.TE_SDR_Vc.BackColor = System.Drawing.Color.White
-        Me.TE_SDR_Vc.CT = "VC"
+        Me.TE_SDR_Vc.ConfigText = "VC"
         Me.TE_SDR_Vc.Custom_Format = ""
         Me.TE_SDR_Vc.DefaultValue = 1.0R
         Me.TE_SDR_Vc.Inc = -1.0R
         Me.TE_SDR_Vc.Location = New System.Drawing.Point(40, 120)
-        Me.TE_SDR_Vc.LYO = "X=2;Y=7;FWD;TB_Color=153,184,255"
+        Me.TE_SDR_Vc.LayoutKey = "X=2;Y=7;FWD;TB_Color=153,184,255"
         Me.TE_SDR_Vc.Margin = New System.Windows.Forms.Padding(5)
         Me.TE_SDR_Vc.Max = 1000000.0R
         Me.TE_SDR_Vc.Min = 1.0R
         Me.TE_SDR_Vc.Name = "TE_SDR_Vc"
         Me.TE_SDR_Vc.Options = ""
         Me.TE_SDR_Vc.Size = New System.Drawing.Size(80, 20)
-        Me.TE_SDR_Vc.ST = "TE_SDR_Vc"
+        Me.TE_SDR_Vc.SourceText = "TE_SDR_Vc"
         Me.TE_SDR_Vc.Stellen = 0
         Me.TE_SDR_Vc.Steps = False
-        Me.TE_SDR_Vc.SZ = New System.Drawing.Size(80, 20)
+        Me.TE_SDR_Vc.NominalSize = New System.Drawing.Size(80, 20)
         Me.TE_SDR_Vc.TabIndex = 2105
         Me.TE_SDR_Vc.TabStop = False
         Me.TE_SDR_Vc.Tag = ""
@@ -1038,22 +1038,22 @@ Partial Class ToolEditDialog
         '
         Me.TE_SDR_SD_D.Auto = False
         Me.TE_SDR_SD_D.BackColor = System.Drawing.Color.White
-        Me.TE_SDR_SD_D.CT = "SD_D"
+        Me.TE_SDR_SD_D.ConfigText = "SD_D"
         Me.TE_SDR_SD_D.Custom_Format = ""
         Me.TE_SDR_SD_D.DefaultValue = 1.0R
         Me.TE_SDR_SD_D.Inc = 0.01R
         Me.TE_SDR_SD_D.Location = New System.Drawing.Point(200, 140)
-        Me.TE_SDR_SD_D.LYO = "X=4;Y=8;FWD;TB_Color=153,184,255"
+        Me.TE_SDR_SD_D.LayoutKey = "X=4;Y=8;FWD;TB_Color=153,184,255"
         Me.TE_SDR_SD_D.Margin = New System.Windows.Forms.Padding(5)
         Me.TE_SDR_SD_D.Max = 1000000.0R
         Me.TE_SDR_SD_D.Min = 0.0001R
         Me.TE_SDR_SD_D.Name = "TE_SDR_SD_D"
         Me.TE_SDR_SD_D.Options = ""
         Me.TE_SDR_SD_D.Size = New System.Drawing.Size(80, 20)
-        Me.TE_SDR_SD_D.ST = "TE_SDR_SD"
+        Me.TE_SDR_SD_D.SourceText = "TE_SDR_SD"
         Me.TE_SDR_SD_D.Stellen = -1
         Me.TE_SDR_SD_D.Steps = False
-        Me.TE_SDR_SD_D.SZ = New System.Drawing.Size(80, 20)
+        Me.TE_SDR_SD_D.NominalSize = New System.Drawing.Size(80, 20)
         Me.TE_SDR_SD_D.TabIndex = 2305
         Me.TE_SDR_SD_D.TabStop = False
         Me.TE_SDR_SD_D.Tag = ""
@@ -1063,22 +1063,22 @@ Partial Class ToolEditDialog
         '
         Me.TE_SDR_SD_F.Auto = False
         Me.TE_SDR_SD_F.BackColor = System.Drawing.Color.White
-        Me.TE_SDR_SD_F.CT = "SD_F"
+        Me.TE_SDR_SD_F.ConfigText = "SD_F"
         Me.TE_SDR_SD_F.Custom_Format = ""
         Me.TE_SDR_SD_F.DefaultValue = 1.0R
         Me.TE_SDR_SD_F.Inc = 0.01R
         Me.TE_SDR_SD_F.Location = New System.Drawing.Point(120, 140)
-        Me.TE_SDR_SD_F.LYO = "X=3;Y=8;FWD;TB_Color=153,184,255"
+        Me.TE_SDR_SD_F.LayoutKey = "X=3;Y=8;FWD;TB_Color=153,184,255"
         Me.TE_SDR_SD_F.Margin = New System.Windows.Forms.Padding(5)
         Me.TE_SDR_SD_F.Max = 1000000.0R
         Me.TE_SDR_SD_F.Min = 0.0001R
         Me.TE_SDR_SD_F.Name = "TE_SDR_SD_F"
         Me.TE_SDR_SD_F.Options = ""
         Me.TE_SDR_SD_F.Size = New System.Drawing.Size(80, 20)
-        Me.TE_SDR_SD_F.ST = "TE_SDR_SD"
+        Me.TE_SDR_SD_F.SourceText = "TE_SDR_SD"
         Me.TE_SDR_SD_F.Stellen = -1
         Me.TE_SDR_SD_F.Steps = False
-        Me.TE_SDR_SD_F.SZ = New System.Drawing.Size(80, 20)
+        Me.TE_SDR_SD_F.NominalSize = New System.Drawing.Size(80, 20)
         Me.TE_SDR_SD_F.TabIndex = 2205
         Me.TE_SDR_SD_F.TabStop = False
         Me.TE_SDR_SD_F.Tag = ""
@@ -1136,22 +1136,22 @@ Partial Class ToolEditDialog
         '
         Me.TE_SDR_SD.Auto = False
         Me.TE_SDR_SD.BackColor = System.Drawing.Color.White
-        Me.TE_SDR_SD.CT = "SD"
+        Me.TE_SDR_SD.ConfigText = "SD"
         Me.TE_SDR_SD.Custom_Format = ""
         Me.TE_SDR_SD.DefaultValue = 1.0R
         Me.TE_SDR_SD.Inc = 0.01R
         Me.TE_SDR_SD.Location = New System.Drawing.Point(40, 140)
-        Me.TE_SDR_SD.LYO = "X=2;Y=8;FWD;TB_Color=153,184,255"
+        Me.TE_SDR_SD.LayoutKey = "X=2;Y=8;FWD;TB_Color=153,184,255"
         Me.TE_SDR_SD.Margin = New System.Windows.Forms.Padding(5)
         Me.TE_SDR_SD.Max = 1000000.0R
         Me.TE_SDR_SD.Min = 0.0001R
         Me.TE_SDR_SD.Name = "TE_SDR_SD"
         Me.TE_SDR_SD.Options = ""
         Me.TE_SDR_SD.Size = New System.Drawing.Size(80, 20)
-        Me.TE_SDR_SD.ST = "TE_SDR_SD"
+        Me.TE_SDR_SD.SourceText = "TE_SDR_SD"
         Me.TE_SDR_SD.Stellen = -1
         Me.TE_SDR_SD.Steps = False
-        Me.TE_SDR_SD.SZ = New System.Drawing.Size(80, 20)
+        Me.TE_SDR_SD.NominalSize = New System.Drawing.Size(80, 20)
         Me.TE_SDR_SD.TabIndex = 2106
         Me.TE_SDR_SD.TabStop = False
         Me.TE_SDR_SD.Tag = ""
@@ -1161,22 +1161,22 @@ Partial Class ToolEditDialog
         '
         Me.TE_V_Step_Height.Auto = False
         Me.TE_V_Step_Height.BackColor = System.Drawing.Color.White
-        Me.TE_V_Step_Height.CT = "Step_Height"
+        Me.TE_V_Step_Height.ConfigText = "Step_Height"
         Me.TE_V_Step_Height.Custom_Format = ""
         Me.TE_V_Step_Height.DefaultValue = 1.0R
         Me.TE_V_Step_Height.Inc = -1.0R
         Me.TE_V_Step_Height.Location = New System.Drawing.Point(40, 240)
-        Me.TE_V_Step_Height.LYO = "X=2;Y=13"
+        Me.TE_V_Step_Height.LayoutKey = "X=2;Y=13"
         Me.TE_V_Step_Height.Margin = New System.Windows.Forms.Padding(5)
         Me.TE_V_Step_Height.Max = 1.0R
         Me.TE_V_Step_Height.Min = 0.01R
         Me.TE_V_Step_Height.Name = "TE_V_Step_Height"
         Me.TE_V_Step_Height.Options = ""
         Me.TE_V_Step_Height.Size = New System.Drawing.Size(80, 20)
-        Me.TE_V_Step_Height.ST = "TP_Step_Height"
+        Me.TE_V_Step_Height.SourceText = "TP_Step_Height"
         Me.TE_V_Step_Height.Stellen = -1
         Me.TE_V_Step_Height.Steps = False
-        Me.TE_V_Step_Height.SZ = New System.Drawing.Size(80, 20)
+        Me.TE_V_Step_Height.NominalSize = New System.Drawing.Size(80, 20)
         Me.TE_V_Step_Height.TabIndex = 2107
         Me.TE_V_Step_Height.TabStop = False
         Me.TE_V_Step_Height.Tag = ""
@@ -1186,22 +1186,22 @@ Partial Class ToolEditDialog
         '
         Me.TE_V_T_Stepover.Auto = False
         Me.TE_V_T_Stepover.BackColor = System.Drawing.Color.White
-        Me.TE_V_T_Stepover.CT = "T_Stepover"
+        Me.TE_V_T_Stepover.ConfigText = "T_Stepover"
         Me.TE_V_T_Stepover.Custom_Format = ""
         Me.TE_V_T_Stepover.DefaultValue = 1.0R
         Me.TE_V_T_Stepover.Inc = -1.0R
         Me.TE_V_T_Stepover.Location = New System.Drawing.Point(40, 179)
-        Me.TE_V_T_Stepover.LYO = "X=2;Y=10"
+        Me.TE_V_T_Stepover.LayoutKey = "X=2;Y=10"
         Me.TE_V_T_Stepover.Margin = New System.Windows.Forms.Padding(5)
         Me.TE_V_T_Stepover.Max = 1000000.0R
         Me.TE_V_T_Stepover.Min = 1.0R
         Me.TE_V_T_Stepover.Name = "TE_V_T_Stepover"
         Me.TE_V_T_Stepover.Options = ""
         Me.TE_V_T_Stepover.Size = New System.Drawing.Size(80, 20)
-        Me.TE_V_T_Stepover.ST = "TP_T_Stepover"
+        Me.TE_V_T_Stepover.SourceText = "TP_T_Stepover"
         Me.TE_V_T_Stepover.Stellen = -1
         Me.TE_V_T_Stepover.Steps = False
-        Me.TE_V_T_Stepover.SZ = New System.Drawing.Size(80, 20)
+        Me.TE_V_T_Stepover.NominalSize = New System.Drawing.Size(80, 20)
         Me.TE_V_T_Stepover.TabIndex = 2109
         Me.TE_V_T_Stepover.Tag = ""
         Me.TE_V_T_Stepover.Unit = Calleza.Unit2.Int
@@ -1210,22 +1210,22 @@ Partial Class ToolEditDialog
         '
         Me.TE_V_T_Width.Auto = False
         Me.TE_V_T_Width.BackColor = System.Drawing.Color.White
-        Me.TE_V_T_Width.CT = "T_Width"
+        Me.TE_V_T_Width.ConfigText = "T_Width"
         Me.TE_V_T_Width.Custom_Format = ""
         Me.TE_V_T_Width.DefaultValue = 1.0R
         Me.TE_V_T_Width.Inc = -1.0R
         Me.TE_V_T_Width.Location = New System.Drawing.Point(40, 199)
-        Me.TE_V_T_Width.LYO = "X=2;Y=11"
+        Me.TE_V_T_Width.LayoutKey = "X=2;Y=11"
         Me.TE_V_T_Width.Margin = New System.Windows.Forms.Padding(5)
         Me.TE_V_T_Width.Max = 1000000.0R
         Me.TE_V_T_Width.Min = 1.0R
         Me.TE_V_T_Width.Name = "TE_V_T_Width"
         Me.TE_V_T_Width.Options = ""
         Me.TE_V_T_Width.Size = New System.Drawing.Size(80, 20)
-        Me.TE_V_T_Width.ST = "TP_T_Width"
+        Me.TE_V_T_Width.SourceText = "TP_T_Width"
         Me.TE_V_T_Width.Stellen = -1
         Me.TE_V_T_Width.Steps = False
-        Me.TE_V_T_Width.SZ = New System.Drawing.Size(80, 20)
+        Me.TE_V_T_Width.NominalSize = New System.Drawing.Size(80, 20)
         Me.TE_V_T_Width.TabIndex = 2110
         Me.TE_V_T_Width.Tag = ""
         Me.TE_V_T_Width.Unit = Calleza.Unit2.Int
@@ -1234,39 +1234,39 @@ Partial Class ToolEditDialog
         '
         Me.TE_V_T_Osc.Auto = False
         Me.TE_V_T_Osc.BackColor = System.Drawing.Color.White
-        Me.TE_V_T_Osc.CT = "T_Osc"
+        Me.TE_V_T_Osc.ConfigText = "T_Osc"
         Me.TE_V_T_Osc.Custom_Format = ""
         Me.TE_V_T_Osc.DefaultValue = 1.0R
         Me.TE_V_T_Osc.Inc = -1.0R
         Me.TE_V_T_Osc.Location = New System.Drawing.Point(40, 219)
-        Me.TE_V_T_Osc.LYO = "X=2;Y=12"
+        Me.TE_V_T_Osc.LayoutKey = "X=2;Y=12"
         Me.TE_V_T_Osc.Margin = New System.Windows.Forms.Padding(5)
         Me.TE_V_T_Osc.Max = 1000000.0R
         Me.TE_V_T_Osc.Min = 1.0R
         Me.TE_V_T_Osc.Name = "TE_V_T_Osc"
         Me.TE_V_T_Osc.Options = ""
         Me.TE_V_T_Osc.Size = New System.Drawing.Size(80, 20)
-        Me.TE_V_T_Osc.ST = "TP_T_Osc"
+        Me.TE_V_T_Osc.SourceText = "TP_T_Osc"
         Me.TE_V_T_Osc.Stellen = -1
         Me.TE_V_T_Osc.Steps = False
-        Me.TE_V_T_Osc.SZ = New System.Drawing.Size(80, 20)
+        Me.TE_V_T_Osc.NominalSize = New System.Drawing.Size(80, 20)
         Me.TE_V_T_Osc.TabIndex = 2111
         Me.TE_V_T_Osc.Tag = ""
         Me.TE_V_T_Osc.Unit = Calleza.Unit2.Int
         '
         'TE_P_Preview
         '
-        Me.TE_P_Preview._Pic = ""
+        Me.TE_P_Preview.PicSpec = ""
         Me.TE_P_Preview.BackColor = System.Drawing.Color.White
         Me.TE_P_Preview.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Center
-        Me.TE_P_Preview.CT = ""
+        Me.TE_P_Preview.ConfigText = ""
         Me.TE_P_Preview.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.TE_P_Preview.Location = New System.Drawing.Point(630, 270)
-        Me.TE_P_Preview.LYO = ""
+        Me.TE_P_Preview.LayoutKey = ""
         Me.TE_P_Preview.Name = "TE_P_Preview"
         Me.TE_P_Preview.Size = New System.Drawing.Size(250, 250)
-        Me.TE_P_Preview.ST = "TE_P_Preview"
-        Me.TE_P_Preview.SZ = New System.Drawing.Size(250, 250)
+        Me.TE_P_Preview.SourceText = "TE_P_Preview"
+        Me.TE_P_Preview.NominalSize = New System.Drawing.Size(250, 250)
         Me.TE_P_Preview.TabIndex = 0
         Me.TE_P_Preview.TabStop = False
         Me.TE_P_Preview.Tag = ""
@@ -1275,22 +1275,22 @@ Partial Class ToolEditDialog
         '
         Me.TE_V_Pitch.Auto = False
         Me.TE_V_Pitch.BackColor = System.Drawing.Color.White
-        Me.TE_V_Pitch.CT = "Pitch"
+        Me.TE_V_Pitch.ConfigText = "Pitch"
         Me.TE_V_Pitch.Custom_Format = ""
         Me.TE_V_Pitch.DefaultValue = 1.0R
         Me.TE_V_Pitch.Inc = -1.0R
         Me.TE_V_Pitch.Location = New System.Drawing.Point(40, 280)
-        Me.TE_V_Pitch.LYO = "X=2;Y=15"
+        Me.TE_V_Pitch.LayoutKey = "X=2;Y=15"
         Me.TE_V_Pitch.Margin = New System.Windows.Forms.Padding(5)
         Me.TE_V_Pitch.Max = 1000000.0R
         Me.TE_V_Pitch.Min = 1.0R
         Me.TE_V_Pitch.Name = "TE_V_Pitch"
         Me.TE_V_Pitch.Options = ""
         Me.TE_V_Pitch.Size = New System.Drawing.Size(80, 20)
-        Me.TE_V_Pitch.ST = "TP'_Pitch"
+        Me.TE_V_Pitch.SourceText = "TP'_Pitch"
         Me.TE_V_Pitch.Stellen = -1
         Me.TE_V_Pitch.Steps = False
-        Me.TE_V_Pitch.SZ = New System.Drawing.Size(80, 20)
+        Me.TE_V_Pitch.NominalSize = New System.Drawing.Size(80, 20)
         Me.TE_V_Pitch.TabIndex = 2500
         Me.TE_V_Pitch.Tag = ""
         Me.TE_V_Pitch.Unit = Calleza.Unit2.Int
@@ -1299,22 +1299,22 @@ Partial Class ToolEditDialog
         '
         Me.TE_V_IT_D1.Auto = False
         Me.TE_V_IT_D1.BackColor = System.Drawing.Color.White
-        Me.TE_V_IT_D1.CT = "IT_D1"
+        Me.TE_V_IT_D1.ConfigText = "IT_D1"
         Me.TE_V_IT_D1.Custom_Format = ""
         Me.TE_V_IT_D1.DefaultValue = 1.0R
         Me.TE_V_IT_D1.Inc = -1.0R
         Me.TE_V_IT_D1.Location = New System.Drawing.Point(40, 320)
-        Me.TE_V_IT_D1.LYO = "X=2;Y=17"
+        Me.TE_V_IT_D1.LayoutKey = "X=2;Y=17"
         Me.TE_V_IT_D1.Margin = New System.Windows.Forms.Padding(5)
         Me.TE_V_IT_D1.Max = 1000000.0R
         Me.TE_V_IT_D1.Min = 1.0R
         Me.TE_V_IT_D1.Name = "TE_V_IT_D1"
         Me.TE_V_IT_D1.Options = ""
         Me.TE_V_IT_D1.Size = New System.Drawing.Size(80, 20)
-        Me.TE_V_IT_D1.ST = "TP_IT_D1"
+        Me.TE_V_IT_D1.SourceText = "TP_IT_D1"
         Me.TE_V_IT_D1.Stellen = -1
         Me.TE_V_IT_D1.Steps = False
-        Me.TE_V_IT_D1.SZ = New System.Drawing.Size(80, 20)
+        Me.TE_V_IT_D1.NominalSize = New System.Drawing.Size(80, 20)
         Me.TE_V_IT_D1.TabIndex = 2501
         Me.TE_V_IT_D1.Tag = ""
         Me.TE_V_IT_D1.Unit = Calleza.Unit2.Int
@@ -1323,22 +1323,22 @@ Partial Class ToolEditDialog
         '
         Me.TE_V_OT_D1.Auto = False
         Me.TE_V_OT_D1.BackColor = System.Drawing.Color.White
-        Me.TE_V_OT_D1.CT = "OT_D1"
+        Me.TE_V_OT_D1.ConfigText = "OT_D1"
         Me.TE_V_OT_D1.Custom_Format = ""
         Me.TE_V_OT_D1.DefaultValue = 1.0R
         Me.TE_V_OT_D1.Inc = -1.0R
         Me.TE_V_OT_D1.Location = New System.Drawing.Point(40, 340)
-        Me.TE_V_OT_D1.LYO = "X=2;Y=18"
+        Me.TE_V_OT_D1.LayoutKey = "X=2;Y=18"
         Me.TE_V_OT_D1.Margin = New System.Windows.Forms.Padding(5)
         Me.TE_V_OT_D1.Max = 1000000.0R
         Me.TE_V_OT_D1.Min = 1.0R
         Me.TE_V_OT_D1.Name = "TE_V_OT_D1"
         Me.TE_V_OT_D1.Options = ""
         Me.TE_V_OT_D1.Size = New System.Drawing.Size(80, 20)
-        Me.TE_V_OT_D1.ST = "TP_OT_D1"
+        Me.TE_V_OT_D1.SourceText = "TP_OT_D1"
         Me.TE_V_OT_D1.Stellen = -1
         Me.TE_V_OT_D1.Steps = False
-        Me.TE_V_OT_D1.SZ = New System.Drawing.Size(80, 20)
+        Me.TE_V_OT_D1.NominalSize = New System.Drawing.Size(80, 20)
         Me.TE_V_OT_D1.TabIndex = 2503
         Me.TE_V_OT_D1.Tag = ""
         Me.TE_V_OT_D1.Unit = Calleza.Unit2.Int
@@ -1347,22 +1347,22 @@ Partial Class ToolEditDialog
         '
         Me.TE_V_IT_D2.Auto = False
         Me.TE_V_IT_D2.BackColor = System.Drawing.Color.White
-        Me.TE_V_IT_D2.CT = "IT_D2"
+        Me.TE_V_IT_D2.ConfigText = "IT_D2"
         Me.TE_V_IT_D2.Custom_Format = ""
         Me.TE_V_IT_D2.DefaultValue = 1.0R
         Me.TE_V_IT_D2.Inc = -1.0R
         Me.TE_V_IT_D2.Location = New System.Drawing.Point(200, 320)
-        Me.TE_V_IT_D2.LYO = "X=6;Y=17"
+        Me.TE_V_IT_D2.LayoutKey = "X=6;Y=17"
         Me.TE_V_IT_D2.Margin = New System.Windows.Forms.Padding(5)
         Me.TE_V_IT_D2.Max = 1000000.0R
         Me.TE_V_IT_D2.Min = 1.0R
         Me.TE_V_IT_D2.Name = "TE_V_IT_D2"
         Me.TE_V_IT_D2.Options = ""
         Me.TE_V_IT_D2.Size = New System.Drawing.Size(80, 20)
-        Me.TE_V_IT_D2.ST = "TP_IT_D2"
+        Me.TE_V_IT_D2.SourceText = "TP_IT_D2"
         Me.TE_V_IT_D2.Stellen = -1
         Me.TE_V_IT_D2.Steps = False
-        Me.TE_V_IT_D2.SZ = New System.Drawing.Size(80, 20)
+        Me.TE_V_IT_D2.NominalSize = New System.Drawing.Size(80, 20)
         Me.TE_V_IT_D2.TabIndex = 2502
         Me.TE_V_IT_D2.Tag = ""
         Me.TE_V_IT_D2.Unit = Calleza.Unit2.Int
@@ -1371,22 +1371,22 @@ Partial Class ToolEditDialog
         '
         Me.TE_V_OT_D2.Auto = False
         Me.TE_V_OT_D2.BackColor = System.Drawing.Color.White
-        Me.TE_V_OT_D2.CT = "OT_D2"
+        Me.TE_V_OT_D2.ConfigText = "OT_D2"
         Me.TE_V_OT_D2.Custom_Format = ""
         Me.TE_V_OT_D2.DefaultValue = 1.0R
         Me.TE_V_OT_D2.Inc = -1.0R
         Me.TE_V_OT_D2.Location = New System.Drawing.Point(200, 340)
-        Me.TE_V_OT_D2.LYO = "X=6;Y=18"
+        Me.TE_V_OT_D2.LayoutKey = "X=6;Y=18"
         Me.TE_V_OT_D2.Margin = New System.Windows.Forms.Padding(5)
         Me.TE_V_OT_D2.Max = 1000000.0R
         Me.TE_V_OT_D2.Min = 1.0R
         Me.TE_V_OT_D2.Name = "TE_V_OT_D2"
         Me.TE_V_OT_D2.Options = ""
         Me.TE_V_OT_D2.Size = New System.Drawing.Size(80, 20)
-        Me.TE_V_OT_D2.ST = "TP_OT_D2"
+        Me.TE_V_OT_D2.SourceText = "TP_OT_D2"
         Me.TE_V_OT_D2.Stellen = -1
         Me.TE_V_OT_D2.Steps = False
-        Me.TE_V_OT_D2.SZ = New System.Drawing.Size(80, 20)
+        Me.TE_V_OT_D2.NominalSize = New System.Drawing.Size(80, 20)
         Me.TE_V_OT_D2.TabIndex = 2504
         Me.TE_V_OT_D2.Tag = ""
         Me.TE_V_OT_D2.Unit = Calleza.Unit2.Int
@@ -1400,7 +1400,7 @@ Partial Class ToolEditDialog
         Me.TE_G_BL.Controls.Add(Me.TE_B_T_Kegel)
         Me.TE_G_BL.Controls.Add(Me.TE_B_T_Gravur)
         Me.TE_G_BL.Location = New System.Drawing.Point(0, 20)
-        Me.TE_G_BL.LYO = ""
+        Me.TE_G_BL.LayoutKey = ""
         Me.TE_G_BL.Name = "TE_G_BL"
         Me.TE_G_BL.Size = New System.Drawing.Size(80, 480)
         Me.TE_G_BL.TabIndex = 1
@@ -1409,14 +1409,14 @@ Partial Class ToolEditDialog
         '
         Me.TE_B_T_T_Slot.PicSpec = "Fräser_T_Slot"
         Me.TE_B_T_T_Slot.Align = Calleza.Alignment.C
-        Me.TE_B_T_T_Slot.CT = "T_Slot"
+        Me.TE_B_T_T_Slot.ConfigText = "T_Slot"
         Me.TE_B_T_T_Slot.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.TE_B_T_T_Slot.Location = New System.Drawing.Point(0, 400)
-        Me.TE_B_T_T_Slot.LYO = "X=1;Y=6;NO_TEXT"
+        Me.TE_B_T_T_Slot.LayoutKey = "X=1;Y=6;NO_TEXT"
         Me.TE_B_T_T_Slot.Name = "TE_B_T_T_Slot"
         Me.TE_B_T_T_Slot.Size = New System.Drawing.Size(80, 80)
-        Me.TE_B_T_T_Slot.ST = "TT_T_Slot"
-        Me.TE_B_T_T_Slot.SZ = New System.Drawing.Size(80, 80)
+        Me.TE_B_T_T_Slot.SourceText = "TT_T_Slot"
+        Me.TE_B_T_T_Slot.NominalSize = New System.Drawing.Size(80, 80)
         Me.TE_B_T_T_Slot.TabIndex = 1
         Me.TE_B_T_T_Slot.TabStop = False
         Me.TE_B_T_T_Slot.Tag = ""
@@ -1502,7 +1502,7 @@ Partial Class ToolEditDialog
         Me.TE_G_SD.Controls.Add(Me.TE_V_Pitch)
         Me.TE_G_SD.Controls.Add(Me.TE_V_IT_D1)
         Me.TE_G_SD.Location = New System.Drawing.Point(350, 0)
-        Me.TE_G_SD.LYO = ""
+        Me.TE_G_SD.LayoutKey = ""
         Me.TE_G_SD.Name = "TE_G_SD"
         Me.TE_G_SD.Size = New System.Drawing.Size(280, 520)
         Me.TE_G_SD.TabIndex = 2
@@ -1543,22 +1543,22 @@ Partial Class ToolEditDialog
         '
         Me.TE_V_Z_Wiggle.Auto = True
         Me.TE_V_Z_Wiggle.BackColor = System.Drawing.Color.White
-        Me.TE_V_Z_Wiggle.CT = "Z_Wiggle"
+        Me.TE_V_Z_Wiggle.ConfigText = "Z_Wiggle"
         Me.TE_V_Z_Wiggle.Custom_Format = ""
         Me.TE_V_Z_Wiggle.DefaultValue = 0.0R
         Me.TE_V_Z_Wiggle.Inc = -1.0R
         Me.TE_V_Z_Wiggle.Location = New System.Drawing.Point(40, 440)
-        Me.TE_V_Z_Wiggle.LYO = "X=2;Y=22"
+        Me.TE_V_Z_Wiggle.LayoutKey = "X=2;Y=22"
         Me.TE_V_Z_Wiggle.Margin = New System.Windows.Forms.Padding(5)
         Me.TE_V_Z_Wiggle.Max = 2.0R
         Me.TE_V_Z_Wiggle.Min = 0.0R
         Me.TE_V_Z_Wiggle.Name = "TE_V_Z_Wiggle"
         Me.TE_V_Z_Wiggle.Options = ""
         Me.TE_V_Z_Wiggle.Size = New System.Drawing.Size(80, 20)
-        Me.TE_V_Z_Wiggle.ST = "TP_Z_Wiggle"
+        Me.TE_V_Z_Wiggle.SourceText = "TP_Z_Wiggle"
         Me.TE_V_Z_Wiggle.Stellen = -1
         Me.TE_V_Z_Wiggle.Steps = True
-        Me.TE_V_Z_Wiggle.SZ = New System.Drawing.Size(80, 20)
+        Me.TE_V_Z_Wiggle.NominalSize = New System.Drawing.Size(80, 20)
         Me.TE_V_Z_Wiggle.TabIndex = 2014
         Me.TE_V_Z_Wiggle.Tag = ""
         Me.TE_V_Z_Wiggle.Unit = Calleza.Unit2.Int
@@ -1567,22 +1567,22 @@ Partial Class ToolEditDialog
         '
         Me.TE_V_Pierce_Time.Auto = False
         Me.TE_V_Pierce_Time.BackColor = System.Drawing.Color.White
-        Me.TE_V_Pierce_Time.CT = "Pierce_Time"
+        Me.TE_V_Pierce_Time.ConfigText = "Pierce_Time"
         Me.TE_V_Pierce_Time.Custom_Format = ""
         Me.TE_V_Pierce_Time.DefaultValue = 0.0R
         Me.TE_V_Pierce_Time.Inc = -1.0R
         Me.TE_V_Pierce_Time.Location = New System.Drawing.Point(40, 380)
-        Me.TE_V_Pierce_Time.LYO = "X=2;Y=20"
+        Me.TE_V_Pierce_Time.LayoutKey = "X=2;Y=20"
         Me.TE_V_Pierce_Time.Margin = New System.Windows.Forms.Padding(5)
         Me.TE_V_Pierce_Time.Max = 1000.0R
         Me.TE_V_Pierce_Time.Min = 0.0R
         Me.TE_V_Pierce_Time.Name = "TE_V_Pierce_Time"
         Me.TE_V_Pierce_Time.Options = ""
         Me.TE_V_Pierce_Time.Size = New System.Drawing.Size(80, 20)
-        Me.TE_V_Pierce_Time.ST = "TP_Pierce_Time"
+        Me.TE_V_Pierce_Time.SourceText = "TP_Pierce_Time"
         Me.TE_V_Pierce_Time.Stellen = -1
         Me.TE_V_Pierce_Time.Steps = False
-        Me.TE_V_Pierce_Time.SZ = New System.Drawing.Size(80, 20)
+        Me.TE_V_Pierce_Time.NominalSize = New System.Drawing.Size(80, 20)
         Me.TE_V_Pierce_Time.TabIndex = 2513
         Me.TE_V_Pierce_Time.Tag = ""
         Me.TE_V_Pierce_Time.Unit = Calleza.Unit2.Length
@@ -1607,22 +1607,22 @@ Partial Class ToolEditDialog
         '
         Me.TE_V_Lead_In.Auto = False
         Me.TE_V_Lead_In.BackColor = System.Drawing.Color.White
-        Me.TE_V_Lead_In.CT = "Lead_In"
+        Me.TE_V_Lead_In.ConfigText = "Lead_In"
         Me.TE_V_Lead_In.Custom_Format = ""
         Me.TE_V_Lead_In.DefaultValue = 0.0R
         Me.TE_V_Lead_In.Inc = -1.0R
         Me.TE_V_Lead_In.Location = New System.Drawing.Point(40, 400)
-        Me.TE_V_Lead_In.LYO = "X=2;Y=21"
+        Me.TE_V_Lead_In.LayoutKey = "X=2;Y=21"
         Me.TE_V_Lead_In.Margin = New System.Windows.Forms.Padding(5)
         Me.TE_V_Lead_In.Max = 1000.0R
         Me.TE_V_Lead_In.Min = 0.0R
         Me.TE_V_Lead_In.Name = "TE_V_Lead_In"
         Me.TE_V_Lead_In.Options = ""
         Me.TE_V_Lead_In.Size = New System.Drawing.Size(80, 20)
-        Me.TE_V_Lead_In.ST = "TP_Lead_In"
+        Me.TE_V_Lead_In.SourceText = "TP_Lead_In"
         Me.TE_V_Lead_In.Stellen = -1
         Me.TE_V_Lead_In.Steps = False
-        Me.TE_V_Lead_In.SZ = New System.Drawing.Size(80, 20)
+        Me.TE_V_Lead_In.NominalSize = New System.Drawing.Size(80, 20)
         Me.TE_V_Lead_In.TabIndex = 2511
         Me.TE_V_Lead_In.Tag = ""
         Me.TE_V_Lead_In.Unit = Calleza.Unit2.Length
@@ -1630,15 +1630,15 @@ Partial Class ToolEditDialog
         'TE_C_Round_Tabs
         '
         Me.TE_C_Round_Tabs.BackColor = System.Drawing.Color.White
-        Me.TE_C_Round_Tabs.CT = ""
+        Me.TE_C_Round_Tabs.ConfigText = ""
         Me.TE_C_Round_Tabs.DefaultChecked = False
         Me.TE_C_Round_Tabs.ForeColor = System.Drawing.Color.Black
         Me.TE_C_Round_Tabs.Location = New System.Drawing.Point(0, 260)
-        Me.TE_C_Round_Tabs.LYO = "X=1;Y=14;L=2;ALIGN=R"
+        Me.TE_C_Round_Tabs.LayoutKey = "X=1;Y=14;L=2;ALIGN=R"
         Me.TE_C_Round_Tabs.Name = "TE_C_Round_Tabs"
         Me.TE_C_Round_Tabs.Size = New System.Drawing.Size(117, 20)
-        Me.TE_C_Round_Tabs.ST = "TP_Round_Tabs"
-        Me.TE_C_Round_Tabs.SZ = New System.Drawing.Size(120, 20)
+        Me.TE_C_Round_Tabs.SourceText = "TP_Round_Tabs"
+        Me.TE_C_Round_Tabs.NominalSize = New System.Drawing.Size(120, 20)
         Me.TE_C_Round_Tabs.TabIndex = 2509
         '
         'TE_L_TH_Starts
@@ -1661,22 +1661,22 @@ Partial Class ToolEditDialog
         '
         Me.TE_V_TH_Starts.Auto = False
         Me.TE_V_TH_Starts.BackColor = System.Drawing.Color.White
-        Me.TE_V_TH_Starts.CT = "TH_Starts"
+        Me.TE_V_TH_Starts.ConfigText = "TH_Starts"
         Me.TE_V_TH_Starts.Custom_Format = ""
         Me.TE_V_TH_Starts.DefaultValue = 1.0R
         Me.TE_V_TH_Starts.Inc = -1.0R
         Me.TE_V_TH_Starts.Location = New System.Drawing.Point(40, 300)
-        Me.TE_V_TH_Starts.LYO = "X=2;Y=16"
+        Me.TE_V_TH_Starts.LayoutKey = "X=2;Y=16"
         Me.TE_V_TH_Starts.Margin = New System.Windows.Forms.Padding(5)
         Me.TE_V_TH_Starts.Max = 1000000.0R
         Me.TE_V_TH_Starts.Min = 1.0R
         Me.TE_V_TH_Starts.Name = "TE_V_TH_Starts"
         Me.TE_V_TH_Starts.Options = ""
         Me.TE_V_TH_Starts.Size = New System.Drawing.Size(80, 20)
-        Me.TE_V_TH_Starts.ST = "TP_TH_Starts"
+        Me.TE_V_TH_Starts.SourceText = "TP_TH_Starts"
         Me.TE_V_TH_Starts.Stellen = -1
         Me.TE_V_TH_Starts.Steps = False
-        Me.TE_V_TH_Starts.SZ = New System.Drawing.Size(80, 20)
+        Me.TE_V_TH_Starts.NominalSize = New System.Drawing.Size(80, 20)
         Me.TE_V_TH_Starts.TabIndex = 2508
         Me.TE_V_TH_Starts.Tag = ""
         Me.TE_V_TH_Starts.Unit = Calleza.Unit2.Int
@@ -1701,22 +1701,22 @@ Partial Class ToolEditDialog
         '
         Me.TE_V_TH_Finish.Auto = False
         Me.TE_V_TH_Finish.BackColor = System.Drawing.Color.White
-        Me.TE_V_TH_Finish.CT = "TH_Finish"
+        Me.TE_V_TH_Finish.ConfigText = "TH_Finish"
         Me.TE_V_TH_Finish.Custom_Format = ""
         Me.TE_V_TH_Finish.DefaultValue = 1.0R
         Me.TE_V_TH_Finish.Inc = -1.0R
         Me.TE_V_TH_Finish.Location = New System.Drawing.Point(40, 360)
-        Me.TE_V_TH_Finish.LYO = "X=2;Y=19"
+        Me.TE_V_TH_Finish.LayoutKey = "X=2;Y=19"
         Me.TE_V_TH_Finish.Margin = New System.Windows.Forms.Padding(5)
         Me.TE_V_TH_Finish.Max = 1000000.0R
         Me.TE_V_TH_Finish.Min = 1.0R
         Me.TE_V_TH_Finish.Name = "TE_V_TH_Finish"
         Me.TE_V_TH_Finish.Options = ""
         Me.TE_V_TH_Finish.Size = New System.Drawing.Size(80, 20)
-        Me.TE_V_TH_Finish.ST = "TP_TH_Finish"
+        Me.TE_V_TH_Finish.SourceText = "TP_TH_Finish"
         Me.TE_V_TH_Finish.Stellen = -1
         Me.TE_V_TH_Finish.Steps = False
-        Me.TE_V_TH_Finish.SZ = New System.Drawing.Size(80, 20)
+        Me.TE_V_TH_Finish.NominalSize = New System.Drawing.Size(80, 20)
         Me.TE_V_TH_Finish.TabIndex = 2506
         Me.TE_V_TH_Finish.Tag = ""
         Me.TE_V_TH_Finish.Unit = Calleza.Unit2.Int
@@ -1725,22 +1725,22 @@ Partial Class ToolEditDialog
         '
         Me.TE_V_Peck.Auto = False
         Me.TE_V_Peck.BackColor = System.Drawing.Color.White
-        Me.TE_V_Peck.CT = "Peck"
+        Me.TE_V_Peck.ConfigText = "Peck"
         Me.TE_V_Peck.Custom_Format = ""
         Me.TE_V_Peck.DefaultValue = 1.0R
         Me.TE_V_Peck.Inc = -1.0R
         Me.TE_V_Peck.Location = New System.Drawing.Point(200, 40)
-        Me.TE_V_Peck.LYO = "X=4;Y=3"
+        Me.TE_V_Peck.LayoutKey = "X=4;Y=3"
         Me.TE_V_Peck.Margin = New System.Windows.Forms.Padding(5)
         Me.TE_V_Peck.Max = 1000000.0R
         Me.TE_V_Peck.Min = 1.0R
         Me.TE_V_Peck.Name = "TE_V_Peck"
         Me.TE_V_Peck.Options = ""
         Me.TE_V_Peck.Size = New System.Drawing.Size(80, 20)
-        Me.TE_V_Peck.ST = "TP_Peck"
+        Me.TE_V_Peck.SourceText = "TP_Peck"
         Me.TE_V_Peck.Stellen = -1
         Me.TE_V_Peck.Steps = False
-        Me.TE_V_Peck.SZ = New System.Drawing.Size(80, 20)
+        Me.TE_V_Peck.NominalSize = New System.Drawing.Size(80, 20)
         Me.TE_V_Peck.TabIndex = 2301
         Me.TE_V_Peck.Tag = ""
         Me.TE_V_Peck.Unit = Calleza.Unit2.Int
@@ -2053,22 +2053,22 @@ Partial Class ToolEditDialog
         '
         Me.TE_V_Center_Dia.Auto = True
         Me.TE_V_Center_Dia.BackColor = System.Drawing.Color.White
-        Me.TE_V_Center_Dia.CT = "Center_Dia"
+        Me.TE_V_Center_Dia.ConfigText = "Center_Dia"
         Me.TE_V_Center_Dia.Custom_Format = ""
         Me.TE_V_Center_Dia.DefaultValue = 0.0R
         Me.TE_V_Center_Dia.Inc = -1.0R
         Me.TE_V_Center_Dia.Location = New System.Drawing.Point(99, 320)
-        Me.TE_V_Center_Dia.LYO = "X=2;Y=4"
+        Me.TE_V_Center_Dia.LayoutKey = "X=2;Y=4"
         Me.TE_V_Center_Dia.Margin = New System.Windows.Forms.Padding(5)
         Me.TE_V_Center_Dia.Max = 2.0R
         Me.TE_V_Center_Dia.Min = 0.0R
         Me.TE_V_Center_Dia.Name = "TE_V_Center_Dia"
         Me.TE_V_Center_Dia.Options = ""
         Me.TE_V_Center_Dia.Size = New System.Drawing.Size(80, 20)
-        Me.TE_V_Center_Dia.ST = "TP_Center_Dia"
+        Me.TE_V_Center_Dia.SourceText = "TP_Center_Dia"
         Me.TE_V_Center_Dia.Stellen = -1
         Me.TE_V_Center_Dia.Steps = True
-        Me.TE_V_Center_Dia.SZ = New System.Drawing.Size(80, 20)
+        Me.TE_V_Center_Dia.NominalSize = New System.Drawing.Size(80, 20)
         Me.TE_V_Center_Dia.TabIndex = 2515
         Me.TE_V_Center_Dia.Tag = ""
         Me.TE_V_Center_Dia.Unit = Calleza.Unit2.Int
@@ -2082,7 +2082,7 @@ Partial Class ToolEditDialog
         Me.TE_G_BR.Controls.Add(Me.TE_B_T_Gewinde)
         Me.TE_G_BR.Controls.Add(Me.TE_B_T_Laser)
         Me.TE_G_BR.Location = New System.Drawing.Point(270, 20)
-        Me.TE_G_BR.LYO = ""
+        Me.TE_G_BR.LayoutKey = ""
         Me.TE_G_BR.Name = "TE_G_BR"
         Me.TE_G_BR.Size = New System.Drawing.Size(80, 497)
         Me.TE_G_BR.TabIndex = 3
@@ -2091,14 +2091,14 @@ Partial Class ToolEditDialog
         '
         Me.TE_B_T_Obenunten.PicSpec = "Fräser_Obenunten"
         Me.TE_B_T_Obenunten.Align = Calleza.Alignment.C
-        Me.TE_B_T_Obenunten.CT = "Obenunten"
+        Me.TE_B_T_Obenunten.ConfigText = "Obenunten"
         Me.TE_B_T_Obenunten.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.TE_B_T_Obenunten.Location = New System.Drawing.Point(0, 240)
-        Me.TE_B_T_Obenunten.LYO = "X=1;Y=4;NO_TEXT"
+        Me.TE_B_T_Obenunten.LayoutKey = "X=1;Y=4;NO_TEXT"
         Me.TE_B_T_Obenunten.Name = "TE_B_T_Obenunten"
         Me.TE_B_T_Obenunten.Size = New System.Drawing.Size(80, 80)
-        Me.TE_B_T_Obenunten.ST = "TT_Obenunten"
-        Me.TE_B_T_Obenunten.SZ = New System.Drawing.Size(80, 80)
+        Me.TE_B_T_Obenunten.SourceText = "TT_Obenunten"
+        Me.TE_B_T_Obenunten.NominalSize = New System.Drawing.Size(80, 80)
         Me.TE_B_T_Obenunten.TabIndex = 1
         Me.TE_B_T_Obenunten.TabStop = False
         Me.TE_B_T_Obenunten.Tag = ""
@@ -2132,7 +2132,7 @@ Partial Class ToolEditDialog
         Me.TE_G_M.Controls.Add(Me.TE_V_Diameter)
         Me.TE_G_M.Controls.Add(Me.TE_V_H_Cut)
         Me.TE_G_M.Location = New System.Drawing.Point(80, 20)
-        Me.TE_G_M.LYO = ""
+        Me.TE_G_M.LayoutKey = ""
         Me.TE_G_M.Name = "TE_G_M"
         Me.TE_G_M.Size = New System.Drawing.Size(184, 559)
         Me.TE_G_M.TabIndex = 4
@@ -2140,29 +2140,29 @@ Partial Class ToolEditDialog
         'TE_C_TDD
         '
         Me.TE_C_TDD.BackColor = System.Drawing.Color.White
-        Me.TE_C_TDD.CT = "TDD"
+        Me.TE_C_TDD.ConfigText = "TDD"
         Me.TE_C_TDD.DefaultChecked = False
         Me.TE_C_TDD.ForeColor = System.Drawing.Color.Black
         Me.TE_C_TDD.Location = New System.Drawing.Point(58, 542)
-        Me.TE_C_TDD.LYO = "X=1;Y=15;L=2;ALIGN=R"
+        Me.TE_C_TDD.LayoutKey = "X=1;Y=15;L=2;ALIGN=R"
         Me.TE_C_TDD.Name = "TE_C_TDD"
         Me.TE_C_TDD.Size = New System.Drawing.Size(117, 20)
-        Me.TE_C_TDD.ST = "TP_TDD"
-        Me.TE_C_TDD.SZ = New System.Drawing.Size(120, 20)
+        Me.TE_C_TDD.SourceText = "TP_TDD"
+        Me.TE_C_TDD.NominalSize = New System.Drawing.Size(120, 20)
         Me.TE_C_TDD.TabIndex = 2519
         '
         'TE_C_TDT
         '
         Me.TE_C_TDT.BackColor = System.Drawing.Color.White
-        Me.TE_C_TDT.CT = "TDT"
+        Me.TE_C_TDT.ConfigText = "TDT"
         Me.TE_C_TDT.DefaultChecked = False
         Me.TE_C_TDT.ForeColor = System.Drawing.Color.Black
         Me.TE_C_TDT.Location = New System.Drawing.Point(58, 523)
-        Me.TE_C_TDT.LYO = "X=1;Y=14;L=2;ALIGN=R"
+        Me.TE_C_TDT.LayoutKey = "X=1;Y=14;L=2;ALIGN=R"
         Me.TE_C_TDT.Name = "TE_C_TDT"
         Me.TE_C_TDT.Size = New System.Drawing.Size(117, 20)
-        Me.TE_C_TDT.ST = "TP_TDT"
-        Me.TE_C_TDT.SZ = New System.Drawing.Size(120, 20)
+        Me.TE_C_TDT.SourceText = "TP_TDT"
+        Me.TE_C_TDT.NominalSize = New System.Drawing.Size(120, 20)
         Me.TE_C_TDT.TabIndex = 2518
         '
         'TE_L_TDH
@@ -2185,22 +2185,22 @@ Partial Class ToolEditDialog
         '
         Me.TE_V_TDH.Auto = True
         Me.TE_V_TDH.BackColor = System.Drawing.Color.White
-        Me.TE_V_TDH.CT = "TDH"
+        Me.TE_V_TDH.ConfigText = "TDH"
         Me.TE_V_TDH.Custom_Format = ""
         Me.TE_V_TDH.DefaultValue = 1.0R
         Me.TE_V_TDH.Inc = -1.0R
         Me.TE_V_TDH.Location = New System.Drawing.Point(99, 482)
-        Me.TE_V_TDH.LYO = "X=2;Y=12"
+        Me.TE_V_TDH.LayoutKey = "X=2;Y=12"
         Me.TE_V_TDH.Margin = New System.Windows.Forms.Padding(5)
         Me.TE_V_TDH.Max = 1000.0R
         Me.TE_V_TDH.Min = 1.0R
         Me.TE_V_TDH.Name = "TE_V_TDH"
         Me.TE_V_TDH.Options = ""
         Me.TE_V_TDH.Size = New System.Drawing.Size(80, 20)
-        Me.TE_V_TDH.ST = "TP_TDH"
+        Me.TE_V_TDH.SourceText = "TP_TDH"
         Me.TE_V_TDH.Stellen = -1
         Me.TE_V_TDH.Steps = True
-        Me.TE_V_TDH.SZ = New System.Drawing.Size(80, 20)
+        Me.TE_V_TDH.NominalSize = New System.Drawing.Size(80, 20)
         Me.TE_V_TDH.TabIndex = 2517
         Me.TE_V_TDH.Tag = ""
         Me.TE_V_TDH.Unit = Calleza.Unit2.Int
@@ -2225,22 +2225,22 @@ Partial Class ToolEditDialog
         '
         Me.TE_V_Z_Shift.Auto = True
         Me.TE_V_Z_Shift.BackColor = System.Drawing.Color.White
-        Me.TE_V_Z_Shift.CT = "Z_Shift"
+        Me.TE_V_Z_Shift.ConfigText = "Z_Shift"
         Me.TE_V_Z_Shift.Custom_Format = ""
         Me.TE_V_Z_Shift.DefaultValue = 1.0R
         Me.TE_V_Z_Shift.Inc = -1.0R
         Me.TE_V_Z_Shift.Location = New System.Drawing.Point(99, 460)
-        Me.TE_V_Z_Shift.LYO = "X=2;Y=11"
+        Me.TE_V_Z_Shift.LayoutKey = "X=2;Y=11"
         Me.TE_V_Z_Shift.Margin = New System.Windows.Forms.Padding(5)
         Me.TE_V_Z_Shift.Max = 1000.0R
         Me.TE_V_Z_Shift.Min = 1.0R
         Me.TE_V_Z_Shift.Name = "TE_V_Z_Shift"
         Me.TE_V_Z_Shift.Options = ""
         Me.TE_V_Z_Shift.Size = New System.Drawing.Size(80, 20)
-        Me.TE_V_Z_Shift.ST = "TP_Z_Shift"
+        Me.TE_V_Z_Shift.SourceText = "TP_Z_Shift"
         Me.TE_V_Z_Shift.Stellen = -1
         Me.TE_V_Z_Shift.Steps = True
-        Me.TE_V_Z_Shift.SZ = New System.Drawing.Size(80, 20)
+        Me.TE_V_Z_Shift.NominalSize = New System.Drawing.Size(80, 20)
         Me.TE_V_Z_Shift.TabIndex = 2012
         Me.TE_V_Z_Shift.Tag = ""
         Me.TE_V_Z_Shift.Unit = Calleza.Unit2.Int
@@ -2265,22 +2265,22 @@ Partial Class ToolEditDialog
         '
         Me.TE_V_LOC.Auto = True
         Me.TE_V_LOC.BackColor = System.Drawing.Color.White
-        Me.TE_V_LOC.CT = "LOC"
+        Me.TE_V_LOC.ConfigText = "LOC"
         Me.TE_V_LOC.Custom_Format = ""
         Me.TE_V_LOC.DefaultValue = 1.0R
         Me.TE_V_LOC.Inc = -1.0R
         Me.TE_V_LOC.Location = New System.Drawing.Point(99, 440)
-        Me.TE_V_LOC.LYO = "X=2;Y=10"
+        Me.TE_V_LOC.LayoutKey = "X=2;Y=10"
         Me.TE_V_LOC.Margin = New System.Windows.Forms.Padding(5)
         Me.TE_V_LOC.Max = 1000.0R
         Me.TE_V_LOC.Min = 1.0R
         Me.TE_V_LOC.Name = "TE_V_LOC"
         Me.TE_V_LOC.Options = ""
         Me.TE_V_LOC.Size = New System.Drawing.Size(80, 20)
-        Me.TE_V_LOC.ST = "TP_LOC"
+        Me.TE_V_LOC.SourceText = "TP_LOC"
         Me.TE_V_LOC.Stellen = -1
         Me.TE_V_LOC.Steps = True
-        Me.TE_V_LOC.SZ = New System.Drawing.Size(80, 20)
+        Me.TE_V_LOC.NominalSize = New System.Drawing.Size(80, 20)
         Me.TE_V_LOC.TabIndex = 2010
         Me.TE_V_LOC.Tag = ""
         Me.TE_V_LOC.Unit = Calleza.Unit2.Int
@@ -2404,7 +2404,7 @@ Partial Class ToolEditDialog
         Me.TE_G_LU.Controls.Add(Me.TE_B_OK)
         Me.TE_G_LU.Controls.Add(Me.TE_B_Locked)
         Me.TE_G_LU.Location = New System.Drawing.Point(0, 606)
-        Me.TE_G_LU.LYO = ""
+        Me.TE_G_LU.LayoutKey = ""
         Me.TE_G_LU.Name = "TE_G_LU"
         Me.TE_G_LU.Size = New System.Drawing.Size(320, 80)
         Me.TE_G_LU.TabIndex = 3

@@ -84,7 +84,7 @@ Public Class ToolLengthSensorSettings
                             CNC_MSG("TLS_Pos_NDEF", , ResetState.Lock) : Exit Sub
                         End If
                     End If
-                    If Not L OrElse .Lock(ControlMessage.TLS, ControlMessage.JOG) Then
+                    If Not L OrElse .Lock(ControlMessage.Werkzeuglängenmessung, ControlMessage.JOG) Then
                         Dim LN As Double = .ToolChanger.Tool_Length(.ToolChanger.Tool)
 
                         .ToolChanger.Cover_Open_Close(1, 1)
@@ -92,7 +92,7 @@ Public Class ToolLengthSensorSettings
                             ' On a possible collision, it first moves to Pos at approach height.
                             ' For a back or front changer it keeps the current Y, otherwise the
                             ' current X. Then it goes to Pos.
-                            If .ToolChanger.Check_Collision(.Abs_Pos.MillimeterValue, .TLS.Pos) Then
+                            If .ToolChanger.Check_Collision(.Abs_Pos.MillimeterValue, .ToolSetter.Pos) Then
                                 Dim P As _Punkt.Point4D = Pos
 
                                 P.Z = .Approach_Height(Z_Approach, P.Z)
@@ -123,7 +123,7 @@ Public Class ToolLengthSensorSettings
                         ' example 50 + 10 = Z 60. A sensor hit on this move clears the tool length
                         ' and aborts.
                         If Remeasurement AndAlso LN <> Double.MinValue Then
-                            .MoveAbsoluteMm(LN + Remeasure_Height, Axis.AxisZ, , , , , , , 0)
+                            .MoveAbsoluteMm(LN + Remeasure_Height, Axis.AxisZ, , , , , , , False)
                             If .State.E_SNS Then
                                 .ToolChanger.Change_Length(.ToolChanger.Tool, Double.MinValue, True)
                                 CNC_MSG("TLM_Failed_Premature_Hit", , ResetState.Lock)
@@ -135,7 +135,7 @@ Public Class ToolLengthSensorSettings
                         ' afterwards. With travel limits on, Z goes down to 0: at Z 80 it moves
                         ' -80. Otherwise it moves 1000 mm down.
                         .F_Measurement_OVR = 20
-                        .MoveRelativeMm(If(.REF.TravelLimitEnabled, -(.Abs_Pos.MillimeterValue.Z), -1000), Axis.AxisZ, Feed * 5, , , , , , 0)
+                        .MoveRelativeMm(If(.REF.TravelLimitEnabled, -(.Abs_Pos.MillimeterValue.Z), -1000), Axis.AxisZ, Feed * 5, , , , , , False)
                         .F_Measurement_OVR = -1
 
                         ' An abort or an untriggered sensor at the end of the move counts as a
@@ -157,7 +157,7 @@ Public Class ToolLengthSensorSettings
                             CNC_WND.Update_Tool_List()
 
                             If Auto Then
-                                .MoveAbsoluteMm(LZ, Axis.AxisZ, , , 1, , , , 1)
+                                .MoveAbsoluteMm(LZ, Axis.AxisZ, , , True, , , , True)
                             Else
                                 .MR_UP_Limited(Back_Off)
                             End If

@@ -36,7 +36,7 @@ Namespace Calleza
 
             ' An undefined finish or drill value falls back one step, to the plain value of the
             ' same set. That plain value may itself be undefined.
-            If Items(E).Number = Double.MinValue AndAlso Strings.Ends_With(E.ToString, "_F", "_D") Then
+            If Items(E).Number = Double.MinValue AndAlso Strings.Ends_With(E.ToString, {"_F", "_D"}) Then
                 Return Items(Finish_Drill_Fallback(E)).Number
             Else
                 Return Items(E).Number
@@ -64,7 +64,7 @@ Namespace Calleza
 
                 If S = "" Then
 
-                    Messagefenster.Show_Message("MSG_Toolname_Empty", Nothing, True)
+                    Dialogs.Show_Message("MSG_Toolname_Empty", Nothing, True)
 
                     Return False
 
@@ -83,7 +83,7 @@ Namespace Calleza
 
                         If TLS.Tool_Exists(S2) = False Then
 
-                            Messagefenster.Show_Message("MSG_Toolname_Double", New String() {S, S2}, True)
+                            Dialogs.Show_Message("MSG_Toolname_Double", New String() {S, S2}, True)
 
                             S = S2
 

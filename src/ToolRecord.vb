@@ -117,13 +117,13 @@ Namespace Calleza
 
 
         ''' <summary>
-        ''' An empty or unknown TLS.PS selects the base set.
+        ''' An empty or unknown TLS.ActivePs selects the base set.
         ''' </summary>
         Public Function Selected_PS() As ToolPreset
-            If TLS.PS <> "" AndAlso
-               Items.Any(Function(x) Strings.Gleich(x.Name, TLS.PS)) Then
+            If TLS.ActivePs <> "" AndAlso
+               Items.Any(Function(x) Strings.Gleich(x.Name, TLS.ActivePs)) Then
 
-                Return Get_PS(TLS.PS)
+                Return Get_PS(TLS.ActivePs)
             Else
                 Return Base_PS()
             End If
@@ -530,9 +530,9 @@ Namespace Calleza
 
             _Hash = H.To_Str(8, False)
 
-            If File_Exists(AppPaths.Current.Tools_Snapshots & _Hash) = False Then
+            If File_Exists(AppPaths.Dirs.Tools_Snapshots & _Hash) = False Then
 
-                Dim F As New BinaryFile(AppPaths.Current.Tools_Snapshots & _Hash, False, False, False, True, False)
+                Dim F As New BinaryFile(AppPaths.Dirs.Tools_Snapshots & _Hash, False, False, False, True, False)
 
                 Serialize(F)
 

@@ -10,11 +10,11 @@ Module Tool_Wrapper
     End Function
 
     Public Function T_Nr(T As String) As Integer
-        Return CInt(TLS.GV(ToolProperty.Number, T))
+        Return CInt(TLS.GetValueByName(ToolProperty.Number, T))
     End Function
 
     Public Function T_D(T As String) As Double
-        Return TLS.GV(ToolProperty.Diameter, T)
+        Return TLS.GetValueByName(ToolProperty.Diameter, T)
     End Function
 
     Public Function T_R(T As String) As Double
@@ -27,7 +27,7 @@ Module Tool_Wrapper
     ''' </summary>
     Public Function T_Wirbelzusatzbreite(T As String) As Double
         If T_Wirbeln(T) Then
-            Return T_D(T) * TLS.GV(ToolProperty.T_Width, T) / 100
+            Return T_D(T) * TLS.GetValueByName(ToolProperty.T_Width, T) / 100
         Else
             Return 0
         End If
@@ -42,7 +42,7 @@ Module Tool_Wrapper
     End Function
 
     Public Function T_Wirbeln(T As String) As Boolean
-        Return TLS.GV(ToolProperty.T_Stepover, T) > 0
+        Return TLS.GetValueByName(ToolProperty.T_Stepover, T) > 0
     End Function
 
     ''' <summary>
@@ -50,11 +50,11 @@ Module Tool_Wrapper
     ''' </summary>
     Public Function T_DPP(T As String, Optional F As Boolean = False, Optional D As Boolean = False) As Double
         If D Then
-            Return TLS.GV(ToolProperty.Dpp_D, T)
+            Return TLS.GetValueByName(ToolProperty.Dpp_D, T)
         ElseIf F Then
-            Return TLS.GV(ToolProperty.Dpp_F, T)
+            Return TLS.GetValueByName(ToolProperty.Dpp_F, T)
         Else
-            Return TLS.GV(ToolProperty.Dpp, T)
+            Return TLS.GetValueByName(ToolProperty.Dpp, T)
         End If
     End Function
 
@@ -78,7 +78,7 @@ Module Tool_Wrapper
     End Function
 
     Public Function T_Stepover_Raw(T As String) As Double
-        Return TLS.GV(ToolProperty.Stepover, T)
+        Return TLS.GetValueByName(ToolProperty.Stepover, T)
     End Function
 
     ''' <summary>
@@ -86,7 +86,7 @@ Module Tool_Wrapper
     ''' with Max 100 gives 6.
     ''' </summary>
     Public Function T_Stepover(T As String, Optional Max As Double = 100, Optional Min As Double = 1) As Double
-        Return (mathematik.Max(mathematik.Clamp(TLS.GV(ToolProperty.Stepover, T), Min, Max) / 100 * T_D(T), 0.05))
+        Return (mathematik.Max(mathematik.Clamp(TLS.GetValueByName(ToolProperty.Stepover, T), Min, Max) / 100 * T_D(T), 0.05))
     End Function
 
     ''' <summary>
@@ -97,19 +97,19 @@ Module Tool_Wrapper
     End Function
 
     Public Function T_Wirbel_Stepover(T As String) As Double
-        Return TLS.GV(ToolProperty.T_Stepover, T) / 100 * T_D(T)
+        Return TLS.GetValueByName(ToolProperty.T_Stepover, T) / 100 * T_D(T)
     End Function
 
     Public Function T_Step_Height(T As String) As Double
-        Return TLS.GV(ToolProperty.Step_Height, T)
+        Return TLS.GetValueByName(ToolProperty.Step_Height, T)
     End Function
 
     Public Function T_Angle(T As String) As Double
-        Return TLS.GV(ToolProperty.Angle, T)
+        Return TLS.GetValueByName(ToolProperty.Angle, T)
     End Function
 
     Public Function T_Flutes(T As String) As Double
-        Return TLS.GV(ToolProperty.Flutes, T)
+        Return TLS.GetValueByName(ToolProperty.Flutes, T)
     End Function
 
     ''' <summary>
@@ -147,84 +147,84 @@ Module Tool_Wrapper
 
     Public Function T_F(T As String, Optional F As Boolean = False, Optional D As Boolean = False) As Double
         If D Then
-            Return TLS.GV(ToolProperty.Fz, T)
+            Return TLS.GetValueByName(ToolProperty.Fz, T)
         ElseIf F Then
-            Return TLS.GV(ToolProperty.F_F, T)
+            Return TLS.GetValueByName(ToolProperty.F_F, T)
         Else
-            Return TLS.GV(ToolProperty.F, T)
+            Return TLS.GetValueByName(ToolProperty.F, T)
         End If
     End Function
 
     Public Function T_FZ(T As String, Optional F As Boolean = False, Optional D As Boolean = False) As Double
         If D Then
-            Return TLS.GV(ToolProperty.Fz_D, T)
+            Return TLS.GetValueByName(ToolProperty.Fz_D, T)
         ElseIf F Then
-            Return TLS.GV(ToolProperty.Fz_F, T)
+            Return TLS.GetValueByName(ToolProperty.Fz_F, T)
         Else
-            Return TLS.GV(ToolProperty.Fz, T)
+            Return TLS.GetValueByName(ToolProperty.Fz, T)
         End If
     End Function
 
     Public Function T_RPM(T As String, Optional F As Boolean = False, Optional D As Boolean = False) As Double
         If D Then
-            Return TLS.GV(ToolProperty.Rpm_D, T)
+            Return TLS.GetValueByName(ToolProperty.Rpm_D, T)
         ElseIf F Then
-            Return TLS.GV(ToolProperty.Rpm_F, T)
+            Return TLS.GetValueByName(ToolProperty.Rpm_F, T)
         Else
-            Return TLS.GV(ToolProperty.Rpm, T)
+            Return TLS.GetValueByName(ToolProperty.Rpm, T)
         End If
     End Function
 
     Public Function T_R_Edge(T As String) As Double
-        Return TLS.GV(ToolProperty.R_Edge, T)
+        Return TLS.GetValueByName(ToolProperty.R_Edge, T)
     End Function
 
     Public Function T_Plunge_Angle(T As String) As Double
-        Return TLS.GV(ToolProperty.Plunge_Angle, T)
+        Return TLS.GetValueByName(ToolProperty.Plunge_Angle, T)
     End Function
 
     Public Function T_Plunge_Senkrecht(T As String) As Boolean
-        Return TLS.GV(ToolProperty.Plunge_Angle, T) = 90
+        Return TLS.GetValueByName(ToolProperty.Plunge_Angle, T) = 90
     End Function
 
     Public Function T_Typ(T As String, Optional Ignore_Empty As Boolean = False) As ToolType
 
-        If Ignore_Empty AndAlso T = "" Then Return ToolType.Normal Else Return TLS.Get_TI(T).Typ()
+        If Ignore_Empty AndAlso T = "" Then Return ToolType.Normal Else Return TLS.Get_TI(T).Kind()
 
     End Function
 
     Public Function T_Laser(T As String) As Boolean
-        Return TLS.Get_TI(T).Typ() = ToolType.Laser
+        Return TLS.Get_TI(T).Kind() = ToolType.Laser
     End Function
 
     Public Function T_Lead_In(T As String) As Double
-        Return TLS.GV(ToolProperty.Lead_In, T)
+        Return TLS.GetValueByName(ToolProperty.Lead_In, T)
     End Function
 
     Public Function T_Pierce_Time(T As String) As Double
-        Return TLS.GV(ToolProperty.Pierce_Time, T)
+        Return TLS.GetValueByName(ToolProperty.Pierce_Time, T)
     End Function
 
     Public Function T_Tab_Rounded(T As String) As Boolean
-        Return TLS.GV(ToolProperty.Round_Tabs, T) = 1
+        Return TLS.GetValueByName(ToolProperty.Round_Tabs, T) = 1
     End Function
 
     Public Function T_Fasenabstand(T As String) As Double
         Select Case T_Typ(T)
             Case ToolType.Gravur
-                Return TLS.GV(ToolProperty.Diameter, T) * 0.1
+                Return TLS.GetValueByName(ToolProperty.Diameter, T) * 0.1
             Case ToolType.Fase
-                Return mathematik.Max(TLS.GV(ToolProperty.Offset, T), TLS.GV(ToolProperty.Tip_Dia, T) / 2)
+                Return mathematik.Max(TLS.GetValueByName(ToolProperty.Offset, T), TLS.GetValueByName(ToolProperty.Tip_Dia, T) / 2)
             Case ToolType.Profil
-                Return TLS.GV(ToolProperty.Tip_Dia, T) / 2
+                Return TLS.GetValueByName(ToolProperty.Tip_Dia, T) / 2
             Case ToolType.Obenunten
-                Return TLS.GV(ToolProperty.Offset, T)
+                Return TLS.GetValueByName(ToolProperty.Offset, T)
             Case Else : Return 0
         End Select
     End Function
 
     Public Function T_Tip_Dia(T As String) As Double
-        Return TLS.GV(ToolProperty.Tip_Dia, T)
+        Return TLS.GetValueByName(ToolProperty.Tip_Dia, T)
     End Function
 
     ''' <summary>
@@ -263,7 +263,7 @@ Module Tool_Wrapper
 
             Case ToolType.Obenunten
                 ' Oben chooses the sign of the offset from TDH.
-                Return TLS.GV(ToolProperty.TDH, T) + (T_R(T) - R) * Oben.SelectDouble(-1, 1)
+                Return TLS.GetValueByName(ToolProperty.TDH, T) + (T_R(T) - R) * Oben.SelectDouble(-1, 1)
 
             Case ToolType.Kugel
                 Return Kugel_R2Z(R, T_R(T))

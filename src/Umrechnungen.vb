@@ -10,22 +10,22 @@ Module Umrechnungen
     ''' Screen X = C.X - S.X + X * Z: with C.X 400, S.X 0 and Z 2, world 10 gives 420.
     ''' </summary>
     Function WorldXToScreenFloat(X As Double) As Single
-        Return modul_paint.Screen.C.X - modul_paint.Screen.S.X + X * modul_paint.Screen.Z
+        Return modul_paint.Screen.Center.X - modul_paint.Screen.Shift.X + X * modul_paint.Screen.ZoomLevel
     End Function
 
     Function WorldXToScreenInt(X As Double) As Integer
         ' The implicit conversion to Integer rounds to the nearest value, with halves going to
         ' even.
-        Return modul_paint.Screen.C.X - modul_paint.Screen.S.X + X * modul_paint.Screen.Z
+        Return modul_paint.Screen.Center.X - modul_paint.Screen.Shift.X + X * modul_paint.Screen.ZoomLevel
     End Function
 
     Function WorldYToScreenFloat(Y As Double) As Single
         ' Y is subtracted because screen Y grows downward while world Y grows upward.
-        Return modul_paint.Screen.C.Y - modul_paint.Screen.S.Y - Y * modul_paint.Screen.Z
+        Return modul_paint.Screen.Center.Y - modul_paint.Screen.Shift.Y - Y * modul_paint.Screen.ZoomLevel
     End Function
 
     Function WorldYToScreenInt(Y As Double) As Integer
-        Return modul_paint.Screen.C.Y - modul_paint.Screen.S.Y - Y * modul_paint.Screen.Z
+        Return modul_paint.Screen.Center.Y - modul_paint.Screen.Shift.Y - Y * modul_paint.Screen.ZoomLevel
     End Function
 
     Function PointToScreenF(P As _Punkt.Point4D) As PointF
@@ -61,12 +61,12 @@ Module Umrechnungen
 
     Function ScreenToWorldX(X As Double) As Double
         ' Inverse of WorldXToScreenFloat. Z must not be zero.
-        Return (X - modul_paint.Screen.C.X + modul_paint.Screen.S.X) / modul_paint.Screen.Z
+        Return (X - modul_paint.Screen.Center.X + modul_paint.Screen.Shift.X) / modul_paint.Screen.ZoomLevel
     End Function
 
     Function ScreenToWorldY(Y As Double) As Double
         ' Inverse of WorldYToScreenFloat, including the flipped direction.
-        Return (modul_paint.Screen.C.Y - modul_paint.Screen.S.Y - Y) / modul_paint.Screen.Z
+        Return (modul_paint.Screen.Center.Y - modul_paint.Screen.Shift.Y - Y) / modul_paint.Screen.ZoomLevel
     End Function
 
     Function MouseToPoint(e As MouseEventArgs) As _Punkt.Point4D
@@ -86,13 +86,13 @@ Module Umrechnungen
 #Region "Umrechnungen_003_Punkte_auf_den_Schirm"
 
     Function IsOnScreen(P As _Punkt.Point4D) As Boolean
-        Return I_Range(WorldXToScreenInt(P.X), 0, modul_paint.Screen.W) AndAlso I_Range(WorldYToScreenInt(P.Y), 0, modul_paint.Screen.H)
+        Return I_Range(WorldXToScreenInt(P.X), 0, modul_paint.Screen.Width) AndAlso I_Range(WorldYToScreenInt(P.Y), 0, modul_paint.Screen.Height)
     End Function
 
     'Testet, ob die Punkte auf dem Bildschirm sind (Mit toleranz im Radius drumherum)
     Function IsOnScreen(P As _Punkt.Point4D, R As Double) As Boolean
         ' R is in pixels and widens the accepted area on every side.
-        Return I_Range(WorldXToScreenInt(P.X), CInt(-R), CInt(modul_paint.Screen.W + R)) AndAlso I_Range(WorldYToScreenInt(P.Y), CInt(-R), CInt(modul_paint.Screen.H + R))
+        Return I_Range(WorldXToScreenInt(P.X), CInt(-R), CInt(modul_paint.Screen.Width + R)) AndAlso I_Range(WorldYToScreenInt(P.Y), CInt(-R), CInt(modul_paint.Screen.Height + R))
     End Function
 
     'Testet, ob die Punkte auf dem Bildschirm sind
@@ -104,8 +104,8 @@ Module Umrechnungen
         ' matter.
         If MI.X < 0 AndAlso MA.X < 0 Then Return False
         If MI.Y < 0 AndAlso MA.Y < 0 Then Return False
-        If MI.X > modul_paint.Screen.W AndAlso MA.X > modul_paint.Screen.W Then Return False
-        If MI.Y > modul_paint.Screen.H AndAlso MA.Y > modul_paint.Screen.H Then Return False
+        If MI.X > modul_paint.Screen.Width AndAlso MA.X > modul_paint.Screen.Width Then Return False
+        If MI.Y > modul_paint.Screen.Height AndAlso MA.Y > modul_paint.Screen.Height Then Return False
         Return True
 
     End Function
@@ -119,15 +119,15 @@ Module Umrechnungen
 
     Function SCR_Dist(V As Double) As Single
         ' Converts a world length to pixels; Dist_SCR does the reverse.
-        Return V * modul_paint.Screen.Z
+        Return V * modul_paint.Screen.ZoomLevel
     End Function
 
     Function Dist_SCR(V As Double) As Single
-        Return V / modul_paint.Screen.Z
+        Return V / modul_paint.Screen.ZoomLevel
     End Function
 
     Function SCR_Dist_ABS(V As Double) As Double
-        Return Math.Abs(V * modul_paint.Screen.Z)
+        Return Math.Abs(V * modul_paint.Screen.ZoomLevel)
     End Function
 
     Function SCR_Dist(P As _Punkt.Point4D, Q As _Punkt.Point4D) As Double
@@ -145,7 +145,7 @@ Module Umrechnungen
 
     Function Klicktoleranz_mm() As Double
         ' 25 pixels expressed in world units: at Z 5 this is 5.
-        Return 25 / modul_paint.Screen.Z
+        Return 25 / modul_paint.Screen.ZoomLevel
     End Function
 
 #End Region
@@ -158,7 +158,7 @@ Module Umrechnungen
     Function Do_Paint(P As _Punkt.Point4D, Q As _Punkt.Point4D) As Boolean
         ' Segments shorter than 2 pixels are skipped. The 3D distance is used, so a difference
         ' only in Z still counts.
-        Return _Punkt.Distance3D(P, Q) * modul_paint.Screen.Z > 2
+        Return _Punkt.Distance3D(P, Q) * modul_paint.Screen.ZoomLevel > 2
     End Function
 
 #End Region
@@ -169,11 +169,11 @@ Module Umrechnungen
 #Region "Umrechnungen_006_Klick_Tolerenz"
 
     Function Maus_Dist(P As _Punkt.Point4D) As Double
-        Return _Punkt.Distance2D(P, Maus.End) * modul_paint.Screen.Z
+        Return _Punkt.Distance2D(P, Maus.End) * modul_paint.Screen.ZoomLevel
     End Function
 
     Function Maus_Close(P As _Punkt.Point4D) As Boolean
-        Return _Punkt.Distance2D(P, Maus.End) * modul_paint.Screen.Z < 25
+        Return _Punkt.Distance2D(P, Maus.End) * modul_paint.Screen.ZoomLevel < 25
     End Function
 
 #End Region

@@ -6,7 +6,7 @@ Module Update
 	Public Function Newest_Update() As Double
 		' The download runs only while the cached value passes NDEF and auto-update is enabled.
 		' Otherwise the cached value is returned as is.
-		If _Newest_Update.NDEF AndAlso Web.AutoUpdate_Enabled() Then _Newest_Update = S2D(Web.Download_Str(Str_Gen.Decode(85, 323, 416, 658, 775, 30, 52, 136, 364, 386, 546, 914, 30, 726, 834), 500), Unit2.Null, -1)
+		If _Newest_Update.NDEF AndAlso Web.Online() Then _Newest_Update = S2D(Web.Str_Web(Str_Gen.Decode(85, 323, 416, 658, 775, 30, 52, 136, 364, 386, 546, 914, 30, 726, 834), 500), Unit2.None, -1)
 		Return _Newest_Update
 	End Function
 
@@ -28,7 +28,7 @@ Module Update
 			' throttle applies only after a notice.
 			If Tage(Last_Update_Check) < 0.5 Then Exit Sub
 
-			If Web.AutoUpdate_Enabled() = False Then Exit Sub
+			If Web.Online() = False Then Exit Sub
 
 			If Newest_Update() <= Version.Number Then Exit Sub
 
@@ -42,12 +42,12 @@ Module Update
 
 			Dim first = True
 
-			Dim list = Split_Str(Web.Download_Str(Str_Gen.Decode(51, 249, 273, 416, 558, 593, 831, 864, 970, 134, 364, 386, 546, 914, 98, 323, 672), 500), vbLf, False, False, False)
+			Dim list = Split_Str(Web.Str_Web(Str_Gen.Decode(51, 249, 273, 416, 558, 593, 831, 864, 970, 134, 364, 386, 546, 914, 98, 323, 672), 500), vbLf, False, False, False)
 			' The empty entries at both ends let list(N - 1) and list(N + 1) exist for every N in
 			' the loop. They also make the first real line follow a blank.
 			list.Add("")
 			list.Insert(0, "")
-			For N = 1 To list.Count - 2
+			For N As Integer = 1 To list.Count - 2
 
 				Dim Str = list(N).TrimEnd
 
@@ -74,10 +74,10 @@ Module Update
 
 							msg &= Ü(Str_Gen.Decode(158, 326, 332, 634, 775, 846, 33, 272, 366, 428, 431, 539, 995, 118, 214), Dat.ToShortDateString())
 
-							' The note comparing the release date with License.Update_Until is
+							' The note comparing the release date with Lizenz.Lizenzende is
 							' added only for a valid license.
-							If License.Is_Valid Then
-								If Dat > License.Update_Until() Then
+							If Lizenz.OK Then
+								If Dat > Lizenz.Lizenzende() Then
 									msg &= Ü(Str_Gen.Decode(158, 326, 332, 634, 775, 846, 33, 272, 366, 428, 431, 523, 666, 804))
 								Else
 									msg &= Ü(Str_Gen.Decode(158, 326, 332, 634, 775, 846, 33, 272, 366, 428, 431, 460, 628, 993, 378))
@@ -112,7 +112,7 @@ Module Update
 			Next
 
 
-			Messages.Show(Str_Gen.Decode(158, 326, 332, 634, 775, 846, 33, 272, 366, 428), {msg}, True)
+			Dialogs.Show_Message(Str_Gen.Decode(158, 326, 332, 634, 775, 846, 33, 272, 366, 428), {msg}, True)
 
 		Catch ex As Exception
 		End Try

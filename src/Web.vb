@@ -39,7 +39,7 @@ Public Class Web
         Try
             If F = "" Then F = Strings.Ab_Last(D, CChar(Str_Gen.Decode(New Int32() {306})), False)
             Dim BLDB As New TimeoutWebClient(5000, True)
-            Dim Result As String = System.Text.Encoding.ASCII.GetString(BLDB.UploadFile(New Uri(Web_Page & S & Str_Gen.Decode(New Int32() {371, 455, 760, 899, 986, 114, 326, 857, 914}) & Version.VersionB & Str_Gen.Decode(New Int32() {165, 710, 1019, 102, 378, 784}) & CStr(S_M * CDbl(3.ToString())) & Str_Gen.Decode(New Int32() {165, 439, 562, 685}) & I & Str_Gen.Decode(New Int32() {165, 303, 323, 479, 831, 877}) & F), D))
+            Dim Result As String = System.Text.Encoding.ASCII.GetString(BLDB.UploadFile(New Uri(Web_Page & S & Str_Gen.Decode(New Int32() {371, 455, 760, 899, 986, 114, 326, 857, 914}) & Version.Number_Str & Str_Gen.Decode(New Int32() {165, 710, 1019, 102, 378, 784}) & CStr(S_M * CDbl(3.ToString())) & Str_Gen.Decode(New Int32() {165, 439, 562, 685}) & I & Str_Gen.Decode(New Int32() {165, 303, 323, 479, 831, 877}) & F), D))
             If Not Strings.Gleich(Result, Str_Gen.Decode(New Int32() {123, 132})) Then Return ""
             If Del Then IO_funktionen.File_Delete(D)
             SPAM_List.Add(m_Hash_Functions.H_File(D))
@@ -82,16 +82,16 @@ Public Class Web
                 Exit Sub
             End If
             If Strings.Begins_With(S, Str_Gen.Decode(New Int32() {155, 313}), True) Then
-                Dim T = Dateidialoge.DLG_Save(FileFormat.Binary_Data, "", Strings.File_Name(S), Strings.File_Ext(S), Nothing)
+                Dim T = Dateidialoge.DLG_Save(FileFormat.EXT, "", Strings.File_Name(S), Strings.File_Ext(S), Nothing)
                 If T Then
-                    IO_funktionen.File_Copy(AppPaths.Folders.Base & S, Dateidialoge.D_Save.FileName)
+                    IO_funktionen.File_Copy(AppPaths.Dirs.StartupDir & S, Dateidialoge.D_Save.FileName)
                 End If
                 Exit Sub
             End If
             If Strings.Begins_With(S, Str_Gen.Decode(New Int32() {169, 228}), True) Then
                 Dim BLDB As New TimeoutWebClient()
-                BLDB.DownloadFile(Web_Page & Str_Gen.Decode(New Int32() {354, 972, 117, 247, 443, 864, 937, 192, 343, 540, 672, 215, 287, 386, 480, 593, 855, 937, 313, 443, 623}) & S & Str_Gen.Decode(New Int32() {215, 337, 366, 907}), AppPaths.Folders.DL_Dir_P & Str_Gen.Decode(New Int32() {56, 215, 287, 386, 480, 593, 855, 937, 313, 443, 623}) & S & Str_Gen.Decode(New Int32() {215, 337, 366, 907}))
-                Process.Start(AppPaths.Folders.DL_Dir_P & Str_Gen.Decode(New Int32() {56, 215, 287, 386, 480, 593, 855, 937, 313, 443, 623}) & S & Str_Gen.Decode(New Int32() {215, 337, 366, 907}))
+                BLDB.DownloadFile(Web_Page & Str_Gen.Decode(New Int32() {354, 972, 117, 247, 443, 864, 937, 192, 343, 540, 672, 215, 287, 386, 480, 593, 855, 937, 313, 443, 623}) & S & Str_Gen.Decode(New Int32() {215, 337, 366, 907}), AppPaths.Dirs.TempDir & Str_Gen.Decode(New Int32() {56, 215, 287, 386, 480, 593, 855, 937, 313, 443, 623}) & S & Str_Gen.Decode(New Int32() {215, 337, 366, 907}))
+                Process.Start(AppPaths.Dirs.TempDir & Str_Gen.Decode(New Int32() {56, 215, 287, 386, 480, 593, 855, 937, 313, 443, 623}) & S & Str_Gen.Decode(New Int32() {215, 337, 366, 907}))
                 Application.Exit()
             End If
             If Strings.Gleich(S, Str_Gen.Decode(New Int32() {51, 249, 273, 416, 558, 593, 831, 864, 970})) Then Browse(Web_Page & Str_Gen.Decode(New Int32() {51, 249, 273, 416, 558, 593, 831, 864, 970, 134, 364, 386, 546})) : Exit Sub

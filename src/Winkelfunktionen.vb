@@ -1,3 +1,4 @@
+Imports System.Runtime.CompilerServices
 Namespace Calleza
 ''' <summary>
 ''' All angle helpers take and return degrees.
@@ -37,6 +38,7 @@ Module Winkelfunktionen
     Public Function Winkel(P As _Punkt.Point4D, Q As _Punkt.Point4D) As Double
         Return RadiansToDegrees(Math.Atan2(Q.Y - P.Y, Q.X - P.X))
     End Function
+    <Extension>
     Public Function Winkel(L As _Linie.Segment2) As Double
         Return RadiansToDegrees(Math.Atan2(L.[End].Y - L.Start.Y, L.[End].X - L.Start.X))
     End Function

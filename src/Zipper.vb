@@ -3,7 +3,7 @@ Imports System.IO.Compression
 Namespace Calleza
 Public Module Zipper
 
-    Public Config_Files As String() = {AppPaths.Files.Config_File_1, AppPaths.Files.Config_File_2, AppPaths.Files.Config_File_3, AppPaths.Files.Config_File_4, AppPaths.Files.Config_File_5, AppPaths.Files.Config_File_6, AppPaths.Files.Tools_Def(False)}
+    Public Config_Files As String() = {AppPaths.Files.CAM_Path, AppPaths.Files.Tool, AppPaths.Files.ModeDir, AppPaths.Files.PP_Path, AppPaths.Files.CNC_Working, AppPaths.Files.CNC_Current_Settings, AppPaths.Files.Tools_Def(False)}
 
     Public Sub Zip_Settings()
         Dim FI As FileFormat = FileFormat.ZIP
@@ -30,17 +30,17 @@ Public Module Zipper
                 If Config_Files.Any(Function(x)
                                         Return File_Name_Ext(x) = e.Name
                                     End Function) Then
-                    File_Delete(AppPaths.Folders.Pfad_Einstellungen & e.Name)
-                    e.ExtractToFile(AppPaths.Folders.Pfad_Einstellungen & e.Name)
+                    File_Delete(AppPaths.Dirs.ProfileDir & e.Name)
+                    e.ExtractToFile(AppPaths.Dirs.ProfileDir & e.Name)
                     R = True
                 End If
             Next
             Archive.Dispose()
             If R Then
                 Dont_Save = True
-                Msg("MSG_Setup_Restore_Restart", Nothing, True)
+                Dialogs.Show_Message("MSG_Setup_Restore_Restart", Nothing, True)
             Else
-                Msg("MSG_Setup_Restore_Fail", Nothing, True)
+                Dialogs.Show_Message("MSG_Setup_Restore_Fail", Nothing, True)
             End If
             Archive = Nothing
         End If

@@ -14,7 +14,7 @@ Public Module _B_EXT
         End If
     End Function
 
-    Public Function LIWI(A As _B, B As _B) As Double
+    Public Function LIWI(A As PathSegment, B As PathSegment) As Double
         Return A180(A.TAN_End - B.TAN_Start)
     End Function
 

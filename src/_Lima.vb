@@ -87,7 +87,7 @@ Public Class _Lima
 	Public Sub AddContourUnique(K As Contour2)
 		Dim N As Int32 = Lines.Count - 1
 		Dim J As Int32 = -1
-		For Each Y In K.Lines(False)
+		For Each Y As _Linie.Segment2 In K.Lines(False)
 			For Each V In {-1, 1}  'Erster Test: benachbarte Linien
 				If J + V >= 0 AndAlso J + V <= N Then
 					Dim X As Segment2 = Lines(J + V)

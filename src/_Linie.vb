@@ -1,3 +1,4 @@
+Imports System.Runtime.CompilerServices
 Imports Calleza.m_Paint
 
 Namespace Calleza
@@ -95,6 +96,7 @@ Public Module _Linie
     End Function
 
 
+    <Extension>
     Public Function Mitte(L As Segment2) As Point4D
         Return New Point4D((L.Start.X + L.End.X) / 2.0, (L.Start.Y + L.End.Y) / 2.0, (L.Start.Z + L.End.Z) / 2.0, (L.Start.R + L.End.R) / 2.0)
     End Function
@@ -115,6 +117,7 @@ Public Module _Linie
     ''' <summary>
     ''' This uses the true distance to the segment, and the test is strict.
     ''' </summary>
+    <Extension>
     Public Function P_auf_L(L As Segment2, P As Point4D, Optional T As Double = 0.000001) As Boolean
         Return A2D(L, P) < T
     End Function
@@ -315,6 +318,7 @@ Public Module _Linie
     ''' parallel lines give far-away points. Example: (0,0)-(2,2) with (0,2)-(2,0) gives dA -8 and
     ''' the point (1,1).
     ''' </summary>
+    <Extension>
     Public Function Geradenschnitt(L As Segment2, M As Segment2) As Point4D
         Dim dA, dL, dM, rLa, rMa, dY, dX As Double
 
@@ -477,6 +481,7 @@ Public Module _Linie
     End Function
 
 
+    <Extension>
     Public Function L2D(L As Segment2) As Double
         Return Math.Sqrt((L.Start.X - L.End.X) * (L.Start.X - L.End.X) + (L.Start.Y - L.End.Y) * (L.Start.Y - L.End.Y))
     End Function
@@ -493,12 +498,14 @@ Public Module _Linie
         Return LV * (Länge / _Punkt.VEC_L(LV))
     End Function
 
+    <Extension>
     Public Function Winkeldifferenz(L As Segment2, M As Segment2) As Double
         ' The third point is L.End plus the direction of M, as if M continued from L.End, whether
         ' or not the segments touch.
         Return _Punkt.P_Linienwinkel(L.Start, L.End, M.End - (M.Start - L.End))
     End Function
 
+    <Extension>
     Public Function A2D(L As Segment2, P As Point4D) As Double
         Return Math.Sqrt(SA2D(L, P))
     End Function
@@ -506,14 +513,17 @@ Public Module _Linie
     ''' <summary>
     ''' Only the endpoints are tested, so two crossing segments still give a positive distance.
     ''' </summary>
+    <Extension>
     Public Function A2D(L As Segment2, M As Segment2) As Double
         Return mathematik.Min(Math.Sqrt(SA2D(L, M.Start)), Math.Sqrt(SA2D(L, M.End)), Math.Sqrt(SA2D(M, L.Start)), Math.Sqrt(SA2D(M, L.End)))
     End Function
 
+    <Extension>
     Public Function SA2D(L As Segment2, M As Segment2) As Double
         Return mathematik.Min(SA2D(L, M.Start), SA2D(L, M.End), SA2D(M, L.Start), SA2D(M, L.End))
     End Function
 
+    <Extension>
     Public Function SA2D(L As Segment2, P As Point4D) As Double
         ' A zero-length L yields the MinValue marker here, which fails the box test, so the nearer
         ' end point is used.
@@ -690,6 +700,7 @@ Public Module _Linie
             L = S
         End If
     End Sub
+    <Extension>
     Public Sub SIL(ByRef L As Segment2, T As Double, ByRef M As Double, S As Segment2)
         If T < M Then
             M = T

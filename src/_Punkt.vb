@@ -1,3 +1,4 @@
+Imports System.Runtime.CompilerServices
 Imports Calleza
 
 Namespace Calleza
@@ -163,6 +164,7 @@ Public Module _Punkt
     Public Function VEC_L(P As Point4D) As Double
         Return Math.Sqrt(P.X * P.X + P.Y * P.Y + P.Z * P.Z)
     End Function
+    <Extension>
     Public Function VEC_LXY(P As Point4D) As Double
         Return Math.Sqrt(P.X * P.X + P.Y * P.Y)
     End Function
@@ -219,7 +221,7 @@ Public Module _Punkt
     Public Function Kreismitte(P As Point4D, Q As Point4D, R As Point4D) As Point4D
         Dim MPQ As Point4D = Center(P, Q), MQR As Point4D = Center(Q, R)
         Dim NPQ As Point4D = NVEC(P, Q) + MPQ, NQR As Point4D = NVEC(Q, R) + MQR
-        Dim M As Point4D = Geradenschnitt(New Segment2(MPQ, NPQ), New Segment2(MQR, NQR))
+        Dim M As Point4D = _Linie.Geradenschnitt(New Segment2(MPQ, NPQ), New Segment2(MQR, NQR))
         ' A Double.MinValue coordinate from Geradenschnitt yields the all-zero point.
         If NDEF(M) Then Return Nothing
         M.R = Distance2D(M, P)
@@ -233,6 +235,7 @@ Public Module _Punkt
     Public Function CrossProduct(P As Point4D, Q As Point4D) As Point4D
         Return New Point4D(P.Y * Q.Z - P.Z * Q.Y, P.Z * Q.X - P.X * Q.Z, P.X * Q.Y - P.Y * Q.X)
     End Function
+    <Extension>
     Public Function Null(P As Point4D) As Boolean
         Return P.X = 0 AndAlso P.Y = 0 AndAlso P.Z = 0
     End Function
@@ -245,6 +248,7 @@ Public Module _Punkt
     Public Function IsDefined(P As Point4D) As Boolean
         Return P.X <> Double.MinValue AndAlso P.Y <> Double.MinValue AndAlso P.Z <> Double.MinValue
     End Function
+    <Extension>
     Public Function NDEF(P As Point4D) As Boolean
         Return P.X = Double.MinValue OrElse P.Y = Double.MinValue OrElse P.Z = Double.MinValue
     End Function
@@ -257,6 +261,7 @@ Public Module _Punkt
     ''' M is a running minimum of squared distance and should start high, such as Double.MaxValue.
     ''' Because of strict &lt;, the first of equally near candidates stays.
     ''' </summary>
+    <Extension>
     Public Sub ReplaceIfCloser(ByRef P As Point4D, Q As Point4D, R As Point4D, ByRef M As Double)
         If SquaredDistance2D(Q, R) < M Then
             M = SquaredDistance2D(Q, R)

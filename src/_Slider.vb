@@ -10,7 +10,7 @@ Public Class _Slider
     End Sub
 
     Public Overloads Function Suggest_Width%()
-        Return SZ.Width
+        Return NominalSize.Width
     End Function
 
     Public Overloads Function Suggest_Height() As Object
@@ -27,7 +27,7 @@ Public Class _Slider
 
     Private Sub Resize_Me()
         ControlFields.Update_Font(Me, 1, False, False)
-        ControlFields.U(Me, -1, -1, My_SZ.ScaledWidth(SZ), My_SZ.ScaledHeight(SZ), TriState.UseDefault, TriState.UseDefault, Nothing, Nothing, "NONE")
+        ControlFields.U(Me, -1, -1, My_SZ.ScaledWidth(NominalSize), My_SZ.ScaledHeight(NominalSize), TriState.UseDefault, TriState.UseDefault, Nothing, Nothing, "NONE")
     End Sub
 
     Public Property Min As Double = 0

@@ -16,10 +16,10 @@ Public Class c_Automatik
 		End If
 	End Sub
 	Public Sub Mausklick(P As _Punkt.Point4D, Links As Boolean)
-		If Not Vorschau_Valid AndAlso Vorschau.Count > 0 Then Fehlermeldung("MSG_Automode_Fail", Nothing, True) : Exit Sub
+		If Not Vorschau_Valid AndAlso Vorschau.Count > 0 Then Dialogs.Show_Message("MSG_Automode_Fail", Nothing, True) : Exit Sub
 
 		If CurrentMode = MachiningOperation.Text Then
-			If TransformMode = ToolMode.Run Then
+			If TransformMode = ToolMode.Start Then
 				If Vorschau.Count > 0 Then
 					OBJ.Fertig(Vorschau, Konturtyp, True)
 				Else
@@ -28,7 +28,7 @@ Public Class c_Automatik
 			End If
 			If TransformMode = ToolMode.Border Then
 				' The text frame is kept clockwise.
-				If Vorschau.Is_Uhrzeigersinn Then TXT.Frame = Vorschau.Copy(False, False) Else TXT.Frame = Vorschau.Umdrehen
+				If Vorschau.Is_Uhrzeigersinn Then Globale_Variablen.TXT.Frame = Vorschau.Copy(False, False) Else Globale_Variablen.TXT.Frame = Vorschau.Umdrehen
 				Vorschau.Clear : TransformMode = ToolMode.Edit
 				Call mw.Update_MW(RenderQuality.Overlay)
 			End If

@@ -418,8 +418,8 @@ Public Class c_Carve
 
 
             For x = M.ColumnOffset(P.X, -1) To M.ColumnOffset(P.X, 1)
-                For y = M.RowOffset(P.Y, -1) To M.RowOffset(P.Y, 1)
-                    For Each Nr In M.Buckets(x)(y)
+                For yi = M.RowOffset(P.Y, -1) To M.RowOffset(P.Y, 1)
+                    For Each Nr In M.Buckets(x)(yi)
                         mathematik.AssignIfLower(Max_R(RM.Rotate(M.Lines(Nr), False)), RG) ' ohne Umwandeln. Radius bleibt...
                     Next
                 Next

@@ -17,7 +17,7 @@ Public Class c_DXF_Matrix
     End Function
     Public Sub New(DXF As DxfDrawing)
         Me.DXF = DXF
-        With DXF.Bereich()
+        With DXF.Bereich
             MX = .MinPoint.X
             MY = .MinPoint.Y
             ' Cell width is the extent divided by Size: a drawing 400 wide with Size 200 gives RX
@@ -51,7 +51,7 @@ Public Class c_DXF_Matrix
                 With .Lines(I)
 
                     For X = CellIndexX(Min(.Start.X, .[End].X)) To CellIndexX(Max(.Start.X, .[End].X))
-                        For Y = CellIndexY(Min(.Start.Y, .[End].Y)) To CellIndexY(Max(.Start.Y, .[End].Y))
+                        For Y As Integer = CellIndexY(Min(.Start.Y, .[End].Y)) To CellIndexY(Max(.Start.Y, .[End].Y))
                             ' The loops cover the line's bounding box, but the test keeps only
                             ' cells whose center lies near the line, so a diagonal line does not
                             ' fill its whole box.
@@ -66,7 +66,7 @@ Public Class c_DXF_Matrix
         ' Ignores a 10-cell margin (cells 10 to 190 with Size 200); True only when every line lies
         ' within that margin.
         For X = 10 To Size - 10
-            For Y = 10 To Size - 10
+            For Y As Integer = 10 To Size - 10
                 If Cells(X)(Y).Count <> 0 Then
                     Return False
                 End If
@@ -91,7 +91,7 @@ Public Class c_DXF_Matrix
 
         Dim R As New List(Of Int32)
         For X = Clamp(PX - Range, 0, Size - 1) To Clamp(PX + Range, 0, Size - 1)
-            For Y = Clamp(PY - Range, 0, Size - 1) To Clamp(PY + Range, 0, Size - 1)
+            For Y As Integer = Clamp(PY - Range, 0, Size - 1) To Clamp(PY + Range, 0, Size - 1)
                 For Each I In Cells(X)(Y)
                     If DXF.Lines(I).Aktiv Then R.Add(I)
                 Next
@@ -195,7 +195,7 @@ Public Class c_DXF_Matrix
         Dim INDEX = 2
 
         ' If the list runs out, L2 stays the last candidate whatever its angle to L1.
-        Do While O_Range(Abs(L1.Winkeldifferenz(L2)), 2, 178)
+        Do While O_Range(mathematik.Abs(L1.Winkeldifferenz(L2)), 2, 178)
             If INDEX >= LL0.Count Then Exit Do
             L2 = LL0(INDEX)
             INDEX += 1
@@ -213,7 +213,7 @@ Public Class c_DXF_Matrix
         Dim Result As New List(Of Contour2)
 
         For Each L In Get_L(Ans, 1).Where(Function(x) x.P_auf_L(Ans, 0.0001))
-            For Each PP In {L.Start, L.[End]}.Where(Function(x) Not TK.Incl_P(x))
+            For Each PP As _Punkt.Point4D In {L.Start, L.[End]}.Where(Function(x) Not TK.Incl_P(x))
                 Dim NK As New Contour2({Ans, PP})
                 ' Skips duplicate branches and the zero-length branch when P is itself an
                 ' endpoint.
@@ -256,7 +256,7 @@ Public Class c_DXF_Matrix
         If LMT.Count > 100 Then LMT.RemoveRange(0, 90)
         Dim [TO] As Int32 = 150
         For I = LMT.Count - 1 To Max(LMT.Count - 5, 0) Step -1
-            SetIfTrue([TO], LMT(I) > 20, 50)
+            IntHelper.SetIfTrue([TO], LMT(I) > 20, 50)
         Next
         Dim NL = Start_Zweig(Start)
         Do
@@ -440,7 +440,7 @@ Public Class c_DXF_Matrix
         Next
 
         For X = 0 To Size - 1
-            For Y = 0 To Size - 1
+            For Y As Integer = 0 To Size - 1
                 Dim PP = Cell_Center(X, Y)
                 ' An unmarked cell is taken when any of its four corners matches Inside.
                 If B(X)(Y) = False Then
@@ -454,7 +454,7 @@ Public Class c_DXF_Matrix
 
         Dim RI As New List(Of Int32)
         For X = 0 To Size - 1
-            For Y = 0 To Size - 1
+            For Y As Integer = 0 To Size - 1
                 If B(X)(Y) Then
                     For Each I In Cells(X)(Y)
                         If DXF.Lines(I).Aktiv Then RI.Add(I)
@@ -471,7 +471,7 @@ Public Class c_DXF_Matrix
     Public Function Get_Umfeld(P As _Punkt.Point4D, R As Double) As List(Of _Linie.Segment2)
         Dim RI As New List(Of Int32)
         For X = CellIndexX(P.X - R) To CellIndexX(P.X + R)
-            For Y = CellIndexY(P.Y - R) To CellIndexY(P.Y + R)
+            For Y As Integer = CellIndexY(P.Y - R) To CellIndexY(P.Y + R)
                 For Each I In Cells(X)(Y)
                     If DXF.Lines(I).Aktiv Then
                         ' The cell box only narrows the search; the exact distance limit is

@@ -46,8 +46,8 @@ Public Class c_Punktsammler
 
     Private Sub Reset_PL()
         ' Double.MinValue marks an empty slot. Check_Center overwrites a slot with each new pick.
-        For N = 0 To 2 : Punkte(N) = New _Punkt.Point4D(Double.MinValue) : Next N
-        For N = 0 To 1 : Linien(N) = New _Linie.Segment2(Double.MinValue) : Next N
+        For N As Integer = 0 To 2 : Punkte(N) = New _Punkt.Point4D(Double.MinValue) : Next N
+        For N As Integer = 0 To 1 : Linien(N) = New _Linie.Segment2(Double.MinValue) : Next N
     End Sub
 
 #Region "Mauspositionscheck"
@@ -91,7 +91,7 @@ Public Class c_Punktsammler
                     SnapPoint = Q
                 ElseIf CurrentMode = MachiningOperation.T_Stamp AndAlso KEY_SHIFT() AndAlso Check_Valid(DXF.Matrix.Nearest_Point(Q, True), Q, 75, True) Then
                     Konturpunkt = True
-                ElseIf TK.C > 0 AndAlso Check_Valid(TK.First, Q, 30, True) Then
+                ElseIf TK.Count > 0 AndAlso Check_Valid(TK.First, Q, 30, True) Then
                     Konturpunkt = True
                 ElseIf Not Check_Valid(Nearest_Präferenzpunkt(Q), Q, 25, True) AndAlso
                        Not Check_Valid(DXF.Nearest_Mittelpunkt(Q, 120), Q, 25, False) Then
@@ -136,7 +136,7 @@ Public Class c_Punktsammler
                         Konturpunkt = True
                     Else
                         If CurrentMode = MachiningOperation.T_Stamp AndAlso Not KEY_SHIFT() Then
-                            If IsDefined(Transform.Circlesnap) Then
+                            If _Punkt.IsDefined(Transform.Circlesnap) Then
                                 ' V is Circlesnap moved by the mouse offset from P_Ref. With
                                 ' Circlesnap (10,0), P_Ref (0,0) and Q (5,5), V is (15,5).
                                 Dim V As _Punkt.Point4D = Transform.Circlesnap - (Transform.P_Ref - Q)
@@ -147,8 +147,8 @@ Public Class c_Punktsammler
                                 Next
                                 ' Moves the matched circle back by the same offset, giving the
                                 ' mouse position that puts Circlesnap exactly on it.
-                                If IsDefined(P_Save) Then P_Save = P_Save - (Transform.Circlesnap - Transform.P_Ref)
-                                If IsDefined(P_Save) AndAlso Click_OK(P_Save, Q, 25) Then
+                                If _Punkt.IsDefined(P_Save) Then P_Save = P_Save - (Transform.Circlesnap - Transform.P_Ref)
+                                If _Punkt.IsDefined(P_Save) AndAlso Click_OK(P_Save, Q, 25) Then
                                     SnapPoint = P_Save
                                     Exit Select
                                 End If
@@ -175,10 +175,10 @@ Public Class c_Punktsammler
                             Next
                             For I = 0 To 2
                                 Dim C As Integer = 0
-                                For N = I + 1 To 7
+                                For N As Integer = I + 1 To 7
                                     ' Undefined entries never count, so an undefined Liste(I)
                                     ' can't collect matches.
-                                    IncrementIfTrue(C, IsDefined(Liste(N)) AndAlso Distance2D(Liste(I), Liste(N)) < 0.001)
+                                    IncrementIfTrue(C, _Punkt.IsDefined(Liste(N)) AndAlso Distance2D(Liste(I), Liste(N)) < 0.001)
                                 Next
                                 If C > 4 Then
                                     SnapPoint = Liste(I)
@@ -198,7 +198,7 @@ Public Class c_Punktsammler
                                 ' This local Punkte hides the field Punkte(2) inside this With
                                 ' block.
                                 Dim Punkte As New List(Of _Punkt.Point4D)
-                                Punkte.Add(.Item(MinIJ).Start)
+                                Punkte.Add(DXF.Lines(MinIJ).Start)
                                 ' Pass 0 takes only neighbours within ±12 indices that share OBJ
                                 ' with MinIJ. If that gives fewer than 12 points, pass 1 starts
                                 ' again and takes every neighbour in range.
@@ -207,9 +207,9 @@ Public Class c_Punktsammler
                                         For Each Step_ In {-1, 1}
                                             Dim Alt As Integer = MinIJ + Idx * Step_
                                             If I_Range(Alt, 0, DXF.C_Lines - 1) Then
-                                                If .Item(MinIJ).OBJ = .Item(Alt).OBJ OrElse
+                                                If DXF.Lines(MinIJ).OBJ = DXF.Lines(Alt).OBJ OrElse
                                                    Deviation = 1 Then
-                                                    Punkte.Add(.Item(Alt).Start)
+                                                    Punkte.Add(DXF.Lines(Alt).Start)
                                                 End If
                                             End If
                                         Next
@@ -263,7 +263,7 @@ Public Class c_Punktsammler
                             Dim Vollkreis As _Punkt.Point4D = I.OffsetContour.Is_Vollkreis(0.1, I.TabLength * 2, True)
                             If Vollkreis.R <> Double.MinValue Then
                                 ' For a full circle, 12 points at 30° steps.
-                                For N = 0 To 11
+                                For N As Integer = 0 To 11
                                     I.Kontur_Vorzugspunkte.Add(_Punkt.Winkel_Abstand(Vollkreis, N * 30, Vollkreis.R))
                                 Next
                             Else
@@ -309,7 +309,7 @@ Public Class c_Punktsammler
         End Select
         Transform.Winkelvorschlag = If(Eingerastet AndAlso (CurrentMode.IsInArray(MachiningOperation.T_Stamp, MachiningOperation.Paste) AndAlso KEY_SHIFT()),
                                -Winkel(_Linie.Anfahroptimieren(DXF.Matrix.Nearest_Point_Line(Q, True), Q)), 0)
-        If Modus = SnapMode.Auto AndAlso TK.C > 0 AndAlso KEY_SHIFT() Then
+        If Modus = SnapMode.Auto AndAlso TK.Count > 0 AndAlso KEY_SHIFT() Then
             Eingerastet = True
             ' Shift locks the point to the dominant axis from TK.Last. From (0,0) to (10,3), Y
             ' becomes 0.
@@ -414,7 +414,7 @@ Public Class c_Punktsammler
         If Modus = SnapMode.Linie AndAlso Eingerastet Then
             ' Linie mode never advances Schritt, so Linien(Schritt) is Linien(0). Gerade is
             ' reversed depending on which side of the line the mouse is on.
-            If Sign(_Linie.Winkeldifferenz(New _Linie.Segment2(Linien(Schritt).Start, Q), Linien(Schritt))) = -1 Then
+            If mathematik.Sign(_Linie.Winkeldifferenz(New _Linie.Segment2(Linien(Schritt).Start, Q), Linien(Schritt))) = -1 Then
                 Gerade = _Linie.Umdrehen(Linien(0))
             Else
                 Gerade = Linien(0)
@@ -430,7 +430,7 @@ Public Class c_Punktsammler
             Case SnapMode.Center
                 ' When the current pick is not snapped, only the earlier picks are drawn. At
                 ' Schritt 0 that draws nothing.
-                For N = 0 To SelectInt(Eingerastet, Schritt, Schritt - 1)
+                For N As Integer = 0 To SelectInt(Eingerastet, Schritt, Schritt - 1)
                     DRF_Kreis(G, Punkte(N), 6, Brushes.LimeGreen, Pens.Black)
                 Next
                 If Schritt < 2 Then Exit Sub
@@ -438,7 +438,7 @@ Public Class c_Punktsammler
                 Exit Sub
 
             Case SnapMode.Intersection
-                For N = 0 To SelectInt(Eingerastet, Schritt, Schritt - 1)
+                For N As Integer = 0 To SelectInt(Eingerastet, Schritt, Schritt - 1)
                     Draw_L(G, Linien(N), Pen_Thick_Green, True)
                 Next
                 If Schritt <> 1 Then Exit Sub

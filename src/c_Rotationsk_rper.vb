@@ -54,7 +54,7 @@ Public Class c_Rotationskörper
             .Unuse_All()
             For i As Integer = 0 To .C_Lines - 1
                 If Not .Lines(i).Used AndAlso .Lines(i).Aktiv Then
-                    Automatik.Automatik(DXF, .Lines(i).P, True, i)
+                    Automatik.Automatik(DXF, .Lines(i).Start, True, i)
                     ' Any missing or open contour aborts construction.
                     If Vorschau.Count = 0 Then Debugging.Write("Nichts gefunden", "", "", "", "", "", "", "", "", "", "", "") : Exit Sub
                     If Not Vorschau.Is_Closed(0.01) Then Debugging.Write("Kontur nicht geschlossen", "", "", "", "", "", "", "", "", "", "", "") : Exit Sub

@@ -60,7 +60,7 @@ Public Class c_Spalten_Def
         ' Columns are added only if Bounds_Synced accepts the four arrays. Otherwise the
         ' definition stays empty.
         If Bounds_Synced({Typen, Breiten, Tags, Can_Edit}) Then
-            For i = 0 To UBound(Typen)
+            For i As Integer = 0 To UBound(Typen)
                 Spalten.Add(New c_Spalte(Typen(i), Breiten(i), Tags(i), Can_Edit(i)))
             Next
         End If

@@ -55,7 +55,7 @@ Public Class c_Spline
                 Dim K As Contour2 = Calc_Segment(Länge / Schritte, I)
                 If K.Länge() > 0 Then
                     If K.Is_Gerade() Then
-                        BuildCurveSegments.Add(K.First(), K.Last())
+                        BuildCurveSegments.Add_C(New Contour2({K.First(), K.Last()}), 0.01, True)
                     Else
                         Dim i2 As Integer = 0
                         ' Refines until local curvature is at most 0.01 or the counter reaches 40.
@@ -85,7 +85,7 @@ Public Class c_Spline
         Dim Basis() As Double = Basisfunktion(Segment, V)
         Dim Summe(2) As Double
         For I As Integer = 0 To Grad
-            For A2 As Axis = Axis.AxisX To Axis.Z
+            For A2 As Axis = Axis.AxisX To Axis.AxisZ
                 ' Uses control points Segment-Grad to Segment, so Segment must be at least Grad.
                 Summe(A2) += Basis(I) * Kontrollpunkte(Segment - Grad + I)(A2)
             Next

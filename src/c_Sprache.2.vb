@@ -86,12 +86,12 @@ Public Class c_Sprache
 
 
 	Public Function File_LNG() As String
-		Return AppPaths.Ordner.Normierverzeichnis & "lng_" & _LNG & ".dat"
+		Return AppPaths.Dirs.StartupDir & "lng_" & _LNG & ".dat"
 	End Function
 
 	Public Function File_EXP(Optional ByVal Backup As Boolean = False) As String
 		' The backup name carries the hour, so saves within the same hour overwrite one backup.
-		Return AppPaths.Ordner.Benutzerverzeichnis & "lng_" & _LNG & SelectText(Backup, "_backup_" & Now.ToString("yy_MM_dd_HH"), "") & ".dat"
+		Return AppPaths.Dirs.Languages & "lng_" & _LNG & SelectText(Backup, "_backup_" & Now.ToString("yy_MM_dd_HH"), "") & ".dat"
 	End Function
 
 	Private Function Res_LNG() As String
@@ -227,7 +227,7 @@ Public Class c_Sprache
 
 	Public Shared Function LNG_Resources() As List(Of String)
 		Dim S As New List(Of String)
-		For Each F As String In List_Files(AppPaths.Ordner.Normierverzeichnis, "*.dat", True, True, IO.SearchOption.TopDirectoryOnly, False, False, False, "")
+		For Each F As String In List_Files(AppPaths.Dirs.StartupDir, "*.dat", True, True, IO.SearchOption.TopDirectoryOnly, False, False, False, "")
 			AddIf(S, Enthält(F, "_tmp") = False, Remove(File_Name(F), "lng_"))
 		Next
 		S.Sort()
@@ -265,18 +265,12 @@ End Class
 
 Public Module M_Sprache
 
-	Public Function Ü(ByVal ID As String, ByVal P As String) As String
-		Return Sprache.T(ID, {P})
+	Public Function Ü(ByVal ID As String, ByVal ParamArray P() As String) As String
+		Return Sprache.T(ID, P)
 	End Function
 
-	Public Function Ü(ByVal ID As String, Optional ByVal P As List(Of String) = Nothing) As String
-		Return Sprache.T(ID, P, True, 0)
-	End Function
-
-	Public Function Ü(ByVal ID As String, ByVal P() As String) As String
-		If P Is Nothing Then : Return Sprache.T(ID, CType(Nothing, List(Of String)), True, 0)
-		End If
-		Return Sprache.T(ID, P.ToList, True, 0)
+	Public Function Ü(ByVal ID As String, ByVal P As IEnumerable(Of String)) As String
+		Return Sprache.T(ID, P?.ToList, True, 0)
 	End Function
 
 	Public Function LNG_Translated(ByVal S As String) As Integer

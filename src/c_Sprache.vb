@@ -86,8 +86,8 @@ Friend Module Sprachfunktionen
     Public Function Translatorservice(o As Object, E As MouseEventArgs) As Boolean
         ' o is late-bound, so an object without ST throws at run time. Requires a right-click with
         ' F3 held.
-        If IsRightButton(E) AndAlso o.ST <> "" AndAlso KEY_P(Keys.F3, True, False) Then
-            dlg_TR.Find_Translation(o.ST)
+        If IsRightButton(E) AndAlso o.SourceText <> "" AndAlso KEY_P(Keys.F3, True, False) Then
+            dlg_TR.Find_Translation(o.SourceText)
             Return True
         End If
     End Function

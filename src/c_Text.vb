@@ -244,7 +244,7 @@ Public Class c_Text
         ' A single click point becomes a line from 100000 left of it to 100000 right of it, 200000
         ' long; the length checks in Update and Paint use this to recognise the synthetic
         ' baseline.
-        If K.Count = 1 Then K_Base.Add(K.First + New Point4D(-100000, 0, 0, 0), K.First, K.First + New Point4D(100000, 0, 0, 0))
+        If K.Count = 1 Then K_Base.Add({K.First + New Point4D(-100000, 0, 0, 0), K.First, K.First + New Point4D(100000, 0, 0, 0)})
         Me.Contour = K.Copy(False, False)
 
         Update()
@@ -351,9 +351,9 @@ Public Class c_Text
             Contour = New Contour2
             With K_Base
                 Select Case Align
-                    Case TextAlignment.Left : Contour.Add(.Second, .Last)
-                    Case TextAlignment.Right : Contour.Add(.First, .Second)
-                    Case Else : Contour.Add(.First, .Last)
+                    Case TextAlignment.Left : Contour.Add({.Second, .Last})
+                    Case TextAlignment.Right : Contour.Add({.First, .Second})
+                    Case Else : Contour.Add({.First, .Last})
                 End Select
             End With
         End If
@@ -416,7 +416,7 @@ Public Class c_Text
         ' The Arabic block 1536–1791 triggers the notice once per object, and only when updating
         ' per character.
         If Not No_Update AndAlso _MSG_Arabic AndAlso IntHelper.I_Range(AscW(C), 1536, 1791) Then
-            Dubby_Msg("MSG_Arabic_Text_Support", Nothing, True)
+            Dialogs.Show_Message("MSG_Arabic_Text_Support", Nothing, True)
             _MSG_Arabic = False
         End If
         If C = vbCr Then C = vbLf
@@ -440,7 +440,7 @@ Public Class c_Text
         If Was_Diff(Replace_Font, FontName) Then
             Replace_List.Clear()
             Dim DIC As New Dictionary(Of String, String)
-            For Each B In Schrift.BS
+            For Each B In Schrift.Glyphs
                 If B.Font.FamilyName = FontName AndAlso B.Replaces <> "" Then If Not DIC.ContainsKey(B.Replaces) Then DIC.Add(B.Replaces, B.Character)
             Next
             ' Keys are added longest first, from 10 down to 2 characters, so a long sequence is

@@ -1,5 +1,11 @@
 Namespace Calleza
 Public Class c_Tools
+    ''' <summary>Folder of a shared tool list, empty for none; kept with the CAM settings.</summary>
+    Public Shared Path As String = ""
+    Public Shared Sub OS(S As c_Setting)
+        S.SyncString(Path, "Tool list folder", Nothing)
+    End Sub
+
     Public Function GetValueByName(ByVal P As ToolProperty, Optional ByVal T As String = "") As Double
         Return GetValue(P, Get_TI(T))
     End Function
@@ -55,12 +61,12 @@ Public Class c_Tools
                 If TI.Kind <> ToolType.Profil Then Return 0
 
             Case ToolProperty.Plunge_Angle
-                If IsInArray(TI.Kind, ToolType.Bohrer, ToolType.Gewinde, ToolType.Laser) OrElse PP.Is_2D Then Return 90
+                If IsInArray(TI.Kind, ToolType.Bohrer, ToolType.Gewinde, ToolType.Laser) OrElse PP.IsTwoDimensional() Then Return 90
 
             Case ToolProperty.Dpp, ToolProperty.Dpp_F, ToolProperty.Dpp_D
                 ' In 2D mode the depth per pass is forced to 10000, so GetString shows these as
                 ' "---".
-                If PP.Is_2D Then Return 10000
+                If PP.IsTwoDimensional() Then Return 10000
 
             Case ToolProperty.T_Stepover, ToolProperty.T_Width, ToolProperty.T_Osc
                 If IsInArray(TI.Kind, ToolType.Bohrer, ToolType.Gewinde, ToolType.Gravur, ToolType.Fase, ToolType.Profil, ToolType.Laser) Then Return 0
@@ -70,9 +76,9 @@ Public Class c_Tools
     End Function
     Public Function GetString(ByVal P As ToolProperty, Optional ByVal T As String = "", Optional ByVal Append_Unit As Boolean = False, Optional ByVal Stellen As Integer = -1) As String
         ' These values are fixed in 2D mode (see GetValue), so no number is shown.
-        If PP.Is_2D AndAlso IsInArray(P, ToolProperty.Dpp, ToolProperty.Dpp_F, ToolProperty.Dpp_D, ToolProperty.Plunge_Angle) Then Return "---"
+        If PP.IsTwoDimensional() AndAlso IsInArray(P, ToolProperty.Dpp, ToolProperty.Dpp_F, ToolProperty.Dpp_D, ToolProperty.Plunge_Angle) Then Return "---"
         ' String properties always come from the base set, never from the active parameter set.
-        If TP(P).Data = DepthType.S Then Return Get_TI(T).Base_PS.Items(P).S
+        If TP(P).Data = DepthType.S Then Return Get_TI(T).Base_PS.Items(P).Text
         If TP(P).Data = DepthType.D Then Return D2S(GetValue(P, Get_TI(T)), TP(P).Unit, "", Append_Unit, Stellen, IsInArray(P, ToolProperty.Diameter, ToolProperty.Dpp, ToolProperty.Dpp_F, ToolProperty.Dpp_D), False, "")
         Return ""
     End Function
@@ -114,14 +120,14 @@ Public Class c_Tools
         Return Value
     End Function
     Public Sub Open()
-        If c_TLS.Path <> "" Then
+        If c_Tools.Path <> "" Then
             ' A custom definition list is used only if it exists and loads with at least one tool.
-            If File_Exists(AppPaths.Current.Tools_Def(False)) AndAlso Open(AppPaths.Current.Tools_Def(False)) Then Return
-            If Not CNC_Mode() Then Show_Info("MSG_Tool_List_Custom_Path_Not_Available", {AppPaths.Current.Tools_Def(True)}, True)
+            If File_Exists(AppPaths.Files.Tools_Def(False)) AndAlso Open(AppPaths.Files.Tools_Def(False)) Then Return
+            If Not CNC_Mode() Then Dialogs.Show_Message("MSG_Tool_List_Custom_Path_Not_Available", {AppPaths.Files.Tools_Def(True)}, True)
         End If
         ' If the definition file is missing or fails, the regular tools file is read. An empty
         ' result still ends in the example tool below.
-        If Not File_Exists(AppPaths.Current.Tools_Def(False)) OrElse Not Open(AppPaths.Current.Tools_Def(False)) Then Open(AppPaths.Current.Tools_File)
+        If Not File_Exists(AppPaths.Files.Tools_Def(False)) OrElse Not Open(AppPaths.Files.Tools_Def(False)) Then Open(AppPaths.Files.Tools_File)
         If Items.Count = 0 Then Init_Tool_List()
     End Sub
     Public Function Open(ByVal D As String) As Boolean
@@ -141,7 +147,7 @@ Public Class c_Tools
         Try
             ' Files below version 12000 are reported and not read, so the list falls back to the
             ' example tool.
-            If F.Version < 12000 Then Show_Info("MSG_Tool_File_Too_Old", Nothing, True)
+            If F.Version < 12000 Then Dialogs.Show_Message("MSG_Tool_File_Too_Old", Nothing, True)
 
             If F.Version >= 12000 Then
                 For I As Integer = 0 To F.ReadInt - 1
@@ -167,14 +173,14 @@ Public Class c_Tools
     End Function
 
     Public Sub Save()
-        Save(AppPaths.Current.Tools_File, True)
+        Save(AppPaths.Files.Tools_File, True)
     End Sub
     Public Sub Save_Def()
-        If File_Exists(AppPaths.Current.Tools_Def(False)) AndAlso Not Ask_User("MSG_Overwrite_Def_Tool_List", Nothing) Then Exit Sub
-        Save(AppPaths.Current.Tools_Def(False), True)
+        If File_Exists(AppPaths.Files.Tools_Def(False)) AndAlso Not Dialogs.Ask_Yes_No("MSG_Overwrite_Def_Tool_List", Nothing) Then Exit Sub
+        Save(AppPaths.Files.Tools_Def(False), True)
     End Sub
     Public Sub Del_Def()
-        If File_Exists(AppPaths.Current.Tools_Def(False)) AndAlso Ask_User("MSG_Del_Def_Tool_List", Nothing) Then File_Delete(AppPaths.Current.Tools_Def(False))
+        If File_Exists(AppPaths.Files.Tools_Def(False)) AndAlso Dialogs.Ask_Yes_No("MSG_Del_Def_Tool_List", Nothing) Then File_Delete(AppPaths.Files.Tools_Def(False))
     End Sub
     Public Sub Save(ByVal D As String, Optional ByVal All As Boolean = True)
         Dim F As New BinaryFile(D, False, False, False, True, False)
@@ -243,7 +249,7 @@ Public Class c_Tools
             AddIf(Leftover, TI.Is_Leftover, TI.Name)
         Next
         ' Tools still flagged here were kept by Delete_Unused but not supplied by the file.
-        If Leftover.Count > 0 Then Show_Info("MSG_Tools_Leftover", {To_Str(Leftover, "[-]", "[]")}, True)
+        If Leftover.Count > 0 Then Dialogs.Show_Message("MSG_Tools_Leftover", {String_Lists.To_Str(Leftover, "[-]", "[]")}, True)
     End Sub
 
     Public Sub Import(ByVal D As String)
@@ -352,7 +358,7 @@ Public Class c_Tools
 ' error and the earlier Delete_Unused still apply.
 Error_:
         If Error_Message = "" Then Exit Sub
-        Show_Info("MSG_Tool_Import_Error", {Error_Message}, True)
+        Dialogs.Show_Message("MSG_Tool_Import_Error", {Error_Message}, True)
     End Sub
     Public Sub Export(ByVal D As String)
         Dim TWr As New Textfile_Writer(D, TextEncoding.UTF8)
@@ -397,15 +403,15 @@ Error_:
         S = Remove_Double_Spaces(S.Trim)
         ' Names containing the reserved words are rejected without a message.
         If ContainsAny(S, "DEF_PS", "LIST_ALL") Then Return ""
-        If S = "" Then Show_Info("MSG_PS_Name_Invalid", Nothing, True) : Return ""
+        If S = "" Then Dialogs.Show_Message("MSG_PS_Name_Invalid", Nothing, True) : Return ""
         ' Duplicates are checked against the selected tool's sets only.
-        If PS_Exists("", S) Then Show_Info("MSG_PS_Name_Double", {S}, True) : Return ""
+        If PS_Exists("", S) Then Dialogs.Show_Message("MSG_PS_Name_Double", {S}, True) : Return ""
         Return S
     End Function
     Public Sub PS_Add(ByVal S As String)
         If PS_Name_Check(S) = "" Then Exit Sub
         UNDO_ADD(UndoType.MIN, "PS ADD")
-        If Ask_User("MSG_PS_Add_All", {S}) Then
+        If Dialogs.Ask_Yes_No("MSG_PS_Add_All", {S}) Then
             For Each TI In Items
                 TI.PS_Add(S)
             Next
@@ -421,7 +427,7 @@ Error_:
     Public Sub PS_Rename(ByVal S As String, ByVal Alt As String)
         ' The default set cannot be renamed.
         If Alt = "DEF_PS" OrElse PS_Name_Check(S) = "" Then Exit Sub
-        If Ask_User("MSG_PS_Rename_All", {Alt, S}) Then
+        If Dialogs.Ask_Yes_No("MSG_PS_Rename_All", {Alt, S}) Then
             For Each TI In Items
                 TI.PS_Rename(S, Alt)
             Next
@@ -432,7 +438,7 @@ Error_:
     End Sub
     Public Sub PS_Delete(ByVal S As String)
         If S = "DEF_PS" Then Exit Sub
-        If Ask_User("MSG_PS_Delete_All", {S}) Then
+        If Dialogs.Ask_Yes_No("MSG_PS_Delete_All", {S}) Then
             For Each TI In Items
                 TI.PS_Delete(S)
             Next
@@ -467,22 +473,22 @@ Error_:
         Dim Value_Y As String = ""
         Select Case SES(Rank)
             Case ToolProperty.Suitability
-                Dim A As Double = X.Relevant_PS(ToolProperty.Suitability).Items(ToolProperty.Suitability).D
+                Dim A As Double = X.Relevant_PS(ToolProperty.Suitability).Items(ToolProperty.Suitability).Number
                 ' Suitability below 1 sorts as 5.
                 If A < 1 Then A = 5
-                Dim B As Double = Y.Relevant_PS(ToolProperty.Suitability).Items(ToolProperty.Suitability).D
+                Dim B As Double = Y.Relevant_PS(ToolProperty.Suitability).Items(ToolProperty.Suitability).Number
                 If B < 1 Then B = 5
                 Value_X = CMP_Str(A)
                 Value_Y = CMP_Str(B)
             Case Else
                 If TP(SES(Rank)).Data = DepthType.S Then
-                    Value_X = CMP_Str(X.Base_PS.Items(SES(Rank)).S)
-                    Value_Y = CMP_Str(Y.Base_PS.Items(SES(Rank)).S)
+                    Value_X = CMP_Str(X.Base_PS.Items(SES(Rank)).Text)
+                    Value_Y = CMP_Str(Y.Base_PS.Items(SES(Rank)).Text)
                 End If
                 If TP(SES(Rank)).Data = DepthType.D Then
                     ' Numbers are formatted to 5 places and compared as padded strings.
-                    Value_X = CMP_Str(D2S(X.Relevant_PS(SES(Rank)).Items(SES(Rank)).D, Unit2.Float_4, "", False, 5, False, False, ""))
-                    Value_Y = CMP_Str(D2S(Y.Relevant_PS(SES(Rank)).Items(SES(Rank)).D, Unit2.Float_4, "", False, 5, False, False, ""))
+                    Value_X = CMP_Str(D2S(X.Relevant_PS(SES(Rank)).Items(SES(Rank)).Number, Unit2.Float_4, "", False, 5, False, False, ""))
+                    Value_Y = CMP_Str(D2S(Y.Relevant_PS(SES(Rank)).Items(SES(Rank)).Number, Unit2.Float_4, "", False, 5, False, False, ""))
                 End If
         End Select
         If Value_X = Value_Y Then
@@ -529,7 +535,7 @@ Error_:
         Items.Clear()
         For I As Integer = 0 To F.ReadInt - 1
             ' Each stored string is a file name inside the session snapshot folder.
-            Items.Add(New ToolRecord(New BinaryFile(AppPaths.Session.Snapshot_Dir & F.ReadString, True, False, False, True, False)))
+            Items.Add(New ToolRecord(New BinaryFile(AppPaths.Dirs.Tools_Snapshots & F.ReadString, True, False, False, True, False)))
         Next
         mw.MW_LST_Tools.Measure()
     End Sub
@@ -647,8 +653,8 @@ Error_:
     Public Sub Delete(ByVal T As String)
         If T = "" Then Exit Sub
         If O_Range(Get_Index(T), Items) Then Exit Sub
-        If T_Used(T, False) Then Show_Info("MSG_Tool_Used", Nothing, True) : Exit Sub
-        If Count() = 1 Then Show_Info("MSG_Last_Tool", Nothing, True) : Exit Sub
+        If T_Used(T, False) Then Dialogs.Show_Message("MSG_Tool_Used", Nothing, True) : Exit Sub
+        If Count() = 1 Then Dialogs.Show_Message("MSG_Last_Tool", Nothing, True) : Exit Sub
         ' The list is marked dirty before UNDO_ADD, so the snapshot holds the list before the
         ' removal.
         Dirty(False)

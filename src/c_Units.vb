@@ -92,7 +92,7 @@ Public Class c_Units
         R.Format_P = (Stellen_P > 0).SelectText("0.".PadRight(Stellen_P + 2, "0"c), "0")
         R.Inc = Inc
         R.Faktor = Faktor
-        R.Steps = m_Doublelisten.Doubleliste_From_Str(Steps)
+        R.Steps = Strings.ParseDoubleList(Steps)
         ' This is half of the last displayed digit. Two places give 10^-2 / 2 = 0.005.
         R.Hysterese = 10 ^ -R.Stellen / 2
         Return R
@@ -149,6 +149,10 @@ Public Class c_Units
 
     Public Function Name_S(ByVal U As Unit2) As String
         Return Entries(CByte(Translate_Unit(U))).Name_S
+    End Function
+
+    Public Function L(ByVal U As Unit2) As s_Unit
+        Return Entries(CByte(Translate_Unit(U)))
     End Function
 
 End Class

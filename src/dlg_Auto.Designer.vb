@@ -59,22 +59,22 @@ Partial Class dlg_Auto
         '
         Me.AU_UD_Drill_A.Auto = False
         Me.AU_UD_Drill_A.BackColor = System.Drawing.Color.White
-        Me.AU_UD_Drill_A.CT = "DA"
+        Me.AU_UD_Drill_A.ConfigText = "DA"
         Me.AU_UD_Drill_A.Custom_Format = ""
         Me.AU_UD_Drill_A.DefaultValue = 3R
         Me.AU_UD_Drill_A.Inc = -1R
         Me.AU_UD_Drill_A.Location = New System.Drawing.Point(100, 20)
-        Me.AU_UD_Drill_A.LYO = "X=3;Y=2"
+        Me.AU_UD_Drill_A.LayoutKey = "X=3;Y=2"
         Me.AU_UD_Drill_A.Margin = New System.Windows.Forms.Padding(5)
         Me.AU_UD_Drill_A.Max = 1000R
         Me.AU_UD_Drill_A.Min = 0R
         Me.AU_UD_Drill_A.Name = "AU_UD_Drill_A"
         Me.AU_UD_Drill_A.Options = ""
         Me.AU_UD_Drill_A.Size = New System.Drawing.Size(80, 20)
-        Me.AU_UD_Drill_A.ST = "AU_UD_Drill_A"
+        Me.AU_UD_Drill_A.SourceText = "AU_UD_Drill_A"
         Me.AU_UD_Drill_A.Stellen = -1
         Me.AU_UD_Drill_A.Steps = True
-        Me.AU_UD_Drill_A.SZ = New System.Drawing.Size(80, 20)
+        Me.AU_UD_Drill_A.NominalSize = New System.Drawing.Size(80, 20)
         Me.AU_UD_Drill_A.TabIndex = 1001
         Me.AU_UD_Drill_A.Tag = ""
         Me.AU_UD_Drill_A.Unit = Calleza.Unit2.Length
@@ -83,14 +83,14 @@ Partial Class dlg_Auto
         '
         Me.AU_BTN_Cancel.PicSpec = "No"
         Me.AU_BTN_Cancel.Align = Calleza.Alignment.C
-        Me.AU_BTN_Cancel.CT = "Cancel"
+        Me.AU_BTN_Cancel.ConfigText = "Cancel"
         Me.AU_BTN_Cancel.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.AU_BTN_Cancel.Location = New System.Drawing.Point(0, 0)
-        Me.AU_BTN_Cancel.LYO = "X=1;Y=1"
+        Me.AU_BTN_Cancel.LayoutKey = "X=1;Y=1"
         Me.AU_BTN_Cancel.Name = "AU_BTN_Cancel"
         Me.AU_BTN_Cancel.Size = New System.Drawing.Size(140, 30)
-        Me.AU_BTN_Cancel.ST = "Cancel"
-        Me.AU_BTN_Cancel.SZ = New System.Drawing.Size(140, 30)
+        Me.AU_BTN_Cancel.SourceText = "Cancel"
+        Me.AU_BTN_Cancel.NominalSize = New System.Drawing.Size(140, 30)
         Me.AU_BTN_Cancel.TabIndex = 0
         Me.AU_BTN_Cancel.TabStop = False
         Me.AU_BTN_Cancel.Tag = ""
@@ -99,14 +99,14 @@ Partial Class dlg_Auto
         '
         Me.AU_BTN_OK.PicSpec = "Yes"
         Me.AU_BTN_OK.Align = Calleza.Alignment.C
-        Me.AU_BTN_OK.CT = "OK"
+        Me.AU_BTN_OK.ConfigText = "OK"
         Me.AU_BTN_OK.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.AU_BTN_OK.Location = New System.Drawing.Point(140, 0)
-        Me.AU_BTN_OK.LYO = "X=2;Y=1"
+        Me.AU_BTN_OK.LayoutKey = "X=2;Y=1"
         Me.AU_BTN_OK.Name = "AU_BTN_OK"
         Me.AU_BTN_OK.Size = New System.Drawing.Size(140, 30)
-        Me.AU_BTN_OK.ST = "OK"
-        Me.AU_BTN_OK.SZ = New System.Drawing.Size(140, 30)
+        Me.AU_BTN_OK.SourceText = "OK"
+        Me.AU_BTN_OK.NominalSize = New System.Drawing.Size(140, 30)
         Me.AU_BTN_OK.TabIndex = 0
         Me.AU_BTN_OK.TabStop = False
         Me.AU_BTN_OK.Tag = ""
@@ -115,56 +115,56 @@ Partial Class dlg_Auto
         '
         Me.AU_CHK_drill.AutoSize = True
         Me.AU_CHK_drill.BackColor = System.Drawing.Color.White
-        Me.AU_CHK_drill.CT = ""
+        Me.AU_CHK_drill.ConfigText = ""
         Me.AU_CHK_drill.DefaultChecked = True
         Me.AU_CHK_drill.Font = New System.Drawing.Font("Arial", 11.25!, System.Drawing.FontStyle.Bold)
         Me.AU_CHK_drill.ForeColor = System.Drawing.Color.Black
         Me.AU_CHK_drill.Location = New System.Drawing.Point(0, 20)
-        Me.AU_CHK_drill.LYO = "X=2;Y=2;Align=L"
+        Me.AU_CHK_drill.LayoutKey = "X=2;Y=2;Align=L"
         Me.AU_CHK_drill.Margin = New System.Windows.Forms.Padding(4)
         Me.AU_CHK_drill.Name = "AU_CHK_drill"
         Me.AU_CHK_drill.Size = New System.Drawing.Size(100, 20)
-        Me.AU_CHK_drill.ST = "AU_CHK_drill"
-        Me.AU_CHK_drill.SZ = New System.Drawing.Size(100, 20)
+        Me.AU_CHK_drill.SourceText = "AU_CHK_drill"
+        Me.AU_CHK_drill.NominalSize = New System.Drawing.Size(100, 20)
         Me.AU_CHK_drill.TabIndex = 0
         '
         'AU_CHK_CP
         '
         Me.AU_CHK_CP.AutoSize = True
         Me.AU_CHK_CP.BackColor = System.Drawing.Color.White
-        Me.AU_CHK_CP.CT = ""
+        Me.AU_CHK_CP.ConfigText = ""
         Me.AU_CHK_CP.DefaultChecked = True
         Me.AU_CHK_CP.Font = New System.Drawing.Font("Arial", 11.25!, System.Drawing.FontStyle.Bold)
         Me.AU_CHK_CP.ForeColor = System.Drawing.Color.Black
         Me.AU_CHK_CP.Location = New System.Drawing.Point(0, 40)
-        Me.AU_CHK_CP.LYO = "X=2;Y=3;Align=L"
+        Me.AU_CHK_CP.LayoutKey = "X=2;Y=3;Align=L"
         Me.AU_CHK_CP.Margin = New System.Windows.Forms.Padding(4)
         Me.AU_CHK_CP.Name = "AU_CHK_CP"
         Me.AU_CHK_CP.Size = New System.Drawing.Size(100, 20)
-        Me.AU_CHK_CP.ST = "AU_CHK_CP"
-        Me.AU_CHK_CP.SZ = New System.Drawing.Size(100, 20)
+        Me.AU_CHK_CP.SourceText = "AU_CHK_CP"
+        Me.AU_CHK_CP.NominalSize = New System.Drawing.Size(100, 20)
         Me.AU_CHK_CP.TabIndex = 0
         '
         'AU_UD_Drill_B
         '
         Me.AU_UD_Drill_B.Auto = False
         Me.AU_UD_Drill_B.BackColor = System.Drawing.Color.White
-        Me.AU_UD_Drill_B.CT = "DB"
+        Me.AU_UD_Drill_B.ConfigText = "DB"
         Me.AU_UD_Drill_B.Custom_Format = ""
         Me.AU_UD_Drill_B.DefaultValue = 3R
         Me.AU_UD_Drill_B.Inc = -1R
         Me.AU_UD_Drill_B.Location = New System.Drawing.Point(230, 20)
-        Me.AU_UD_Drill_B.LYO = "X=5;Y=2"
+        Me.AU_UD_Drill_B.LayoutKey = "X=5;Y=2"
         Me.AU_UD_Drill_B.Margin = New System.Windows.Forms.Padding(5)
         Me.AU_UD_Drill_B.Max = 1000R
         Me.AU_UD_Drill_B.Min = 0R
         Me.AU_UD_Drill_B.Name = "AU_UD_Drill_B"
         Me.AU_UD_Drill_B.Options = ""
         Me.AU_UD_Drill_B.Size = New System.Drawing.Size(80, 20)
-        Me.AU_UD_Drill_B.ST = "AU_UD_Drill_B"
+        Me.AU_UD_Drill_B.SourceText = "AU_UD_Drill_B"
         Me.AU_UD_Drill_B.Stellen = -1
         Me.AU_UD_Drill_B.Steps = True
-        Me.AU_UD_Drill_B.SZ = New System.Drawing.Size(80, 20)
+        Me.AU_UD_Drill_B.NominalSize = New System.Drawing.Size(80, 20)
         Me.AU_UD_Drill_B.TabIndex = 1002
         Me.AU_UD_Drill_B.Tag = ""
         Me.AU_UD_Drill_B.Unit = Calleza.Unit2.Length
@@ -173,22 +173,22 @@ Partial Class dlg_Auto
         '
         Me.AU_UD_CP_B.Auto = False
         Me.AU_UD_CP_B.BackColor = System.Drawing.Color.White
-        Me.AU_UD_CP_B.CT = "PB"
+        Me.AU_UD_CP_B.ConfigText = "PB"
         Me.AU_UD_CP_B.Custom_Format = ""
         Me.AU_UD_CP_B.DefaultValue = 3R
         Me.AU_UD_CP_B.Inc = -1R
         Me.AU_UD_CP_B.Location = New System.Drawing.Point(230, 40)
-        Me.AU_UD_CP_B.LYO = "X=5;Y=3"
+        Me.AU_UD_CP_B.LayoutKey = "X=5;Y=3"
         Me.AU_UD_CP_B.Margin = New System.Windows.Forms.Padding(5)
         Me.AU_UD_CP_B.Max = 1000R
         Me.AU_UD_CP_B.Min = 0R
         Me.AU_UD_CP_B.Name = "AU_UD_CP_B"
         Me.AU_UD_CP_B.Options = ""
         Me.AU_UD_CP_B.Size = New System.Drawing.Size(80, 20)
-        Me.AU_UD_CP_B.ST = "AU_UD_CP_B"
+        Me.AU_UD_CP_B.SourceText = "AU_UD_CP_B"
         Me.AU_UD_CP_B.Stellen = -1
         Me.AU_UD_CP_B.Steps = True
-        Me.AU_UD_CP_B.SZ = New System.Drawing.Size(80, 20)
+        Me.AU_UD_CP_B.NominalSize = New System.Drawing.Size(80, 20)
         Me.AU_UD_CP_B.TabIndex = 1004
         Me.AU_UD_CP_B.Tag = ""
         Me.AU_UD_CP_B.Unit = Calleza.Unit2.Length
@@ -197,22 +197,22 @@ Partial Class dlg_Auto
         '
         Me.AU_UD_CP_A.Auto = False
         Me.AU_UD_CP_A.BackColor = System.Drawing.Color.White
-        Me.AU_UD_CP_A.CT = "PA"
+        Me.AU_UD_CP_A.ConfigText = "PA"
         Me.AU_UD_CP_A.Custom_Format = ""
         Me.AU_UD_CP_A.DefaultValue = 3R
         Me.AU_UD_CP_A.Inc = -1R
         Me.AU_UD_CP_A.Location = New System.Drawing.Point(100, 40)
-        Me.AU_UD_CP_A.LYO = "X=3;Y=3"
+        Me.AU_UD_CP_A.LayoutKey = "X=3;Y=3"
         Me.AU_UD_CP_A.Margin = New System.Windows.Forms.Padding(5)
         Me.AU_UD_CP_A.Max = 1000R
         Me.AU_UD_CP_A.Min = 0R
         Me.AU_UD_CP_A.Name = "AU_UD_CP_A"
         Me.AU_UD_CP_A.Options = ""
         Me.AU_UD_CP_A.Size = New System.Drawing.Size(80, 20)
-        Me.AU_UD_CP_A.ST = "AU_UD_CP_A"
+        Me.AU_UD_CP_A.SourceText = "AU_UD_CP_A"
         Me.AU_UD_CP_A.Stellen = -1
         Me.AU_UD_CP_A.Steps = True
-        Me.AU_UD_CP_A.SZ = New System.Drawing.Size(80, 20)
+        Me.AU_UD_CP_A.NominalSize = New System.Drawing.Size(80, 20)
         Me.AU_UD_CP_A.TabIndex = 1003
         Me.AU_UD_CP_A.Tag = ""
         Me.AU_UD_CP_A.Unit = Calleza.Unit2.Length
@@ -221,102 +221,102 @@ Partial Class dlg_Auto
         '
         Me.AU_CHK_C1.AutoSize = True
         Me.AU_CHK_C1.BackColor = System.Drawing.Color.White
-        Me.AU_CHK_C1.CT = "C"
+        Me.AU_CHK_C1.ConfigText = "C"
         Me.AU_CHK_C1.DefaultChecked = True
         Me.AU_CHK_C1.Font = New System.Drawing.Font("Arial", 11.25!, System.Drawing.FontStyle.Bold)
         Me.AU_CHK_C1.ForeColor = System.Drawing.Color.Black
         Me.AU_CHK_C1.Location = New System.Drawing.Point(0, 20)
-        Me.AU_CHK_C1.LYO = "X=2;Y=2;Align=L;GRP=C"
+        Me.AU_CHK_C1.LayoutKey = "X=2;Y=2;Align=L;GRP=C"
         Me.AU_CHK_C1.Margin = New System.Windows.Forms.Padding(4)
         Me.AU_CHK_C1.Name = "AU_CHK_C1"
         Me.AU_CHK_C1.Size = New System.Drawing.Size(100, 20)
-        Me.AU_CHK_C1.ST = "AU_CHK_C1"
-        Me.AU_CHK_C1.SZ = New System.Drawing.Size(100, 20)
+        Me.AU_CHK_C1.SourceText = "AU_CHK_C1"
+        Me.AU_CHK_C1.NominalSize = New System.Drawing.Size(100, 20)
         Me.AU_CHK_C1.TabIndex = 0
         '
         'AU_CHK_OE
         '
         Me.AU_CHK_OE.AutoSize = True
         Me.AU_CHK_OE.BackColor = System.Drawing.Color.White
-        Me.AU_CHK_OE.CT = "O"
+        Me.AU_CHK_OE.ConfigText = "O"
         Me.AU_CHK_OE.DefaultChecked = True
         Me.AU_CHK_OE.Font = New System.Drawing.Font("Arial", 11.25!, System.Drawing.FontStyle.Bold)
         Me.AU_CHK_OE.ForeColor = System.Drawing.Color.Black
         Me.AU_CHK_OE.Location = New System.Drawing.Point(0, 160)
-        Me.AU_CHK_OE.LYO = "X=2;Y=9;Align=L;GRP=O"
+        Me.AU_CHK_OE.LayoutKey = "X=2;Y=9;Align=L;GRP=O"
         Me.AU_CHK_OE.Margin = New System.Windows.Forms.Padding(4)
         Me.AU_CHK_OE.Name = "AU_CHK_OE"
         Me.AU_CHK_OE.Size = New System.Drawing.Size(100, 20)
-        Me.AU_CHK_OE.ST = "AU_CHK_OE"
-        Me.AU_CHK_OE.SZ = New System.Drawing.Size(100, 20)
+        Me.AU_CHK_OE.SourceText = "AU_CHK_OE"
+        Me.AU_CHK_OE.NominalSize = New System.Drawing.Size(100, 20)
         Me.AU_CHK_OE.TabIndex = 0
         '
         'AU_CHK_C2
         '
         Me.AU_CHK_C2.AutoSize = True
         Me.AU_CHK_C2.BackColor = System.Drawing.Color.White
-        Me.AU_CHK_C2.CT = "C"
+        Me.AU_CHK_C2.ConfigText = "C"
         Me.AU_CHK_C2.DefaultChecked = False
         Me.AU_CHK_C2.Font = New System.Drawing.Font("Arial", 11.25!, System.Drawing.FontStyle.Bold)
         Me.AU_CHK_C2.ForeColor = System.Drawing.Color.Black
         Me.AU_CHK_C2.Location = New System.Drawing.Point(0, 40)
-        Me.AU_CHK_C2.LYO = "X=2;Y=3;Align=L;GRP=C"
+        Me.AU_CHK_C2.LayoutKey = "X=2;Y=3;Align=L;GRP=C"
         Me.AU_CHK_C2.Margin = New System.Windows.Forms.Padding(4)
         Me.AU_CHK_C2.Name = "AU_CHK_C2"
         Me.AU_CHK_C2.Size = New System.Drawing.Size(100, 20)
-        Me.AU_CHK_C2.ST = "AU_CHK_C2"
-        Me.AU_CHK_C2.SZ = New System.Drawing.Size(100, 20)
+        Me.AU_CHK_C2.SourceText = "AU_CHK_C2"
+        Me.AU_CHK_C2.NominalSize = New System.Drawing.Size(100, 20)
         Me.AU_CHK_C2.TabIndex = 0
         '
         'AU_CHK_CE
         '
         Me.AU_CHK_CE.AutoSize = True
         Me.AU_CHK_CE.BackColor = System.Drawing.Color.White
-        Me.AU_CHK_CE.CT = "C"
+        Me.AU_CHK_CE.ConfigText = "C"
         Me.AU_CHK_CE.DefaultChecked = False
         Me.AU_CHK_CE.Font = New System.Drawing.Font("Arial", 11.25!, System.Drawing.FontStyle.Bold)
         Me.AU_CHK_CE.ForeColor = System.Drawing.Color.Black
         Me.AU_CHK_CE.Location = New System.Drawing.Point(0, 60)
-        Me.AU_CHK_CE.LYO = "X=2;Y=4;Align=L;GRP=C"
+        Me.AU_CHK_CE.LayoutKey = "X=2;Y=4;Align=L;GRP=C"
         Me.AU_CHK_CE.Margin = New System.Windows.Forms.Padding(4)
         Me.AU_CHK_CE.Name = "AU_CHK_CE"
         Me.AU_CHK_CE.Size = New System.Drawing.Size(100, 20)
-        Me.AU_CHK_CE.ST = "AU_CHK_CE"
-        Me.AU_CHK_CE.SZ = New System.Drawing.Size(100, 20)
+        Me.AU_CHK_CE.SourceText = "AU_CHK_CE"
+        Me.AU_CHK_CE.NominalSize = New System.Drawing.Size(100, 20)
         Me.AU_CHK_CE.TabIndex = 0
         '
         'AU_CHK_CC
         '
         Me.AU_CHK_CC.AutoSize = True
         Me.AU_CHK_CC.BackColor = System.Drawing.Color.White
-        Me.AU_CHK_CC.CT = "C"
+        Me.AU_CHK_CC.ConfigText = "C"
         Me.AU_CHK_CC.DefaultChecked = False
         Me.AU_CHK_CC.Font = New System.Drawing.Font("Arial", 11.25!, System.Drawing.FontStyle.Bold)
         Me.AU_CHK_CC.ForeColor = System.Drawing.Color.Black
         Me.AU_CHK_CC.Location = New System.Drawing.Point(0, 120)
-        Me.AU_CHK_CC.LYO = "X=2;Y=7;Align=L;GRP=C"
+        Me.AU_CHK_CC.LayoutKey = "X=2;Y=7;Align=L;GRP=C"
         Me.AU_CHK_CC.Margin = New System.Windows.Forms.Padding(4)
         Me.AU_CHK_CC.Name = "AU_CHK_CC"
         Me.AU_CHK_CC.Size = New System.Drawing.Size(100, 20)
-        Me.AU_CHK_CC.ST = "AU_CHK_CC"
-        Me.AU_CHK_CC.SZ = New System.Drawing.Size(100, 20)
+        Me.AU_CHK_CC.SourceText = "AU_CHK_CC"
+        Me.AU_CHK_CC.NominalSize = New System.Drawing.Size(100, 20)
         Me.AU_CHK_CC.TabIndex = 0
         '
         'AU_CHK_OC
         '
         Me.AU_CHK_OC.AutoSize = True
         Me.AU_CHK_OC.BackColor = System.Drawing.Color.White
-        Me.AU_CHK_OC.CT = "O"
+        Me.AU_CHK_OC.ConfigText = "O"
         Me.AU_CHK_OC.DefaultChecked = False
         Me.AU_CHK_OC.Font = New System.Drawing.Font("Arial", 11.25!, System.Drawing.FontStyle.Bold)
         Me.AU_CHK_OC.ForeColor = System.Drawing.Color.Black
         Me.AU_CHK_OC.Location = New System.Drawing.Point(0, 180)
-        Me.AU_CHK_OC.LYO = "X=2;Y=10;Align=L;GRP=O"
+        Me.AU_CHK_OC.LayoutKey = "X=2;Y=10;Align=L;GRP=O"
         Me.AU_CHK_OC.Margin = New System.Windows.Forms.Padding(4)
         Me.AU_CHK_OC.Name = "AU_CHK_OC"
         Me.AU_CHK_OC.Size = New System.Drawing.Size(100, 20)
-        Me.AU_CHK_OC.ST = "AU_CHK_OC"
-        Me.AU_CHK_OC.SZ = New System.Drawing.Size(100, 20)
+        Me.AU_CHK_OC.SourceText = "AU_CHK_OC"
+        Me.AU_CHK_OC.NominalSize = New System.Drawing.Size(100, 20)
         Me.AU_CHK_OC.TabIndex = 0
         '
         'AU_LBL_Circles
@@ -368,34 +368,34 @@ Partial Class dlg_Auto
         '
         Me.AU_CHK_CCI.AutoSize = True
         Me.AU_CHK_CCI.BackColor = System.Drawing.Color.White
-        Me.AU_CHK_CCI.CT = "C"
+        Me.AU_CHK_CCI.ConfigText = "C"
         Me.AU_CHK_CCI.DefaultChecked = False
         Me.AU_CHK_CCI.Font = New System.Drawing.Font("Arial", 11.25!, System.Drawing.FontStyle.Bold)
         Me.AU_CHK_CCI.ForeColor = System.Drawing.Color.Black
         Me.AU_CHK_CCI.Location = New System.Drawing.Point(0, 79)
-        Me.AU_CHK_CCI.LYO = "X=2;Y=5;Align=L;GRP=C"
+        Me.AU_CHK_CCI.LayoutKey = "X=2;Y=5;Align=L;GRP=C"
         Me.AU_CHK_CCI.Margin = New System.Windows.Forms.Padding(4)
         Me.AU_CHK_CCI.Name = "AU_CHK_CCI"
         Me.AU_CHK_CCI.Size = New System.Drawing.Size(100, 20)
-        Me.AU_CHK_CCI.ST = "AU_CHK_CCI"
-        Me.AU_CHK_CCI.SZ = New System.Drawing.Size(100, 20)
+        Me.AU_CHK_CCI.SourceText = "AU_CHK_CCI"
+        Me.AU_CHK_CCI.NominalSize = New System.Drawing.Size(100, 20)
         Me.AU_CHK_CCI.TabIndex = 0
         '
         'AU_CHK_CCA
         '
         Me.AU_CHK_CCA.AutoSize = True
         Me.AU_CHK_CCA.BackColor = System.Drawing.Color.White
-        Me.AU_CHK_CCA.CT = "C"
+        Me.AU_CHK_CCA.ConfigText = "C"
         Me.AU_CHK_CCA.DefaultChecked = False
         Me.AU_CHK_CCA.Font = New System.Drawing.Font("Arial", 11.25!, System.Drawing.FontStyle.Bold)
         Me.AU_CHK_CCA.ForeColor = System.Drawing.Color.Black
         Me.AU_CHK_CCA.Location = New System.Drawing.Point(0, 99)
-        Me.AU_CHK_CCA.LYO = "X=2;Y=6;Align=L;GRP=C"
+        Me.AU_CHK_CCA.LayoutKey = "X=2;Y=6;Align=L;GRP=C"
         Me.AU_CHK_CCA.Margin = New System.Windows.Forms.Padding(4)
         Me.AU_CHK_CCA.Name = "AU_CHK_CCA"
         Me.AU_CHK_CCA.Size = New System.Drawing.Size(100, 20)
-        Me.AU_CHK_CCA.ST = "AU_CHK_CCA"
-        Me.AU_CHK_CCA.SZ = New System.Drawing.Size(100, 20)
+        Me.AU_CHK_CCA.SourceText = "AU_CHK_CCA"
+        Me.AU_CHK_CCA.NominalSize = New System.Drawing.Size(100, 20)
         Me.AU_CHK_CCA.TabIndex = 0
         '
         'AU_LBL_Bis_1
@@ -433,7 +433,7 @@ Partial Class dlg_Auto
         Me.AU_PNL_3.Controls.Add(Me.AU_BTN_Cancel)
         Me.AU_PNL_3.Controls.Add(Me.AU_BTN_OK)
         Me.AU_PNL_3.Location = New System.Drawing.Point(0, 283)
-        Me.AU_PNL_3.LYO = ""
+        Me.AU_PNL_3.LayoutKey = ""
         Me.AU_PNL_3.Name = "AU_PNL_3"
         Me.AU_PNL_3.Size = New System.Drawing.Size(280, 30)
         Me.AU_PNL_3.TabIndex = 3
@@ -450,7 +450,7 @@ Partial Class dlg_Auto
         Me.AU_PNL_1.Controls.Add(Me.AU_UD_CP_A)
         Me.AU_PNL_1.Controls.Add(Me.AU_UD_CP_B)
         Me.AU_PNL_1.Location = New System.Drawing.Point(0, 0)
-        Me.AU_PNL_1.LYO = ""
+        Me.AU_PNL_1.LayoutKey = ""
         Me.AU_PNL_1.Name = "AU_PNL_1"
         Me.AU_PNL_1.Size = New System.Drawing.Size(310, 60)
         Me.AU_PNL_1.TabIndex = 4
@@ -469,7 +469,7 @@ Partial Class dlg_Auto
         Me.AU_PNL_2.Controls.Add(Me.AU_CHK_CC)
         Me.AU_PNL_2.Controls.Add(Me.AU_CHK_OC)
         Me.AU_PNL_2.Location = New System.Drawing.Point(0, 60)
-        Me.AU_PNL_2.LYO = ""
+        Me.AU_PNL_2.LayoutKey = ""
         Me.AU_PNL_2.Name = "AU_PNL_2"
         Me.AU_PNL_2.Size = New System.Drawing.Size(100, 224)
         Me.AU_PNL_2.TabIndex = 5
@@ -478,17 +478,17 @@ Partial Class dlg_Auto
         '
         Me.AU_CHK_Frame.AutoSize = True
         Me.AU_CHK_Frame.BackColor = System.Drawing.Color.White
-        Me.AU_CHK_Frame.CT = ""
+        Me.AU_CHK_Frame.ConfigText = ""
         Me.AU_CHK_Frame.DefaultChecked = False
         Me.AU_CHK_Frame.Font = New System.Drawing.Font("Arial", 11.25!, System.Drawing.FontStyle.Bold)
         Me.AU_CHK_Frame.ForeColor = System.Drawing.Color.Black
         Me.AU_CHK_Frame.Location = New System.Drawing.Point(0, 204)
-        Me.AU_CHK_Frame.LYO = "X=1;Y=12;Align=L;L=2"
+        Me.AU_CHK_Frame.LayoutKey = "X=1;Y=12;Align=L;L=2"
         Me.AU_CHK_Frame.Margin = New System.Windows.Forms.Padding(4)
         Me.AU_CHK_Frame.Name = "AU_CHK_Frame"
         Me.AU_CHK_Frame.Size = New System.Drawing.Size(100, 20)
-        Me.AU_CHK_Frame.ST = "AU_CHK_Frame"
-        Me.AU_CHK_Frame.SZ = New System.Drawing.Size(100, 20)
+        Me.AU_CHK_Frame.SourceText = "AU_CHK_Frame"
+        Me.AU_CHK_Frame.NominalSize = New System.Drawing.Size(100, 20)
         Me.AU_CHK_Frame.TabIndex = 1
         '
         'dlg_Auto

@@ -1,3 +1,4 @@
+Imports Calleza.ControlFields
 Namespace Calleza
 Public Class dlg_Auto
     Private Sub _L() Handles Me.Load
@@ -32,10 +33,10 @@ Public Class dlg_Auto
     End Sub
 
     Private Sub OK()
-        ' The undo step is recorded before jy, so the detection result can be undone.
+        ' The undo step is recorded before Autosearch, so the detection result can be undone.
         UNDO_ADD(UndoType.ALL, "DLG Auto")
         Me.Close()
-        jy(AU_CHK_drill.Checked, AU_CHK_CP.Checked, AU_CHK_C1.Checked, AU_CHK_C2.Checked, AU_CHK_CE.Checked, AU_CHK_CC.Checked, AU_CHK_CCI.Checked, AU_CHK_CCA.Checked, AU_CHK_OE.Checked, AU_CHK_OC.Checked, AU_UD_Drill_A.Value, AU_UD_Drill_B.Value, AU_UD_CP_A.Value, AU_UD_CP_B.Value, AU_CHK_Frame.Checked)
+        Autosearch.Autosearch(AU_CHK_drill.Checked, AU_CHK_CP.Checked, AU_CHK_C1.Checked, AU_CHK_C2.Checked, AU_CHK_CE.Checked, AU_CHK_CC.Checked, AU_CHK_CCI.Checked, AU_CHK_CCA.Checked, AU_CHK_OE.Checked, AU_CHK_OC.Checked, AU_UD_Drill_A.Value, AU_UD_Drill_B.Value, AU_UD_CP_A.Value, AU_UD_CP_B.Value, AU_CHK_Frame.Checked)
     End Sub
 
     Private Sub _SN() Handles Me.Shown

@@ -76,7 +76,7 @@ Partial Class dlg_Gehrung
         Me.MainPanel.Controls.Add(Me.MI_BTN_Delete)
         Me.MainPanel.Controls.Add(Me.HiddenSpinner)
         Me.MainPanel.Location = New System.Drawing.Point(0, 0)
-        Me.MainPanel.LYO = ""
+        Me.MainPanel.LayoutKey = ""
         Me.MainPanel.Name = "MI_PNL_1"
         Me.MainPanel.Size = New System.Drawing.Size(455, 233)
         Me.MainPanel.TabIndex = 2
@@ -85,22 +85,22 @@ Partial Class dlg_Gehrung
         '
         Me.MI_UD_Tab.Auto = false
         Me.MI_UD_Tab.BackColor = System.Drawing.Color.White
-        Me.MI_UD_Tab.CT = ""
+        Me.MI_UD_Tab.ConfigText = ""
         Me.MI_UD_Tab.Custom_Format = ""
         Me.MI_UD_Tab.DefaultValue = 0R
         Me.MI_UD_Tab.Inc = -1R
         Me.MI_UD_Tab.Location = New System.Drawing.Point(100, 114)
-        Me.MI_UD_Tab.LYO = "X=2;Y=7"
+        Me.MI_UD_Tab.LayoutKey = "X=2;Y=7"
         Me.MI_UD_Tab.Margin = New System.Windows.Forms.Padding(5)
         Me.MI_UD_Tab.Max = 50R
         Me.MI_UD_Tab.Min = 0R
         Me.MI_UD_Tab.Name = "MI_UD_Tab"
         Me.MI_UD_Tab.Options = ""
         Me.MI_UD_Tab.Size = New System.Drawing.Size(80, 20)
-        Me.MI_UD_Tab.ST = "MI_UD_Tab"
+        Me.MI_UD_Tab.SourceText = "MI_UD_Tab"
         Me.MI_UD_Tab.Stellen = -1
         Me.MI_UD_Tab.Steps = false
-        Me.MI_UD_Tab.SZ = New System.Drawing.Size(80, 20)
+        Me.MI_UD_Tab.NominalSize = New System.Drawing.Size(80, 20)
         Me.MI_UD_Tab.TabIndex = 3808
         Me.MI_UD_Tab.Tag = ""
         Me.MI_UD_Tab.Unit = Unit2.Length
@@ -125,22 +125,22 @@ Partial Class dlg_Gehrung
         '
         Me.MI_UD_Cutoff.Auto = false
         Me.MI_UD_Cutoff.BackColor = System.Drawing.Color.White
-        Me.MI_UD_Cutoff.CT = ""
+        Me.MI_UD_Cutoff.ConfigText = ""
         Me.MI_UD_Cutoff.Custom_Format = ""
         Me.MI_UD_Cutoff.DefaultValue = 0R
         Me.MI_UD_Cutoff.Inc = -1R
         Me.MI_UD_Cutoff.Location = New System.Drawing.Point(100, 95)
-        Me.MI_UD_Cutoff.LYO = "X=2;Y=6"
+        Me.MI_UD_Cutoff.LayoutKey = "X=2;Y=6"
         Me.MI_UD_Cutoff.Margin = New System.Windows.Forms.Padding(5)
         Me.MI_UD_Cutoff.Max = 50R
         Me.MI_UD_Cutoff.Min = 0R
         Me.MI_UD_Cutoff.Name = "MI_UD_Cutoff"
         Me.MI_UD_Cutoff.Options = ""
         Me.MI_UD_Cutoff.Size = New System.Drawing.Size(80, 20)
-        Me.MI_UD_Cutoff.ST = "MI_UD_Cutoff"
+        Me.MI_UD_Cutoff.SourceText = "MI_UD_Cutoff"
         Me.MI_UD_Cutoff.Stellen = -1
         Me.MI_UD_Cutoff.Steps = false
-        Me.MI_UD_Cutoff.SZ = New System.Drawing.Size(80, 20)
+        Me.MI_UD_Cutoff.NominalSize = New System.Drawing.Size(80, 20)
         Me.MI_UD_Cutoff.TabIndex = 3805
         Me.MI_UD_Cutoff.Tag = ""
         Me.MI_UD_Cutoff.Unit = Unit2.Length
@@ -163,14 +163,14 @@ Partial Class dlg_Gehrung
         '
         'MI_CT_Instructions
         '
-        Me.MI_CT_Instructions.CT = ""
+        Me.MI_CT_Instructions.ConfigText = ""
         Me.MI_CT_Instructions.Location = New System.Drawing.Point(178, 0)
-        Me.MI_CT_Instructions.LYO = "X=3;Y=1;H=11"
+        Me.MI_CT_Instructions.LayoutKey = "X=3;Y=1;H=11"
         Me.MI_CT_Instructions.Name = "MI_CT_Instructions"
         Me.MI_CT_Instructions.Scrollbars = false
         Me.MI_CT_Instructions.Size = New System.Drawing.Size(275, 202)
-        Me.MI_CT_Instructions.ST = "MI_CT_Instructions"
-        Me.MI_CT_Instructions.SZ = New System.Drawing.Size(700, 500)
+        Me.MI_CT_Instructions.SourceText = "MI_CT_Instructions"
+        Me.MI_CT_Instructions.NominalSize = New System.Drawing.Size(700, 500)
         Me.MI_CT_Instructions.T_Refresh = Nothing
         Me.MI_CT_Instructions.TabIndex = 54
         '
@@ -178,22 +178,22 @@ Partial Class dlg_Gehrung
         '
         Me.MI_UD_Step.Auto = false
         Me.MI_UD_Step.BackColor = System.Drawing.Color.White
-        Me.MI_UD_Step.CT = ""
+        Me.MI_UD_Step.ConfigText = ""
         Me.MI_UD_Step.Custom_Format = ""
         Me.MI_UD_Step.DefaultValue = 0.15R
         Me.MI_UD_Step.Inc = -1R
         Me.MI_UD_Step.Location = New System.Drawing.Point(100, 152)
-        Me.MI_UD_Step.LYO = "X=2;Y=9"
+        Me.MI_UD_Step.LayoutKey = "X=2;Y=9"
         Me.MI_UD_Step.Margin = New System.Windows.Forms.Padding(5)
         Me.MI_UD_Step.Max = 0.5R
         Me.MI_UD_Step.Min = 0.05R
         Me.MI_UD_Step.Name = "MI_UD_Step"
         Me.MI_UD_Step.Options = ""
         Me.MI_UD_Step.Size = New System.Drawing.Size(80, 20)
-        Me.MI_UD_Step.ST = "MI_UD_Step"
+        Me.MI_UD_Step.SourceText = "MI_UD_Step"
         Me.MI_UD_Step.Stellen = -1
         Me.MI_UD_Step.Steps = false
-        Me.MI_UD_Step.SZ = New System.Drawing.Size(80, 20)
+        Me.MI_UD_Step.NominalSize = New System.Drawing.Size(80, 20)
         Me.MI_UD_Step.TabIndex = 3807
         Me.MI_UD_Step.Tag = ""
         Me.MI_UD_Step.Unit = Unit2.Length
@@ -218,22 +218,22 @@ Partial Class dlg_Gehrung
         '
         Me.MI_UD_Spiel.Auto = false
         Me.MI_UD_Spiel.BackColor = System.Drawing.Color.White
-        Me.MI_UD_Spiel.CT = ""
+        Me.MI_UD_Spiel.ConfigText = ""
         Me.MI_UD_Spiel.Custom_Format = ""
         Me.MI_UD_Spiel.DefaultValue = 0R
         Me.MI_UD_Spiel.Inc = -1R
         Me.MI_UD_Spiel.Location = New System.Drawing.Point(100, 133)
-        Me.MI_UD_Spiel.LYO = "X=2;Y=8"
+        Me.MI_UD_Spiel.LayoutKey = "X=2;Y=8"
         Me.MI_UD_Spiel.Margin = New System.Windows.Forms.Padding(5)
         Me.MI_UD_Spiel.Max = 0.5R
         Me.MI_UD_Spiel.Min = 0R
         Me.MI_UD_Spiel.Name = "MI_UD_Spiel"
         Me.MI_UD_Spiel.Options = ""
         Me.MI_UD_Spiel.Size = New System.Drawing.Size(80, 20)
-        Me.MI_UD_Spiel.ST = "MI_UD_Spiel"
+        Me.MI_UD_Spiel.SourceText = "MI_UD_Spiel"
         Me.MI_UD_Spiel.Stellen = -1
         Me.MI_UD_Spiel.Steps = false
-        Me.MI_UD_Spiel.SZ = New System.Drawing.Size(80, 20)
+        Me.MI_UD_Spiel.NominalSize = New System.Drawing.Size(80, 20)
         Me.MI_UD_Spiel.TabIndex = 3806
         Me.MI_UD_Spiel.Tag = ""
         Me.MI_UD_Spiel.Unit = Unit2.Length
@@ -258,22 +258,22 @@ Partial Class dlg_Gehrung
         '
         Me.BottomBox.Auto = false
         Me.BottomBox.BackColor = System.Drawing.Color.White
-        Me.BottomBox.CT = ""
+        Me.BottomBox.ConfigText = ""
         Me.BottomBox.Custom_Format = ""
         Me.BottomBox.DefaultValue = 3R
         Me.BottomBox.Inc = -1R
         Me.BottomBox.Location = New System.Drawing.Point(100, 76)
-        Me.BottomBox.LYO = "X=2;Y=5"
+        Me.BottomBox.LayoutKey = "X=2;Y=5"
         Me.BottomBox.Margin = New System.Windows.Forms.Padding(5)
         Me.BottomBox.Max = 50R
         Me.BottomBox.Min = 0.5R
         Me.BottomBox.Name = "MI_UD_Bot"
         Me.BottomBox.Options = ""
         Me.BottomBox.Size = New System.Drawing.Size(80, 20)
-        Me.BottomBox.ST = "MI_UD_Bot"
+        Me.BottomBox.SourceText = "MI_UD_Bot"
         Me.BottomBox.Stellen = -1
         Me.BottomBox.Steps = false
-        Me.BottomBox.SZ = New System.Drawing.Size(80, 20)
+        Me.BottomBox.NominalSize = New System.Drawing.Size(80, 20)
         Me.BottomBox.TabIndex = 3804
         Me.BottomBox.Tag = ""
         Me.BottomBox.Unit = Unit2.Length
@@ -298,22 +298,22 @@ Partial Class dlg_Gehrung
         '
         Me.MI_UD_Top.Auto = false
         Me.MI_UD_Top.BackColor = System.Drawing.Color.White
-        Me.MI_UD_Top.CT = ""
+        Me.MI_UD_Top.ConfigText = ""
         Me.MI_UD_Top.Custom_Format = ""
         Me.MI_UD_Top.DefaultValue = 3R
         Me.MI_UD_Top.Inc = -1R
         Me.MI_UD_Top.Location = New System.Drawing.Point(100, 57)
-        Me.MI_UD_Top.LYO = "X=2;Y=4"
+        Me.MI_UD_Top.LayoutKey = "X=2;Y=4"
         Me.MI_UD_Top.Margin = New System.Windows.Forms.Padding(5)
         Me.MI_UD_Top.Max = 50R
         Me.MI_UD_Top.Min = 0R
         Me.MI_UD_Top.Name = "MI_UD_Top"
         Me.MI_UD_Top.Options = ""
         Me.MI_UD_Top.Size = New System.Drawing.Size(80, 20)
-        Me.MI_UD_Top.ST = "MI_UD_Top"
+        Me.MI_UD_Top.SourceText = "MI_UD_Top"
         Me.MI_UD_Top.Stellen = -1
         Me.MI_UD_Top.Steps = false
-        Me.MI_UD_Top.SZ = New System.Drawing.Size(80, 20)
+        Me.MI_UD_Top.NominalSize = New System.Drawing.Size(80, 20)
         Me.MI_UD_Top.TabIndex = 3803
         Me.MI_UD_Top.Tag = ""
         Me.MI_UD_Top.Unit = Unit2.Length
@@ -338,22 +338,22 @@ Partial Class dlg_Gehrung
         '
         Me.MI_UD_Rand.Auto = false
         Me.MI_UD_Rand.BackColor = System.Drawing.Color.White
-        Me.MI_UD_Rand.CT = ""
+        Me.MI_UD_Rand.ConfigText = ""
         Me.MI_UD_Rand.Custom_Format = ""
         Me.MI_UD_Rand.DefaultValue = 10R
         Me.MI_UD_Rand.Inc = -1R
         Me.MI_UD_Rand.Location = New System.Drawing.Point(100, 38)
-        Me.MI_UD_Rand.LYO = "X=2;Y=3"
+        Me.MI_UD_Rand.LayoutKey = "X=2;Y=3"
         Me.MI_UD_Rand.Margin = New System.Windows.Forms.Padding(5)
         Me.MI_UD_Rand.Max = 50R
         Me.MI_UD_Rand.Min = 5R
         Me.MI_UD_Rand.Name = "MI_UD_Rand"
         Me.MI_UD_Rand.Options = ""
         Me.MI_UD_Rand.Size = New System.Drawing.Size(80, 20)
-        Me.MI_UD_Rand.ST = "MI_UD_Rand"
+        Me.MI_UD_Rand.SourceText = "MI_UD_Rand"
         Me.MI_UD_Rand.Stellen = -1
         Me.MI_UD_Rand.Steps = false
-        Me.MI_UD_Rand.SZ = New System.Drawing.Size(80, 20)
+        Me.MI_UD_Rand.NominalSize = New System.Drawing.Size(80, 20)
         Me.MI_UD_Rand.TabIndex = 3802
         Me.MI_UD_Rand.Tag = ""
         Me.MI_UD_Rand.Unit = Unit2.Length
@@ -378,22 +378,22 @@ Partial Class dlg_Gehrung
         '
         Me.MI_UD_Teilung.Auto = false
         Me.MI_UD_Teilung.BackColor = System.Drawing.Color.White
-        Me.MI_UD_Teilung.CT = ""
+        Me.MI_UD_Teilung.ConfigText = ""
         Me.MI_UD_Teilung.Custom_Format = ""
         Me.MI_UD_Teilung.DefaultValue = 10R
         Me.MI_UD_Teilung.Inc = -1R
         Me.MI_UD_Teilung.Location = New System.Drawing.Point(100, 19)
-        Me.MI_UD_Teilung.LYO = "X=2;Y=2"
+        Me.MI_UD_Teilung.LayoutKey = "X=2;Y=2"
         Me.MI_UD_Teilung.Margin = New System.Windows.Forms.Padding(5)
         Me.MI_UD_Teilung.Max = 50R
         Me.MI_UD_Teilung.Min = 5R
         Me.MI_UD_Teilung.Name = "MI_UD_Teilung"
         Me.MI_UD_Teilung.Options = ""
         Me.MI_UD_Teilung.Size = New System.Drawing.Size(80, 20)
-        Me.MI_UD_Teilung.ST = "MI_UD_Teilung"
+        Me.MI_UD_Teilung.SourceText = "MI_UD_Teilung"
         Me.MI_UD_Teilung.Stellen = -1
         Me.MI_UD_Teilung.Steps = false
-        Me.MI_UD_Teilung.SZ = New System.Drawing.Size(80, 20)
+        Me.MI_UD_Teilung.NominalSize = New System.Drawing.Size(80, 20)
         Me.MI_UD_Teilung.TabIndex = 3801
         Me.MI_UD_Teilung.Tag = ""
         Me.MI_UD_Teilung.Unit = Unit2.Length
@@ -418,22 +418,22 @@ Partial Class dlg_Gehrung
         '
         Me.MI_UD_Thickness.Auto = false
         Me.MI_UD_Thickness.BackColor = System.Drawing.Color.White
-        Me.MI_UD_Thickness.CT = ""
+        Me.MI_UD_Thickness.ConfigText = ""
         Me.MI_UD_Thickness.Custom_Format = ""
         Me.MI_UD_Thickness.DefaultValue = 15R
         Me.MI_UD_Thickness.Inc = -1R
         Me.MI_UD_Thickness.Location = New System.Drawing.Point(100, 0)
-        Me.MI_UD_Thickness.LYO = "X=2;Y=1"
+        Me.MI_UD_Thickness.LayoutKey = "X=2;Y=1"
         Me.MI_UD_Thickness.Margin = New System.Windows.Forms.Padding(5)
         Me.MI_UD_Thickness.Max = 100R
         Me.MI_UD_Thickness.Min = 3R
         Me.MI_UD_Thickness.Name = "MI_UD_Thickness"
         Me.MI_UD_Thickness.Options = ""
         Me.MI_UD_Thickness.Size = New System.Drawing.Size(80, 20)
-        Me.MI_UD_Thickness.ST = "MI_UD_Thickness"
+        Me.MI_UD_Thickness.SourceText = "MI_UD_Thickness"
         Me.MI_UD_Thickness.Stellen = -1
         Me.MI_UD_Thickness.Steps = false
-        Me.MI_UD_Thickness.SZ = New System.Drawing.Size(80, 20)
+        Me.MI_UD_Thickness.NominalSize = New System.Drawing.Size(80, 20)
         Me.MI_UD_Thickness.TabIndex = 3800
         Me.MI_UD_Thickness.Tag = ""
         Me.MI_UD_Thickness.Unit = Unit2.Length
@@ -458,14 +458,14 @@ Partial Class dlg_Gehrung
         '
         Me.MI_BTN_OK.PicSpec = "Yes"
         Me.MI_BTN_OK.Align = Alignment.C
-        Me.MI_BTN_OK.CT = "OK"
+        Me.MI_BTN_OK.ConfigText = "OK"
         Me.MI_BTN_OK.Font = New System.Drawing.Font("Segoe UI", 12!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.MI_BTN_OK.Location = New System.Drawing.Point(0, 201)
-        Me.MI_BTN_OK.LYO = "X=1;Y=11;L=2"
+        Me.MI_BTN_OK.LayoutKey = "X=1;Y=11;L=2"
         Me.MI_BTN_OK.Name = "MI_BTN_OK"
         Me.MI_BTN_OK.Size = New System.Drawing.Size(140, 30)
-        Me.MI_BTN_OK.ST = "OK"
-        Me.MI_BTN_OK.SZ = New System.Drawing.Size(140, 30)
+        Me.MI_BTN_OK.SourceText = "OK"
+        Me.MI_BTN_OK.NominalSize = New System.Drawing.Size(140, 30)
         Me.MI_BTN_OK.TabIndex = 31
         Me.MI_BTN_OK.TabStop = false
         Me.MI_BTN_OK.Tag = ""
@@ -474,14 +474,14 @@ Partial Class dlg_Gehrung
         '
         Me.MI_BTN_Delete.PicSpec = "No"
         Me.MI_BTN_Delete.Align = Alignment.C
-        Me.MI_BTN_Delete.CT = "Delete"
+        Me.MI_BTN_Delete.ConfigText = "Delete"
         Me.MI_BTN_Delete.Font = New System.Drawing.Font("Segoe UI", 12!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.MI_BTN_Delete.Location = New System.Drawing.Point(0, 171)
-        Me.MI_BTN_Delete.LYO = "X=1;Y=10;L=2"
+        Me.MI_BTN_Delete.LayoutKey = "X=1;Y=10;L=2"
         Me.MI_BTN_Delete.Name = "MI_BTN_Delete"
         Me.MI_BTN_Delete.Size = New System.Drawing.Size(140, 30)
-        Me.MI_BTN_Delete.ST = "MI_BTN_Delete"
-        Me.MI_BTN_Delete.SZ = New System.Drawing.Size(140, 30)
+        Me.MI_BTN_Delete.SourceText = "MI_BTN_Delete"
+        Me.MI_BTN_Delete.NominalSize = New System.Drawing.Size(140, 30)
         Me.MI_BTN_Delete.TabIndex = 18
         Me.MI_BTN_Delete.TabStop = false
         Me.MI_BTN_Delete.Tag = ""
@@ -490,22 +490,22 @@ Partial Class dlg_Gehrung
         '
         Me.HiddenSpinner.Auto = false
         Me.HiddenSpinner.BackColor = System.Drawing.Color.White
-        Me.HiddenSpinner.CT = ""
+        Me.HiddenSpinner.ConfigText = ""
         Me.HiddenSpinner.Custom_Format = ""
         Me.HiddenSpinner.DefaultValue = 0R
         Me.HiddenSpinner.Inc = -1R
         Me.HiddenSpinner.Location = New System.Drawing.Point(329, 134)
-        Me.HiddenSpinner.LYO = ""
+        Me.HiddenSpinner.LayoutKey = ""
         Me.HiddenSpinner.Margin = New System.Windows.Forms.Padding(5)
         Me.HiddenSpinner.Max = 1.7976931348623157E+308R
         Me.HiddenSpinner.Min = 0R
         Me.HiddenSpinner.Name = "_UD1"
         Me.HiddenSpinner.Options = ""
         Me.HiddenSpinner.Size = New System.Drawing.Size(1, 1)
-        Me.HiddenSpinner.ST = ""
+        Me.HiddenSpinner.SourceText = ""
         Me.HiddenSpinner.Stellen = -1
         Me.HiddenSpinner.Steps = true
-        Me.HiddenSpinner.SZ = New System.Drawing.Size(1, 1)
+        Me.HiddenSpinner.NominalSize = New System.Drawing.Size(1, 1)
         Me.HiddenSpinner.TabIndex = 4
         Me.HiddenSpinner.Tag = ""
         Me.HiddenSpinner.Unit = Unit2.None

@@ -105,10 +105,10 @@ Public Class dlg_Gehrung
 
     Private Sub Update_Layout()
 
-        Grid_Layout(MainPanel, "RS", Nothing)
+        ControlFields.Grid_Layout(MainPanel, "RS", Nothing)
 
-        U(MainPanel, 0, 0, -1, -1, TriState.UseDefault, TriState.UseDefault, Nothing, Nothing, "NONE")
-        Adjust_ClientSize(Me, False)
+        ControlFields.U(MainPanel, 0, 0, -1, -1, TriState.UseDefault, TriState.UseDefault, Nothing, Nothing, "NONE")
+        ControlFields.Adjust_ClientSize(Me, False)
     End Sub
 
 

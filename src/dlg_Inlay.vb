@@ -1,3 +1,4 @@
+Imports Calleza.ControlFields
 Namespace Calleza
 Public Class dlg_Inlay
 
@@ -121,7 +122,7 @@ Public Class dlg_Inlay
 
         ' The area is taken from the positive drawing before it is replaced, since the next line
         ' discards it.
-        P_Ref = DXF.Bereich.Mitte
+        Transform.P_Ref = DXF.Bereich.Mitte
         DXF = New DxfDrawing(Nothing)
 
         For Each o As MachiningItem In OBJ.Items.Where(Function(F) F.Kind = SelectionKind.Carve)
@@ -143,7 +144,7 @@ Public Class dlg_Inlay
         DXF.Tidy_Up(True, True)
 
         ' Set after the border is added, so it refers to the enlarged area.
-        Nullpunkt = DXF.Bereich.MI
+        Nullpunkt = DXF.Bereich.MinPoint
 
         TLS.Tool = IL_LST_T1.Selected_Tag_S
         mw.MW_LST_Tools.Refresh()
@@ -193,7 +194,7 @@ Public Class dlg_Inlay
     Private Sub Update_Layout()
 
         Grid_Layout(IL_PNL_1, "RS", Nothing)
-        IL_PNL_1.U(0, 0, -1, -1, TriState.UseDefault, TriState.UseDefault, Nothing, Nothing, "NONE")
+        ControlFields.U(IL_PNL_1, 0, 0, -1, -1, TriState.UseDefault, TriState.UseDefault, Nothing, Nothing, "NONE")
 
         Adjust_ClientSize(Me, False)
 

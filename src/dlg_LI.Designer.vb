@@ -48,14 +48,14 @@ Partial Class dlg_LI
         '
         Me.btn_OK.PicSpec = "yes"
         Me.btn_OK.Align = Calleza.Alignment.C
-        Me.btn_OK.CT = "OK"
+        Me.btn_OK.ConfigText = "OK"
         Me.btn_OK.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.btn_OK.Location = New System.Drawing.Point(0, 250)
-        Me.btn_OK.LYO = "X=1;Y=11;L=3"
+        Me.btn_OK.LayoutKey = "X=1;Y=11;L=3"
         Me.btn_OK.Name = "btn_OK"
         Me.btn_OK.Size = New System.Drawing.Size(200, 30)
-        Me.btn_OK.ST = "OK"
-        Me.btn_OK.SZ = New System.Drawing.Size(200, 30)
+        Me.btn_OK.SourceText = "OK"
+        Me.btn_OK.NominalSize = New System.Drawing.Size(200, 30)
         Me.btn_OK.TabIndex = 0
         Me.btn_OK.TabStop = False
         Me.btn_OK.Tag = ""
@@ -81,18 +81,18 @@ Partial Class dlg_LI
         'lst_Overview
         '
         Me.lst_Overview.BackColor = System.Drawing.Color.White
-        Me.lst_Overview.CT = "Overview"
+        Me.lst_Overview.ConfigText = "Overview"
         Me.lst_Overview.ForeColor = System.Drawing.Color.Black
         Me.lst_Overview.Has_Header = False
         Me.lst_Overview.Leftalign = False
         Me.lst_Overview.Linecount = 12
         Me.lst_Overview.Location = New System.Drawing.Point(0, 150)
-        Me.lst_Overview.LYO = "X=1;Y=7;L=3"
+        Me.lst_Overview.LayoutKey = "X=1;Y=7;L=3"
         Me.lst_Overview.Name = "lst_Overview"
-        Me.lst_Overview.OPS = ""
+        Me.lst_Overview.Options = ""
         Me.lst_Overview.Size = New System.Drawing.Size(200, 20)
-        Me.lst_Overview.ST = "LI_LST_Overview"
-        Me.lst_Overview.SZ = New System.Drawing.Size(400, 20)
+        Me.lst_Overview.SourceText = "LI_LST_Overview"
+        Me.lst_Overview.NominalSize = New System.Drawing.Size(400, 20)
         Me.lst_Overview.TabIndex = 0
         Me.lst_Overview.Tag = ""
         '
@@ -100,14 +100,14 @@ Partial Class dlg_LI
         '
         Me.btn_Enable.PicSpec = "play"
         Me.btn_Enable.Align = Calleza.Alignment.C
-        Me.btn_Enable.CT = "Enable"
+        Me.btn_Enable.ConfigText = "Enable"
         Me.btn_Enable.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.btn_Enable.Location = New System.Drawing.Point(0, 190)
-        Me.btn_Enable.LYO = "X=1;Y=9;L=3"
+        Me.btn_Enable.LayoutKey = "X=1;Y=9;L=3"
         Me.btn_Enable.Name = "btn_Enable"
         Me.btn_Enable.Size = New System.Drawing.Size(200, 30)
-        Me.btn_Enable.ST = "LI_BTN_Enable"
-        Me.btn_Enable.SZ = New System.Drawing.Size(200, 30)
+        Me.btn_Enable.SourceText = "LI_BTN_Enable"
+        Me.btn_Enable.NominalSize = New System.Drawing.Size(200, 30)
         Me.btn_Enable.TabIndex = 0
         Me.btn_Enable.TabStop = False
         Me.btn_Enable.Tag = ""
@@ -116,14 +116,14 @@ Partial Class dlg_LI
         '
         Me.btn_Disable.PicSpec = "pause"
         Me.btn_Disable.Align = Calleza.Alignment.C
-        Me.btn_Disable.CT = "Disable"
+        Me.btn_Disable.ConfigText = "Disable"
         Me.btn_Disable.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
         Me.btn_Disable.Location = New System.Drawing.Point(0, 220)
-        Me.btn_Disable.LYO = "X=1;Y=10;L=3"
+        Me.btn_Disable.LayoutKey = "X=1;Y=10;L=3"
         Me.btn_Disable.Name = "btn_Disable"
         Me.btn_Disable.Size = New System.Drawing.Size(200, 30)
-        Me.btn_Disable.ST = "LI_BTN_Disable"
-        Me.btn_Disable.SZ = New System.Drawing.Size(200, 30)
+        Me.btn_Disable.SourceText = "LI_BTN_Disable"
+        Me.btn_Disable.NominalSize = New System.Drawing.Size(200, 30)
         Me.btn_Disable.TabIndex = 0
         Me.btn_Disable.TabStop = False
         Me.btn_Disable.Tag = ""

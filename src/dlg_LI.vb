@@ -3,7 +3,7 @@ Public Class dlg_LI
     Inherits DialogForm
 
     Private Sub Show_Info()
-        Dim id As String = License.Computer_ID()
+        Dim id As String = Lizenz.Rechner_ID()
         ' The selection is read before the list is cleared and rebuilt, then restored afterwards;
         ' with nothing selected, this computer's own ID is reselected.
         Dim selected As String = Me.lst_Overview.Selected_Tag_S()
@@ -12,21 +12,21 @@ Public Class dlg_LI
             selected = id
         End If
 
-        License.Update_Status()
+        Lizenz.Lizenz_Abrufen()
 
         Me.lbl_ID_Value.Set_TXT_and_C(id, Color_Blau)
-        Me.lbl_Status_Value.Set_TXT_and_C(License.Is_Active(id).SelectText(Ü(Str_Gen.Decode(New Integer() {233, 272, 672, 21, 145, 295, 350, 416, 760})), Ü(Str_Gen.Decode(New Integer() {233, 272, 672, 1006, 650, 732, 112, 287, 732, 815, 857}))), License.Is_Active(id).SelectColor(Color_Blau, Color.Gray))
+        Me.lbl_Status_Value.Set_TXT_and_C(Lizenz.Ist_Aktiv(id).SelectText(Ü(Str_Gen.Decode(New Integer() {233, 272, 672, 21, 145, 295, 350, 416, 760})), Ü(Str_Gen.Decode(New Integer() {233, 272, 672, 1006, 650, 732, 112, 287, 732, 815, 857}))), Lizenz.Ist_Aktiv(id).SelectColor(Color_Blau, Color.Gray))
 
         ' A restricted licence overrides the active text and shows it in gray.
-        If License.Is_Restricted() AndAlso License.Is_Active(id) Then
+        If Lizenz.Abgelaufen() AndAlso Lizenz.Ist_Aktiv(id) Then
             Me.lbl_Status_Value.Set_TXT_and_C(Ü(Str_Gen.Decode(New Integer() {233, 272, 672, 693, 717, 899, 1013, 41, 117, 214, 343})), Color.Gray)
         End If
 
-        Me.lbl_Name_Value.Set_TXT_and_C(License.Computer_Name(id).Alt(My.Computer.Name), Color_Blau)
+        Me.lbl_Name_Value.Set_TXT_and_C(Lizenz.Rechnername(id).Alt(My.Computer.Name), Color_Blau)
         ' Turns red once the limit is reached, e.g. 3 used of 3 is red, 2 of 3 is blue.
-        Me.lbl_Users_Value.Set_TXT_and_C(Ü(Str_Gen.Decode(New Integer() {233, 272, 672, 885, 443, 797, 857}), CStr(License.Used_Count()), CStr(License.Data.Max_Count)), (License.Used_Count() < License.Data.Max_Count).SelectColor(Color_Blau, Color_Rot))
+        Me.lbl_Users_Value.Set_TXT_and_C(Ü(Str_Gen.Decode(New Integer() {233, 272, 672, 885, 443, 797, 857}), CStr(Lizenz.Anzahl_Aktiv()), CStr(Lizenz.Lizenz.Anz_Liznr)), (Lizenz.Anzahl_Aktiv() < Lizenz.Lizenz.Anz_Liznr).SelectColor(Color_Blau, Color_Rot))
         ' Turns red once the free-update date has passed.
-        Me.lbl_Updates_Value.Set_TXT_and_C(License.Updates_Until_Text(), (License.Updates_Until() >= Now).SelectColor(Color_Blau, Color_Rot))
+        Me.lbl_Updates_Value.Set_TXT_and_C(Lizenz.Lizenzende_Str(), (Lizenz.Lizenzende() >= Now).SelectColor(Color_Blau, Color_Rot))
 
         With Me.lst_Overview
             Dim found As Boolean = False
@@ -36,12 +36,12 @@ Public Class dlg_LI
                      New String() {Str_Gen.Decode(New Integer() {439, 628, 814, 864, 917, 18, 214, 416, 584, 880, 232}),
                                    Str_Gen.Decode(New Integer() {439, 628, 814, 864, 917, 18, 214, 416, 584, 642, 763, 855, 970}),
                                    Str_Gen.Decode(New Integer() {75, 244, 907, 118, 287, 443})}, 0, "", Nothing, 0, Nothing, "Consolas", False, True)
-            For Each entry As KeyValuePair(Of String, UserSetting) In License.Data.Computers
-                Dim state As String = entry.Value.Active.SelectText(Ü(Str_Gen.Decode(New Integer() {233, 272, 672, 21, 145, 295, 350, 416, 760})), Ü(Str_Gen.Decode(New Integer() {233, 272, 672, 1006, 650, 732, 112, 287, 732, 815, 857})))
-                If entry.Value.Locked Then
+            For Each entry As KeyValuePair(Of String, Lizenzplatz) In Lizenz.Lizenz.Lizenzableitungen
+                Dim state As String = entry.Value.Aktiv.SelectText(Ü(Str_Gen.Decode(New Integer() {233, 272, 672, 21, 145, 295, 350, 416, 760})), Ü(Str_Gen.Decode(New Integer() {233, 272, 672, 1006, 650, 732, 112, 287, 732, 815, 857})))
+                If entry.Value.Gesperrt Then
                     state = Str_Gen.Decode(New Integer() {123, 133, 378, 30, 272, 811, 247, 314, 569, 578, 692, 724, 732, 986, 443, 760, 763, 848, 30, 52})
                 End If
-                Dim rowColor As Color = entry.Value.Active.SelectColor(Color.Black, Color.Gray)
+                Dim rowColor As Color = entry.Value.Aktiv.SelectColor(Color.Black, Color.Gray)
                 ' This computer's row is always blue, whatever its active state.
                 If Gleich(entry.Key, id) Then
                     rowColor = Color_Blau
@@ -61,20 +61,20 @@ Public Class dlg_LI
 
         Me.lst_Overview.Set_Tag_S(selected, False)
 
-        Me.edt_Mail.Text = License.Data.Mail
+        Me.edt_Mail.Text = Lizenz.Mail
     End Sub
 
     Private Sub _C(e As eInfo) Handles btn_OK.Changed, btn_Enable.Changed, btn_Disable.Changed, lst_Overview.Changed
         Select Case e.ContentType
             Case Str_Gen.Decode(New Integer() {56, 203, 578, 658, 732, 815})
-                License.Enable(Me.lst_Overview.Get_Tag_S())
+                Lizenz.Freischalten(Me.lst_Overview.Get_Tag_S())
             Case Str_Gen.Decode(New Integer() {533, 650, 732, 112, 287, 732, 815})
-                License.Disable(Me.lst_Overview.Get_Tag_S())
+                Lizenz.Deaktivieren(Me.lst_Overview.Get_Tag_S())
             Case Str_Gen.Decode(New Integer() {123, 196, 323, 416, 804, 993, 132, 267})
                 ' Column 1 holds the computer name; only edits there rename, and other list events
                 ' return without a refresh.
                 If e.Spalte = 1 AndAlso e.EVNT = UiEvent.Edit Then
-                    License.Rename(e.Tag_S, e.TXT)
+                    Lizenz.Name_Setzen(e.Tag_S, e.TXT)
                 Else
                     Exit Sub
                 End If
@@ -99,11 +99,11 @@ Public Class dlg_LI
             Dim mail As String = Me.edt_Mail.Text
 
             If mail = "" Then
-                mail = Input_Box.Ask(Str_Gen.Decode(New Integer() {158, 326, 332, 634, 907, 1006, 250, 379, 535, 598, 795, 864}), "", Nothing)
+                mail = Dialogs.Ask_Text(Str_Gen.Decode(New Integer() {158, 326, 332, 634, 907, 1006, 250, 379, 535, 598, 795, 864}), "", Nothing)
             End If
 
-            If mail <> License.Data.Mail Then
-                License.Set_Mail(mail)
+            If mail <> Lizenz.Mail Then
+                Lizenz.Set_Mail(mail)
             End If
         End If
     End Sub

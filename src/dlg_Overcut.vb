@@ -98,15 +98,15 @@ Public Class dlg_Overcut
         For Each I As MachiningItem In OBJ.SEL_Items.Where(Function(x) x.Automatisch_Freifräsbar)
             ' Cache the contour once, after merging colinear segments; the first call sets K1_Copy
             ' and later runs only read it.
-            If I.K1_Copy.C = 0 Then
+            If I.K1_Copy.Count = 0 Then
                 I.MainContour.Kill_Colinearity(1)
                 I.K1_Copy = I.MainContour.Copy(False, False)
             End If
 
-            For XI As Integer = 0 To I.K1_Copy.C - 1
+            For XI As Integer = 0 To I.K1_Copy.Count - 1
                 ' Only corners between 88 and 92 degrees count; both edges meeting there are
                 ' tallied, rounded to 0.1.
-                If I_Range(180 - I.K1_Copy.Liwi(XI) * (I.Kind = SelectionKind.Hole).SelectInt(-1, 1), 88, 92) Then
+                If I_Range(180 - I.K1_Copy.TurnAngle(XI) * (I.Kind = SelectionKind.Hole).SelectInt(-1, 1), 88, 92) Then
                     For DX As Integer = -1 To 0
                         EL = Runden(L2D(I.K1_Copy.Line_Old(XI + DX)), 0.1)
                         If LD.ContainsKey(EL) Then LD(EL) += 1 Else LD.Add(EL, 1)
@@ -143,10 +143,10 @@ Public Class dlg_Overcut
 
             ' Restore the contour from the cached copy so repeated previews always start from the
             ' same geometry instead of building on the last run.
-            If I.K1_Copy.C > 0 Then I.MainContour = I.K1_Copy.Copy(False, False)
+            If I.K1_Copy.Count > 0 Then I.MainContour = I.K1_Copy.Copy(False, False)
             I.Freifräspunkte.Clear()
-            For XI As Integer = 0 To I.MainContour.C - 1
-                WI = 180 - I.MainContour.Liwi(XI) * (I.Kind = SelectionKind.Hole).SelectInt(-1, 1)
+            For XI As Integer = 0 To I.MainContour.Count - 1
+                WI = 180 - I.MainContour.TurnAngle(XI) * (I.Kind = SelectionKind.Hole).SelectInt(-1, 1)
                 If I_Range(WI, WIMIN, WIMAX) Then
                     Dim DL As _Linie.Segment2 = I.MainContour.Line_Vor(XI)
                     Dim DL2 As _Linie.Segment2 = I.MainContour.Line_Nach(XI)
@@ -161,7 +161,7 @@ Public Class dlg_Overcut
                         ' Innen is set.
                         If Not (erlaubt = False OrElse Innen) Then Continue For
 
-                        Dim DL3 As _Linie.Segment2 = New _Linie.Segment2(I.MainContour.GP(XI), I.MainContour.GP(XI + PA))
+                        Dim DL3 As _Linie.Segment2 = New _Linie.Segment2(I.MainContour.PointAt(XI), I.MainContour.PointAt(XI + PA))
                         If I.Kind <> SelectionKind.Part Then Continue For
                         Dim DIX As Double = L2D(DL3)
                         ' The neighbouring segment must be longer than TL/2 and shorter than TL to
@@ -172,12 +172,12 @@ Public Class dlg_Overcut
                         Dim PP As Integer = XI + PA
                         Dim PE = XI + (I.MainContour.CNT - 2) * PA
                         For F As Integer = PP To PE Step PA
-                            Dim DL4 = New _Linie.Segment2(I.MainContour.GP(F), I.MainContour.GP(F + PA))
+                            Dim DL4 = New _Linie.Segment2(I.MainContour.PointAt(F), I.MainContour.PointAt(F + PA))
                             SU += L2D(DL4)
-                            If L2D(DL4) > TL / 2 AndAlso I_Tol_ABS(Abs(Winkeldifferenz(DL4, DL3)), 90, 1) Then
+                            If L2D(DL4) > TL / 2 AndAlso I_Tol_ABS(mathematik.Abs(Winkeldifferenz(DL4, DL3)), 90, 1) Then
                                 ' Extend DL3 to meet a roughly perpendicular edge; the corner is
                                 ' allowed when that extended length equals TL within 0.01.
-                                DL3.End = Geradenschnitt(DL4, DL3)
+                                DL3.End = _Linie.Geradenschnitt(DL4, DL3)
                                 If I_Tol_ABS(L2D(DL3), TL, 0.01) Then erlaubt = True : add = True : Exit For
                             End If
                             ' Stop searching once more than 1.5 × TL of contour has been walked.
@@ -187,7 +187,7 @@ Public Class dlg_Overcut
 
                     If erlaubt Then
 
-                        If Preview Then Markierpunkte.Add(I.MainContour.GP(XI))
+                        If Preview Then Markierpunkte.Add(I.MainContour.PointAt(XI))
 
                         If Außen OrElse (Innen AndAlso I_Tol_ABS(WI, 90, 1) AndAlso (HasCorrectLengths OrElse add)) Then
                             ' For non-parts DL becomes the longer of the two edges, then is
@@ -200,7 +200,7 @@ Public Class dlg_Overcut
 
                             I.Freifräspunkte.Add(Change_Z(Change_R(Interp_P2D(DL, L2D(DL) + TR), XI), 1))
                         Else
-                            I.Freifräspunkte.Add(Change_Z(Change_R(I.MainContour.GP(XI), XI), 0))
+                            I.Freifräspunkte.Add(Change_Z(Change_R(I.MainContour.PointAt(XI), XI), 0))
                         End If
                     End If
                 End If

@@ -30,13 +30,13 @@ Partial Class dlg_Test
         'TestPicture
         '
         Me.TestPicture.BackColor = System.Drawing.Color.White
-        Me.TestPicture.CT = ""
+        Me.TestPicture.ConfigText = ""
         Me.TestPicture.Location = New System.Drawing.Point(12, 12)
-        Me.TestPicture.LYO = ""
+        Me.TestPicture.LayoutKey = ""
         Me.TestPicture.Name = "TST_Pic"
         Me.TestPicture.Size = New System.Drawing.Size(600, 1000)
-        Me.TestPicture.ST = ""
-        Me.TestPicture.SZ = New System.Drawing.Size(600, 1000)
+        Me.TestPicture.SourceText = ""
+        Me.TestPicture.NominalSize = New System.Drawing.Size(600, 1000)
         Me.TestPicture.TabIndex = 1
         Me.TestPicture.TabStop = False
         '

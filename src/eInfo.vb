@@ -48,9 +48,9 @@ Public Class eInfo
     End Sub
 
     Sub New(O As Object, Optional V As Double = 0, Optional V_Old As Double = 0, Optional TXT As String = "")
-        ' O is late bound, so it must expose Name, CT and ST members or this call fails at run
+        ' O is late bound, so it must expose Name, ConfigText and SourceText members or this call fails at run
         ' time.
-        Me.New(O, O.Name, O.CT, O.ST, V, V_Old, TXT)
+        Me.New(O, O.Name, O.ConfigText, O.SourceText, V, V_Old, TXT)
     End Sub
 
     Sub New(O As Object, EVNT As UiEvent)

@@ -1,7 +1,6 @@
 Option Strict Off
 
 Imports System.Drawing.Imaging
-Imports System.Drawing.Bitmap
 Imports Microsoft.VisualBasic.ControlChars
 
 

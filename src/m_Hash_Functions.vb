@@ -8,7 +8,7 @@ Module m_Hash_Functions
     ''' </summary>
     Public Function H_Screens() As String
         Dim H As New HashBuilder
-        For Each Scr As Screen In Screen.AllScreens
+        For Each Scr As Screen In System.Windows.Forms.Screen.AllScreens
             H.H(Version.CNC_Mode())
             H.H(Scr.DeviceName)
             H.H(Scr.Bounds)

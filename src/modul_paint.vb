@@ -202,7 +202,7 @@ Module modul_paint
 
         ' While panning, only the cached bitmap is drawn at an offset. Details, hints and overlays
         ' are skipped until the shift is cleared.
-        If Not Screen.Shift.Null Then 'Shift  --> Verschieben.
+        If Not _Punkt.Null(Screen.Shift) Then 'Shift  --> Verschieben.
           E.DrawImage(BMP_Komplett, CInt(-Screen.Shift.X), CInt(-Screen.Shift.Y))
         Else
           'Nur Komplett neuzeichnen, wenn nötig, sonst reicht nur drüberzeichnen
@@ -356,19 +356,19 @@ Module modul_paint
         If .IS_Empty = False Then
           Dim MI As New PointF(WorldXToScreenFloat(.MinPoint.X), WorldYToScreenFloat(.MinPoint.Y) + C)
           Dim MA As New PointF(WorldXToScreenFloat(.MaxPoint.X), MI.Y)
-          Dim MN As New PointF((MI.X + MA.X) / 2, MI.Y + Font_MLB.Height * 0.2)
+          Dim MN As New PointF((MI.X + MA.X) / 2, MI.Y + ControlFields.Font_MLB.Height * 0.2)
           Draw_Arrowline_US(G, MI, MA, P, True, True)
           G.DrawLine(Pen_Dashed_Gray, MI, New PointF(MI.X, WorldYToScreenFloat(.MaxPoint.Y)))
           G.DrawLine(Pen_Dashed_Gray, MA, New PointF(MA.X, WorldYToScreenFloat(.MaxPoint.Y)))
-          G.DrawString(D2S(.Width, Length_Calleza, "", True, -1, False, False, ""), Font_MLB, Brushes.Black, MN, Zentriert)
+          G.DrawString(D2S(.Width, Length_Calleza, "", True, -1, False, False, ""), ControlFields.Font_MLB, Brushes.Black, MN, Zentriert)
 
           MI = New PointF(WorldXToScreenFloat(.MinPoint.X) - C, WorldYToScreenFloat(.MinPoint.Y))
           MA = New PointF(MI.X, WorldYToScreenFloat(.MaxPoint.Y))
-          MN = New PointF(MI.X - Font_MLB.Height * 1.2, (MI.Y + MA.Y) / 2)
+          MN = New PointF(MI.X - ControlFields.Font_MLB.Height * 1.2, (MI.Y + MA.Y) / 2)
           Draw_Arrowline_US(G, MI, MA, P, True, True)
           G.DrawLine(Pen_Dashed_Gray, MI, New PointF(WorldXToScreenFloat(.MaxPoint.X), MI.Y))
           G.DrawLine(Pen_Dashed_Gray, MA, New PointF(WorldXToScreenFloat(.MaxPoint.X), MA.Y))
-          G.DrawString(D2S(.Height, Length_Calleza, "", True, -1, False, False, ""), Font_MLB, Brushes.Black, MN, Zentriert_90)
+          G.DrawString(D2S(.Height, Length_Calleza, "", True, -1, False, False, ""), ControlFields.Font_MLB, Brushes.Black, MN, Zentriert_90)
         End If
       End With
     End If
@@ -403,7 +403,7 @@ Module modul_paint
     For I As Integer = 0 To Bis
       S &= TXT(I) & D2S(D(I), Unit2.Length, "", True, -1, False, False, "").PadLeft(L, " ") & vbNewLine
     Next
-    Draw_Str(G, Q, S, Font_MLB, Brushes.Black, Str_Align_R, New _Punkt.Point4D(-5, 0, 0, 0))
+    Draw_Str(G, Q, S, ControlFields.Font_MLB, Brushes.Black, Str_Align_R, New _Punkt.Point4D(-5, 0, 0, 0))
   End Sub
 
   Public Sub Paint_Arbeitsbereich(G As Graphics)
@@ -452,7 +452,7 @@ Module modul_paint
   Public Function Drill_Paint_Radius(Tiefe As Double, T As String) As Double
     ' Double.MinValue means no depth, which gives the full tool radius. Tools under 180 degrees
     ' use the radius at that depth, never more than the tool radius.
-    If Tiefe <> Double.MinValue AndAlso TLS.GV(ToolProperty.Angle, T) < 180 Then
+    If Tiefe <> Double.MinValue AndAlso TLS.GetValueByName(ToolProperty.Angle, T) < 180 Then
       Return Tool_Wrapper.T_Z2R(T, Tiefe).Min(Tool_Wrapper.T_R(T))
     Else
       Return Tool_Wrapper.T_R(T)
@@ -565,7 +565,7 @@ Module modul_paint
   Public Sub Paint_Carve(G As Graphics, I As MachiningItem, Dick As Boolean)
     ' Carves smaller than 6 px on screen or off screen are skipped, as is everything once the
     ' paint budget is exceeded.
-    If IsBoundsOnScreen(I.OffsetContour.Bereich) = False OrElse (I.OffsetContour.Bereich.Diagonal.VEC_LXY + I.OffsetContour.First.R) * Screen.ZoomLevel < 6 Then Exit Sub
+    If IsBoundsOnScreen(I.OffsetContour.Bereich) = False OrElse (_Punkt.VEC_LXY(I.OffsetContour.Bereich.Diagonal) + I.OffsetContour.First.R) * Screen.ZoomLevel < 6 Then Exit Sub
     If P_Timeout() Then Exit Sub
     Dim TR As Double = Tool_Wrapper.T_Tip_Dia(I.ToolRough) / 2
     ' A step of 20 / ZoomLevel world units is about 20 screen pixels at any zoom.
@@ -586,7 +586,7 @@ Module modul_paint
   End Sub
 
   Public Sub Paint_Carve_Centerline(G As Graphics, I As MachiningItem)
-    If IsBoundsOnScreen(I.OffsetContour.Bereich) = False OrElse (I.OffsetContour.Bereich.Diagonal.VEC_LXY + I.OffsetContour.First.R) * Screen.ZoomLevel < 6 Then Exit Sub
+    If IsBoundsOnScreen(I.OffsetContour.Bereich) = False OrElse (_Punkt.VEC_LXY(I.OffsetContour.Bereich.Diagonal) + I.OffsetContour.First.R) * Screen.ZoomLevel < 6 Then Exit Sub
     If P_Timeout() Then Exit Sub
     Dim PE As New Pen(Color.DimGray, 4)
     If I.OffsetContour.Tag_I = 1 Then PE = New Pen(Color.LightGray, 4)
@@ -676,7 +676,7 @@ Module modul_paint
         If It.Has_Anfahrpunkt Then Draw_L(G, It.Anfahrpunkt.First, It.RoughSegments(0).First, Create_Pen(It, True, False), False)
         ' AndAlso binds tighter than OrElse: the arrow is drawn for non-engravings with tabs, or
         ' for engravings with a start point.
-        If It.Kind <> SelectionKind.Engraving AndAlso It.ConnectionTabs.C > 0 OrElse It.Kind = SelectionKind.Engraving AndAlso It.Has_Startpunkt Then Draw_Pfeil(G, It.RoughSegments(0).First, It.RoughSegments(0).Startrichtung, Tool_Wrapper.T_D(It.ToolRough), Brushes.Gray)
+        If It.Kind <> SelectionKind.Engraving AndAlso It.ConnectionTabs.Count > 0 OrElse It.Kind = SelectionKind.Engraving AndAlso It.Has_Startpunkt Then Draw_Pfeil(G, It.RoughSegments(0).First, It.RoughSegments(0).Startrichtung, Tool_Wrapper.T_D(It.ToolRough), Brushes.Gray)
         If It.Has_Anfahrpunkt Then Fill_KZ(G, It.Anfahrpunkt.First, Tool_Wrapper.T_R(It.ToolRough), Brushes.Gray, 0)
         It.MainContour.Paint(G, Pens.Black, It.Kind.IsInArray(SelectionKind.Part, SelectionKind.Hole))
 
@@ -699,7 +699,7 @@ Module modul_paint
         ' circle instead.
         If OI.OffsetContour.Count = 1 OrElse OI.MainContour.Count = 1 Then
           If OI.Kind <> SelectionKind.Circular_Pocket Then
-            Draw_Str(G, OI.Startpunkt, S, Font_LB, Brushes.Crimson, Zentriert_Mittig, Nothing)
+            Draw_Str(G, OI.Startpunkt, S, ControlFields.Font_LB, Brushes.Crimson, Zentriert_Mittig, Nothing)
             Continue For
           End If
         End If
@@ -710,7 +710,7 @@ Module modul_paint
         ' the length.
         Dim C As Integer = SCR_Dist(LT) / 500
         For I As Integer = 0 To C
-          Draw_Str(G, K.Interpolationspunkt_Absolut(I / (C + 1) * LT), S, Font_LB, OI.Highlight.SelectBrush(Brushes.LimeGreen, Brushes.Crimson), Zentriert_Mittig, Nothing)
+          Draw_Str(G, K.Interpolationspunkt_Absolut(I / (C + 1) * LT), S, ControlFields.Font_LB, OI.Highlight.SelectBrush(Brushes.LimeGreen, Brushes.Crimson), Zentriert_Mittig, Nothing)
         Next
       End If
     Next

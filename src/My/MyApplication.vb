@@ -31,20 +31,20 @@ Namespace My
 
             UNDO_CLR()
 
-            AppPaths.Instance.V12_Update_Copy()
+            AppPaths.Files.V12_Update_Copy()
 
             CAMX = New c_CAM
 
-            Standards.OS(CStr(AppPaths.Instance.OS_Active()), True)
+            Standards.OS(CStr(AppPaths.Files.ModeDir()), True)
 
             Setup_CAM("", True, My.Resources.CAM_Base_Config)
-            Setup_CAM(AppPaths.Instance.profiles_CAM_Start, True, "")
+            Setup_CAM(AppPaths.Files.CAM_Path, True, "")
 
             State_CAM(True)
 
-            CncMachine.OS_Settings(AppPaths.Instance.OS_CNC, True, "", "")
+            CncMachine.OS_Settings(AppPaths.Files.CNC_Working, True, "", "")
 
-            CncMachine.OS_State(AppPaths.Instance.OS_CNC_SState, True)
+            CncMachine.OS_State(AppPaths.Files.CNC_Current_Settings, True)
 
             EH = New c_Units
             PP = New PostProcessor
@@ -69,7 +69,7 @@ Namespace My
 
             ' The error report dialog is reached only when Newest_Update matches the running
             ' version.
-            If Newest_Update() <> Calleza.Version.Current Then
+            If Newest_Update() <> Calleza.Version.Number Then
                 MsgBox("Ein Fehler ist aufgetreten :-(" & vbCrLf &
                        "Schaue auf meiner Homepage ob es eine neue Version gibt, eventuell ist das Problem schon behoben." & vbCrLf &
                        "Exception: " & e.Exception.Message & vbCrLf & vbCrLf &
