@@ -160,7 +160,7 @@ Public Function SelectOption(ByVal B As Boolean, ByVal T As Contour2, ByVal F As
 End Function
 
 
-Public Function SelectObject(ByVal B As Boolean, ByVal T As Object, ByVal F As Object) As Object
+<Runtime.CompilerServices.Extension> Public Function SelectObject(ByVal B As Boolean, ByVal T As Object, ByVal F As Object) As Object
 
     If B Then Return T Else Return F
 

@@ -131,7 +131,7 @@ Partial Public Class CncController
             ' Ramp_Jump_Near also changes this step, as it is the same constant used for the
             ' approach distance.
             Do While T.Pre_Dec(Ramp_Jump_Near) > 0
-                CNC_MSG(MSG, {Format(T, "0.0s")}, ResetState.Manual)
+                CNC_MSG(MSG, {Microsoft.VisualBasic.Format(T, "0.0s")}, ResetState.Manual)
                 CMD_Wait_ms(100)
                 If HOTK_Re_Pressed("CNC_START", L) Then EscapePressed = True
                 If Not Game_Pad Is Nothing AndAlso Game_Pad.Start_BTN_Pressed Then EscapePressed = True
@@ -527,7 +527,7 @@ Partial Public Class CncController
 
         If Read Then
             Dim T1 As String = Byte_Extensions.TO_HEX(EEProm, 510, 511)
-            Dim T2 As String = Format(CHKA, "X2") & Format(CHK, "X2")
+            Dim T2 As String = Microsoft.VisualBasic.Format(CHKA, "X2") & Microsoft.VisualBasic.Format(CHK, "X2")
             EepromCheckStatus = SelectText(T1 = T2, "[b][green]OK...[]", "[br]Checksum wrong![]")
             Debugging.Write("Checksum: " & T1 & " vs " & T2 & ": " & SelectText(T1 = T2, "OK", "WRONG!"))
             Return T1 = T2

@@ -43,6 +43,8 @@ Namespace Calleza
             Try
                 CNC_MSG_CLR("", ResetState.All)
                 Active = False
+                ' A new connection ends an earlier shutdown, which had silenced the status timer.
+                _Shutdown = False
                 Dim Retry As Boolean = True
                 ' In a single-line If everything after Else belongs to Else. So a disabled
                 ' controller blinks, shows the message and exits before the port is opened.

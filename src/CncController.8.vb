@@ -512,23 +512,23 @@ Prog_End:
     ''' relative to Pos, the work position.
     ''' </summary>
     Sub MoveAbsolute(Optional X As Double = Double.MinValue, Optional Y As Double = Double.MinValue, Optional Z As Double = Double.MinValue, Optional F As Double = -1, Optional IG_LIM As Boolean = False, Optional IG_SNS As Boolean = False, Optional INV_IN As Integer = -1)
-        MoveAbsoluteSteps(SelectInt(X = Double.MinValue, Integer.MinValue, MM2S(X, Axis.AxisX)),
-             SelectInt(Y = Double.MinValue, Integer.MinValue, MM2S(Y, Axis.AxisY)),
-             SelectInt(Z = Double.MinValue, Integer.MinValue, MM2S(Z, Axis.AxisZ)), F, IG_LIM, IG_SNS, INV_IN)
+        MoveAbsoluteSteps(If(X = Double.MinValue, Integer.MinValue, MM2S(X, Axis.AxisX)),
+             If(Y = Double.MinValue, Integer.MinValue, MM2S(Y, Axis.AxisY)),
+             If(Z = Double.MinValue, Integer.MinValue, MM2S(Z, Axis.AxisZ)), F, IG_LIM, IG_SNS, INV_IN)
     End Sub
     Sub MoveAbsoluteSteps(Optional X As Integer = Integer.MinValue, Optional Y As Integer = Integer.MinValue, Optional Z As Integer = Integer.MinValue, Optional F As Double = -1, Optional IG_LIM As Boolean = False, Optional IG_SNS As Boolean = False, Optional INV_IN As Integer = -1)
-        MoveRelative(SelectInt(X = Integer.MinValue, 0, X - Pos.X),
-            SelectInt(Y = Integer.MinValue, 0, Y - Pos.Y),
-            SelectInt(Z = Integer.MinValue, 0, Z - Pos.Z), F, IG_LIM, IG_SNS, INV_IN, False, False, True)
+        MoveRelative(If(X = Integer.MinValue, 0, X - Pos.X),
+            If(Y = Integer.MinValue, 0, Y - Pos.Y),
+            If(Z = Integer.MinValue, 0, Z - Pos.Z), F, IG_LIM, IG_SNS, INV_IN, False, False, True)
     End Sub
     Sub MoveAbsoluteMm(D As Double, A As Axis, Optional F As Double = -1, Optional IG_LIM As Boolean = False, Optional IG_SNS As Boolean = False, Optional INV_IN As Integer = -1, Optional IG_LIM_YL As Boolean = False, Optional IG_LIM_YR As Boolean = False, Optional IG_TLS As Boolean = True)
         Dim P As New _Punkt.Point4D(Double.MinValue)
         P.Achse(A) = D : MoveAbsoluteMm(P.X, P.Y, P.Z, F, IG_LIM, IG_SNS, INV_IN, IG_LIM_YL, IG_LIM_YR, IG_TLS)
     End Sub
     Sub MoveAbsoluteMm(Optional X As Double = Double.MinValue, Optional Y As Double = Double.MinValue, Optional Z As Double = Double.MinValue, Optional F As Double = -1, Optional IG_LIM As Boolean = False, Optional IG_SNS As Boolean = False, Optional INV_IN As Integer = -1, Optional IG_LIM_YL As Boolean = False, Optional IG_LIM_YR As Boolean = False, Optional IG_TLS As Boolean = True)
-        MoveToStepsMm(SelectInt(X = Double.MinValue, Integer.MinValue, MM2S(X, Axis.AxisX)),
-             SelectInt(Y = Double.MinValue, Integer.MinValue, MM2S(Y, Axis.AxisY)),
-             SelectInt(Z = Double.MinValue, Integer.MinValue, MM2S(Z, Axis.AxisZ)), F, IG_LIM, IG_SNS, INV_IN, IG_LIM_YL, IG_LIM_YR, IG_TLS)
+        MoveToStepsMm(If(X = Double.MinValue, Integer.MinValue, MM2S(X, Axis.AxisX)),
+             If(Y = Double.MinValue, Integer.MinValue, MM2S(Y, Axis.AxisY)),
+             If(Z = Double.MinValue, Integer.MinValue, MM2S(Z, Axis.AxisZ)), F, IG_LIM, IG_SNS, INV_IN, IG_LIM_YL, IG_LIM_YR, IG_TLS)
     End Sub
     Sub MoveAbsoluteMmXY(P As _Punkt.Point4D, Optional F As Double = -1, Optional IG_LIM As Boolean = False, Optional IG_SNS As Boolean = False, Optional INV_IN As Integer = -1, Optional IG_LIM_YL As Boolean = False, Optional IG_LIM_YR As Boolean = False, Optional IG_TLS As Boolean = True)
         MoveAbsoluteMm(P.X, P.Y, Double.MinValue, F, IG_LIM, IG_SNS, INV_IN, IG_LIM_YL, IG_LIM_YR, IG_TLS)
@@ -537,9 +537,9 @@ Prog_End:
     ''' Relative to Abs_Pos, the machine position, not Pos.
     ''' </summary>
     Sub MoveToStepsMm(Optional X As Integer = Integer.MinValue, Optional Y As Integer = Integer.MinValue, Optional Z As Integer = Integer.MinValue, Optional F As Double = -1, Optional IG_LIM As Boolean = False, Optional IG_SNS As Boolean = False, Optional INV_IN As Integer = -1, Optional IG_LIM_YL As Boolean = False, Optional IG_LIM_YR As Boolean = False, Optional IG_TLS As Boolean = True)
-        MoveRelative(SelectInt(X = Integer.MinValue, 0, X - Abs_Pos.X),
-            SelectInt(Y = Integer.MinValue, 0, Y - Abs_Pos.Y),
-            SelectInt(Z = Integer.MinValue, 0, Z - Abs_Pos.Z), F, IG_LIM, IG_SNS, INV_IN, IG_LIM_YL, IG_LIM_YR, IG_TLS)
+        MoveRelative(If(X = Integer.MinValue, 0, X - Abs_Pos.X),
+            If(Y = Integer.MinValue, 0, Y - Abs_Pos.Y),
+            If(Z = Integer.MinValue, 0, Z - Abs_Pos.Z), F, IG_LIM, IG_SNS, INV_IN, IG_LIM_YL, IG_LIM_YR, IG_TLS)
     End Sub
     Sub MoveRelativeMm(D As Double, A As Axis, Optional F As Double = -1, Optional IG_LIM As Boolean = False, Optional IG_SNS As Boolean = False, Optional INV_IN As Integer = -1, Optional IG_LIM_YL As Boolean = False, Optional IG_LIM_YR As Boolean = False, Optional IG_TLS As Boolean = True)
         MoveRelativeAxisMm(MM2S(D, A), A, F, IG_LIM, IG_SNS, INV_IN, IG_LIM_YL, IG_LIM_YR, IG_TLS)

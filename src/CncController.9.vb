@@ -380,8 +380,9 @@ Partial Public Class CncController
         c_CMD_Max_Steps = 256 / Oversampling - 1
 
         ' This runs before Ramp_Maxfeed is rescaled below, so the pulse length uses the unscaled
-        ' maximum feed.
-        Pulse_Length_Value_Legacy = Min(SelectInt(I_Range(Step_Length, 1, 100), PL_Customvalue_Legacy, PL_Autovalue_Legacy), StepMicroseconds() * 1.6)
+        ' maximum feed. The custom value is only worked out for a custom length, as it does not fit a
+        ' byte otherwise.
+        Pulse_Length_Value_Legacy = Min(If(I_Range(Step_Length, 1, 100), PL_Customvalue_Legacy(), PL_Autovalue_Legacy()), StepMicroseconds() * 1.6)
 
         ' Half the ramp memory, minus room for the padding entries.
         Dim Max_Ramp_Length = Firmware.Ramp_Memory / 2 - c_Ramp_Zusatzeinträge
@@ -399,7 +400,7 @@ Partial Public Class CncController
         For i As Int32 = 0 To Ramp_Length - 1
             ' Quarter sine from Fmin Hz at index 0 up to Ramp_Maxfeed Hz at the last index.
             ' Ramp_Length is at least 10, so the divisor is never zero.
-            Ramp(i) = FeedToHz(Fmin, Axis.AxisA) + Sin(i / (Ramp_Length - 1) * PI / 2) * FeedToHz(Ramp_Maxfeed - Fmin, Axis.AxisA)
+            Ramp(i) = FeedToHz(Fmin, Axis.AxisA) + Math.Sin(i / (Ramp_Length - 1) * PI / 2) * FeedToHz(Ramp_Maxfeed - Fmin, Axis.AxisA)
         Next
         ' Ten padding entries repeat the top speed, so lookups slightly past the end still read
         ' full speed.
@@ -436,7 +437,7 @@ Partial Public Class CncController
     Private Function Jump_Allowance(A As Axis, Far As Boolean, F As Double) As Double
         ' Full inertia allowance at standstill, falling to zero at Fmax. Far moves get 1.5 times
         ' as much.
-        Jump_Allowance = Trägheit(A) * Cos(F / Fmax(A) * PI / 2) * SelectDouble(Far, 1.5, 1)
+        Jump_Allowance = Trägheit(A) * Math.Cos(F / Fmax(A) * PI / 2) * SelectDouble(Far, 1.5, 1)
     End Function
 
     Public Function F2Ramp(F As Double) As Int32

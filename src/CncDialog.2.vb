@@ -308,8 +308,8 @@ Partial Public Class CncDialog
                 Case "ATC UNLOAD TOOL" : .ToolChanger.Unload_Tool(True, False)
                 Case "ATC LOAD TOOL" : .ToolChanger.Load_Tool(True, CncMachine.ToolChanger.Tool_Selected, False, False)
 
-                Case "Tool Measure" : .TLS.Tool_Measure(False, True, False, False)
-                Case "Tool Measure ATC" : .TLS.Tool_Measure(True, True, False, False)
+                Case "Tool Measure" : .ToolSetter.Tool_Measure(False, True, False, False)
+                Case "Tool Measure ATC" : .ToolSetter.Tool_Measure(True, True, False, False)
 
                 Case "Touch" : .KeyboardMap.T_Active.Toggle() : CNC_BTN_Touch.Aktiv = .KeyboardMap.T_Active
 

@@ -28,14 +28,14 @@ Partial Public Class CncDialog
     Friend WithEvents Timer25Ms As System.Windows.Forms.Timer
     Friend WithEvents TProgstart As System.Windows.Forms.Timer
     Private components As System.ComponentModel.IContainer
-    Friend WithEvents SpindleSpeedEdit As EditField
-    Friend WithEvents FeedRateEdit As EditField
+    Friend WithEvents CNC_EDT_S As EditField
+    Friend WithEvents CNC_EDT_F As EditField
     Friend WithEvents CNC_EDT_Pos_Z As EditField
     Friend WithEvents CNC_EDT_Pos_Y As EditField
     Friend WithEvents CNC_EDT_Pos_X As EditField
     Friend WithEvents CNC_EDT_CMD As EditField
     Friend WithEvents CNC_BTN_Play As ImageButton
-    Friend WithEvents MmPicture As PicControlBase
+    Friend WithEvents CNC_PIC_MM As PicControlBase
     Friend WithEvents CNC_LST_Code As _Code_List
     Friend WithEvents CNC_Anzeige As _Viewport
     Friend WithEvents CNC_BTN_Open As ImageButton
@@ -49,13 +49,13 @@ Partial Public Class CncDialog
     Friend WithEvents CNC_LBL_AT_Title As InfoLabel
     Friend WithEvents CNC_BTN_CNC As ImageButton
     Friend WithEvents CNC_BTN_Webcam As ImageButton
-    Friend WithEvents FeedRateSlider As _Slider
-    Friend WithEvents SpindleSpeedSlider As _Slider
+    Friend WithEvents CNC_SLD_F As _Slider
+    Friend WithEvents CNC_SLD_S As _Slider
     Friend WithEvents CNC_LBL_Pos_X As EditField
     Friend WithEvents CNC_LBL_Pos_Y As EditField
     Friend WithEvents CNC_LBL_Pos_Z As EditField
-    Friend WithEvents FeedRateLabel As EditField
-    Friend WithEvents SpindleSpeedLabel As EditField
+    Friend WithEvents CNC_LBL_F As EditField
+    Friend WithEvents CNC_LBL_S As EditField
     Friend WithEvents CNC_BTN_AT_X1 As ImageButton
     Friend WithEvents CNC_BTN_AT_Z As ImageButton
     Friend WithEvents CNC_BTN_AT_Y1 As ImageButton
@@ -96,7 +96,7 @@ Partial Public Class CncDialog
     Friend WithEvents CNC_LBL_LVL_X As InfoLabel
     Friend WithEvents CNC_BTN_LVL_R As ImageButton
     Friend WithEvents CNC_pnl_Planen As PanelControl
-    Friend WithEvents ToolListLabel As InfoLabel
+    Friend WithEvents CNC_LBL_TLM As InfoLabel
     Friend WithEvents CNC_BTN_LVL As ImageButton
     Friend WithEvents CNC_LBL_LVL_XY As InfoLabel
     Friend WithEvents CNC_UD_LVL_XY As SteppedNumberBox
@@ -104,7 +104,7 @@ Partial Public Class CncDialog
     Friend WithEvents CNC_UD_LVL_DPP As SteppedNumberBox
     Friend WithEvents CNC_BTN_LVL_C As ImageButton
     Friend WithEvents CNC_BTN_LVL_Add_Point As ImageButton
-    Friend WithEvents LevelLabel As InfoLabel
+    Friend WithEvents CNC_LBL_LVL As InfoLabel
     Friend WithEvents CNC_BTN_Setup As ImageButton
     Friend WithEvents ToolList As EntryList
     Friend WithEvents CNC_PIC_Stop As PicControlBase
@@ -113,7 +113,7 @@ Partial Public Class CncDialog
     Friend WithEvents CNC_BTN_AT_IS As ImageButton
     Friend WithEvents CNC_BTN_AT_DC As ImageButton
     Friend WithEvents CNC_BTN_Touch As ImageButton
-    Friend WithEvents SpindleSpeedMmsSlider As _Slider
+    Friend WithEvents CNC_SLD_MMS As _Slider
     Friend WithEvents CNC_LST_TLM_Sockets As EntryList
     Friend WithEvents CNC_BTN_Unload_Spindle As ImageButton
     Friend WithEvents CNC_LBL_Tool_1 As InfoLabel

@@ -12,10 +12,10 @@ Partial Public Class CncSettingsDialog
     ''' VB array bounds are inclusive, so LEDs(15) holds 16 lamps, indices 0 to 15.
     ''' </summary>
     Private LEDs(15) As LampControl
-    Private t_Update As New Timer
 
     Public Sub New()
         InitializeComponent()
+        SubscribeToChanges()
     End Sub
 
     ''' <summary>
@@ -60,14 +60,14 @@ Partial Public Class CncSettingsDialog
 
             ControlFields.B(CS_CHK_ENC, .JogWheelEnabled, R)
             ControlFields.B(CS_CHK_ENC_Dir_X, .JogWheelInverted(Axis.AxisX), R)
-            ControlFields.B(CS_CHK_ENC_Dir_Y, .JogWheelInverted(Axis.Y), R)
-            ControlFields.B(CS_CHK_ENC_Dir_Z, .JogWheelInverted(Axis.Z), R)
+            ControlFields.B(CS_CHK_ENC_Dir_Y, .JogWheelInverted(Axis.AxisY), R)
+            ControlFields.B(CS_CHK_ENC_Dir_Z, .JogWheelInverted(Axis.AxisZ), R)
             ControlFields.S(CS_LST_ENC_Multiplier, .HR_Multiplier, R)
 
             ControlFields.B(CS_CHK_Joy, .JoystickEnabled, R)
             ControlFields.B(CS_CHK_Joy_Dir_X, .JoystickInverted(Axis.AxisX), R)
-            ControlFields.B(CS_CHK_Joy_Dir_Y, .JoystickInverted(Axis.Y), R)
-            ControlFields.B(CS_CHK_Joy_Dir_Z, .JoystickInverted(Axis.Z), R)
+            ControlFields.B(CS_CHK_Joy_Dir_Y, .JoystickInverted(Axis.AxisY), R)
+            ControlFields.B(CS_CHK_Joy_Dir_Z, .JoystickInverted(Axis.AxisZ), R)
             ControlFields.I(CS_LST_Joy_Mode, .Joy_Mode, R)
             ControlFields.D(CS_UD_Joy_Exp, .Joy_Exp, R)
             ControlFields.D(CS_UD_Joy_Sens, .Joy_Sensitivity, R)
@@ -185,10 +185,10 @@ Partial Public Class CncSettingsDialog
             ControlFields.B(CS_CHK_Ref_Auto, .Auto_Home, R)
 
             ' The control name comes from the enum member's name. Axis.AxisX finds
-            ' "CS_LST_Ref_AxisX" and Axis.Y finds "CS_LST_Ref_Y". Renaming an Axis member or a
+            ' "CS_LST_Ref_AxisX" and Axis.AxisY finds "CS_LST_Ref_Y". Renaming an Axis member or a
             ' control breaks the lookup. The loop also relies on AxisX through Z being consecutive
             ' enum values.
-            For ax As Axis = Axis.AxisX To Axis.Z
+            For ax As Axis = Axis.AxisX To Axis.AxisZ
                 ControlFields.X(Me, "CS_LST_Ref_" & ax.ToString, .Dir(ax), R)
             Next
 
@@ -199,7 +199,7 @@ Partial Public Class CncSettingsDialog
             ControlFields.B(CS_CHK_Ref_Switch_Precise, .Precise_Switch, R)
 
             ControlFields.B(CS_CHK_Limits_ENA, .TravelLimitEnabled, R)
-            For ax As Axis = Axis.AxisX To Axis.Z
+            For ax As Axis = Axis.AxisX To Axis.AxisZ
                 ControlFields.D(Me, "CS_UD_Begrenzung_" & ax.ToString, .TravelLimit(ax), R)
             Next
 
@@ -329,7 +329,7 @@ Partial Public Class CncSettingsDialog
                 ' Rows are paired by index, up to the shorter of the two lists, so unmatched
                 ' trailing entries are not shown. With 3 inputs and 2 outputs, 2 rows appear.
                 For i As Integer = 0 To mathematik.Min(.CONV_INP(Selected_Sensor).Count, .CONV_OUT(Selected_Sensor).Count) - 1
-                    CS_LST_S_Conversion.Add_Zeile(col, {D2S(.CONV_INP(Selected_Sensor)(i), .U_Raw(Selected_Sensor)), Format(.CONV_OUT(Selected_Sensor)(i), .Format_Str(Selected_Sensor)), ""})
+                    CS_LST_S_Conversion.Add_Zeile(col, {D2S(.CONV_INP(Selected_Sensor)(i), .U_Raw(Selected_Sensor)), Microsoft.VisualBasic.Format(.CONV_OUT(Selected_Sensor)(i), .Format_Str(Selected_Sensor)), ""})
                 Next
 
                 ' A trailing blank row is always added, so an empty table still shows one editable
@@ -401,7 +401,7 @@ Partial Public Class CncSettingsDialog
             ControlFields.D(CS_UD_TP_Touch_Dist, .Probe_Dist, R)
             ControlFields.D(CS_UD_TP_Angle_Dist, .Angle_Dist, R)
 
-            For ax As Axis = Axis.AxisX To Axis.Z
+            For ax As Axis = Axis.AxisX To Axis.AxisZ
                 ControlFields.D(Me, "CS_UD_TP_Margin_" & ax.ToString, .Margin(ax), R)
             Next
 

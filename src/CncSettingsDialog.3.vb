@@ -29,7 +29,7 @@ Partial Public Class CncSettingsDialog
 
                 Select Case CncMachine.HardwareInfo.HW
                     Case Hardware.Uno, Hardware.Mega : CS_CT_Info._Doc = Ü("CS_CT_Info_Uno", Nothing)
-                    Case Hardware.GRBL, Hardware.GRBL_Mega, Hardware.GRBL_ESP32 : CS_CT_Info._Doc = Ü("CS_CT_Info_GRBL", Nothing)
+                    Case Hardware.G_08, Hardware.G_PWM, Hardware.G_Safe : CS_CT_Info._Doc = Ü("CS_CT_Info_GRBL", Nothing)
                     ' For any other hardware, the help key is built from the enum member name, so
                     ' renaming a Hardware member changes the text looked up.
                     Case Else : CS_CT_Info._Doc = Ü("CS_CT_Info_" & CncMachine.HardwareInfo.HW.ToString, Nothing)

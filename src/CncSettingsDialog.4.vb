@@ -139,7 +139,7 @@ Partial Public Class CncSettingsDialog
 
                 'STEUERUNG spezifisch
                 If Not R Then
-                    ControlFields.S(CS_LST_Controller, .HW.Name, R)
+                    ControlFields.S(CS_LST_Controller, .HardwareInfo.Name, R)
                 End If
 
                 Dim last_port = .Port
@@ -152,7 +152,7 @@ Partial Public Class CncSettingsDialog
                     .Port = last_port
                 End If
 
-                For A As Axis = Axis.AxisX To Axis.Z
+                For A As Axis = Axis.AxisX To Axis.AxisZ
                     ControlFields.D(Me, "CS_UD_Steps_Rev_" & A.ToString, .Step_Rev(A), R)
                     ControlFields.D(Me, "CS_UD_Distance_Rev_" & A.ToString, .Dist_Rev(A), R)
                     ControlFields.D(Me, "CS_UD_Max_Feed_" & A.ToString, .Fmax(A), R)
@@ -220,7 +220,7 @@ Partial Public Class CncSettingsDialog
         RW_Config(False)
         Global_Events.Send_Translate()
         Update_Layout()
-        If CncMachine.Preset_Info <> "" Then Info(CncMachine.Preset_Info, Nothing, True)
+        If CncMachine.Preset_Info <> "" Then Dialogs.Show_Message(CncMachine.Preset_Info, Nothing, True)
 
     End Sub
 

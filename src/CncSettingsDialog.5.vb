@@ -18,25 +18,25 @@ Partial Public Class CncSettingsDialog : Inherits DialogForm
         End If
         With CncMachine
             Select Case Bis_First(e.ContentType, ";"c, False)
-                Case "Scale" : Send_Translate() : Update_Layout() : My.Forms.dlg_CNC.Hauptlayout() : If ReadAndReset(Scale_Restart_Tip) Then Dialogs.Show_Message("MSG_Scale_Restart", Nothing, True)
+                Case "Scale" : Send_Translate() : Update_Layout() : CNC_WND.Hauptlayout() : If ReadAndReset(Scale_Restart_Tip) Then Dialogs.Show_Message("MSG_Scale_Restart", Nothing, True)
 
                 Case "BS"
-                    My.Forms.dlg_BS.Pic = CType(e.Sender, ImageButton).PicSpec
-                    My.Forms.dlg_BS.Anzeigen(Me, True, True)
-                    CType(e.Sender, ImageButton).PicSpec = My.Forms.dlg_BS.Pic
-                    RW_Config(True) : My.Forms.dlg_CNC.Update_BTN_Pics()
+                    My.Forms.SvgPickerDialog.SelectedPicture = CType(e.Sender, ImageButton).PicSpec
+                    My.Forms.SvgPickerDialog.Anzeigen(Me, True, True)
+                    CType(e.Sender, ImageButton).PicSpec = My.Forms.SvgPickerDialog.SelectedPicture
+                    RW_Config(True) : CNC_WND.Update_BTN_Pics()
 
                 Case "CAM Path"
-                    If DLG_Open(FileFormat.PNG, Environment.GetFolderPath(Environment.SpecialFolder.ProgramFiles), "", Nothing, False) Then
+                    If DLG_Open(FileFormat.EXE, Environment.GetFolderPath(Environment.SpecialFolder.ProgramFiles), "", Nothing, False) Then
                         CS_EDT_WC_Path.Text = Chr(34) & D_Open.FileName & Chr(34)
-                        RW_Config(True) : Webcam_Show()
+                        RW_Config(True) : CNC_WND.Webcam_Show()
                     End If
 
                 Case "Controller" : HW_Selection(e.Tag_O) : CS_LST_Preset.ResetText()
                 Case "FS_Cal" : .FS_Cal()
                 Case "Joy_Cal" : .Joy_Cal(True)
                 Case "LPT Pin" : RW_Config(False)
-                Case "Open" : If DLG_Open(FileFormat.CALLEZA_CONFIG, "", "", Nothing, False) Then Open_and_Explain(D_Open.FileName, "", "")
+                Case "Open" : If DLG_Open(FileFormat.Calleza, "", "", Nothing, False) Then Open_and_Explain(D_Open.FileName, "", "")
 
                 Case "Port"
                     If Not Enthält(e.Tag_S, "COM") Then CS_LST_Ports.Text = ""
@@ -46,13 +46,13 @@ Partial Public Class CncSettingsDialog : Inherits DialogForm
                 ' changer is disabled and the check box follows.
                 Case "Pos_ATC" : .ToolChanger.Pos = .Get_Abs_Pos_M() : .ToolChanger.EN = Not .ToolChanger.Pos.X = Double.MinValue : CS_CHK_ATC_EN.Checked = .ToolChanger.EN
                 Case "Pos_TC" : .ToolChanger.Pos_Man = .Get_Abs_Pos_M() : .ToolChanger.Pos_Man_EN = Not .ToolChanger.Pos_Man.X = Double.MinValue : CS_CHK_TC_Pos_EN.Checked = .ToolChanger.Pos_Man_EN
-                Case "Pos_TLS" : .TLS.Pos = .Get_Abs_Pos_M()
+                Case "Pos_TLS" : .ToolSetter.Pos = .Get_Abs_Pos_M()
                 Case "Preset" : Open_and_Explain("", Get_Res_Str(e.Tag_S), Sprache_Basis.LNG)
                 Case "Prog" : Prog()
                 Case "Restore" : .Controller_Restore()
 
                 Case "Save"
-                    If DLG_Save(FileFormat.CALLEZA_CONFIG, "", "", "", Nothing) Then .OS_Settings(D_Save.FileName, False, "", "")
+                    If DLG_Save(FileFormat.Calleza, "", "", "", Nothing) Then .OS_Settings(D_Save.FileName, False, "", "")
 
                 Case "Spindle Preset" : Open_and_Explain("", My.Resources.Spindle_Presets, e.TXT.Replace(" ", "_"))
 
@@ -125,7 +125,7 @@ Sort:                   For A As Integer = 0 To CncMachine.Sensors.CONV_INP(Sele
 
             End Select
             ' Content types tagged "Layout" also redraw the main window after handling.
-            If Enthält(e.ContentType, "Layout") Then My.Forms.dlg_CNC.Hauptlayout()
+            If Enthält(e.ContentType, "Layout") Then CNC_WND.Hauptlayout()
         End With
 
     End Sub

@@ -13,7 +13,7 @@ Public Class CommandValue
         Me.FeedValue = Matheval(Me.VAL, Unit2.Feed, Nothing, False)
 
         ' Axis steps are derived from LengthValue only, for every axis from AxisX up to Z.
-        For A As Axis = Axis.AxisX To Axis.Z
+        For A As Axis = Axis.AxisX To Axis.AxisZ
             Me.Steps(A) = Globale_Variablen.CncMachine.MM2S(Me.LengthValue, A)
         Next
     End Sub

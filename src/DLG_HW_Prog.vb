@@ -517,7 +517,7 @@ EXIT_X:
             FY = (MH / FY.Aufrunden(10))
 
             For i = 0 To 15
-                .DrawLine(Pen_Double_Black, 0, MH - (i * 10 * FY), HW_PIC_Currents.Width, MH - (i * 10 * FY))
+                .DrawLine(Pen_Double_Black, 0, CSng(MH - (i * 10 * FY)), HW_PIC_Currents.Width, CSng(MH - (i * 10 * FY)))
             Next
 
             If CncMachine.TST_Currents IsNot Nothing AndAlso CncMachine.TST_Currents.Count > 0 Then
@@ -553,7 +553,7 @@ EXIT_X:
             New Pen(Color.FromArgb(A, 250, 100, 0), W)}
 
         ' Pens is indexed by the axis value, so AxisX to Z must map onto indices 0 to 2.
-        For iA As Axis = Axis.AxisX To Axis.Z
+        For iA As Axis = Axis.AxisX To Axis.AxisZ
             Pens(iA).EndCap = Drawing2D.LineCap.Round
 
             Dim D(K.Count - 1) As PointF

@@ -2,7 +2,7 @@ Namespace Calleza
 Partial Public Class DLG_PP
     Inherits DialogForm
 
-    Private Sub Initialize()
+    Private Sub Initialize() Handles Me.Load
         ' Opening the dialog alone marks the CAM setup as changed.
         Einstellungen.CAM_Setup_Changed = True
         ControlFields.List_PPs(PP_LST_Presets)
@@ -21,11 +21,11 @@ Partial Public Class DLG_PP
         AddHandler Global_Events.Forward, AddressOf OnGlobalForward
     End Sub
 
-    Private Overloads Sub OnShown(o As Object, e As EventArgs)
+    Private Overloads Sub OnShown(o As Object, e As EventArgs) Handles Me.Shown
         If Visible Then Update_Layout()
     End Sub
 
-    Private Overloads Sub OnVisibleChanged(o As Object, e As EventArgs)
+    Private Overloads Sub OnVisibleChanged(o As Object, e As EventArgs) Handles Me.VisibleChanged
         ' Every way of hiding the dialog, OK included, goes through this RW_PP(True) call.
         If Visible = False Then PP.SyncControls(True)
     End Sub

@@ -45,7 +45,7 @@ End Function
 
 
 
-Public Function ContainsValue(ByVal D As Double, ByVal V() As Double) As Boolean
+<Runtime.CompilerServices.Extension> Public Function ContainsValue(ByVal D As Double, ByVal V() As Double) As Boolean
 
     For Each A As Double In V
         If D = A Then Return True

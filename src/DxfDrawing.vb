@@ -142,9 +142,10 @@ Public Class DxfDrawing
             ' polyline. An object starting with a circle segment becomes one ARC or CIRCLE from
             ' its Kreise entry, and its remaining segments are skipped.
             If Lines(LI).Kreis = -1 Then 'Linie
-                Dim K As New Contour2
+                ' The object's lines run end to start, so each adds its end point.
+                Dim K As New Contour2(Lines(LI).Start)
                 Do
-                    K.Add(Lines(LI))
+                    K.Add(Lines(LI).End)
                     LI += 1
                 Loop Until LI = C_Lines OrElse Lines(LI - 1).OBJ <> Lines(LI).OBJ
                 EXP_Polyline(T, K, "0")
@@ -1465,7 +1466,8 @@ RAUS:
         Dim Pattern As Boolean
 
         ' Defs content is skipped only in the first pass, pattern content in both. If the first
-        ' pass yields no lines, ReadAndReset allows exactly one more pass with defs included.
+        ' pass yields no lines (in render mode: no render items), ReadAndReset allows exactly one
+        ' more pass with defs included.
         Do
             Pattern = False
             GRP = New List(Of c_Transformation)
@@ -1524,6 +1526,20 @@ RAUS:
 
                         End Select
 
+                        If Not Add_All__Transforms_immer Then
+                            ' Transforms are applied innermost group first and each list right to
+                            ' left, matching SVG composition. The backward scan stops at the first
+                            ' older line, so new lines must lie after all older ones.
+                            For I2 As Integer = GRP.Count - 1 To 0 Step -1
+                                For I3 As Integer = GRP(I2).Items.Count - 1 To 0 Step -1
+                                    For I4 As Integer = C_Lines - 1 To 0 Step -1
+                                        If Lines(I4).OBJ < HOBO Then Exit For
+                                        GRP(I2).Items(I3).Transform_Me(Lines(I4))
+                                    Next
+                                Next
+                            Next
+                        End If
+
                         ' Each shape becomes one render item and C_Lines is reset, so lines never
                         ' accumulate. An exception drops only that shape.
                         If Render AndAlso ContainsAny(Type, {"path", "circle", "rect", "ellipse", "line", "polyline", "polygon"}) Then
@@ -1570,27 +1586,13 @@ RAUS:
                             End Try
                         End If
 
-                        If Not Add_All__Transforms_immer Then
-                            ' Transforms are applied innermost group first and each list right to
-                            ' left, matching SVG composition. The backward scan stops at the first
-                            ' older line, so new lines must lie after all older ones.
-                            For I2 As Integer = GRP.Count - 1 To 0 Step -1
-                                For I3 As Integer = GRP(I2).Items.Count - 1 To 0 Step -1
-                                    For I4 As Integer = C_Lines - 1 To 0 Step -1
-                                        If Lines(I4).OBJ < HOBO Then Exit For
-                                        GRP(I2).Items(I3).Transform_Me(Lines(I4))
-                                    Next
-                                Next
-                            Next
-                        End If
-
                     End If
                     Obj_Nr += 1
                     If Transform_konsumiert AndAlso GRP.Count > 0 Then GRP.Remove(GRP.Last)
 
                 End If
             Next
-        Loop While C_Lines = 0 AndAlso ReadAndReset(Defs)
+        Loop While C_Lines = 0 AndAlso Render_Items.Count = 0 AndAlso ReadAndReset(Defs)
 
         ' When only images were found, SVG_Empty makes Import_Abschließen skip its empty-drawing
         ' message.

@@ -166,7 +166,7 @@ Public Class EditField : Inherits TextBox
         Dim T As String = FieldAt(ConfigText, 1, ";"c, "")
         ' Fixed entries keep their fixed key after the message.
         If Get_Value(HKY_Props, T).Fixed <> "" Then
-          MsgBÜ("MSG_Key_Fixed", Nothing, True)
+          Dialogs.Show_Message("MSG_Key_Fixed", Nothing, True)
           VK = Get_Value(HKY_Props, T).Fixed
         End If
         Hotkeys(T) = VK

@@ -29,8 +29,8 @@ Public Module Errorhandling
     Public Function Error_ID(ByVal E As Exception) As String
         ' Without an exception the ID comes from the current time and differs on every call. With
         ' one, the stack trace hash gives the same ID for the same crash site.
-        If E Is Nothing Then Return User_Info.Get_ID() + "_" + CStr(Math.Abs(Now.GetHashCode))
-        Return User_Info.Get_ID() + "_" + CStr(Math.Abs(E.StackTrace.GetHashCode))
+        If E Is Nothing Then Return Lizenz.Rechner_ID() + "_" + CStr(Math.Abs(Now.GetHashCode))
+        Return Lizenz.Rechner_ID() + "_" + CStr(Math.Abs(E.StackTrace.GetHashCode))
     End Function
 
     Public Function Error_Str(ByVal E As Exception, Optional Comment As String = "") As String
@@ -70,8 +70,8 @@ Public Module Errorhandling
 
             If Config Then For Each F In {AppPaths.Files.CAM_Path, AppPaths.Files.Tool, AppPaths.Files.ModeDir, AppPaths.Files.PP_Path, AppPaths.Files.CNC_Working, AppPaths.Files.CNC_Current_Settings} : Web.Send_File(F, "", WS, ID, False) : Next
             ' In a single-line If, all three statements depend on the condition. The project is
-            ' saved to a temp file and sent only in Echtzeit mode.
-            If Project AndAlso PM = ProjektModus.Echtzeit Then Dim tmp = Temp_File() : Projekt_Speichern(tmp, False, False) : Web.Send_File(tmp, "Projekt.e12", WS, ID, False)
+            ' saved to a temp file and sent only in DXF mode.
+            If Project AndAlso PM = ProcessingMode.DXF Then Dim tmp = Temp_File() : Projekt_Speichern(tmp, False, False) : Web.Send_File(tmp, "Projekt.e12", WS, ID, False)
             ' Files are sent from the last list entry to the first.
             If Files Then For i = File_List.Count - 1 To 0 Step -1 : Web.Send_File(File_List(i), "", WS, ID, False) : Next
         Catch ex As Exception

@@ -78,7 +78,7 @@ Public Class _Gehrung
         Return Trans(New Contour2(0, 0, 0, Dicke, Länge, Dicke, Länge, 0, 0, 0), False)
     End Function
 
-    Public Sub Paint(ByVal G As Graphics, ByVal SEL As Boolean, Optional ByVal Highlight As Boolean = False, Optional ByVal TXT As Boolean = True)
+    Public Sub Paint(ByVal G As Graphics, Optional ByVal SEL As Boolean = False, Optional ByVal Highlight As Boolean = False, Optional ByVal TXT As Boolean = True)
         Dim Stift As Pen = SelectPen(SEL, Pen_Thick_Crimson, Pen_Thick_Gray)
         If Highlight Then Stift = Pen_Thick_Green
 
@@ -90,8 +90,8 @@ Public Class _Gehrung
         Rect.Paint(G, Stift, False)
 
         ' Teeth and labels are drawn only once a tooth is wider than 12 screen units.
-        If Teilung * modul_paint.Screen.Z > 12 Then
-            Dim F_Timer As Font = Create_Font(Teilung * modul_paint.Screen.Z, "Segoe UI", FontStyle.Regular, Nothing)
+        If Teilung * modul_paint.Screen.ZoomLevel > 12 Then
+            Dim F_Timer As Font = Create_Font(Teilung * modul_paint.Screen.ZoomLevel, "Segoe UI", FontStyle.Regular, Nothing)
             For i As Integer = SelectInt(SideB, 1, 0) To Zinken - 1 Step 2
                 Draw_Block(G, New Point4D(Rand_Ist + SelectInt(SideB, Zinken - i - 1, i) * Teilung, BottomOffset, 0, 0), Dicke - Top - BottomOffset, Stift, F_Timer, TXT)
             Next

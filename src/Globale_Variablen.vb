@@ -51,11 +51,25 @@ Namespace Calleza
         ' Group names; items and drawing lines hold indices into this list.
         Public Groups As New List(Of String)
 
+        Public Rota As c_Rotationskörper
+        Public Halftoner As c_Halftoner
+        Public QR As QrCodeImporter
         ' Set while the inlay wizard runs, so it reopens after the mode dialogs.
         Public Return_Inlay As Boolean = False
 
         Public Sub Set_UD_Values(B() As SteppedNumberBox, V() As Double)
             For I = 0 To B.Length - 1 : B(I).Value = V(I) : Next
+        End Sub
+
+        ' The halftone rows, drawn as lines as wide as each point, and the picture's frame.
+        Public Sub Paint_Buffer_Halftoner(G As Graphics)
+            If Halftoner Is Nothing Then Exit Sub
+            For Each L In Halftoner.Linien : L.Halftonerpaint(G) : Next
+        End Sub
+
+        Public Sub Paint_Details_Halftoner(G As Graphics)
+            Dim B As New BoundingBox(New _Punkt.Point4D(0), New _Punkt.Point4D(DLG_Halftoner.HT_UD_Width.Value, DLG_Halftoner.HT_UD_Length.Value))
+            B.Paint(G, Pens.Gray)
         End Sub
 
         Public Function GRP_Get_Items(G As Integer) As List(Of MachiningItem)
@@ -130,6 +144,44 @@ Namespace Calleza
         End Class
 
         ' --- start and main window ---
+        ' Mode state of the main window: processing, engraving direction, operation and selection source.
+        Public PM As ProcessingMode = ProcessingMode.None
+        Public GM As Direction = Direction.None
+        Public OM As OperationMode = OperationMode.None
+        Public SM As SelectionSource = SelectionSource.OBJ
+        Public Sim_Returnmode As ProcessingMode = ProcessingMode.None
+        ' Time of the last dialog close or load; mouse input just after it is ignored.
+        Public Mausblock As Date = Date.MinValue
+        Public Last_Shift_Press As Date = Date.MinValue
+        Public Drawing_Reload_File As String = ""
+        Public File_ID As String = ""
+        ' Simulation views cycled by double click: top, front, side.
+        Public Ansichten() As Point4D = {New Point4D(0, 0, 0, 0), New Point4D(-90, 0, 0, 0), New Point4D(-90, 0, -90, 0)}
+        Public Ansichtsiterator As Integer = 0
+
+        Public ReadOnly Property dlg_CS As CncSettingsDialog
+            Get
+                Return My.Forms.CncSettingsDialog
+            End Get
+        End Property
+
+        Public Function Maus_Blocked() As Boolean
+            Return Date_Extensions.Sekunden(Mausblock) < 0.5
+        End Function
+
+        ''' <summary>True when the mouse went more than Px screen pixels since the button went down.</summary>
+        Public Function Maus_Bewegt(Px As Double) As Boolean
+            Return SCR_Dist(VEC_L(Delta(Maus))) > Px
+        End Function
+
+        Public Function Maus_Still(Px As Double) As Boolean
+            Return Not Maus_Bewegt(Px)
+        End Function
+
+        Public Sub Hide_MNU(ParamArray M() As MenuItemControl)
+            For Each I In M : I.Visible = False : Next
+        End Sub
+
         Public Startup As Boolean = True
         Public Updating As Boolean = False
         Public Debug_Enabled As Boolean = False

@@ -20,6 +20,7 @@ Public Enum Hardware
 
     Caption_Ramps
     Ramps
+    RasPi_old_Pi
 
     Ende
 End Enum

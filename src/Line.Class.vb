@@ -1125,7 +1125,7 @@ NEXT_SEG:
             ' Only the start point's visibility is tested; the pen width is R times the zoom.
             If Not IsOnScreen(Points(I)) Then Continue For
 
-            P.Width = Points(I).R * modul_paint.Screen.Z
+            P.Width = Points(I).R * modul_paint.Screen.ZoomLevel
             Draw_L(G, Points(I), Points(I + 1), P, False)
         Next
     End Sub

@@ -272,6 +272,13 @@ Module Lists
         Min_IDX = CI
     End Function
 
+    ''' <summary>
+    ''' The index of the entry closest to V, as Min_IDX picks it among the distances.
+    ''' </summary>
+    Public Function Doublelist_Nearest_Index(L As List(Of Double), V As Double) As Integer
+        Return Min_IDX(L.Select(Function(x) Math.Abs(x - V)).ToList)
+    End Function
+
 
     ''' <summary>
     ''' Holds sorted, distinct doubles in A(0 To C-1). _V keeps the last value passed to Add, so an

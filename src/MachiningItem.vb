@@ -1142,7 +1142,6 @@ Weiter:
   End Sub
 
   Private Sub Prog_Drill_KT(T As String, Schlichten As Boolean)
-    Order_Ist = -1
     Dim F = SelectDouble(Schlichten, 0, Schlichtzugabe_Ist)
     ' Radial room for the tool centre. Example: hole 10, tool 6, no allowance gives 2, so R_1 =
     ' min(2.25, 2) = 2 and a single helix. Hole 20 gives 7 and a spiral from 2.25.

@@ -24,9 +24,9 @@ Partial Public Class MainWindow
 
         Update_MW(RenderQuality.Overlay)
 
-        modul_paint.Screen.H = MW_Anzeige.Height
-        modul_paint.Screen.W = MW_Anzeige.Width
-        modul_paint.Screen.C = New Point4D(MW_Anzeige.Width / 2, MW_Anzeige.Height / 2, 0, 0)
+        modul_paint.Screen.Height = MW_Anzeige.Height
+        modul_paint.Screen.Width = MW_Anzeige.Width
+        modul_paint.Screen.Center = New Point4D(MW_Anzeige.Width / 2, MW_Anzeige.Height / 2, 0, 0)
         modul_paint.Screen.ID += 1
         modul_paint.Screen.Resized = True
 
@@ -340,14 +340,14 @@ Partial Public Class MainWindow
         End If
     End Sub
 
-    Private Sub Set_Txt(ByRef L As SelectionState, C As EditField, TXT_None As String)
+    Private Sub Set_Txt(ByRef L As SelectionState, C As EditField, Optional TXT_None As String = "")
         ' With nothing selected, the field is left unchanged.
         If [L].C = 1 AndAlso [L].S = "" Then U(C, -1, -1, -1, -1, TriState.UseDefault, TriState.UseDefault, Nothing, Color.LightGray, Sprache.T(TXT_None, Nothing, True, 0))
         If [L].C > 1 Then U(C, -1, -1, -1, -1, TriState.UseDefault, TriState.UseDefault, Nothing, Color.Gray, Ü("MULTI_SELECTION", Nothing))
         If [L].C = 1 AndAlso [L].S <> "" Then U(C, -1, -1, -1, -1, TriState.UseDefault, TriState.UseDefault, Nothing, Color.Black, [L].S)
     End Sub
 
-    Private Sub Set_UD(ByRef L As SelectionState, C As SteppedNumberBox, NA As Boolean)
+    Private Sub Set_UD(ByRef L As SelectionState, C As SteppedNumberBox, Optional NA As Boolean = False)
         ' Not applicable skips the limits and the value.
         If NA Then
             C.Override_Text(Ü("NOT_APPLICABLE", Nothing))

@@ -496,7 +496,7 @@ Partial Public Class MainWindow
 
                         ' The undo step is only recorded once a file was chosen, so a cancelled
                         ' dialog leaves no empty undo entry.
-                        If DLG_Open(FileFormat.Tools, "", "", Nothing, False) Then
+                        If DLG_Open(FileFormat.TL, "", "", Nothing, False) Then
                             UNDO_ADD(UndoType.ALL, Str_Gen.Decode(New Integer() {303, 497, 563, 872, 916, 200, 207, 287, 350, 498}))
                             TLS.Add_Replace(D_Open.FileName, True)
                         End If
@@ -505,7 +505,7 @@ Partial Public Class MainWindow
 
                     If .Gleich(Str_Gen.Decode(New Integer() {158, 199, 546, 588, 658, 831, 199, 350, 497, 563, 872, 916, 26, 84, 128, 378})) Then
 
-                        If DLG_Open(FileFormat.Tools, "", "", Nothing, False) Then
+                        If DLG_Open(FileFormat.TL, "", "", Nothing, False) Then
                             UNDO_ADD(UndoType.ALL, Str_Gen.Decode(New Integer() {303, 497, 563, 872, 916, 200, 305, 433, 563}))
                             TLS.Add_Replace(D_Open.FileName, False)
                         End If
@@ -514,7 +514,7 @@ Partial Public Class MainWindow
 
                     If .Gleich(Str_Gen.Decode(New Integer() {158, 199, 546, 588, 658, 831, 199, 350, 497, 563, 872, 916, 26, 33, 429, 444, 760, 991, 384, 628, 814, 864, 132, 273, 343, 428})) Then
 
-                        If DLG_Save(FileFormat.Tools, "", "", "", Nothing) Then
+                        If DLG_Save(FileFormat.TL, "", "", "", Nothing) Then
                             TLS.Save(D_Save.FileName, True)
                         End If
 
@@ -522,7 +522,7 @@ Partial Public Class MainWindow
 
                     If .Gleich(Str_Gen.Decode(New Integer() {158, 199, 546, 588, 658, 831, 199, 350, 497, 563, 872, 916, 26, 33, 429, 444, 760, 991, 166, 497, 563, 872})) Then
 
-                        If DLG_Save(FileFormat.Tools, "", "", "", Nothing) Then
+                        If DLG_Save(FileFormat.TL, "", "", "", Nothing) Then
                             TLS.Save(D_Save.FileName, False)
                         End If
 
@@ -767,7 +767,7 @@ Partial Public Class MainWindow
 
                         ' GM keeps the chosen direction, and it is also applied to the current
                         ' selection.
-                        GM = CType(To_E(e.ContentType, EngravingDirection.Direct), EngravingDirection)
+                        GM = CType(To_E(e.ContentType, Direction.Direct), Direction)
                         OBJ.Set_Gravurrichtung(GM)
                         Update_MW(RenderQuality.Overlay)
 

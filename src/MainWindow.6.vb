@@ -63,7 +63,7 @@ Partial Class MainWindow
                     Stack_BTNs(New ImageButton() {MW_BTN_OM_Auto, MW_BTN_OM_Manual}, Dock_X(Dock_CTRL), Dock_Y(Dock_CTRL), OM)
                 End If
 
-                If PS.Modus <> _PS.None Then Stack_BTNs(New ImageButton() {MW_BTN_PS_Auto, MW_BTN_PS_Intersection, MW_BTN_PS_Center}, Dock_X(Dock_CTRL), Dock_Y(Dock_CTRL), PS.Modus)
+                If PS.Modus <> SnapMode.None Then Stack_BTNs(New ImageButton() {MW_BTN_PS_Auto, MW_BTN_PS_Intersection, MW_BTN_PS_Center}, Dock_X(Dock_CTRL), Dock_Y(Dock_CTRL), PS.Modus)
 
             End If
 
@@ -149,7 +149,7 @@ Partial Class MainWindow
 
                 '-Punktselektion, Kontrollkästchen
 
-                If PS.Modus <> _PS.None AndAlso IsNotInArray(CurrentMode, MachiningOperation.Tab, MachiningOperation.Start, MachiningOperation.Lead_In, MachiningOperation.T_Move, MachiningOperation.Gehrung) Then
+                If PS.Modus <> SnapMode.None AndAlso IsNotInArray(CurrentMode, MachiningOperation.Tab, MachiningOperation.Start, MachiningOperation.Lead_In, MachiningOperation.T_Move, MachiningOperation.Gehrung) Then
                     ' Point selection buttons are left out in Tile_R mode during Arbeitsschritt 1.
                     If T_Tile_Modus <> TileMode.Tile_R OrElse Arbeitsschritt <> 1 Then
                         Stack_BTNs(New ImageButton() {MW_BTN_PS_Auto, MW_BTN_PS_Intersection, MW_BTN_PS_Center}, Dock_X(Dock_CTRL), Dock_Y(Dock_CTRL), PS.Modus, Limit_Y)

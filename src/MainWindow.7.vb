@@ -191,7 +191,7 @@ Partial Public Class MainWindow
         End If
     End Function
     Public Sub Save_As(Optional Template As Boolean = False)
-        If DLG_Save(FileFormat.Projekt_speichern,
+        If DLG_Save(FileFormat.E12_DXF,
                     Template.SelectText(AppPaths.Dirs.Templates, AppPaths.Dirs.Workingdir),
                     Projekt_Namensvorschlag, "", Nothing) Then
             Projekt_Speichern(D_Save.FileName, Template, False)
@@ -216,12 +216,12 @@ Partial Public Class MainWindow
 #End Region
 #Region "Anzeigeskalierung"
     Public Sub Anzeige_Scale(Bereich As BoundingBox, Zoom As Double)
-        modul_paint.Screen.C = New _Punkt.Point4D(MW_Anzeige.Width / 2, MW_Anzeige.Height / 2, 0, 0)
+        modul_paint.Screen.Center = New _Punkt.Point4D(MW_Anzeige.Width / 2, MW_Anzeige.Height / 2, 0, 0)
         ' Fits the area into the smaller of the two ratios, limited to 0.01..10000. Example: an
         ' 800x600 view, a 200x100 area and Zoom 0.5 give min(3, 2) = 2.
-        modul_paint.Screen.Z = Clamp(Min(MW_Anzeige.Height / Bereich.Diagonal.Y * Zoom, MW_Anzeige.Width / Bereich.Diagonal.X * Zoom), 0.01, 10000)
+        modul_paint.Screen.ZoomLevel = Clamp(Min(MW_Anzeige.Height / Bereich.Diagonal.Y * Zoom, MW_Anzeige.Width / Bereich.Diagonal.X * Zoom), 0.01, 10000)
         ' Y is negated because screen Y grows downward.
-        modul_paint.Screen.S = New _Punkt.Point4D(Bereich.Mitte.X * modul_paint.Screen.Z, -Bereich.Mitte.Y * modul_paint.Screen.Z, 0, 0)
+        modul_paint.Screen.S = New _Punkt.Point4D(Bereich.Mitte.X * modul_paint.Screen.ZoomLevel, -Bereich.Mitte.Y * modul_paint.Screen.ZoomLevel, 0, 0)
         modul_paint.Screen.ID += 1
         Gcode.Sim_Repaint = True
         Neuzeichnen(RenderQuality.Complete, "")
@@ -247,7 +247,7 @@ Partial Public Class MainWindow
         If IsNotInArray(PM, ProcessingMode.DXF, ProcessingMode.SIM, ProcessingMode.Rotationskörper, ProcessingMode.STL_FREI, ProcessingMode.STL_BLOCK, ProcessingMode.PicturesMode) Then Exit Sub
         Dim LastX As Double = ScreenToWorldX(IX)
         Dim LastY As Double = ScreenToWorldY(IY)
-        modul_paint.Screen.Z = Clamp(modul_paint.Screen.Z * F, 0.001, 1000000)
+        modul_paint.Screen.ZoomLevel = Clamp(modul_paint.Screen.ZoomLevel * F, 0.001, 1000000)
         If IX = -1 Then
             ' Without a cursor position, scaling S by the same factor zooms about the view centre.
             modul_paint.Screen.S *= F

@@ -204,7 +204,7 @@ Partial Public Class MainWindow
         OBJ.Neuberechnen(True, True, True, True, False, "")
     End Sub
     Private Sub Alt_F6()
-        With My.Forms.dlg_Report
+        With My.Forms.dlg_Error
             ' A report is sent only on OK; the three check boxes are passed through as chosen.
             If .ShowDialog = DialogResult.OK Then
                 Errorhandling.Report_Error(Nothing, .ER_txt_Comment.Text, True, .CHK_Config.Checked, .CHK_Project.Checked, .CHK_Files.Checked)

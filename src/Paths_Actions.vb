@@ -66,6 +66,7 @@ End Enum
 Public Enum TileMode
     Tile_XY
     Tile_R
+    None
 End Enum
 
 Public Enum PocketStrategy

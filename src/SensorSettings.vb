@@ -65,7 +65,7 @@ Public Class SensorSettings
             ' Ratio form with 65535 as full scale. With ADC_CAL 1000 and a reading of 32767.5, the
             ' result is 1000 / 0.5 − 1000 = 1000. The denominator reaches zero at a reading of
             ' 65535.
-            Case RegisterIndex.X : T = (CncMachine.Firmware.ADC_CAL(I) / (1.0 - Averagers(I).Value / 65535.0)) - CncMachine.Firmware.ADC_CAL(I)
+            Case RegisterIndex.Resistance : T = (CncMachine.Firmware.ADC_CAL(I) / (1.0 - Averagers(I).Value / 65535.0)) - CncMachine.Firmware.ADC_CAL(I)
             Case Else : T = Averagers(I).Value / CncMachine.Firmware.ADC_CAL(I)
         End Select
         Return (T + In_Add(I)) * (1 + InputGain(I) / 100)
@@ -108,7 +108,7 @@ Public Class SensorSettings
         End With
     End Function
     Public Function U_Raw(ByVal I As Integer) As Unit2
-        Return IntHelper.Translate(CInt(ResolveType(I)), {RegisterIndex.X, RegisterIndex.Current2, RegisterIndex.Voltage, RegisterIndex.Y}, {Unit2.ADC1, Unit2.ADC2, Unit2.ADC3, Unit2.ADC4}, 0)
+        Return IntHelper.Translate(CInt(ResolveType(I)), {RegisterIndex.Resistance, RegisterIndex.Current2, RegisterIndex.Voltage, RegisterIndex.Frequency2}, {Unit2.Ohm, Unit2.mA, Unit2.V, Unit2.Hz}, 0)
     End Function
 
 

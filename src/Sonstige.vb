@@ -8,7 +8,7 @@ End Function
 ''' <summary>
 ''' Stopping first restarts the full interval even if the timer was already running.
 ''' </summary>
-Public Sub Reset(T As Timer, I As Integer)
+<Runtime.CompilerServices.Extension> Public Sub Reset(T As Timer, I As Integer)
     T.Stop()
     T.Interval = I
     T.Start()

@@ -26,7 +26,7 @@ Public Class SvgPickerDialog
         Visible = False
     End Sub
     Private Sub Add(e As eInfo) Handles Btn_Add_SVG_Pic.Changed
-        Dim D As FileFormat = FileFormat.Smiley, s As String = ""
+        Dim D As FileFormat = FileFormat.SVG, s As String = ""
         If DLG_Open(D, s, "", Me, False) Then
             ' The copy goes into the folder this dialog lists, so the file shows as an icon on the
             ' next load.

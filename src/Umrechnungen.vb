@@ -10,22 +10,22 @@ Module Umrechnungen
     ''' Screen X = C.X - S.X + X * Z: with C.X 400, S.X 0 and Z 2, world 10 gives 420.
     ''' </summary>
     Function WorldXToScreenFloat(X As Double) As Single
-        Return modul_paint.Screen.Center.X - modul_paint.Screen.Shift.X + X * modul_paint.Screen.ZoomLevel
+        Return modul_paint.Screen.Center.X - modul_paint.Screen.S.X + X * modul_paint.Screen.ZoomLevel
     End Function
 
     Function WorldXToScreenInt(X As Double) As Integer
         ' The implicit conversion to Integer rounds to the nearest value, with halves going to
         ' even.
-        Return modul_paint.Screen.Center.X - modul_paint.Screen.Shift.X + X * modul_paint.Screen.ZoomLevel
+        Return modul_paint.Screen.Center.X - modul_paint.Screen.S.X + X * modul_paint.Screen.ZoomLevel
     End Function
 
     Function WorldYToScreenFloat(Y As Double) As Single
         ' Y is subtracted because screen Y grows downward while world Y grows upward.
-        Return modul_paint.Screen.Center.Y - modul_paint.Screen.Shift.Y - Y * modul_paint.Screen.ZoomLevel
+        Return modul_paint.Screen.Center.Y - modul_paint.Screen.S.Y - Y * modul_paint.Screen.ZoomLevel
     End Function
 
     Function WorldYToScreenInt(Y As Double) As Integer
-        Return modul_paint.Screen.Center.Y - modul_paint.Screen.Shift.Y - Y * modul_paint.Screen.ZoomLevel
+        Return modul_paint.Screen.Center.Y - modul_paint.Screen.S.Y - Y * modul_paint.Screen.ZoomLevel
     End Function
 
     Function PointToScreenF(P As _Punkt.Point4D) As PointF
@@ -61,12 +61,12 @@ Module Umrechnungen
 
     Function ScreenToWorldX(X As Double) As Double
         ' Inverse of WorldXToScreenFloat. Z must not be zero.
-        Return (X - modul_paint.Screen.Center.X + modul_paint.Screen.Shift.X) / modul_paint.Screen.ZoomLevel
+        Return (X - modul_paint.Screen.Center.X + modul_paint.Screen.S.X) / modul_paint.Screen.ZoomLevel
     End Function
 
     Function ScreenToWorldY(Y As Double) As Double
         ' Inverse of WorldYToScreenFloat, including the flipped direction.
-        Return (modul_paint.Screen.Center.Y - modul_paint.Screen.Shift.Y - Y) / modul_paint.Screen.ZoomLevel
+        Return (modul_paint.Screen.Center.Y - modul_paint.Screen.S.Y - Y) / modul_paint.Screen.ZoomLevel
     End Function
 
     Function MouseToPoint(e As MouseEventArgs) As _Punkt.Point4D

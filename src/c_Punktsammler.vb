@@ -157,7 +157,7 @@ Public Class c_Punktsammler
                             ' Converts 25 screen pixels into drawing units (÷ Z) and then into
                             ' matrix cells (÷ Cellsize), clamped to 2..5. With Z = 5 and Cellsize
                             ' = 1 this gives 5.
-                            Dim Toleranz As Integer = mathematik.Clamp(CInt(25 / modul_paint.Screen.Z / DXF.Matrix.Cellsize), 2, 5)
+                            Dim Toleranz As Integer = mathematik.Clamp(CInt(25 / modul_paint.Screen.ZoomLevel / DXF.Matrix.Cellsize), 2, 5)
                             Dim Liste(7) As _Punkt.Point4D
                             Init(Liste, New _Punkt.Point4D(Double.MinValue))
                             For I = 0 To 7
@@ -467,10 +467,10 @@ Public Class c_Punktsammler
         DRF_Kreis(G, SnapPoint, 8, SelectBrush(Eingerastet, Brushes.CornflowerBlue, Brushes.Crimson), Pens.Black)
         ' Tool circles are drawn only when their radius is over 8 pixels. R = 3 at Z = 2 gives 6
         ' px, so no circle.
-        If T_R(TLS.Tool) * modul_paint.Screen.Z > 8 Then Draw_KZ(G, SnapPoint, T_R(TLS.Tool), Pen_Dashed_Crimson, 0)
+        If T_R(TLS.Tool) * modul_paint.Screen.ZoomLevel > 8 Then Draw_KZ(G, SnapPoint, T_R(TLS.Tool), Pen_Dashed_Crimson, 0)
         If CurrentMode.IsNotInArray(MachiningOperation.Drill, MachiningOperation.Marker) AndAlso T_Wirbeln(TLS.Tool) AndAlso
-           T_R_Final(TLS.Tool) * modul_paint.Screen.Z > 8 Then Draw_KZ(G, SnapPoint, T_R_Final(TLS.Tool), Pen_Dashed_Orangered, 0)
-        If SnapPoint.R * modul_paint.Screen.Z > 8 Then Draw_KZ(G, SnapPoint, SnapPoint.R, Pen_Thick_Green, 0)
+           T_R_Final(TLS.Tool) * modul_paint.Screen.ZoomLevel > 8 Then Draw_KZ(G, SnapPoint, T_R_Final(TLS.Tool), Pen_Dashed_Orangered, 0)
+        If SnapPoint.R * modul_paint.Screen.ZoomLevel > 8 Then Draw_KZ(G, SnapPoint, SnapPoint.R, Pen_Thick_Green, 0)
 
         If CurrentMode = MachiningOperation.Lead_In AndAlso Arbeitsschritt = 1 Then
             Draw_L(G, Anfahrpunktobjekt.ConnectionTabs.First, SnapPoint, Pens.LimeGreen, False)

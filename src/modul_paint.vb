@@ -436,7 +436,7 @@ Module modul_paint
   End Sub
 
   Public Sub Paint_Gewinde(G As Graphics, I As MachiningItem)
-    Paint_Gewinde(G, I, I.Selected.SelectPen(Rounded_Pen(Color_Active, 2), Rounded_Pen(Farbe(I), 2)))
+    Paint_Gewinde(G, I, I.Selected.SelectPen(Rounded_Pen(Color_Active, 2), Rounded_Pen(Create_Color(I, False), 2)))
   End Sub
 
   Public Sub Paint_Gewinde(G As Graphics, I As MachiningItem, P As Pen)
@@ -522,6 +522,28 @@ Module modul_paint
       End If
     End With
   End Sub
+
+  ''' <summary>
+  ''' Set back to 0 at the start of every repaint.
+  ''' </summary>
+  Public AlternatingPenCounter As Integer = 0
+
+  ''' <summary>
+  ''' Diameter of the item's tool on screen, in pixels; Finish takes the finishing tool where set.
+  ''' </summary>
+  Public Function Paint_Diameter(I As MachiningItem, Finish As Boolean) As Double
+    Return SCR_Dist(Tool_Wrapper.T_D(If(Finish, Alt(I.ToolFinish, I.ToolRough), I.ToolRough)))
+  End Function
+
+  ''' <summary>
+  ''' The value of the first condition that holds, else Def: {False, True} with {1, 5} gives 5.
+  ''' </summary>
+  Private Function IF_T(Bedingungen() As Boolean, Werte() As Integer, Def As Integer) As Integer
+    For I As Integer = 0 To Bedingungen.Length - 1
+      If Bedingungen(I) Then Return Werte(I)
+    Next
+    Return Def
+  End Function
 
   Public Sub Paint_Kontur(G As Graphics, Item As MachiningItem, Dick As Boolean)
     If Item.Halfpipe_Räumen Then Exit Sub
@@ -681,10 +703,10 @@ Module modul_paint
         It.MainContour.Paint(G, Pens.Black, It.Kind.IsInArray(SelectionKind.Part, SelectionKind.Hole))
 
         'Too tight:
-        If It.Too_Tight Then Draw_Str(G, It.Startpunkt, Ü("MSG_Item_Too_Tight", Nothing), Font_L, Nothing, Nothing, Nothing)
+        If It.Too_Tight Then Draw_Str(G, It.Startpunkt, Ü("MSG_Item_Too_Tight", Nothing), ControlFields.Font_L, Nothing, Nothing, Nothing)
       Next
       For Each P In DRW_Errors
-        Draw_Str(G, P, "<" & Ü("MSG_DRW_Error", Nothing), Font_L, Nothing, Nothing, Nothing)
+        Draw_Str(G, P, "<" & Ü("MSG_DRW_Error", Nothing), ControlFields.Font_L, Nothing, Nothing, Nothing)
       Next
     End If
   End Sub

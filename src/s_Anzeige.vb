@@ -9,6 +9,9 @@ Public Structure s_Anzeige
     Dim Height As Integer
     Dim Size As Point4D
     Dim ZoomLevel As Single
+    ' Scroll offset in screen units, subtracted from Center by the world/screen conversions.
+    Dim S As Point4D
+    ' Pending pan while the right button drags; added to S when it is released.
     Dim Shift As Point4D
     Dim ZLevels As List(Of Double)
     Dim Measure As Boolean

@@ -7,7 +7,7 @@ Namespace My
         ' Dieses Ereignis wird nach dem Start der Anwendung ausgelöst, vor
         ' dem Erstellen von Formularen und vor der Anzeige von Startbildschirmen
         Private Sub MyApplication_Startup(ByVal o As Object, ByVal e As Microsoft.VisualBasic.ApplicationServices.StartupEventArgs) Handles Me.Startup
-            modul_paint.Screen.Z = 1
+            modul_paint.Screen.ZoomLevel = 1
             Set_Cursor(True)
 
             Randomize()
@@ -25,6 +25,9 @@ Namespace My
                 Feed_CNC = Unit2.inch_min
             End If
 
+            ' The tool parameters read lengths through the units; they are made again below once
+            ' the settings are read.
+            EH = New c_Units
             Init_TP()
 
             KEYS_Init()

@@ -1,0 +1,233 @@
+Imports Xunit
+Imports Calleza
+
+Namespace Tests
+    ''' <summary>
+    ''' The machine controller against the stand-in board (stubs/cnc_device.py) on a socat
+    ''' pseudo-terminal pair, through the program's own c_USB over SerialPort.
+    ''' </summary>
+    Public Class ControllerTests
+
+        Private Class Device
+            Implements IDisposable
+            Public Socat, Stub As Process
+            Public Host As String
+
+            Public Sub New()
+                Dim D = IO.Path.Combine(IO.Path.GetTempPath(), "cnc_" & Guid.NewGuid.ToString("N").Substring(0, 8))
+                Host = D & "_host"
+                Socat = Process.Start(New ProcessStartInfo("socat", "pty,raw,echo=0,link=" & Host & " pty,raw,echo=0,link=" & D & "_dev") With {.UseShellExecute = False, .RedirectStandardError = True})
+                Dim T = Now
+                While Not (IO.File.Exists(Host) AndAlso IO.File.Exists(D & "_dev")) AndAlso (Now - T).TotalSeconds < 5 : Threading.Thread.Sleep(20) : End While
+                Dim Dir = AppDomain.CurrentDomain.BaseDirectory
+                While Dir IsNot Nothing AndAlso Not IO.File.Exists(IO.Path.Combine(Dir, "stubs", "cnc_device.py")) : Dir = IO.Path.GetDirectoryName(Dir.TrimEnd("/"c, "\"c)) : End While
+                Stub = Process.Start(New ProcessStartInfo("python3", IO.Path.Combine(Dir, "stubs", "cnc_device.py") & " " & D & "_dev") With {.UseShellExecute = False, .RedirectStandardInput = True, .RedirectStandardOutput = True})
+                Threading.Thread.Sleep(300)
+            End Sub
+
+            ''' <summary>A line to the stand-in's console; the answer line if one is expected.</summary>
+            Public Function Ask(S As String, Optional Answer As Boolean = True) As String
+                Stub.StandardInput.WriteLine(S) : Stub.StandardInput.Flush()
+                If Not Answer Then Threading.Thread.Sleep(50) : Return ""
+                Dim R = Stub.StandardOutput.ReadLineAsync()
+                Return If(R.Wait(3000), R.Result, "")
+            End Function
+
+            Public Sub Dispose() Implements IDisposable.Dispose
+                For Each P In {Stub, Socat}
+                    Try : If Not P.HasExited Then P.Kill()
+                    Catch : End Try
+                Next
+            End Sub
+        End Class
+
+        ''' <summary>A controller connected through Init, as the machine window's connect does.</summary>
+        Private Shared Function Connect(D As Device) As CncController
+            ' The units the program's start creates, needed to read a program.
+            If Globale_Variablen.EH Is Nothing Then Globale_Variablen.EH = New c_Units
+            Dim M As New CncController With {.Port = D.Host}
+            Globale_Variablen.CncMachine = M
+            M.Init()
+            Return M
+        End Function
+
+        ''' <summary>Disconnects; the stop's escape is taken back so later tests run undisturbed.</summary>
+        Private Shared Sub Disconnect(M As CncController)
+            M.Stoppen(False)
+            m_Tastatur.EscapePressed = False
+        End Sub
+
+        <Fact>
+        Public Sub Init_Identifies_The_Board_And_Reads_Its_Setup_And_Status()
+            Using D As New Device
+                Dim M = Connect(D)
+                Try
+                    Assert.True(M.Active)
+                    Assert.Equal(FirmwareTarget.AVR64DB, M.Firmware.FW)
+                    Assert.Equal(12000, M.FW_Version)
+                    Assert.Equal(20.0, M.Fmax.Z, 3)
+                    ' Inputs and outputs come from the board's EEPROM.
+                    Assert.Equal(8, CInt(M.Firmware.INP_CNT))
+                    Assert.Equal("E3", M.Firmware.OUT_PRT(1))
+                    Dim S = M.Get_State(False)
+                    Assert.False(S.E)
+                    Assert.Equal(M.Firmware.CMD_CNT, S.Free)
+                Finally
+                    Disconnect(M)
+                End Try
+            End Using
+        End Sub
+
+        <Fact>
+        Public Sub A_Program_Runs_As_Step_Batches_That_The_Board_Executes()
+            Using D As New Device
+                Dim M = Connect(D)
+                Dim F = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid.ToString("N") & ".nc")
+                IO.File.WriteAllLines(F, {"G90 G21", "G0 X0 Y0 Z1", "G1 Z-1 F3000", "G1 X5", "G2 X0 Y10 I-5 J0", "G0 Z5", "M5"})
+                Try
+                    M.Open(F)
+                    M.Program_Start()
+                    ' The arc ends at X0 Y10, the program at Z5: 3200 steps per 5 mm.
+                    Assert.Equal("pos 0 6400 3200", D.Ask("pos"))
+                    Assert.Equal(New _Punkt.Point4D(0, 6400, 3200, 0), M.Pos)
+                    Assert.Equal(0, M.Aktuelle_Zeile)
+                Finally
+                    Disconnect(M)
+                    IO.File.Delete(F)
+                End Try
+            End Using
+        End Sub
+
+        <Fact>
+        Public Sub Open_Parses_A_Program_And_Plans_Its_Speeds()
+            Using D As New Device
+                Dim M = Connect(D)
+                Dim F = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid.ToString("N") & ".nc")
+                IO.File.WriteAllLines(F, {"G21", "G90", "G0 X0 Y0 Z5", "G1 Z-1 F300", "G1 X10 F2400", "G1 X10 Y10 ; corner", "G0 Z5", "M5", "G4 P1"})
+                Try
+                    M.Open(F)
+                    Assert.Equal(9, M.NC_Lines.Count)
+                    Assert.Equal(5, M.NcLines.Count)
+                    ' 10 mm at 5 mm / 3200 steps.
+                    Assert.Equal(6400.0, M.NcLines(2).Delta.X)
+                    Assert.True(M.NcLines(1).CMD = False AndAlso M.NcLines(4).G00)
+                    ' The corner after X10 slows down, a feed change stops, the end stands still.
+                    Assert.True(M.NcLines(2).R_End < M.NcLines(2).R_Soll)
+                    Assert.Equal(0S, M.NcLines(3).R_End)
+                    Assert.Equal(0S, M.NcLines(4).R_End)
+                    Assert.True(M.Estimate > 0)
+                Finally
+                    Disconnect(M)
+                    IO.File.Delete(F)
+                End Try
+            End Using
+        End Sub
+
+        <Fact>
+        Public Sub A_Console_Command_Moves_Through_The_Command_Queue()
+            Using D As New Device
+                Dim M = Connect(D)
+                Try
+                    Assert.True(M.Add_CMD("X2 Y-1"))
+                    Dim T = Now
+                    While (M.CMD_Queue.Count > 0 OrElse M.CNC_Fred_Running OrElse Not M.Modus(ControlMessage.Frei)) AndAlso (Now - T).TotalSeconds < 10
+                        System.Windows.Forms.Application.DoEvents() : Threading.Thread.Sleep(5)
+                    End While
+                    Assert.Equal("pos 1280 -640 0", D.Ask("pos"))
+                    Assert.Equal(1280.0, M.Pos.X)
+                Finally
+                    Disconnect(M)
+                End Try
+            End Using
+        End Sub
+
+        <Fact>
+        Public Sub Jogging_Counts_The_Steps_The_Board_Reports()
+            Using D As New Device
+                Dim M = Connect(D)
+                Try
+                    Assert.True(M.Lock(ControlMessage.Tastatur))
+                    Dim V As New _Punkt.Point4D(1, 0, 0, 0)
+                    M.Man_Motion_Start(False, V)
+                    Dim T = Now
+                    While (Now - T).TotalSeconds < 0.3 : M.Man_Motion_Update(V, 10) : End While
+                    M.Man_Motion_End()
+                    M.Unlock()
+                    Assert.True(M.Pos.X > 100)
+                    Assert.Equal("pos " & M.Pos.X & " 0 0", D.Ask("pos"))
+                Finally
+                    Disconnect(M)
+                End Try
+            End Using
+        End Sub
+
+        <Fact>
+        Public Sub Spindle_And_Output_Reach_The_Board()
+            Using D As New Device
+                Dim M = Connect(D)
+                Try
+                    ' 12000 rpm on an 8000 to 24000 spindle is a quarter of the DAC range.
+                    M.Spindle_SET(True, 12000, False, True, False)
+                    ' A status read makes sure the board has taken the frames sent before.
+                    M.Get_State(False)
+                    Assert.Equal("spindle 1 16384", D.Ask("spindle"))
+                    ' Output 2 of the board is pin E3: direction and level bit 3 of port E.
+                    M.OUT_SET(1, True, True)
+                    M.Get_State(False)
+                    Assert.Contains("480=8 484=8", D.Ask("out"))
+                Finally
+                    Disconnect(M)
+                End Try
+            End Using
+        End Sub
+
+        <Fact>
+        Public Sub A_Limit_Input_Latches_An_Error_That_Clears_Only_After_Release()
+            Using D As New Device
+                Dim M = Connect(D)
+                Try
+                    M.Inputs.InputTypes(2) = InputType.Limit
+                    ' As during homing: the hit is only flagged, without a message.
+                    M.No_LIM_MSG = True
+                    M.Config(0, True)
+                    D.Ask("inp 2 0", False)
+                    Dim S = M.Get_State(False)
+                    Assert.True(S.E AndAlso S.E_LIM)
+                    Assert.Equal(2, M.Last_LIM)
+                    Assert.False(M.Clear_Errors(False, True, False))
+                    D.Ask("inp 2 1", False)
+                    Assert.True(M.Clear_Errors(False, True, False))
+                Finally
+                    Disconnect(M)
+                End Try
+            End Using
+        End Sub
+
+        <Fact>
+        Public Sub Identify_Rejects_A_Firmware_The_Hardware_Does_Not_Take()
+            Using D As New Device
+                Dim M As New CncController With {.Port = D.Host}
+                Globale_Variablen.CncMachine = M
+                M.HardwareInfo = New c_HW_Info(Hardware.LPT_Adapter)
+                Try
+                    Assert.True(M.USB.Init(D.Host, 500000))
+                    Assert.False(M.Identify())
+                    Assert.Contains(CNC_Status_Messages.CNC_MSG_List, Function(x) x.MSG = "FW_Mismatch")
+                Finally
+                    Disconnect(M)
+                End Try
+            End Using
+        End Sub
+
+        <Fact>
+        Public Sub The_EEPROM_Checksum_Covers_Every_Byte_Before_It()
+            Dim M As New CncController With {.Firmware = New FirmwareInfo(FirmwareTarget.AVR64DB)}
+            M.Firmware.INP_CNT = 6 : M.Firmware.OUT_PRT(0) = "E2"
+            M.EEProm_V2(False)
+            Assert.True(M.EEProm_Checksum(510))
+            Assert.Equal(&H52, CInt(M.EEProm(7)))
+            M.EEProm(509) = CByte(M.EEProm(509) Xor 1)
+            Assert.False(M.EEProm_Checksum(510))
+        End Sub
+    End Class
+End Namespace

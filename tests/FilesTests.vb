@@ -1,0 +1,135 @@
+Imports Xunit
+Imports Calleza
+
+Namespace Tests
+    Public Class FilesTests
+
+        Private Shared Function Tmp(Ext As String) As String
+            Return IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid.ToString("N") & Ext)
+        End Function
+
+        <Fact>
+        Public Sub BinaryFile_RoundTrip_Of_The_Io_Kinds()
+            Dim D = Tmp(".bin")
+            Dim B As Boolean = True, Y As Byte = 7, I As Integer = -5, X As Double = 1.25, S As String = "Grüße"
+            Dim E As SelectionKind = SelectionKind.Carve, P As New _Punkt.Point4D(1, 2, 3, 4), C As Color = Color.FromArgb(10, 20, 30, 40)
+            Dim IL As New List(Of Integer) From {1, 2}, DL As New List(Of Double) From {0.5}, SL As New List(Of String) From {"a", "b"}
+            Dim K As New Contour2(New List(Of _Punkt.Point4D) From {New _Punkt.Point4D(0, 0), New _Punkt.Point4D(5, 1)})
+            Dim W As New BinaryFile(D, False, False, False, True)
+            W.IoBool(B) : W.IoByte(Y) : W.IoInt(I) : W.IoDouble(X) : W.IoString(S) : W.IoEnum(E, Nothing) : W.IoPoint(P) : W.I_Color(C)
+            W.IoIntList(IL) : W.IoDoubleList(DL) : W.IoStringList(SL) : W.IoContourItem(K)
+            W.Close()
+
+            Dim R As New BinaryFile(D, True, False, False, True)
+            Dim B2 As Boolean, Y2 As Byte, I2 As Integer, X2 As Double, S2 As String = "", E2 As SelectionKind, P2 As _Punkt.Point4D, C2 As Color
+            Dim IL2 As List(Of Integer) = Nothing, DL2 As List(Of Double) = Nothing, SL2 As List(Of String) = Nothing, K2 As Contour2 = Nothing
+            R.IoBool(B2) : R.IoByte(Y2) : R.IoInt(I2) : R.IoDouble(X2) : R.IoString(S2) : R.IoEnum(E2, Nothing) : R.IoPoint(P2) : R.I_Color(C2)
+            R.IoIntList(IL2) : R.IoDoubleList(DL2) : R.IoStringList(SL2) : R.IoContourItem(K2)
+            R.Close()
+
+            Assert.True(R.Valid)
+            Assert.Equal(Calleza.Version.File_Version, R.Version)
+            Assert.Equal(New Object() {B, Y, I, X, S, E, P, C}, New Object() {B2, Y2, I2, X2, S2, E2, P2, C2})
+            Assert.Equal(IL, IL2) : Assert.Equal(DL, DL2) : Assert.Equal(SL, SL2)
+            Assert.Equal(2, K2.Count)
+            Assert.True(K2.Points(1) = New _Punkt.Point4D(5, 1))
+            IO.File.Delete(D)
+        End Sub
+
+        <Fact>
+        Public Sub BinaryFile_Missing_File_Is_Invalid()
+            Dim R As New BinaryFile(Tmp(".bin"), True, False, False, True)
+            Assert.True(R.Invalid)
+        End Sub
+
+        <Fact>
+        Public Sub BinaryFile_Unknown_Enum_Value_Reads_As_Default()
+            Dim D = Tmp(".bin")
+            Dim W As New BinaryFile(D, False, False, False, True)
+            W.IoInt(9999)
+            W.Close()
+            Dim R As New BinaryFile(D, True, False, False, True)
+            Dim E As SelectionKind = SelectionKind.Carve
+            R.IoEnum(E, SelectionKind.Part)
+            Assert.Equal(SelectionKind.Part, E)
+            IO.File.Delete(D)
+        End Sub
+
+        <Fact>
+        Public Sub Cached_Undo_File_Is_Written_By_The_Background_Writer()
+            Dim D = Tmp(".undo")
+            Dim T As New Threading.Thread(AddressOf Service.F_Cache_Fred) With {.IsBackground = True}
+            T.Start()
+            Dim W As New BinaryFile(D, False, False, False, True, True)
+            W.IoInt(42)
+            W.Cache_Push()
+            Service.F_Cache_Wait()
+            Assert.Equal(42, New BinaryFile(D, True, False, False, True).ReadInt)
+            IO.File.Delete(D)
+        End Sub
+
+        <Fact>
+        Public Sub HashBuilder_Is_Fixed_And_Grouped()
+            Dim H As New HashBuilder
+            H.H("abc")
+            Assert.Equal("C42E-FA43-5B86-A93D", H.To_Str(8, False))
+            Assert.Equal("C42EFA43", H.To_Str(4, True))
+            Assert.NotEqual(H.To_U64, New HashBuilder("x").To_U64)
+        End Sub
+
+        <Fact>
+        Public Sub Setting_File_Round_Trip_And_Edited_EOL_Line()
+            Dim D = Tmp(".txt")
+            Dim W As New c_Setting(D, False, "", "", False, "")
+            W.WriteBool(True, "Coolant")
+            W.WriteString("Mill", "Name")
+            W.Save()
+
+            Debugging.DB_TXT = ""
+            Dim R As New c_Setting(D, True, "", "", True, "")
+            Assert.True(R.ReadBool("Coolant"))
+            Assert.Equal("Mill", R.ReadString("Name"))
+            Assert.DoesNotContain("Setting Checksum mismatch", Debugging.DB_TXT)
+
+            IO.File.WriteAllText(D, IO.File.ReadAllText(D).Replace("Mill", "Drill"))
+            Dim R2 As New c_Setting(D, True, "", "", True, "")
+            Assert.Equal("Drill", R2.ReadString("Name"))
+            Assert.Contains("Setting Checksum mismatch", Debugging.DB_TXT)
+            IO.File.Delete(D)
+        End Sub
+
+        <Fact>
+        Public Sub Standards_Survive_Their_File()
+            Dim D = Tmp(".txt")
+            Dim S As New c_Standards
+            S.SD("MSG_Thickness", 12.5) : S.SB("Flag", True)
+            S.OS(D, False)
+            Dim S2 As New c_Standards
+            S2.OS(D, True)
+            Assert.Equal(12.5, S2.GD("MSG_Thickness", 3))
+            Assert.True(S2.GB("Flag", False))
+            Assert.Equal(3, S2.GD("Missing", 3))
+            IO.File.Delete(D)
+        End Sub
+
+        <Fact>
+        Public Sub Language_File_Is_Loaded_And_Translates()
+            ' A user language file in the layout SavedEntry reads: count, then ID, text, flags, user, time.
+            Dim D = AppPaths.Dirs.Languages & "lng_zz.dat"
+            Dim W As New BinaryFile(D, False, False, False, True)
+            Dim N As Integer = 1, ID As String = "Test_Greeting", TXT As String = "Hallo", HT As Boolean = True, RTS As Boolean = False, U As Integer = 0, TM As Integer = 0
+            W.IoInt(N) : W.IoString(ID) : W.IoString(TXT) : W.IoBool(HT) : W.IoBool(RTS) : W.IoInt(U) : W.IoInt(TM)
+            W.Close()
+
+            Dim Old = Globale_Variablen.Sprache
+            Try
+                Globale_Variablen.Sprache = New c_Sprache("zz")
+                Assert.Equal("Hallo", Ü("Test_Greeting"))
+            Finally
+                Globale_Variablen.Sprache = Old
+                IO.File.Delete(D)
+            End Try
+        End Sub
+
+    End Class
+End Namespace

@@ -1,0 +1,99 @@
+Imports Xunit
+Imports Calleza
+
+Namespace Tests
+    ''' <summary>The start (MyApplication's Startup, then the main window's deferred steps) and the main window's rules.</summary>
+    Public Class StartTests
+
+        Private Shared Sub Run_Startup()
+            Dim T As Type = GetType(MainWindow).Assembly.GetType("My.MyApplication")
+            Dim App As Object = Activator.CreateInstance(T, True)
+            T.GetMethod("MyApplication_Startup", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(App, {Nothing, Nothing})
+        End Sub
+
+        ''' <summary>Runs the deferred start steps of W one after another, as its timer would.</summary>
+        Private Shared Sub Run_Deferred_Start(W As MainWindow)
+            Dim M = GetType(MainWindow).GetMethod("t_Init_T", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            For I = 0 To 20 : M.Invoke(W, Nothing) : Next
+        End Sub
+
+        <Fact>
+        Public Sub Startup_Leaves_Tools_PostProcessor_And_Settings_Loaded()
+            Run_Startup()
+            Assert.NotNull(Globale_Variablen.PP)
+            Assert.NotNull(Globale_Variablen.EH)
+            Assert.NotNull(Globale_Variablen.CAMX)
+            Assert.NotEmpty(Globale_Variablen.TLS.Items)
+        End Sub
+
+        <Fact>
+        Public Sub The_File_Named_On_The_Command_Line_Is_Open_After_The_Deferred_Start()
+            Dim D = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid.ToString("N") & ".dxf")
+            IO.File.WriteAllText(D, String.Join(vbCrLf, {"0", "SECTION", "2", "ENTITIES", "0", "LINE", "8", "0", "10", "0", "20", "0", "11", "50", "21", "20", "0", "ENDSEC", "0", "EOF"}) & vbCrLf)
+            Run_Startup()
+            ' The drawing's unit is given, so the import does not ask for it.
+            Einstellungen.Length_DXF = Unit2.mm
+            AppPaths.CMDL_Open_File = D
+            Dim W As New MainWindow
+            Try
+                Run_Deferred_Start(W)
+                Assert.False(Globale_Variablen.Startup)
+                Assert.Equal(D, Open_Save.Current_File)
+                Assert.True(Globale_Variablen.DXF.C_Lines > 0)
+                Assert.Contains(IO.Path.GetFileName(D), W.Text)
+            Finally
+                AppPaths.CMDL_Open_File = ""
+                W.Dispose()
+            End Try
+        End Sub
+
+        <Fact>
+        Public Sub A_New_Tab_Length_Is_Taken_Only_By_Items_That_Take_Tabs()
+            Dim Teil As New MachiningItem With {.Kind = SelectionKind.Part}
+            Dim Bohrung As New MachiningItem With {.Kind = SelectionKind.Drill}
+            Dim Alt_Bohrung = Bohrung.TabLength
+            Dim E As New eInfo(Nothing, "MW_UD_Tab_Length", "", "", 7.5)
+            Assert.True(HasBindableChange(Teil, E))
+            Assert.Equal(7.5, Teil.TabLength)
+            Assert.False(HasBindableChange(Teil, E))
+            Assert.False(HasBindableChange(Bohrung, E))
+            Assert.Equal(Alt_Bohrung, Bohrung.TabLength)
+        End Sub
+
+        <Fact>
+        Public Sub A_Multi_Selection_Counts_Distinct_Values_And_Their_Range()
+            Dim L As New SelectionState
+            L.Add(3.0) : L.Add(5.0) : L.Add(3.0) : L.Add(9.0, False)
+            Assert.Equal(2, L.C)
+            Assert.Equal(3.0, L.MIN)
+            Assert.Equal(5.0, L.MAX)
+            Assert.Equal(3.0, L.V)
+        End Sub
+
+        <Fact>
+        Public Sub Mouse_Input_Is_Ignored_Just_After_A_Dialog_Closed()
+            Globale_Variablen.Mausblock = Now
+            Assert.True(Globale_Variablen.Maus_Blocked())
+            Globale_Variablen.Mausblock = Now.AddSeconds(-2)
+            Assert.False(Globale_Variablen.Maus_Blocked())
+        End Sub
+
+        <Fact>
+        Public Sub The_Group_Names_Are_Kept_In_The_Project_File()
+            Dim D = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid.ToString("N") & ".bin")
+            Dim Alt = Globale_Variablen.Groups
+            Try
+                Globale_Variablen.Groups = New List(Of String) From {"Deckel", "Boden"}
+                Dim W As New BinaryFile(D, False, False, False, True)
+                Projekt_Einstellungen.OS(W) : W.Close()
+                Globale_Variablen.Groups = New List(Of String)
+                Dim R As New BinaryFile(D, True, False, False, True)
+                Projekt_Einstellungen.OS(R) : R.Close()
+                Assert.Equal({"Deckel", "Boden"}, Globale_Variablen.Groups)
+            Finally
+                Globale_Variablen.Groups = Alt
+            End Try
+        End Sub
+
+    End Class
+End Namespace
