@@ -4,5 +4,6 @@
 set -eu
 cd "$(dirname "$0")"
 dotnet build tests/Tests.vbproj -nologo -v q
+dotnet build stubs/CncDevice/CncDevice.vbproj -nologo -v q
 for d in src/bin/Debug/net48 tests/bin/Debug/net48; do cc -shared -fPIC -o $d/libwinstub.so stubs/winstub.c -lX11; done
 MONO_IOMAP=all xvfb-run -a mono "$HOME/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe" tests/bin/Debug/net48/Tests.dll -noshadow -parallel none

@@ -76,10 +76,10 @@ Public Module Autosearch
                 ElseIf CE Then
                     OBJ.Items.Add(New MachiningItem(SelectionKind.Engraving, K))
                 ElseIf CC OrElse CCI OrElse CCA Then
-                    ' Carves cut on the right of their direction: inside runs clockwise on even
-                    ' depths, outside the other way.
+                    ' Carves cut on the left of their direction (c_Carve: non-clockwise is inside):
+                    ' inside runs counter-clockwise on even depths, outside the other way.
                     Dim KX = K.Copy(False, False)
-                    If (CCI OrElse CCA) AndAlso KX.Is_Uhrzeigersinn <> (CCI = (Tiefe(K) Mod 2 = 0)) Then KX.Umdrehen_Me()
+                    If (CCI OrElse CCA) AndAlso KX.Is_Uhrzeigersinn = (CCI = (Tiefe(K) Mod 2 = 0)) Then KX.Umdrehen_Me()
                     OBJ.Items.Add(New MachiningItem(SelectionKind.Carve, KX))
                 End If
             Next

@@ -153,13 +153,13 @@ Partial Public Class CncSettingsDialog
                 End If
 
                 For A As Axis = Axis.AxisX To Axis.AxisZ
-                    ControlFields.D(Me, "CS_UD_Steps_Rev_" & A.ToString, .Step_Rev(A), R)
-                    ControlFields.D(Me, "CS_UD_Distance_Rev_" & A.ToString, .Dist_Rev(A), R)
-                    ControlFields.D(Me, "CS_UD_Max_Feed_" & A.ToString, .Fmax(A), R)
-                    ControlFields.D(Me, "CS_UD_Inertia_" & A.ToString, .Inertia(A), R)
+                    ControlFields.D(Me, "CS_UD_Steps_Rev_" & A.ToString.Replace("Axis", ""), .Step_Rev(A), R)
+                    ControlFields.D(Me, "CS_UD_Distance_Rev_" & A.ToString.Replace("Axis", ""), .Dist_Rev(A), R)
+                    ControlFields.D(Me, "CS_UD_Max_Feed_" & A.ToString.Replace("Axis", ""), .Fmax(A), R)
+                    ControlFields.D(Me, "CS_UD_Inertia_" & A.ToString.Replace("Axis", ""), .Inertia(A), R)
 
-                    ControlFields.B(Me, "CS_CHK_Invert_" & A.ToString, .Inverted(A), R)
-                    ControlFields.D(Me, "CS_UD_Current_" & A.ToString, .Strom(A), R)
+                    ControlFields.B(Me, "CS_CHK_Invert_" & A.ToString.Replace("Axis", ""), .Inverted(A), R)
+                    ControlFields.D(Me, "CS_UD_Current_" & A.ToString.Replace("Axis", ""), .Strom(A), R)
                 Next
 
                 ControlFields.D(CS_UD_Acc_Dist, .Acc_Dist, R)

@@ -67,7 +67,8 @@ Public Class Dlg_Info
         Me.Visible = False
     End Sub
 
-    Private Sub _SN() Handles Me.Shown
+    Private Sub _SN() Handles Me.VisibleChanged
+        If Not Visible Then Exit Sub
         ControlFields.Tag(Me)
         MessageText.Tag = ""
         MessageText.Adjust_Width(CInt(MessageText.Suggest_Width()))

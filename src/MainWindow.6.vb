@@ -67,7 +67,7 @@ Partial Class MainWindow
 
             End If
 
-            If PM = ProcessingMode.None Then
+            If PM = ProcessingMode.None OrElse PM = ProcessingMode.DXF Then
 
                 'LO oben--------------------------------------------------------------------------------------------------------------
 
@@ -79,7 +79,7 @@ Partial Class MainWindow
                 ' area.
                 Limit_Y = MW_Anzeige.Bottom
 
-                If PM = ProcessingMode.None Then
+                If PM = ProcessingMode.None OrElse PM = ProcessingMode.DXF Then
                     Grid_Layout(Lu1Panel, "RS")
                     U(Lu1Panel, Rand(), MW_Anzeige.Bottom - Lu1Panel.Height)
                     Grid_Layout(LuPanel, "RS")

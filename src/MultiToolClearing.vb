@@ -70,7 +70,8 @@ Public Class MultiToolClearing
     ''' <summary>
     ''' Tool centre boundaries for tool T. Pockets use their offset contours. Carve outlines are
     ''' offset into the area by the V-bit radius at the floor depth plus the tool radius (none for
-    ''' the V-bit itself); outlines inside an odd number of others bound holes and grow.
+    ''' the V-bit itself); outlines inside an odd number of others bound holes and grow. Carves keep
+    ''' their drawn direction, so each outline is offset non-clockwise as pockets store theirs.
     ''' </summary>
     Private Function Grenzen(T As String) As List(Of Contour2)
         If Not Carve Then Return Items(0).List_Offsetkonturen(0, T)
@@ -78,7 +79,7 @@ Public Class MultiToolClearing
         Dim R = T_Z2R(I0.ToolRough, Carve_Floor()) + SelectDouble(T = I0.ToolRough, 0, T_R(T))
         Dim L As New List(Of Contour2)
         For Each I In Items
-            Dim K = I.MainContour
+            Dim K = I.MainContour : If K.Is_Uhrzeigersinn Then K = K.Umdrehen
             Dim Tiefe = Items.Where(Function(x) x IsNot I AndAlso x.MainContour.Is_Inside(K.First)).Count
             Dim KX = New _Offset(SelectEnum(Tiefe Mod 2 = 0, SelectionKind.Hole, SelectionKind.Part), Direction.Direct, R, K, False, False).Offset
             If KX.Count > 2 Then L.Add(KX)
@@ -183,7 +184,8 @@ Public Class MultiToolClearing
     End Sub
 
     Private Function Levels(T As String) As List(Of _Tiefe)
-        If Carve Then Return Items(0).Z_Levels(Carve_Floor(), T_DPP(T))
+        ' An inlay's deepening lowers the floor as it lowers the V-passes (Z_Levels of the carve).
+        If Carve Then Return Items(0).Z_Levels(Carve_Floor() + Items(0).Carve_Deepen, T_DPP(T))
         Return Items(0).Z_Levels(T)
     End Function
 

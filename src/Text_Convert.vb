@@ -22,6 +22,10 @@ Public Module Textkonvertierung
                         Art = If(Loch, SelectionKind.Hole, SelectionKind.Part)
                     Case CutSide.Carve_Inside, CutSide.Carve_Outside
                         Art = SelectionKind.Carve
+                        ' A carve cuts inside a non-clockwise contour (c_Carve): carving inside runs
+                        ' outlines non-clockwise and counters clockwise, carving outside the other way.
+                        Dim Zähler As Boolean = C.Contours.Any(Function(x) x IsNot K AndAlso x.Is_Inside(K.First))
+                        If K.Is_Uhrzeigersinn <> ((T.Style = CutSide.Carve_Inside) = Zähler) Then K.Umdrehen_Me()
                 End Select
                 Dim Item As New MachiningItem(Art, K, True, 0, False, IsInArray(T.Style, CutSide.Pocket_Inside, CutSide.Pocket_Outside), "", T.Tiefe)
                 Item.Text_ID = T.ID

@@ -35,11 +35,15 @@ Public Class _Dowel
         F.IoDouble(DrillDiameter)
     End Sub
 
-    ''' <summary>Local X along the edge from its middle, Y into the part, to drawing coordinates.</summary>
+    ''' <summary>
+    ''' Local X along the edge from its middle, Y into the part, to drawing coordinates. The edge
+    ''' comes with the material on its left, and the item stores a straight line reversed (it counts
+    ''' as clockwise), so the material lies on the right of MainContour.
+    ''' </summary>
     Private Function Trans(X As Double, Y As Double) As Point4D
         Dim L = Parent.MainContour.Line_Old(0)
         Dim RM As New Rotation2D(Winkel(L))
-        Return RM.Rotate(New Point4D(X, Y), False) + _Linie.Mitte(L)
+        Return RM.Rotate(New Point4D(X, -Y), False) + _Linie.Mitte(L)
     End Function
 
     ''' <summary>Centre line of the slot for the pocket tool; its first point is the start.</summary>

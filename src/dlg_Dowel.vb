@@ -50,7 +50,9 @@ Public Class dlg_Dowel
         If DowelSettings.Tool_Pocket = "" Then DowelSettings.Tool_Pocket = TLS.Tool
         If DowelSettings.Tool_Top = "" Then DowelSettings.Tool_Top = TLS.Tool
         For Each I In OBJ.SEL_Items.Where(Function(x) x.Räumbar).ToList
-            Dim O As New MachiningItem(SelectionKind.Dowel, New Contour2(I.MainContour.Longest_Line), False, 0, False, False, "", Double.MinValue, DowelSettings.Tool_Pocket)
+            ' The material lies left of a part's non-clockwise edge and right of a hole's.
+            Dim Kante = I.MainContour.Longest_Line : If I.Kind = SelectionKind.Hole Then Kante = _Linie.Umdrehen(Kante)
+            Dim O As New MachiningItem(SelectionKind.Dowel, New Contour2(Kante), False, 0, False, False, "", Double.MinValue, DowelSettings.Tool_Pocket)
             O.Dowel = New _Dowel().Copy(O)
             OBJ.Items.Add(O)
         Next

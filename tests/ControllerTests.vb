@@ -3,12 +3,12 @@ Imports Calleza
 
 Namespace Tests
     ''' <summary>
-    ''' The machine controller against the stand-in board (stubs/cnc_device.py) on a socat
+    ''' The machine controller against the stand-in board (stubs/CncDevice) on a socat
     ''' pseudo-terminal pair, through the program's own c_USB over SerialPort.
     ''' </summary>
     Public Class ControllerTests
 
-        Private Class Device
+        Friend Class Device
             Implements IDisposable
             Public Socat, Stub As Process
             Public Host As String
@@ -20,8 +20,9 @@ Namespace Tests
                 Dim T = Now
                 While Not (IO.File.Exists(Host) AndAlso IO.File.Exists(D & "_dev")) AndAlso (Now - T).TotalSeconds < 5 : Threading.Thread.Sleep(20) : End While
                 Dim Dir = AppDomain.CurrentDomain.BaseDirectory
-                While Dir IsNot Nothing AndAlso Not IO.File.Exists(IO.Path.Combine(Dir, "stubs", "cnc_device.py")) : Dir = IO.Path.GetDirectoryName(Dir.TrimEnd("/"c, "\"c)) : End While
-                Stub = Process.Start(New ProcessStartInfo("python3", IO.Path.Combine(Dir, "stubs", "cnc_device.py") & " " & D & "_dev") With {.UseShellExecute = False, .RedirectStandardInput = True, .RedirectStandardOutput = True})
+                Dim Exe = "stubs/CncDevice/bin/Debug/net48/CncDevice.exe"
+                While Dir IsNot Nothing AndAlso Not IO.File.Exists(IO.Path.Combine(Dir, Exe)) : Dir = IO.Path.GetDirectoryName(Dir.TrimEnd("/"c, "\"c)) : End While
+                Stub = Process.Start(New ProcessStartInfo("mono", IO.Path.Combine(Dir, Exe) & " " & D & "_dev") With {.UseShellExecute = False, .RedirectStandardInput = True, .RedirectStandardOutput = True})
                 Threading.Thread.Sleep(300)
             End Sub
 
@@ -42,7 +43,7 @@ Namespace Tests
         End Class
 
         ''' <summary>A controller connected through Init, as the machine window's connect does.</summary>
-        Private Shared Function Connect(D As Device) As CncController
+        Friend Shared Function Connect(D As Device) As CncController
             ' The units the program's start creates, needed to read a program.
             If Globale_Variablen.EH Is Nothing Then Globale_Variablen.EH = New c_Units
             Dim M As New CncController With {.Port = D.Host}
@@ -52,7 +53,7 @@ Namespace Tests
         End Function
 
         ''' <summary>Disconnects; the stop's escape is taken back so later tests run undisturbed.</summary>
-        Private Shared Sub Disconnect(M As CncController)
+        Friend Shared Sub Disconnect(M As CncController)
             M.Stoppen(False)
             m_Tastatur.EscapePressed = False
         End Sub

@@ -97,13 +97,16 @@ Namespace Tests
         End Sub
 
         <Fact>
-        Public Sub SteppedNumberBox_Evaluates_Formula_Entry()
+        Public Sub SteppedNumberBox_Evaluates_Formula_Entry_Within_Its_Bounds()
             If Globale_Variablen.EH Is Nothing Then Globale_Variablen.EH = New c_Units
-            Dim N As New SteppedNumberBox With {.Name = "Test_UD_Formel", .Unit = Unit2.None, .Max = 1000}
-            N.Text = "2+3*4"
-            N.Edited = True
-            N.Read_Textbox(False)
-            Assert.Equal(14.0, N.Value)
+            Dim N As New SteppedNumberBox With {.Name = "Test_UD_Formel", .Unit = Unit2.None, .Min = 1, .Max = 1000}
+            For Each E In {New With {.T = "2+3*4", .V = 14.0}, New With {.T = "600*2", .V = 1000.0}, New With {.T = "3-5", .V = 1.0}}
+                N.Text = E.T
+                N.Edited = True
+                N.Read_Textbox(False)
+                Assert.Equal(E.V, N.Value)
+            Next
+            Assert.Equal(1.0, S2D(N.Text))
         End Sub
 
     End Class

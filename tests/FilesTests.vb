@@ -1,3 +1,4 @@
+Imports System.Windows.Forms
 Imports Xunit
 Imports Calleza
 
@@ -37,9 +38,21 @@ Namespace Tests
         End Sub
 
         <Fact>
-        Public Sub BinaryFile_Missing_File_Is_Invalid()
-            Dim R As New BinaryFile(Tmp(".bin"), True, False, False, True)
-            Assert.True(R.Invalid)
+        Public Sub Project_From_A_Newer_Version_Is_Not_Read()
+            Dim D = Tmp(".e12")
+            Dim W As New BinaryFile(D, False, False, False, True)
+            Dim EV As Integer = Calleza.Version.File_Version + 1, Rest As String = "drawing of a newer program"
+            W.IoInt(EV) : W.IoString(Rest)
+            W.Close()
+            Dim Old_DXF = Globale_Variablen.DXF, Old_Startup = Globale_Variablen.Startup
+            Globale_Variablen.Startup = True ' no message dialog
+            Try
+                Open_Save.SerializeProjectFile(New BinaryFile(D, True, False, False, True), False)
+                Assert.Same(Old_DXF, Globale_Variablen.DXF)
+            Finally
+                Globale_Variablen.Startup = Old_Startup
+                IO.File.Delete(D)
+            End Try
         End Sub
 
         <Fact>
@@ -55,23 +68,84 @@ Namespace Tests
             IO.File.Delete(D)
         End Sub
 
+        ''' <summary>The background writer of cached files, started once as the main window does.</summary>
+        Friend Shared Sub Start_Writer()
+            If Service.F_Cache_Service IsNot Nothing AndAlso Service.F_Cache_Service.IsAlive Then Exit Sub
+            Service.F_Cache_Service = New Threading.Thread(AddressOf Service.F_Cache_Fred) With {.IsBackground = True}
+            Service.F_Cache_Service.Start()
+        End Sub
+
         <Fact>
-        Public Sub Cached_Undo_File_Is_Written_By_The_Background_Writer()
-            Dim D = Tmp(".undo")
-            Dim T As New Threading.Thread(AddressOf Service.F_Cache_Fred) With {.IsBackground = True}
+        Public Sub Undo_Restores_A_Snapshot_And_Redo_Returns()
+            Start_Writer()
+            Dim Unused = Globale_Variablen.mw ' the main window's shift totals are part of every snapshot
+            GeometryTests.Mill_6()
+            M_UNDO.UNDO_CLR()
+            OBJ.Items.Clear()
+            Dim O As New MachiningItem(SelectionKind.Drill, New Contour2(New _Punkt.Point4D(5, 5))) With {.Tiefe_Soll = 5, .Name = "A"}
+            OBJ.Items.Add(O)
+            M_UNDO.UNDO_ADD(M_UNDO.UndoType.OBJ_Props, "Test")
+            O.Tiefe_Soll = 9 : O.Name = "B"
+            M_UNDO.UNDO(True)
+            Assert.Equal(5, OBJ.Items(0).Tiefe_Soll)
+            Assert.Equal("A", OBJ.Items(0).Name)
+            M_UNDO.UNDO(False)
+            Assert.Equal(9, OBJ.Items(0).Tiefe_Soll)
+            Assert.Equal("B", OBJ.Items(0).Name)
+            OBJ.Items.Clear()
+        End Sub
+
+        ''' <summary>Answers the next file dialog with F, as a user choosing F and pressing OK.</summary>
+        Private Shared Sub Answer_File_Dialog(F As String)
+            Dim T As New Timer With {.Interval = 50}
+            AddHandler T.Tick, Sub()
+                                   For Each Form As Form In Application.OpenForms
+                                       If Form.Modal Then
+                                           T.Stop()
+                                           Form.ActiveControl.Text = F
+                                           CType(Form.AcceptButton, Button).PerformClick()
+                                           Exit For
+                                       End If
+                                   Next
+                               End Sub
             T.Start()
-            Dim W As New BinaryFile(D, False, False, False, True, True)
-            W.IoInt(42)
-            W.Cache_Push()
-            Service.F_Cache_Wait()
-            Assert.Equal(42, New BinaryFile(D, True, False, False, True).ReadInt)
-            IO.File.Delete(D)
+        End Sub
+
+        <Fact>
+        Public Sub Settings_Zip_Exported_And_Imported_Back()
+            ' Folders written the Windows way: File_Name_Ext names the entries after the last "\".
+            Dim Ordner = Tmp("")
+            IO.Directory.CreateDirectory(Ordner)
+            Dim Quelle = Ordner & "\CAM_Setup.txt", Ziel = AppPaths.Dirs.ProfileDir & "CAM_Setup.txt"
+            Dim Had = IO.File.Exists(Ziel), Alt = If(Had, IO.File.ReadAllText(Ziel), "")
+            IO.File.WriteAllText(Quelle, "settings")
+            Dim Z = Tmp(".zip"), Old_Files = Zipper.Config_Files, Old_Startup = Globale_Variablen.Startup
+            GeometryTests.Mill_6() ' the file filter names the post-processor's extension
+            Zipper.Config_Files = {Quelle, Ordner & "\Missing.txt"}
+            Globale_Variablen.Startup = True ' no message dialog
+            Try
+                Answer_File_Dialog(Z)
+                Zipper.Zip_Settings()
+                Answer_File_Dialog(Z)
+                Zipper.UNZip_Settings()
+                Assert.Equal("settings", IO.File.ReadAllText(Ziel))
+                Assert.True(Dont_Save)
+            Finally
+                Zipper.Config_Files = Old_Files
+                Globale_Variablen.Startup = Old_Startup
+                Dont_Save = False
+                If Had Then IO.File.WriteAllText(Ziel, Alt) Else IO.File.Delete(Ziel)
+                IO.File.Delete(Z)
+                IO.Directory.Delete(Ordner, True)
+                IO.File.Delete(Quelle)
+            End Try
         End Sub
 
         <Fact>
         Public Sub HashBuilder_Is_Fixed_And_Grouped()
-            Dim H As New HashBuilder
-            H.H("abc")
+            Dim H As New HashBuilder, H2 As New HashBuilder
+            H.H("abc") : H2.H("abc")
+            Assert.Equal(H.To_U64, H2.To_U64)
             Assert.Equal("C42E-FA43-5B86-A93D", H.To_Str(8, False))
             Assert.Equal("C42EFA43", H.To_Str(4, True))
             Assert.NotEqual(H.To_U64, New HashBuilder("x").To_U64)

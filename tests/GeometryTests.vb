@@ -26,6 +26,7 @@ Namespace Tests
         Public Sub Offset_Part_Goes_Outside_With_Round_Corners()
             Dim K As Contour2 = New _Offset(SelectionKind.Part, Direction.Direct, 1, Square(), False, False).Offset
             Assert.True(K.Is_Closed(0.001))
+            Assert.Equal(40 + 2 * Math.PI, K.Länge, 1)
             For I As Integer = 0 To K.Count - 1
                 ' Every point lies 1 outside the square: on an edge's parallel or a corner arc.
                 Dim D As Double = Double.MaxValue
@@ -75,6 +76,83 @@ Namespace Tests
             Assert.Single(Inner)
             Assert.True(Inner(0).Is_Closed())
             Assert.Equal(2 * Math.Sqrt(15) + 4 * (Math.PI - 2 * Math.Asin(0.25)), Inner(0).TotalLength, 6)
+        End Sub
+
+        <Fact>
+        Public Sub Loose_Lines_Are_Joined_Into_A_Closed_Contour()
+            ' A square of four separate lines, two of them drawn backwards, one end 0.002 off; and a stray line.
+            Dim D = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid.ToString("N") & ".dxf")
+            Dim Zeilen As New List(Of String) From {"0", "SECTION", "2", "ENTITIES"}
+            For Each L In {"0 0 10 0", "10 10 10 0", "10 10 0 10", "0 10 0 0.002", "50 50 60 60"}
+                Dim V = L.Split(" "c)
+                Zeilen.AddRange({"0", "LINE", "8", "0", "10", V(0), "20", V(1), "11", V(2), "21", V(3)})
+            Next
+            Zeilen.AddRange({"0", "ENDSEC", "0", "EOF"})
+            IO.File.WriteAllText(D, String.Join(vbLf, Zeilen) & vbLf)
+            If EH Is Nothing Then EH = New c_Units()
+            Einstellungen.Length_DXF = Unit2.mm
+            modul_paint.Screen.Suppress = True
+            Dim Old_Typ = Konturtyp
+            Try
+                Konturtyp = SelectionKind.Part
+                Dim DRW As New DxfDrawing(Nothing)
+                DRW.Import(D)
+                Automatik.AM_Reset()
+                Automatik.Automatik(DRW, P(10, 5), False)
+                Assert.True(Vorschau.Is_Closed(0.01))
+                Assert.Equal(40, Vorschau.Länge, 2)
+                For Each Ecke In {P(0, 0), P(10, 0), P(10, 10), P(0, 10)}
+                    Assert.Contains(Vorschau.Points.Take(Vorschau.Count), Function(Q) _Punkt.XY_Gleich(Q, Ecke, 0.01))
+                Next
+                Assert.Equal(1, Enumerable.Range(0, DRW.C_Lines).Count(Function(I) Not DRW.Lines(I).Used))
+            Finally
+                Konturtyp = Old_Typ
+                Vorschau = New Contour2
+                IO.File.Delete(D)
+            End Try
+        End Sub
+
+        ''' <summary>The default post-processor, one 6 mm tool, climb milling, no items.</summary>
+        Friend Shared Sub Mill_6()
+            If EH Is Nothing Then EH = New c_Units()
+            If PP Is Nothing Then PP = New PostProcessor : PP.Open("", IO_funktionen.Get_Res_Str("PP_Default"), False)
+            If Tool_Init.TP.Count = 0 Then Init_TP()
+            PM = ProcessingMode.DXF
+            Einstellungen.Gleichlauf = True
+            TLS = New c_Tools
+            Dim T As New ToolRecord("Mill 6", 1)
+            T.Base_PS.Items(ToolProperty.Diameter).Number = 6
+            TLS.Items.Add(T)
+            TLS.Tool = "Mill 6"
+            OBJ.Items.Clear()
+        End Sub
+
+        <Fact>
+        Public Sub Profile_Of_A_Finished_Item_With_Tabs_And_Lead_In()
+            FilesTests.Start_Writer()
+            Mill_6()
+            OBJ.Fertig(New Contour2({P(0, 0), P(40, 0), P(40, 20), P(0, 20), P(0, 0)}), SelectionKind.Part, True)
+            Dim O = OBJ.Items.Single
+            Assert.Equal(120 + 6 * Math.PI, O.OffsetContour.Länge, 1)
+            ' Two tabs: cut, tab, cut, tab; each tab spans its length and the tool diameter, centred on its point.
+            O.Add_Anbindung(P(20, -3)) : O.Add_Anbindung(P(20, 23))
+            Assert.Equal(4, O.RoughSegments.Count)
+            Dim H = (O.TabLength + 6) / 2
+            For Each I In {1, 3}
+                Dim Y = If(O.RoughSegments(I).First.Y < 10, -3, 23)
+                Dim Xs = {O.RoughSegments(I).First.X, O.RoughSegments(I).Last.X}
+                Assert.Equal(20 - H, Xs.Min, 2) : Assert.Equal(20 + H, Xs.Max, 2)
+                Assert.Equal(Y, O.RoughSegments(I).Last.Y, 3)
+            Next
+            ' A lead-in instead: one full loop starting at the tab point, entered from outside.
+            O.Reset_Anbindungen()
+            O.Add_Anbindung(P(20, -3), 5)
+            Assert.True(O.Has_Anfahrpunkt)
+            Assert.True(_Punkt.XY_Gleich(P(20, -8), O.Anfahrpunkt.First, 0.001))
+            Assert.Single(O.RoughSegments)
+            Assert.True(_Punkt.XY_Gleich(P(20, -3), O.RoughSegments(0).First, 0.001))
+            Assert.True(_Punkt.XY_Gleich(P(20, -3), O.RoughSegments(0).Last, 0.001))
+            OBJ.Items.Clear()
         End Sub
 
         <Fact>

@@ -41,6 +41,11 @@ Namespace Tests
                 Assert.Equal(D, Open_Save.Current_File)
                 Assert.True(Globale_Variablen.DXF.C_Lines > 0)
                 Assert.Contains(IO.Path.GetFileName(D), W.Text)
+                ' With the drawing open, the window offers the machining modes.
+                W.Show()
+                W.Update_MW()
+                Assert.Equal(ProcessingMode.DXF, Globale_Variablen.PM)
+                Assert.True(W.MW_BTN_AM_Part.Visible)
             Finally
                 AppPaths.CMDL_Open_File = ""
                 W.Dispose()
