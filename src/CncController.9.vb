@@ -515,7 +515,7 @@ Partial Public Class CncController
         _CNC_Run_CTRL = CNC_WND.ActiveControl
         CNC_WND.ActiveControl = Nothing
 
-        Dim t As New Threading.Thread(New Threading.ThreadStart(AddressOf CNC_Fred)) With {.Priority = Threading.ThreadPriority.Highest} : t.Start()
+        Dim t As New Threading.Thread(New Threading.ThreadStart(AddressOf CNC_Fred)) With {.Priority = Threading.ThreadPriority.Highest, .IsBackground = True} : t.Start()
     End Sub
 
     Private _CNC_Run_CTRL As Control

@@ -305,8 +305,8 @@ Partial Public Class CncDialog
                 Case "Missing List"
                     If e.EVNT = UiEvent.M_L_Click Then .ToolChanger.Set_Preview_Tool(e.Tag_I)
 
-                Case "ATC UNLOAD TOOL" : .ToolChanger.Unload_Tool(True, False)
-                Case "ATC LOAD TOOL" : .ToolChanger.Load_Tool(True, CncMachine.ToolChanger.Tool_Selected, False, False)
+                Case "ATC UNLOAD TOOL" : If .Lock(ControlMessage.ATC) Then .ToolChanger.Unload_Tool(True, False) : .Unlock()
+                Case "ATC LOAD TOOL" : If .Lock(ControlMessage.ATC) Then .ToolChanger.Load_Tool(True, CncMachine.ToolChanger.Tool_Selected, False, False) : .Unlock()
 
                 Case "Tool Measure" : .ToolSetter.Tool_Measure(False, True, False, False)
                 Case "Tool Measure ATC" : .ToolSetter.Tool_Measure(True, True, False, False)

@@ -398,7 +398,13 @@ Public NotInheritable Class ControlFields
         D(Find(F, Name), V, R)
     End Sub
 
+    ''' <summary>Integer; a DropDown moves its row index.</summary>
     Public Shared Sub I(C As Control, ByRef V As Integer, R As Boolean)
+        Dim DD As DropDown = TryCast(C, DropDown)
+        If DD IsNot Nothing Then
+            If R Then V = DD.Selected_Index Else DD.Set_Index(V)
+            Exit Sub
+        End If
         Dim X As Double = V
         D(C, X, R)
         V = CInt(X)

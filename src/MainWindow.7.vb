@@ -61,7 +61,9 @@ Partial Public Class MainWindow
                     End If
                     If Not Drawing_Only AndAlso Not Add Then
                         PM = ProcessingMode.None
-                        AM_Start(MachiningOperation.None)
+                        ' In an empty window AM_Start enters DXF mode for a placeholder line; PM is
+                        ' cleared again so the import starts DXF mode in Selektieren.
+                        AM_Start(MachiningOperation.None) : PM = ProcessingMode.None
                         If IS_CNC(D) Then
                             CNC_Process_Start(D)
                             Exit Try

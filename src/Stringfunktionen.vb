@@ -36,13 +36,13 @@ Module Stringfunktionen
         Try
             ' N_DEF marks a value that is not set, and it is shown as the Auto text.
             If V = N_DEF Then Return Auto
-            If U = Unit2.Custom Then Return Format(V, Custom_Format)
+            If U = Unit2.Custom Then Return Microsoft.VisualBasic.Strings.Format(V, Custom_Format)
 
             U = EH.Translate_Unit(U)
             If Not Stellen = -1 Then
-                D2S = Format(EH.To_Unit(V, U), Format_Strs(Stellen))
+                D2S = Microsoft.VisualBasic.Strings.Format(EH.To_Unit(V, U), Format_Strs(Stellen))
             Else
-                D2S = Format(EH.To_Unit(V, U), EH.L(U).Format)
+                D2S = Microsoft.VisualBasic.Strings.Format(EH.To_Unit(V, U), EH.L(U).Format)
             End If
             ' Only inch and foot values may be shown as fractions. The check is given the base
             ' value V, not the converted one.

@@ -910,7 +910,7 @@ Module Strings
         For Each k In S.Split("+"c)
             ' S holds hex key codes joined by "+". Codes outside 1..255 are skipped, and without a
             ' stored text the Keys name plus the quoted code is used.
-            Dim i As UInt32 = Hex2I(k)
+            Dim i As UInt32 = Hex2I(k, 0)
             If i > 0 AndAlso i < 256 Then
                 Dim KC As String = KEY_Props(i).GermanName
                 If KC = "" Then KC = CType(i, Keys).ToString & Quote(k)

@@ -78,10 +78,8 @@ Namespace Tests
         <Fact>
         Public Sub Undo_Restores_A_Snapshot_And_Redo_Returns()
             Start_Writer()
-            Dim Unused = Globale_Variablen.mw ' the main window's shift totals are part of every snapshot
             GeometryTests.Mill_6()
             M_UNDO.UNDO_CLR()
-            OBJ.Items.Clear()
             Dim O As New MachiningItem(SelectionKind.Drill, New Contour2(New _Punkt.Point4D(5, 5))) With {.Tiefe_Soll = 5, .Name = "A"}
             OBJ.Items.Add(O)
             M_UNDO.UNDO_ADD(M_UNDO.UndoType.OBJ_Props, "Test")

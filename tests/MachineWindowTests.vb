@@ -16,13 +16,10 @@ Namespace Tests
             If Globale_Variablen.EH Is Nothing Then Globale_Variablen.EH = New c_Units
             Globale_Variablen.CncMachine = New CncController With {.Port = D.Host}
             Dim W = Globale_Variablen.dlg_CNC
-            If Gezeigt Then
-                Globale_Variablen.CncMachine.Init() : W.Show()
-                W.Timer25Ms.Start() : W.Timer100Ms.Start() : W.TProgstart.Start()
-            Else
-                Gezeigt = True : W.Show()
-                Warte(Function() Globale_Variablen.CncMachine.Active, 5)
-            End If
+            Dim Erstes = Not Gezeigt
+            Gezeigt = True : W.Show()
+            If Not (Erstes AndAlso Warte(Function() Globale_Variablen.CncMachine.Active, 5)) Then Globale_Variablen.CncMachine.Init()
+            W.Timer25Ms.Start() : W.Timer100Ms.Start() : W.TProgstart.Start()
             W.Starte_Aufgabe(ProbeMode.CNC, True)
             Return W
         End Function
@@ -66,6 +63,84 @@ Namespace Tests
                 Finally
                     Schliessen(W)
                     IO.File.Delete(F)
+                End Try
+            End Using
+        End Sub
+        <Fact>
+        Public Sub A_Setting_Saved_And_Reopened_Comes_Back_Into_Dialog_And_Machine()
+            If Globale_Variablen.EH Is Nothing Then Globale_Variablen.EH = New c_Units
+            ' The port as read from a settings file without one.
+            Globale_Variablen.CncMachine = New CncController With {.Port = ""}
+            Dim M = Globale_Variablen.CncMachine
+            Dim S = Globale_Variablen.dlg_CS
+            Dim F = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid.ToString("N") & ".txt")
+            Try
+                S.RW_Config(False)
+                ' The field's change reaches the machine through the dialog's handler.
+                S.CS_UD_Max_Feed_Z.Value = 12.5
+                Global_Events.Send_Change(New eInfo(S.CS_UD_Max_Feed_Z, 12.5, 0, ""))
+                Assert.Equal(12.5, M.Fmax.Z)
+                ' Save and Open, below their file dialogs.
+                M.OS_Settings(F, False)
+                S.CS_UD_Max_Feed_Z.Value = 7
+                Global_Events.Send_Change(New eInfo(S.CS_UD_Max_Feed_Z, 7, 0, ""))
+                Assert.Equal(7.0, M.Fmax.Z)
+                S.Open_and_Explain(F, "", "")
+                Assert.Equal(12.5, M.Fmax.Z)
+                Assert.Equal(12.5, S.CS_UD_Max_Feed_Z.Value)
+            Finally
+                IO.File.Delete(F)
+            End Try
+        End Sub
+
+        <Fact>
+        Public Sub Loading_A_Tool_Puts_The_Spindle_Tool_Away_And_Takes_The_New_One()
+            Using D As New Device
+                Dim W = Fenster(D)
+                Dim M = Globale_Variablen.CncMachine
+                Try
+                    ' A magazine at the back: places 10 mm apart from X10 Y20 Z0, tool 2 in place 2.
+                    With M.ToolChanger
+                        .EN = True : .Pos = New _Punkt.Point4D(10, 20, 0, 0) : .Spacing = 10 : .XY_In_Out = 5
+                        .Z_Clear = 10 : .Z_Lift = 5 : .Z_Approach = 5 : .Clamp_Delay = 0
+                        .Tools(1).Length = 25 : .Tools(2).Length = 30
+                        .Tool = 1 : .Change_Socket(1, 2)
+                    End With
+                    ' The tool list row picks tool 2, the load button changes to it.
+                    Global_Events.Send_Change(New eInfo(W.ToolList, UiEvent.M_L_Click) With {.Tag_I = 2})
+                    Klick(W.CNC_BTN_Load_Spindle)
+                    Assert.Equal(2.0, M.ToolChanger.Tool)
+                    Assert.Equal(1.0, M.ToolChanger.Sockets(0).Tool)
+                    Assert.Equal(-1.0, M.ToolChanger.Sockets(1).Tool)
+                    ' Out of place 2 toward the front, up at the clear height.
+                    Assert.Equal(New _Punkt.Point4D(20, 15, 10, 0), M.Abs_Pos.MillimeterValue)
+                    Assert.Equal("pos " & M.Pos.X & " " & M.Pos.Y & " " & M.Pos.Z, D.Ask("pos"))
+                Finally
+                    Schliessen(W)
+                End Try
+            End Using
+        End Sub
+
+        <Fact>
+        Public Sub Tool_Measure_Touches_The_Plate_And_Sets_Z_To_Its_Height()
+            Using D As New Device
+                Dim W = Fenster(D)
+                Dim M = Globale_Variablen.CncMachine
+                Try
+                    M.Inputs.InputTypes(3) = InputType.Probe_TLS
+                    M.ToolSetter.Height = 1.5 : M.ToolSetter.Back_Off = 2
+                    ' With travel limits the probe goes down at most to the machine's Z 0, 3 mm below.
+                    M.REF.TravelLimitEnabled = True : M.Abs.Z = M.MM2S(3, Axis.AxisZ)
+                    ' The plate's top 1 mm below the start.
+                    D.Ask("plate -640 3", False)
+                    Klick(W.CNC_BTN_Längensensor)
+                    ' The board stops within a step batch below the plate, then backs off by 2 mm.
+                    Dim Z = CInt(D.Ask("pos").Split(" "c)(3))
+                    Assert.InRange(Z, -640 - 100 + 1280, -640 + 1280)
+                    ' Z is the plate height at the touch, plus the back off.
+                    Assert.Equal(M.MM2S(3.5, Axis.AxisZ), CInt(M.Pos.Z))
+                Finally
+                    Schliessen(W)
                 End Try
             End Using
         End Sub

@@ -1,5 +1,6 @@
 Imports Xunit
 Imports Calleza
+Imports System.Windows.Forms
 
 Namespace Tests
     ''' <summary>The start (MyApplication's Startup, then the main window's deferred steps) and the main window's rules.</summary>
@@ -14,7 +15,10 @@ Namespace Tests
         ''' <summary>Runs the deferred start steps of W one after another, as its timer would.</summary>
         Private Shared Sub Run_Deferred_Start(W As MainWindow)
             Dim M = GetType(MainWindow).GetMethod("t_Init_T", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            Dim Writer = Service.F_Cache_Service
             For I = 0 To 20 : M.Invoke(W, Nothing) : Next
+            ' The program starts one undo writer; a second one in this test process would race it.
+            If Writer IsNot Nothing AndAlso Writer.IsAlive Then Service.F_Cache_Service.Abort() : Service.F_Cache_Service = Writer
         End Sub
 
         <Fact>
@@ -50,6 +54,38 @@ Namespace Tests
                 AppPaths.CMDL_Open_File = ""
                 W.Dispose()
             End Try
+        End Sub
+
+        <Fact>
+        Public Sub A_Drawing_Dropped_On_An_Empty_Window_Is_Drawn_In_Selection_Mode()
+            Dim D = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid.ToString("N") & ".dxf")
+            IO.File.WriteAllText(D, String.Join(vbCrLf, {"0", "SECTION", "2", "ENTITIES", "0", "LINE", "8", "0", "10", "0", "20", "0", "11", "50", "21", "20", "0", "ENDSEC", "0", "EOF"}) & vbCrLf)
+            Run_Startup()
+            Einstellungen.Length_DXF = Unit2.mm
+            ' An empty window: no drawing and no processing mode yet.
+            Globale_Variablen.DXF = New DxfDrawing(Nothing)
+            Globale_Variablen.PM = ProcessingMode.None
+            Dim W As New MainWindow
+            Try
+                Dim E As New DragEventArgs(New DataObject(DataFormats.FileDrop, {D}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)
+                GetType(MainWindow).GetMethod("OnFileDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(W, {W, E})
+                Assert.Equal(D, Open_Save.Current_File)
+                Assert.Equal(50.0, Globale_Variablen.DXF.Bereich.MaxPoint.X, 6)
+                Assert.Equal(ProcessingMode.DXF, Globale_Variablen.PM)
+                ' Clicks on the drawing select only in Selektieren.
+                Assert.Equal(MachiningOperation.Selektieren, Arbeitsmodusmodul.CurrentMode)
+            Finally
+                W.Dispose()
+            End Try
+        End Sub
+
+        <Fact>
+        Public Sub A_Measured_Length_Is_Shown_In_The_Format_Of_Its_Unit()
+            Run_Startup()
+            Einstellungen.Length_Calleza = Unit2.mm
+            Dim F = Globale_Variablen.EH.L(Unit2.mm).Format
+            Assert.Equal(116.619037896906.ToString(F), Stringfunktionen.D2S(116.619037896906, Unit2.Length, "", False))
+            Assert.Equal(1.23456.ToString("0.000"), Stringfunktionen.D2S(1.23456, Unit2.mm, "", False, 3))
         End Sub
 
         <Fact>

@@ -47,6 +47,114 @@ Namespace My.Resources
             End Get
         End Property
 
+        Friend ReadOnly Property CNC_Keyboard_STD_NEW() As String
+            Get
+                Return ResourceManager.GetString("CNC_Keyboard_STD_NEW", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CNC_Keyboard_STD_OLD() As String
+            Get
+                Return ResourceManager.GetString("CNC_Keyboard_STD_OLD", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property FW_AVR64DB_hex() As String
+            Get
+                Return ResourceManager.GetString("FW_AVR64DB_hex", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property FW_C_328_PB_hex() As String
+            Get
+                Return ResourceManager.GetString("FW_C_328_PB_hex", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property FW_C_328_hex() As String
+            Get
+                Return ResourceManager.GetString("FW_C_328_hex", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property FW_E_2560HF_hex() As String
+            Get
+                Return ResourceManager.GetString("FW_E_2560HF_hex", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property FW_E_2560_hex() As String
+            Get
+                Return ResourceManager.GetString("FW_E_2560_hex", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property FW_E_328BHF_NEG_hex() As String
+            Get
+                Return ResourceManager.GetString("FW_E_328BHF_NEG_hex", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property FW_E_328BHF_hex() As String
+            Get
+                Return ResourceManager.GetString("FW_E_328BHF_hex", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property FW_E_328B_NEG_hex() As String
+            Get
+                Return ResourceManager.GetString("FW_E_328B_NEG_hex", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property FW_E_328B_PBHF_NEG_hex() As String
+            Get
+                Return ResourceManager.GetString("FW_E_328B_PBHF_NEG_hex", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property FW_E_328B_PBHF_hex() As String
+            Get
+                Return ResourceManager.GetString("FW_E_328B_PBHF_hex", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property FW_E_328B_PB_NEG_hex() As String
+            Get
+                Return ResourceManager.GetString("FW_E_328B_PB_NEG_hex", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property FW_E_328B_PB_hex() As String
+            Get
+                Return ResourceManager.GetString("FW_E_328B_PB_hex", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property FW_E_328B_hex() As String
+            Get
+                Return ResourceManager.GetString("FW_E_328B_hex", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property FW_E_328HF_hex() As String
+            Get
+                Return ResourceManager.GetString("FW_E_328HF_hex", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property FW_E_328_hex() As String
+            Get
+                Return ResourceManager.GetString("FW_E_328_hex", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property FW_Lpt64Db_hex() As String
+            Get
+                Return ResourceManager.GetString("FW_Lpt64Db_hex", resourceCulture)
+            End Get
+        End Property
+
         Friend ReadOnly Property PP_Calleza() As String
             Get
                 Return ResourceManager.GetString("PP_Calleza", resourceCulture)
@@ -83,6 +191,12 @@ Namespace My.Resources
             End Get
         End Property
 
+        Friend ReadOnly Property Testboard_TA() As String
+            Get
+                Return ResourceManager.GetString("Testboard_TA", resourceCulture)
+            End Get
+        End Property
+
         Friend ReadOnly Property _Hotkeys() As String
             Get
                 Return ResourceManager.GetString("_Hotkeys", resourceCulture)
@@ -92,6 +206,12 @@ Namespace My.Resources
         Friend ReadOnly Property _Keys() As String
             Get
                 Return ResourceManager.GetString("_Keys", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property _SNS_Presets() As String
+            Get
+                Return ResourceManager.GetString("_SNS_Presets", resourceCulture)
             End Get
         End Property
 
