@@ -1722,7 +1722,7 @@ Partial Public Class MainWindow
         Me.ClientSize = New System.Drawing.Size(1200, 800)
         Me.MainMenuStrip = Me.MW_Menu
         Me.Name = "MainWindow"
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.MW_Menu, Me.MW_LST_Tools, Me.MW_LBL_Parametersatz, Me.MW_LST_Parametersatz, Me.MW_PNL_Objekteigenschaften, Me.OperationButtonsPanel})
         Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.MW_PNL_Move, Me.MW_PNL_Scale, Me.MW_PNL_Tile, Me.MW_PNL_Stamp, Me.NpPanel, Me.LuPanel})
         Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.Lu1Panel, Me.MW_PNL_Text_Btns, Me.MW_PNL_Text, Me.MW_PNL_SIM, Me.MW_BTN_AM_Grp_T_Selektieren, Me.MW_BTN_AM_Part})

@@ -14,15 +14,18 @@ Namespace Tests
             Public Host As String
 
             Public Sub New()
+                ' The stand-in is found first, so a missing build leaves no socat behind. Neither
+                ' process writes into the runner's output, whose end a pipe reader waits for.
+                Dim Dir = New IO.DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
+                Dim Exe = "stubs/CncDevice/bin/Debug/net48/CncDevice.exe"
+                While Dir IsNot Nothing AndAlso Not IO.File.Exists(IO.Path.Combine(Dir.FullName, Exe)) : Dir = Dir.Parent : End While
+                Assert.True(Dir IsNot Nothing, Exe & " is not built (test.sh builds it)")
                 Dim D = IO.Path.Combine(IO.Path.GetTempPath(), "cnc_" & Guid.NewGuid.ToString("N").Substring(0, 8))
                 Host = D & "_host"
-                Socat = Process.Start(New ProcessStartInfo("socat", "pty,raw,echo=0,link=" & Host & " pty,raw,echo=0,link=" & D & "_dev") With {.UseShellExecute = False, .RedirectStandardError = True})
+                Socat = Process.Start(New ProcessStartInfo("socat", "pty,raw,echo=0,link=" & Host & " pty,raw,echo=0,link=" & D & "_dev") With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
                 Dim T = Now
                 While Not (IO.File.Exists(Host) AndAlso IO.File.Exists(D & "_dev")) AndAlso (Now - T).TotalSeconds < 5 : Threading.Thread.Sleep(20) : End While
-                Dim Dir = AppDomain.CurrentDomain.BaseDirectory
-                Dim Exe = "stubs/CncDevice/bin/Debug/net48/CncDevice.exe"
-                While Dir IsNot Nothing AndAlso Not IO.File.Exists(IO.Path.Combine(Dir, Exe)) : Dir = IO.Path.GetDirectoryName(Dir.TrimEnd("/"c, "\"c)) : End While
-                Stub = Process.Start(New ProcessStartInfo("mono", IO.Path.Combine(Dir, Exe) & " " & D & "_dev") With {.UseShellExecute = False, .RedirectStandardInput = True, .RedirectStandardOutput = True})
+                Stub = Process.Start(New ProcessStartInfo("mono", IO.Path.Combine(Dir.FullName, Exe) & " " & D & "_dev") With {.UseShellExecute = False, .RedirectStandardInput = True, .RedirectStandardOutput = True, .RedirectStandardError = True})
                 Threading.Thread.Sleep(300)
             End Sub
 

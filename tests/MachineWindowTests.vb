@@ -76,18 +76,22 @@ Namespace Tests
             Dim F = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid.ToString("N") & ".txt")
             Try
                 S.RW_Config(False)
-                ' The field's change reaches the machine through the dialog's handler.
-                S.CS_UD_Max_Feed_Z.Value = 12.5
+                ' A field's change reaches the machine through the dialog's handler, the tool
+                ' changer's too, whose settings come after the sensor's list fields.
+                S.CS_UD_Max_Feed_Z.Value = 12.5 : S.CS_UD_ATC_Z_Clear.Value = 33
                 Global_Events.Send_Change(New eInfo(S.CS_UD_Max_Feed_Z, 12.5, 0, ""))
                 Assert.Equal(12.5, M.Fmax.Z)
+                Assert.Equal(33.0, M.ToolChanger.Z_Clear)
                 ' Save and Open, below their file dialogs.
                 M.OS_Settings(F, False)
-                S.CS_UD_Max_Feed_Z.Value = 7
+                S.CS_UD_Max_Feed_Z.Value = 7 : S.CS_UD_ATC_Z_Clear.Value = 8
                 Global_Events.Send_Change(New eInfo(S.CS_UD_Max_Feed_Z, 7, 0, ""))
                 Assert.Equal(7.0, M.Fmax.Z)
                 S.Open_and_Explain(F, "", "")
                 Assert.Equal(12.5, M.Fmax.Z)
+                Assert.Equal(33.0, M.ToolChanger.Z_Clear)
                 Assert.Equal(12.5, S.CS_UD_Max_Feed_Z.Value)
+                Assert.Equal(33.0, S.CS_UD_ATC_Z_Clear.Value)
             Finally
                 IO.File.Delete(F)
             End Try
