@@ -113,9 +113,9 @@ Public Class DialogForm : Inherits Form
 
   Private Sub _DLG_Closing(o As Object, e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
     Send_Drop_Up()
-    ' Closing is cancelled unless the program itself is closing; the form is hidden and kept for
-    ' reuse.
-    e.Cancel = Not Prog_Is_Closing
+    ' Closing is cancelled, unless the program itself is closing or the form is modal (a modal
+    ' form is only hidden by its close, which also enables again the forms ShowDialog disabled).
+    e.Cancel = Not Prog_Is_Closing AndAlso Not Modal
     Visible = False
   End Sub
 

@@ -63,8 +63,9 @@ Public Class Dlg_Info
         If Countdown <> 0 Then Exit Sub
 
         Result = ok
-        ' Hiding ends ShowDialog and, through VisibleChanged, releases the single-dialog flag.
-        Me.Visible = False
+        ' Closing hides the form (DialogForm), ends ShowDialog and, through VisibleChanged,
+        ' releases the single-dialog flag.
+        Me.Close()
     End Sub
 
     Private Sub _SN() Handles Me.VisibleChanged

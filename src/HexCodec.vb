@@ -10,8 +10,6 @@ Public NotInheritable Class HexCodec
     Public Structure ByteSplitter
         <FieldOffset(0)> Public B08 As Byte
         <FieldOffset(1)> Public B16 As Byte
-        <FieldOffset(2)> Public B24 As Byte
-        <FieldOffset(3)> Public B32 As Byte
         <FieldOffset(0)> Public U16 As UInt16
         <FieldOffset(0)> Public U32 As UInt32
         <FieldOffset(0)> Public I32 As Int32

@@ -769,9 +769,6 @@ Public Class Lizenz_Objekt
     End Sub
 
     ''' <summary>
-    ''' Enthält die Daten, die zu einer Lizenz gehören
-    ''' </summary>
-    ''' <summary>
     ''' Kontakt-E-Mail des Lizenznehmers
     ''' </summary>
     Public Mail As String = ""
@@ -791,6 +788,9 @@ Public Class Lizenz_Objekt
         Return Rechnername(Rechner_ID())
     End Function
 
+    ''' <summary>
+    ''' Enthält die Daten, die zu einer Lizenz gehören
+    ''' </summary>
     Public Class Lizenzdaten
         ''' <summary>
         ''' Die Lizenzstufe

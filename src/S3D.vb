@@ -19,10 +19,10 @@ Public Class Sim_3d
 
     Public BMP()() As Int16
 
-    Private Function P2B(P As _Punkt.Point4D) As _Punkt.Point4D
+    Private Function P2B(P As _Punkt._P) As _Punkt._P
         ' Millimetres become cell indices shifted by MX/MY. Z times 100 keeps a fractional depth
         ' in Int16, e.g. -0.37 mm gives -37.
-        Return New _Punkt.Point4D((P.X / Res) - MX, (P.Y / Res) - MY, P.Z * 100, 0)
+        Return New _Punkt._P((P.X / Res) - MX, (P.Y / Res) - MY, P.Z * 100, 0)
     End Function
 
     Public Sub SIM_3D()
@@ -39,14 +39,14 @@ Public Class Sim_3d
         Dim PF As c_Simpunkt = Gcode.Sim.First
 
         For Each P As c_Simpunkt In Gcode.Sim
-            Dim KX As New Contour2({PF.Location, P.Location})
-            Dim K As Contour2 = KX.Interpolationskontur(Res, 0, False, False)
+            Dim KX As New _K({PF.P, P.P})
+            Dim K As _K = KX.Interpolationskontur(Res, 0, False, False)
             Call K.Resize()
 
-            For Each PX As _Punkt.Point4D In K.Points
+            For Each PX As _Punkt._P In K.P
                 PX -= Nullpunkt
 
-                Dim PB As _Punkt.Point4D = P2B(PX)
+                Dim PB As _Punkt._P = P2B(PX)
                 Dim X As Integer = PB.X
                 Dim Y As Integer = PB.Y
                 Dim Z As Integer = PB.Z
@@ -71,7 +71,7 @@ Public Class Sim_3d
             Next PX
             PF = P
         Next
-        Call Debugging.Write("Done", "", "", "", "", "", "", "", "", "", "", "")
+        Call DP("Done", "", "", "", "", "", "", "", "", "", "", "")
 
         Call Save()
 
@@ -86,7 +86,7 @@ Public Class Sim_3d
         Dim M As Int16 = Min(BMP)
 
         For X = 0 To LX - 1
-            For Y As Integer = 0 To LY - 1
+            For Y = 0 To LY - 1
                 Dim H As Int16 = BMP(X)(LY - 1 - Y)
                 Dim O As Integer = Y * BX.Stride + X * 3
                 ' Scales against the deepest cell M, e.g. M = -500, H = -250 gives 128.
@@ -99,14 +99,14 @@ Public Class Sim_3d
 
         Call BX.Save_Array("D:\temp\" & Format(BMP_Counter, "0000") & ".png", A)
 
-        Dim B2 As New BinaryFile("D:\temp\S2.dat", False, False, False, True)
+        Dim B2 As New BIN_F("D:\temp\S2.dat", False, False, False, True)
         Call B2.IO(BMP)
         Call B2.Close()
 
     End Sub
 
     Public Sub Open(D As String)
-        Dim B2 As New BinaryFile("D:\temp\" & D & ".dat", True, False, False, True)
+        Dim B2 As New BIN_F("D:\temp\" & D & ".dat", True, False, False, True)
         Call B2.IO(BMP)
         Call B2.Close()
 

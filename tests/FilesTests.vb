@@ -78,6 +78,8 @@ Namespace Tests
         <Fact>
         Public Sub Undo_Restores_A_Snapshot_And_Redo_Returns()
             Start_Writer()
+            ' Snapshots still pending from earlier tests would land in the slots this test reuses.
+            Service.F_Cache_Wait()
             GeometryTests.Mill_6()
             M_UNDO.UNDO_CLR()
             Dim O As New MachiningItem(SelectionKind.Drill, New Contour2(New _Punkt.Point4D(5, 5))) With {.Tiefe_Soll = 5, .Name = "A"}

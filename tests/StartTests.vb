@@ -15,10 +15,12 @@ Namespace Tests
         ''' <summary>Runs the deferred start steps of W one after another, as its timer would.</summary>
         Private Shared Sub Run_Deferred_Start(W As MainWindow)
             Dim M = GetType(MainWindow).GetMethod("t_Init_T", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-            Dim Writer = Service.F_Cache_Service
-            For I = 0 To 20 : M.Invoke(W, Nothing) : Next
-            ' The program starts one undo writer; a second one in this test process would race it.
-            If Writer IsNot Nothing AndAlso Writer.IsAlive Then Service.F_Cache_Service.Abort() : Service.F_Cache_Service = Writer
+            Dim C = GetType(MainWindow).GetField("T_Init_C", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            For I = 0 To 20
+                ' The program starts one undo writer (step 16); a second one in this test process would race it.
+                If I = 16 AndAlso Service.F_Cache_Service IsNot Nothing AndAlso Service.F_Cache_Service.IsAlive Then C.SetValue(W, 17) : Continue For
+                M.Invoke(W, Nothing)
+            Next
         End Sub
 
         <Fact>
@@ -86,6 +88,30 @@ Namespace Tests
             Dim F = Globale_Variablen.EH.L(Unit2.mm).Format
             Assert.Equal(116.619037896906.ToString(F), Stringfunktionen.D2S(116.619037896906, Unit2.Length, "", False))
             Assert.Equal(1.23456.ToString("0.000"), Stringfunktionen.D2S(1.23456, Unit2.mm, "", False, 3))
+        End Sub
+
+        <Fact>
+        Public Sub The_Window_Takes_Input_Again_After_A_Message_Was_Confirmed()
+            Run_Startup()
+            Globale_Variablen.Startup = False
+            Dim W As New MainWindow
+            Dim T As New Timer With {.Interval = 100}
+            Dim N As Integer = 0
+            Try
+                W.Show()
+                ' Confirms the message as the OK button does (and hides it should that not end it).
+                AddHandler T.Tick, Sub()
+                                       Dim D = Application.OpenForms.OfType(Of Dlg_Info).FirstOrDefault
+                                       N += 1
+                                       If D IsNot Nothing AndAlso D.Visible Then If N < 20 Then D.Close_Dialog(True) Else D.Hide()
+                                   End Sub
+                T.Start()
+                Dialogs.Show_Message("MSG_Nothing_Selected", Nothing, True)
+                Assert.True(W.Enabled)
+            Finally
+                T.Dispose()
+                W.Dispose()
+            End Try
         End Sub
 
         <Fact>
