@@ -153,17 +153,17 @@ Module Array_Extensions
     <Runtime.CompilerServices.Extension> Function Intel_HEX(B() As Byte) As String
         Dim J As Int32 = 0, CH As String, LE As Int32, CS As Byte, WE As Boolean = False
         Do
-            CH = ":10" & Format(J * 16, "X4") & "00"
+            CH = ":10" & Microsoft.VisualBasic.Format(J * 16, "X4") & "00"
             For I As Int32 = 0 To 16 - 1
                 ' Bytes past the end are padded with FF and stop the loop after this record. A
                 ' length that is a multiple of 16 adds one all-FF record, which the check below
                 ' drops.
-                If J * 16 + I > CNT(B) Then WE = True : CH &= "FF" Else CH &= Format(B(J * 16 + I), "X2")
+                If J * 16 + I > CNT(B) Then WE = True : CH &= "FF" Else CH &= Microsoft.VisualBasic.Format(B(J * 16 + I), "X2")
             Next
             ' Sums the 20 record bytes: count, two address bytes, type and 16 data bytes.
             LE = 0 : For I As Int32 = 0 To 10 * 2 - 1 : LE += Convert.ToInt32(CH.Substring(1 + I * 2, 2), 16) : Next
             ' The checksum is the two's complement of the sum's low byte. A sum of 1F3h gives 0Dh.
-            CS = (-(LE Xor 256) And 255) : CH &= Format(CS, "X2")
+            CS = (-(LE Xor 256) And 255) : CH &= Microsoft.VisualBasic.Format(CS, "X2")
             ' The 32 data characters start at position 9. Records made only of FF are left out.
             If CH.Substring(9, 32) <> "FFFFFFFFFFFFFFFFFFFFFFFFFFFFFFFF" Then Intel_HEX &= vbCrLf & CH
             J += 1

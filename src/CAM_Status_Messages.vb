@@ -21,7 +21,7 @@ Public Module CAM_Status_Messages
         ' Messages without a translation ID are dropped silently.
         If Sprache_Basis.ID_Exists("CAM_MSG_C_" & MSG) Then
             ' Progress replaces any P; 0.125 becomes "12.50%".
-            If Progress <> Double.MinValue Then P = {Format(Progress, "0.00%")}
+            If Progress <> Double.MinValue Then P = {Microsoft.VisualBasic.Format(Progress, "0.00%")}
             ' With the default Reset of None this empties the whole list and the status text, so
             ' only this message remains.
             CAM_MSG_CLR(MSG)

@@ -264,7 +264,7 @@ Partial Public Class CncController
     Public Sub Open(D As String)
         Set_Cursor(True)
         Updating = True : Dim Done = True
-        'TMP
+        Globale_Variablen.Program_Loader.Prepare()
         ABS_IJ = TriState.UseDefault
         Dim J_Index = 0
 

@@ -119,6 +119,7 @@ Namespace Calleza
         End Function
 
         ' --- controller ---
+        Public Program_Loader As New c_Program_Loader
         ''' <summary>The machine controller; DLG_HW_Prog replaces it for board tests.</summary>
         Public CncMachine As New CncController
         ''' <summary>Set while the controller settings dialog is shown.</summary>

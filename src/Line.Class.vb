@@ -1520,7 +1520,7 @@ NEXT_IP:
 
     Public Sub Print()
         For I As Int32 = 0 To Count - 1
-            Debugging.Write(CStr(I), Format(Points(I).X, "X000.00"), Format(Points(I).Y, "Y000.00"), Format(Points(I).Z, "Z000.00"), Format(Points(I).R, "R000.00"), Format(_Punkt.Distance2D(PointAt(I), PointAt(I - 1)), "L000.000"), "", "", "", "", "", "")
+            Debugging.Write(CStr(I), Microsoft.VisualBasic.Format(Points(I).X, "X000.00"), Microsoft.VisualBasic.Format(Points(I).Y, "Y000.00"), Microsoft.VisualBasic.Format(Points(I).Z, "Z000.00"), Microsoft.VisualBasic.Format(Points(I).R, "R000.00"), Format(_Punkt.Distance2D(PointAt(I), PointAt(I - 1)), "L000.000"), "", "", "", "", "", "")
         Next
     End Sub
 #End Region

@@ -5,12 +5,15 @@ Namespace Calleza
 ''' The port under c_USB: a System.IO.Ports.SerialPort. A terminal without modem lines (a
 ''' pseudo terminal, as socat makes for the stand-in board) refuses SerialPort's line-signal
 ''' calls under Mono; such a path is then used as a plain device file, read by a background
-''' thread. DTR does nothing there.
+''' thread. DTR does nothing there. Closing the file would not wake its reader blocked in Read,
+''' which would then take the next answer; so the file stays open with its one reader until the
+''' device goes, and the next wrapper of the path takes both over.
 ''' </summary>
 Public Class SerialWrapper
     Private ReadOnly SP As SerialPort
     Private FS As IO.FileStream
-    Private ReadOnly Puffer As New Queue(Of Byte)
+    Private Puffer As New Queue(Of Byte)
+    Private Shared ReadOnly Geräte As New Dictionary(Of String, KeyValuePair(Of IO.FileStream, Queue(Of Byte)))
     Private Leser As Threading.Thread
 
     Public Sub New(Port As String, Baud As Integer)
@@ -21,24 +24,31 @@ Public Class SerialWrapper
         Try
             SP.Open()
         Catch ex As IO.IOException When IO.File.Exists(SP.PortName)
-            FS = New IO.FileStream(SP.PortName, IO.FileMode.Open, IO.FileAccess.ReadWrite, IO.FileShare.ReadWrite, 1)
-            Leser = New Threading.Thread(AddressOf Lesen) With {.IsBackground = True}
-            Leser.Start()
+            SyncLock Geräte
+                Dim G As KeyValuePair(Of IO.FileStream, Queue(Of Byte))
+                Dim Neu = Not Geräte.TryGetValue(SP.PortName, G)
+                If Neu Then G = New KeyValuePair(Of IO.FileStream, Queue(Of Byte))(New IO.FileStream(SP.PortName, IO.FileMode.Open, IO.FileAccess.ReadWrite, IO.FileShare.ReadWrite, 1), Puffer) : Geräte(SP.PortName) = G
+                FS = G.Key : Puffer = G.Value
+                If Neu Then Leser = New Threading.Thread(AddressOf Lesen) With {.IsBackground = True} : Leser.Start(G)
+            End SyncLock
         End Try
     End Sub
 
-    Private Sub Lesen()
-        Dim B(4095) As Byte
+    Private Sub Lesen(O As Object)
+        Dim G = DirectCast(O, KeyValuePair(Of IO.FileStream, Queue(Of Byte)))
+        Dim B(4095) As Byte, F = G.Key, P = G.Value
         Try
             Do
-                Dim N As Integer = FS.Read(B, 0, B.Length)
+                Dim N As Integer = F.Read(B, 0, B.Length)
                 If N <= 0 Then Exit Do
-                SyncLock Puffer
-                    For I As Integer = 0 To N - 1 : Puffer.Enqueue(B(I)) : Next
+                SyncLock P
+                    For I As Integer = 0 To N - 1 : P.Enqueue(B(I)) : Next
                 End SyncLock
             Loop
         Catch
         End Try
+        SyncLock Geräte : Geräte.Remove(SP.PortName) : End SyncLock
+        Try : F.Close() : Catch : End Try
     End Sub
 
     Public ReadOnly Property IsOpen As Boolean
@@ -49,7 +59,6 @@ Public Class SerialWrapper
 
     Public Sub Close()
         If FS IsNot Nothing Then
-            Try : FS.Close() : Catch : End Try
             FS = Nothing
         ElseIf SP.IsOpen Then
             SP.Close()

@@ -19,51 +19,7 @@ Namespace Calleza
             Return Decode(N)
         End Function
 
-        Public Shared Function Build(ParamArray N() As Integer) As String
-            Return Decode(N)
-        End Function
-
         Public Shared Function Get_String(ParamArray N() As Integer) As String
-            Return Decode(N)
-        End Function
-
-        Public Shared Function ĭĩi(ParamArray N() As Integer) As String
-            Return Decode(N)
-        End Function
-
-        Public Shared Function îïĭ(ParamArray N() As Integer) As String
-            Return Decode(N)
-        End Function
-
-        Public Shared Function īïi(ParamArray N() As Integer) As String
-            Return Decode(N)
-        End Function
-
-        Public Shared Function īîĩ(ParamArray N() As Integer) As String
-            Return Decode(N)
-        End Function
-
-        Public Shared Function īií(ParamArray N() As Integer) As String
-            Return Decode(N)
-        End Function
-
-        Public Shared Function ïìĩ(ParamArray N() As Integer) As String
-            Return Decode(N)
-        End Function
-
-        Public Shared Function îîï(ParamArray N() As Integer) As String
-            Return Decode(N)
-        End Function
-
-        Public Shared Function îîî(ParamArray N() As Integer) As String
-            Return Decode(N)
-        End Function
-
-        Public Shared Function îíî(ParamArray N() As Integer) As String
-            Return Decode(N)
-        End Function
-
-        Public Shared Function iìī(ParamArray N() As Integer) As String
             Return Decode(N)
         End Function
 

@@ -101,7 +101,7 @@ Module Stringfunktionen
     Public Function Zeit_Str(ByVal Sekunden As Double) As String
         ' The HH:mm:ss format wraps at 24 hours, so 90000 s shows as "01:00:00".
         If Double.IsNaN(Sekunden) OrElse Sekunden > 100000000 Then Return ""
-        Return Format(Date.FromOADate(Sekunden / c_Day_s), "HH:mm:ss")
+        Return Microsoft.VisualBasic.Format(Date.FromOADate(Sekunden / c_Day_s), "HH:mm:ss")
     End Function
 
     Public Function Verketten(ByVal S() As String, Optional ByVal Lim As String = ";", Optional ByVal Prefix As String = "", Optional ByVal Suffix As String = "", Optional ByVal Empty As Boolean = True, Optional ByVal ED As Integer = -1) As String

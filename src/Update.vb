@@ -11,7 +11,7 @@ Module Update
 	End Function
 
 	Public Function Newest_Update_Str() As String
-		Return Format(Newest_Update, Str_Gen.Decode(405, 443, 692, 793, 832))
+		Return Microsoft.VisualBasic.Format(Newest_Update, Str_Gen.Decode(405, 443, 692, 793, 832))
 	End Function
 
 	Public Function Version_Is_Aktuell() As Boolean

@@ -21,7 +21,7 @@ Namespace Calleza
 
         Public ReadOnly Property Number_Str As String
             Get
-                Return Format(Number, "0.000")
+                Return Microsoft.VisualBasic.Format(Number, "0.000")
             End Get
         End Property
 

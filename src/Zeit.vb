@@ -65,9 +65,9 @@ Module Zeit
 					Debugging.Write("Timer " & I.ToString.PadLeft(2),
 					 Text,
 				   .ElapsedTicks.ToString.PadLeft(Max_Watch_Count),
-				   Format(.ElapsedMilliseconds, "0.000").PadLeft(8),
-				   Format(Time, "0.000").PadLeft(Max_Watch_Count) & ET & " tot",
-				   Format(Time / Watch_Tick_Count(I), "0.000").PadLeft(Max_Watch_Count) & ET & " avg",
+				   Microsoft.VisualBasic.Format(.ElapsedMilliseconds, "0.000").PadLeft(8),
+				   Microsoft.VisualBasic.Format(Time, "0.000").PadLeft(Max_Watch_Count) & ET & " tot",
+				   Microsoft.VisualBasic.Format(Time / Watch_Tick_Count(I), "0.000").PadLeft(Max_Watch_Count) & ET & " avg",
 				   (Watch_Tick_Count(I).ToString.PadLeft(Max_Watch_Count) & "E"), "", "", "", "", "")
 				End If
 			End If

@@ -101,7 +101,7 @@ Public Class _Slider
         Draw_Rounded_Box(e.Graphics, 0, 0, Box_Pos() + Height - 1, Height - 1, 6, Brush_Callezablau, Pens.Black)
         Draw_Rounded_Box(e.Graphics, Box_Pos(), 0, Height - 1, Height - 1, 6, Brushes.Gray, Pens.Black)
         ' Format "0" shows whole numbers, e.g. 42.6 appears as "43% " followed by Txt.
-        e.Graphics.DrawString(Format(Value, Format_Str).PadLeft(Format_Padding) & "% " & Txt, Font, Brushes.Black, 5, 1 * modul_paint.Scale)
+        e.Graphics.DrawString(Microsoft.VisualBasic.Format(Value, Format_Str).PadLeft(Format_Padding) & "% " & Txt, Font, Brushes.Black, 5, 1 * modul_paint.Scale)
     End Sub
 
     Private Sub _VC(o As Object, e As EventArgs) Handles MyBase.VisibleChanged

@@ -62,11 +62,11 @@ Namespace Calleza
         End Function
         Public Sub Export(ByVal T As Textfile_Writer)
             ' Forces dot decimals for STL text whatever the culture, at two decimals.
-            T.WriteLine("facet normal " + Format(Normal.X, "0.00").Replace(",", ".") + " " + Format(Normal.Y, "0.00").Replace(",", ".") + " " + Format(Normal.Z, "0.00").Replace(",", "."))
+            T.WriteLine("facet normal " + Microsoft.VisualBasic.Format(Normal.X, "0.00").Replace(",", ".") + " " + Microsoft.VisualBasic.Format(Normal.Y, "0.00").Replace(",", ".") + " " + Microsoft.VisualBasic.Format(Normal.Z, "0.00").Replace(",", "."))
             T.WriteLine("outer loop")
-            T.WriteLine("vertex " + Format(VertexA.X, "0.00").Replace(",", ".") + " " + Format(VertexA.Y, "0.00").Replace(",", ".") + " " + Format(VertexA.Z, "0.00").Replace(",", "."))
-            T.WriteLine("vertex " + Format(VertexB.X, "0.00").Replace(",", ".") + " " + Format(VertexB.Y, "0.00").Replace(",", ".") + " " + Format(VertexB.Z, "0.00").Replace(",", "."))
-            T.WriteLine("vertex " + Format(VertexC.X, "0.00").Replace(",", ".") + " " + Format(VertexC.Y, "0.00").Replace(",", ".") + " " + Format(VertexC.Z, "0.00").Replace(",", "."))
+            T.WriteLine("vertex " + Microsoft.VisualBasic.Format(VertexA.X, "0.00").Replace(",", ".") + " " + Microsoft.VisualBasic.Format(VertexA.Y, "0.00").Replace(",", ".") + " " + Microsoft.VisualBasic.Format(VertexA.Z, "0.00").Replace(",", "."))
+            T.WriteLine("vertex " + Microsoft.VisualBasic.Format(VertexB.X, "0.00").Replace(",", ".") + " " + Microsoft.VisualBasic.Format(VertexB.Y, "0.00").Replace(",", ".") + " " + Microsoft.VisualBasic.Format(VertexB.Z, "0.00").Replace(",", "."))
+            T.WriteLine("vertex " + Microsoft.VisualBasic.Format(VertexC.X, "0.00").Replace(",", ".") + " " + Microsoft.VisualBasic.Format(VertexC.Y, "0.00").Replace(",", ".") + " " + Microsoft.VisualBasic.Format(VertexC.Z, "0.00").Replace(",", "."))
             T.WriteLine("endloop")
             T.WriteLine("endfacet")
         End Sub

@@ -224,6 +224,34 @@ Namespace Tests
         End Sub
 
         <Fact>
+        Public Sub A_Firmware_Upload_Patches_The_Machine_Config_Into_The_Image_The_Board_Restarts_With()
+            Using D As New Device
+                Dim M = Connect(D)
+                Try
+                    ' The machine's own setup, with a Z feed the board does not hold yet.
+                    M.Fmax.Z = 25 : M.Step_INV = True
+                    ' The modal 1600-steps note (3200 steps per turn) was shown earlier in the session.
+                    GetType(CncController).GetField("_shown1600StepsNote", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(M, True)
+                    Assert.True(M.Controller_Upload(True))
+                    ' Where the image held eight 0x01 bytes: steps, distance and feed per axis, Acc_Dist,
+                    ' Fmin, Inverted, and Step_INV as &H80 on DB64 boards.
+                    Dim Cfg As New List(Of Byte)
+                    For Each V In New Single() {3200, 5, 50, 3200, 5, 50, 3200, 5, 25, 2, 1} : Cfg.AddRange(BitConverter.GetBytes(V)) : Next
+                    Cfg.AddRange({0, &H80})
+                    Assert.Equal("flash " & BitConverter.ToString(Cfg.ToArray).Replace("-", ""), D.Ask("flash 256 46"))
+                    ' Where it held eight 0x02 bytes: the ramp from Fmin on, high byte first.
+                    Dim T = M.Hz2Timer(M.FeedToHz(M.Fmin))
+                    Assert.Equal("flash " & T.B16.ToString("X2") & T.B08.ToString("X2"), D.Ask("flash 512 2"))
+                    ' The restarted board reports the config of its new image.
+                    Assert.True(M.Active)
+                    Assert.Equal(25.0, M.Fmax.Z, 3)
+                Finally
+                    Disconnect(M)
+                End Try
+            End Using
+        End Sub
+
+        <Fact>
         Public Sub The_EEPROM_Checksum_Covers_Every_Byte_Before_It()
             Dim M As New CncController With {.Firmware = New FirmwareInfo(FirmwareTarget.AVR64DB)}
             M.Firmware.INP_CNT = 6 : M.Firmware.OUT_PRT(0) = "E2"

@@ -36,14 +36,10 @@ Namespace Tests
         End Sub
 
         <Fact>
-        Public Sub Lengths_Convert_Between_Mm_And_Inch()
+        Public Sub Lengths_And_Feeds_Convert_Between_Mm_And_Inch()
             Assert.Equal(25.4, EH.To_Base(1, Unit2.Inch), 9)
             Assert.Equal(2.0, EH.To_Unit(50.8, Unit2.Inch), 9)
             Assert.Equal(50.8, Stringfunktionen.S2D("2", Unit2.Inch), 9)
-        End Sub
-
-        <Fact>
-        Public Sub Feeds_Convert_Between_Mm_Per_Second_And_Inch_Per_Minute()
             ' The base feed is mm/s: 600 mm/min = 10 mm/s = 23.622 inch/min.
             Assert.Equal(10.0, EH.To_Base(600, Unit2.mm_min), 9)
             Assert.Equal(600 / 25.4, EH.To_Unit(10, Unit2.inch_min), 9)

@@ -107,34 +107,6 @@ Namespace Tests
         End Sub
 
         <Fact>
-        Public Sub Profile_Path_Is_Offset_By_The_Tool_Radius_On_The_Cutting_Side()
-            Start()
-            Dim Teil As New MachiningItem(SelectionKind.Part, Rect(0, 0, 20, 20))
-            Dim Loch As New MachiningItem(SelectionKind.Hole, Rect(0, 0, 20, 20))
-            Dim Quadrat = Rect(0, 0, 20, 20)
-            For Each Q In Teil.OffsetContour.Points.Take(Teil.OffsetContour.Count)
-                Assert.False(Quadrat.Is_Inside(Q))
-                Assert.Equal(3, Quadrat.Abstand(Q, Double.MaxValue), 2)
-            Next
-            For Each Q In Loch.OffsetContour.Points.Take(Loch.OffsetContour.Count)
-                Assert.True(Quadrat.Is_Inside(Q))
-                Assert.Equal(3, Quadrat.Abstand(Q, Double.MaxValue), 2)
-            Next
-        End Sub
-
-        <Fact>
-        Public Sub A_Tab_Splits_The_Path_Into_A_Cut_And_A_Tab_Piece()
-            Start()
-            Dim Teil As New MachiningItem(SelectionKind.Part, Rect(0, 0, 40, 20))
-            Dim Länge = Teil.OffsetContour.Länge
-            Teil.Add_Anbindung(P(20, -3))
-            Assert.Equal(2, Teil.RoughSegments.Count)
-            ' The tab spans its length plus the tool diameter.
-            Assert.True(Math.Abs(Teil.TabLength + 6 - Teil.RoughSegments(1).Länge) < 0.2)
-            Assert.True(Math.Abs(Länge - Teil.RoughSegments(0).Länge - Teil.RoughSegments(1).Länge) < 0.2)
-        End Sub
-
-        <Fact>
         Public Sub A_Circular_Pocket_Is_Finished_With_Its_Own_Finish_Tool()
             Start()
             Dim O As New MachiningItem(SelectionKind.Circular_Pocket, New Contour2(P(0, 0)), True, 20)

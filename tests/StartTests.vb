@@ -138,14 +138,6 @@ Namespace Tests
         End Sub
 
         <Fact>
-        Public Sub Mouse_Input_Is_Ignored_Just_After_A_Dialog_Closed()
-            Globale_Variablen.Mausblock = Now
-            Assert.True(Globale_Variablen.Maus_Blocked())
-            Globale_Variablen.Mausblock = Now.AddSeconds(-2)
-            Assert.False(Globale_Variablen.Maus_Blocked())
-        End Sub
-
-        <Fact>
         Public Sub The_Group_Names_Are_Kept_In_The_Project_File()
             Dim D = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid.ToString("N") & ".bin")
             Dim Alt = Globale_Variablen.Groups

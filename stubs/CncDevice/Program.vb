@@ -8,7 +8,11 @@
 ''' step batches (6, executed in simulated time and tracked per axis), start (7), pause/escape (8),
 ''' jog (9), feed timer (10), status frame (11, 41 bytes), input masks (12), register read/write
 ''' (13/14), handwheel (15/16/25), spindle (17), watchdog (18), I2C reset (21), spray (24),
-''' EEPROM (26, 512 bytes with checksum), serial number (30).
+''' EEPROM (26, 512 bytes with checksum), serial number (30), bootloader (31).
+''' The bootloader ("Estl_Boot AVR64DB") answers identify (1); 2 with the 32-byte ID and a page
+''' index announces a page (answer 1), the page's 512 bytes and a 0 write it to the flash (answer 2);
+''' a 0 outside a page starts the firmware anew. The firmware keeps its config (2) in the flash at
+''' &H100, where the firmware image holds its eight 0x01 bytes.
 ''' Lines on stdin drive the inputs and errors; answers go to stdout:
 '''     pos            -> "pos X Y Z" (steps)
 '''     inp N 0|1      input N (0-15) active (0, active low) or idle (1); a masked-in active input
@@ -17,6 +21,7 @@
 '''     plate Z N      input N goes active while Z stands at or below Z steps (a touch plate)
 '''     spindle        -> "spindle ON PWM"
 '''     out            -> "out" and the written port registers
+'''     flash A N      -> "flash" and N flash bytes from A in hex
 ''' </summary>
 Module Program
     Const ID As String = "Calleza V12.000 AVR64DB" & vbLf
@@ -24,6 +29,9 @@ Module Program
     Const CMD_CNT As Integer = 1000      ' FirmwareInfo.CMD_CNT of DB64 targets
     Const STEP_REV As Single = 3200, DIST_REV As Single = 5, ACC_DIST As Single = 2, FMIN As Single = 1
     ReadOnly FMAX As Single() = {50, 50, 20}
+    Const BL_ID As String = "Estl_Boot AVR64DB", PAGE As Integer = 512, CFG_ADDR As Integer = &H100
+    Dim Flash(128 * PAGE - 1) As Byte
+    Dim Boot As Boolean, Page_Index As Integer = -1   ' in the bootloader; the page awaiting its data
     ''' <summary>Total frame length by command byte (6 is variable).</summary>
     ReadOnly Fixed As New Dictionary(Of Integer, Integer) From {{0, 1}, {1, 1}, {2, 1}, {3, 1}, {4, 1}, {5, 1}, {7, 1}, {8, 1}, {9, 9}, {10, 3}, {11, 1}, {12, 25}, {13, 3},
         {14, 4}, {15, 1}, {16, 1}, {17, 5}, {18, 1}, {21, 2}, {24, 5}, {25, 1}, {26, 1}, {30, 1}, {31, 1}}
@@ -155,6 +163,12 @@ Module Program
         Port = New IO.FileStream(Args(0), IO.FileMode.Open, IO.FileAccess.ReadWrite, IO.FileShare.ReadWrite, 1)
         Dim T As New Threading.Thread(AddressOf Stdin_Loop) With {.IsBackground = True}
         T.Start()
+        Dim Cfg As New List(Of Byte)
+        For A = 0 To 2
+            For Each V In {STEP_REV, DIST_REV, FMAX(A)} : Cfg.AddRange(BitConverter.GetBytes(V)) : Next
+        Next
+        Cfg.AddRange(BitConverter.GetBytes(ACC_DIST)) : Cfg.AddRange(BitConverter.GetBytes(FMIN)) : Cfg.AddRange({0, 0})
+        Cfg.CopyTo(Flash, CFG_ADDR)
         Dim Buf As New List(Of Byte), R(4095) As Byte
         Do
             Dim N = Port.Read(R, 0, R.Length)
@@ -162,7 +176,10 @@ Module Program
             Buf.AddRange(R.Take(N))
             While Buf.Count > 0
                 Dim C As Integer = Buf(0), L As Integer
-                If C = 6 Then
+                If Boot Then
+                    L = If(Page_Index >= 0, PAGE + 1, If(C = 2, 34, 1))
+                    If Buf.Count < L Then Exit While
+                ElseIf C = 6 Then
                     If Buf.Count < 2 OrElse Buf.Count < 2 + 5 * Buf(1) Then Exit While
                     L = 2 + 5 * Buf(1)
                 ElseIf Fixed.TryGetValue(C, L) Then
@@ -172,8 +189,12 @@ Module Program
                 End If
                 Dim F = Buf.GetRange(0, L).ToArray : Buf.RemoveRange(0, L)
                 SyncLock Sync
-                    B.Tick()
-                    Handle(F)
+                    If Boot Then
+                        Boot_Handle(F)
+                    Else
+                        B.Tick()
+                        Handle(F)
+                    End If
                 End SyncLock
             End While
         Loop
@@ -196,6 +217,7 @@ Module Program
                     Case "err" : B.Err = B.Err Or 1 << CInt(P(1))
                     Case "plate" : B.Plate = CLng(P(1)) : B.Plate_Inp = CInt(P(2)) : B.Touch()
                     Case "spindle" : Console.WriteLine("spindle {0} {1}", B.Spindle_On, B.Spindle_PWM)
+                    Case "flash" : Console.WriteLine("flash " & BitConverter.ToString(Flash, CInt(P(1)), CInt(P(2))).Replace("-", ""))
                     Case "out" : Console.WriteLine("out " & String.Join(" ", B.Regs.Select(Function(X) Hex(X.Key) & "=" & Hex(X.Value))))
                 End Select
             End SyncLock
@@ -206,13 +228,7 @@ Module Program
         Select Case F(0)
             Case 0 : B = New Board
             Case 1 : Reply(Text.Encoding.ASCII.GetBytes(ID))
-            Case 2
-                Dim Cfg As New List(Of Byte)
-                For A = 0 To 2
-                    For Each V In {STEP_REV, DIST_REV, FMAX(A)} : Cfg.AddRange(BitConverter.GetBytes(V)) : Next
-                Next
-                Cfg.AddRange(BitConverter.GetBytes(ACC_DIST)) : Cfg.AddRange(BitConverter.GetBytes(FMIN)) : Cfg.AddRange({0, 0})
-                Reply(Cfg.ToArray)
+            Case 2 : Reply(Flash.Skip(CFG_ADDR).Take(46).ToArray)
             Case 3
                 B.Err = 0 : B.Latch = &HFFFF
                 B.Input_Event()
@@ -246,6 +262,21 @@ Module Program
             Case 17 : B.Spindle_On = F(4) : B.Spindle_PWM = W(F(1), F(2))
             Case 26 : Reply(EEProm)
             Case 30 : Reply(Enumerable.Range(&H10, 10).Select(Function(X) CByte(X)).ToArray)
+            Case 31 : Boot = True
+        End Select
+    End Sub
+
+    Sub Boot_Handle(F As Byte())
+        If Page_Index >= 0 Then
+            Array.Copy(F, 0, Flash, Page_Index * PAGE, PAGE) : Page_Index = -1
+            Reply({2})
+            Return
+        End If
+        Select Case F(0)
+            Case 0 : Boot = False : B = New Board
+            Case 1 : Reply(Text.Encoding.ASCII.GetBytes(BL_ID & vbLf))
+            Case 2
+                If Text.Encoding.ASCII.GetString(F, 1, 32).TrimEnd(ChrW(0)) = BL_ID Then Page_Index = F(33) : Reply({1})
         End Select
     End Sub
 End Module
