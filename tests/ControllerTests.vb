@@ -252,6 +252,30 @@ Namespace Tests
         End Sub
 
         <Fact>
+        Public Sub An_Arduino_Upload_Keeps_A_Backup_That_Restore_Writes_Back()
+            Using D As New Device
+                Dim M As New CncController With {.Port = D.Host, .HardwareInfo = New c_HW_Info(Hardware.Nano), .Firmware = New FirmwareInfo(FirmwareTarget.E_328)}
+                Globale_Variablen.CncMachine = M
+                GetType(CncController).GetField("_shown1600StepsNote", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(M, True)
+                IO.File.Delete(AppPaths.Files.M328_Backup)
+                Dim Before = D.Ask("flash 256 46")
+                Try
+                    M.Fmax.Z = 25 : M.Step_INV = True
+                    Assert.True(M.Controller_Upload(False))
+                    ' Through the STK500 bootloader; off DB64 boards Step_INV is written as 1.
+                    Dim After = D.Ask("flash 256 46")
+                    Assert.Equal(BitConverter.ToString(BitConverter.GetBytes(25.0F)).Replace("-", ""), After.Substring(6 + 64, 8))
+                    Assert.EndsWith("01", After)
+                    M.Controller_Restore()
+                    Assert.Equal(Before, D.Ask("flash 256 46"))
+                Finally
+                    Disconnect(M)
+                    IO.File.Delete(AppPaths.Files.M328_Backup)
+                End Try
+            End Using
+        End Sub
+
+        <Fact>
         Public Sub The_EEPROM_Checksum_Covers_Every_Byte_Before_It()
             Dim M As New CncController With {.Firmware = New FirmwareInfo(FirmwareTarget.AVR64DB)}
             M.Firmware.INP_CNT = 6 : M.Firmware.OUT_PRT(0) = "E2"

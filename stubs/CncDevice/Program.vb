@@ -12,7 +12,11 @@
 ''' The bootloader ("Estl_Boot AVR64DB") answers identify (1); 2 with the 32-byte ID and a page
 ''' index announces a page (answer 1), the page's 512 bytes and a 0 write it to the flash (answer 2);
 ''' a 0 outside a page starts the firmware anew. The firmware keeps its config (2) in the flash at
-''' &H100, where the firmware image holds its eight 0x01 bytes.
+''' &H100, where the firmware image holds its eight 0x01 bytes; the flash starts erased (FF).
+''' The ATmega328 bootloader (STK500: 75h signature 1E950F, 50h/51h enter/leave, 55h word address,
+''' 64h/74h write/read a page; frames end with 20h, answers are framed by 14h and 10h) is started
+''' on a board by a DTR pulse, which a pseudo terminal does not carry, so its frames are answered
+''' whenever they come.
 ''' Lines on stdin drive the inputs and errors; answers go to stdout:
 '''     pos            -> "pos X Y Z" (steps)
 '''     inp N 0|1      input N (0-15) active (0, active low) or idle (1); a masked-in active input
@@ -30,11 +34,12 @@ Module Program
     Const STEP_REV As Single = 3200, DIST_REV As Single = 5, ACC_DIST As Single = 2, FMIN As Single = 1
     ReadOnly FMAX As Single() = {50, 50, 20}
     Const BL_ID As String = "Estl_Boot AVR64DB", PAGE As Integer = 512, CFG_ADDR As Integer = &H100
-    Dim Flash(128 * PAGE - 1) As Byte
+    Dim Flash As Byte() = Enumerable.Repeat(CByte(255), 128 * PAGE).ToArray, Stk_Addr As Integer
     Dim Boot As Boolean, Page_Index As Integer = -1   ' in the bootloader; the page awaiting its data
     ''' <summary>Total frame length by command byte (6 is variable).</summary>
     ReadOnly Fixed As New Dictionary(Of Integer, Integer) From {{0, 1}, {1, 1}, {2, 1}, {3, 1}, {4, 1}, {5, 1}, {7, 1}, {8, 1}, {9, 9}, {10, 3}, {11, 1}, {12, 25}, {13, 3},
-        {14, 4}, {15, 1}, {16, 1}, {17, 5}, {18, 1}, {21, 2}, {24, 5}, {25, 1}, {26, 1}, {30, 1}, {31, 1}}
+        {14, 4}, {15, 1}, {16, 1}, {17, 5}, {18, 1}, {21, 2}, {24, 5}, {25, 1}, {26, 1}, {30, 1}, {31, 1},
+        {&H50, 2}, {&H51, 2}, {&H55, 4}, {&H74, 5}, {&H75, 2}}
     ReadOnly Sync As New Object
     Dim B As New Board
     Dim Port As IO.FileStream
@@ -179,6 +184,9 @@ Module Program
                 If Boot Then
                     L = If(Page_Index >= 0, PAGE + 1, If(C = 2, 34, 1))
                     If Buf.Count < L Then Exit While
+                ElseIf C = &H64 Then
+                    If Buf.Count < 3 OrElse Buf.Count < 5 + W(Buf(2), Buf(1)) Then Exit While
+                    L = 5 + W(Buf(2), Buf(1))
                 ElseIf C = 6 Then
                     If Buf.Count < 2 OrElse Buf.Count < 2 + 5 * Buf(1) Then Exit While
                     L = 2 + 5 * Buf(1)
@@ -263,6 +271,11 @@ Module Program
             Case 26 : Reply(EEProm)
             Case 30 : Reply(Enumerable.Range(&H10, 10).Select(Function(X) CByte(X)).ToArray)
             Case 31 : Boot = True
+            Case &H75 : Reply({&H14, &H1E, &H95, &HF, &H10})
+            Case &H50, &H51 : Reply({&H14, &H10})
+            Case &H55 : Stk_Addr = 2 * W(F(1), F(2)) : Reply({&H14, &H10})
+            Case &H64 : Array.Copy(F, 4, Flash, Stk_Addr, W(F(2), F(1))) : Reply({&H14, &H10})
+            Case &H74 : Reply(New Byte() {&H14}.Concat(Flash.Skip(Stk_Addr).Take(W(F(2), F(1)))).Concat(New Byte() {&H10}).ToArray)
         End Select
     End Sub
 
