@@ -28,7 +28,7 @@ Partial Public Class CncController
                             ' Keys are re-read each pass until no direction key is held.
                             Do Until Null(V)
                                 ' Max maps a -1 single-step level read mid-motion to level 0.
-                                Man_Motion_Update(V, VEC_L(V * KeyboardMap.FeedLevels(Max(F, 0)) * Fmax / 10000))
+                                Man_Motion_Update(V, VEC_L(V * KeyboardMap.FeedLevels(Max(F, 0)) * Fmax / 100))
                                 K = m_Tastatur.Get_Hotkey(False, False)
                                 V = KB_Dir(K) : F = KB_Feed(K)
                             Loop

@@ -36,6 +36,26 @@ Public Class PicControlBase
         Height = H
     End Sub
 
+    ''' <summary>Mouse events reach Global_Events.Forward when the layout options hold FWD.</summary>
+    Public Sub FWD(E As Calleza.UiEvent)
+        If Get_Props.FWD Then Calleza.Global_Events.Send_Forward(Me, E)
+    End Sub
+
+    Protected Overrides Sub OnMouseDown(e As MouseEventArgs)
+        MyBase.OnMouseDown(e)
+        FWD(Calleza.UiEvent.M_Dn)
+    End Sub
+
+    Protected Overrides Sub OnMouseUp(e As MouseEventArgs)
+        MyBase.OnMouseUp(e)
+        If e.Button = MouseButtons.Left Then FWD(Calleza.UiEvent.M_L_Up)
+    End Sub
+
+    Protected Overrides Sub OnMouseEnter(e As EventArgs)
+        MyBase.OnMouseEnter(e)
+        FWD(Calleza.UiEvent.M_Enter)
+    End Sub
+
     Protected Overrides Sub OnPaint(pe As PaintEventArgs)
         If BMP IsNot Nothing Then pe.Graphics.DrawImage(BMP, 0, 0)
         MyBase.OnPaint(pe)

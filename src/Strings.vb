@@ -612,7 +612,7 @@ Module Strings
         If S = "" Then Return DEF
         Try
             ' An unknown name makes Parse fail, which returns DEF. Names match ignoring case.
-            Return CType([Enum].Parse(DEF.GetType, [Enum].GetNames(DEF.GetType).FirstOrDefault(Function(x) Gleich(x, S))), [Enum])
+            Return CType([Enum].Parse(DEF.GetType, [Enum].GetNames(DEF.GetType).FirstOrDefault(Function(x) Gleich(x, S) OrElse Gleich(x, DEF.GetType.Name & S))), [Enum])
         Catch ex As Exception
             Debugging.Write("EX! To_E", S, DEF.ToString, "", "", "", "", "", "", "", "", "")
             Return DEF

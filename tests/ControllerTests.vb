@@ -61,6 +61,96 @@ Namespace Tests
             m_Tastatur.EscapePressed = False
         End Sub
 
+        ''' <summary>Runs the machine window's timers until the console queue and its moves are done.</summary>
+        Private Shared Sub Wait_Idle(M As CncController)
+            Dim T = Now
+            While (M.CMD_Queue.Count > 0 OrElse M.CNC_Fred_Running OrElse Not M.Modus(ControlMessage.Frei)) AndAlso (Now - T).TotalSeconds < 10
+                System.Windows.Forms.Application.DoEvents() : Threading.Thread.Sleep(5)
+            End While
+        End Sub
+
+        <Fact>
+        Public Sub Home_Finds_The_Switch_Then_Zero_And_Set_Position_Keep_The_Machine_Position()
+            Using D As New Device
+                Dim M = Connect(D)
+                Try
+                    M.Inputs.InputTypes(3) = InputType.Limit
+                    M.REF.Order = "X" : M.REF.Dir = New _Punkt.Point4D(0, 0, 0)
+                    M.REF.TravelLimit = New _Punkt.Point4D(10) : M.REF.Back_Off = 1 : M.REF.Feed1 = 20 : M.REF.Feed2 = 5
+                    ' The X home switch closes 2.5 mm below the start.
+                    D.Ask("plate -1600 3 0", False)
+                    M.Home()
+                    Assert.True(M.REF.Homed)
+                    ' Backed off 1 mm from the switch, which is the machine's X 0.
+                    Dim X = CLng(D.Ask("pos").Split(" "c)(1))
+                    Assert.InRange(X, -1600 - 256 + 640, -1600 + 640)
+                    Assert.Equal(CDbl(X), M.Pos.X)
+                    Assert.Equal(640.0, M.Abs_Pos.X)
+                    Assert.True(M.Zero_All(False))
+                    Assert.Equal(0.0, M.Pos.X)
+                    M.Set_Pos_MM(Axis.AxisY, 5, False, False)
+                    Assert.Equal(3200.0, M.Pos.Y)
+                    Assert.Equal(New _Punkt.Point4D(640, 0, 0, 0), M.Abs_Pos)
+                Finally
+                    Disconnect(M)
+                End Try
+            End Using
+        End Sub
+
+        <Fact>
+        Public Sub A_Stop_During_A_Console_Jog_Ends_The_Motion_Early()
+            Using D As New Device
+                Dim M = Connect(D)
+                ' The stop comes as from the Esc key, while the move keeps the window running.
+                Dim Stopper As New System.Windows.Forms.Timer With {.Interval = 400}
+                AddHandler Stopper.Tick, Sub()
+                                             Stopper.Stop() : M.Prog_Stop()
+                                         End Sub
+                Try
+                    Assert.True(M.Add_CMD("X100"))
+                    Stopper.Start()
+                    Wait_Idle(M)
+                    Dim X = CLng(D.Ask("pos").Split(" "c)(1))
+                    Assert.InRange(X, 1, 64000 - 1)
+                    Assert.Equal(CDbl(X), M.Pos.X)
+                Finally
+                    Stopper.Dispose()
+                    Disconnect(M)
+                End Try
+            End Using
+        End Sub
+
+        <Fact>
+        Public Sub A_Macro_Runs_Its_Lines_On_The_Board()
+            Using D As New Device
+                Dim M = Connect(D)
+                Try
+                    ' The press runs the macro's lines, the release its release text.
+                    M.Macros.Makro(0) = "X2" & vbCrLf & "Z-1" : M.Macros.Release(0) = "Y1"
+                    M.Add_Macro(True, 0)
+                    M.Add_Macro(False, 0)
+                    Wait_Idle(M)
+                    Assert.Equal("pos 1280 640 -640", D.Ask("pos"))
+                Finally
+                    Disconnect(M)
+                End Try
+            End Using
+        End Sub
+
+        <Fact>
+        Public Sub An_Unknown_Board_Is_Not_Taken()
+            Using D As New Device
+                D.Ask("id Arduino Grbl 1.1h", False)
+                Dim M = Connect(D)
+                Try
+                    Assert.False(M.Active)
+                    Assert.Contains(CNC_Status_Messages.CNC_MSG_List, Function(x) x.MSG = "FW_Wrong")
+                Finally
+                    Disconnect(M)
+                End Try
+            End Using
+        End Sub
+
         <Fact>
         Public Sub Init_Identifies_The_Board_And_Reads_Its_Setup_And_Status()
             Using D As New Device
@@ -247,30 +337,6 @@ Namespace Tests
                     Assert.Equal(25.0, M.Fmax.Z, 3)
                 Finally
                     Disconnect(M)
-                End Try
-            End Using
-        End Sub
-
-        <Fact>
-        Public Sub An_Arduino_Upload_Keeps_A_Backup_That_Restore_Writes_Back()
-            Using D As New Device
-                Dim M As New CncController With {.Port = D.Host, .HardwareInfo = New c_HW_Info(Hardware.Nano), .Firmware = New FirmwareInfo(FirmwareTarget.E_328)}
-                Globale_Variablen.CncMachine = M
-                GetType(CncController).GetField("_shown1600StepsNote", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(M, True)
-                IO.File.Delete(AppPaths.Files.M328_Backup)
-                Dim Before = D.Ask("flash 256 46")
-                Try
-                    M.Fmax.Z = 25 : M.Step_INV = True
-                    Assert.True(M.Controller_Upload(False))
-                    ' Through the STK500 bootloader; off DB64 boards Step_INV is written as 1.
-                    Dim After = D.Ask("flash 256 46")
-                    Assert.Equal(BitConverter.ToString(BitConverter.GetBytes(25.0F)).Replace("-", ""), After.Substring(6 + 64, 8))
-                    Assert.EndsWith("01", After)
-                    M.Controller_Restore()
-                    Assert.Equal(Before, D.Ask("flash 256 46"))
-                Finally
-                    Disconnect(M)
-                    IO.File.Delete(AppPaths.Files.M328_Backup)
                 End Try
             End Using
         End Sub

@@ -67,6 +67,59 @@ Namespace Tests
             End Using
         End Sub
         <Fact>
+        Public Sub A_Position_Typed_Into_The_Y_Field_Sets_Y_Only()
+            Using D As New Device
+                Dim W = Fenster(D)
+                Dim M = Globale_Variablen.CncMachine
+                Try
+                    Dim X = M.Pos.X
+                    Global_Events.Send_Change(New eInfo(W.CNC_EDT_Pos_Y, 0, 0, "5"))
+                    Assert.Equal(CDbl(M.MM2S(5, Axis.AxisY)), CDbl(M.Pos.Y))
+                    Assert.Equal(X, M.Pos.X)
+                Finally
+                    Schliessen(W)
+                End Try
+            End Using
+        End Sub
+        <Fact>
+        Public Sub Each_Jog_Key_Moves_Its_Own_Way_At_Its_Own_Speed()
+            m_Tastatur.KEYS_Init()
+            m_Tastatur.KEYS_OS(New c_Setting("", True, IO_funktionen.Get_Res_Str("CNC_Keyboard_STD_NEW"), "", False, ""), "CNC")
+            m_Tastatur.Hotkeys("S3") = "11"
+            Dim M As New CncController
+            Dim F = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+            Dim Richtung = Function(C As String)
+                               Dim P = CType(GetType(CncController).GetMethod("KB_Dir", F).Invoke(M, {m_Tastatur.Hotkeys(C)}), _Punkt.Point4D)
+                               Return P.X & " " & P.Y & " " & P.Z
+                           End Function
+            Try
+                Assert.Equal("1 0 0", Richtung("D_E"))
+                Assert.Equal("-1 1 0", Richtung("D_NW"))
+                Assert.Equal("0 0 -1", Richtung("D_DN"))
+                ' Ctrl held with a direction key picks the third feed level.
+                Assert.Equal(2, GetType(CncController).GetMethod("KB_Feed", F).Invoke(M, {"11+27"}))
+            Finally
+                m_Tastatur.Hotkeys.Remove("S3")
+            End Try
+        End Sub
+
+        <Fact>
+        Public Sub An_Output_Button_Switches_Its_Output()
+            Using D As New Device
+                Dim W = Fenster(D)
+                Dim M = Globale_Variablen.CncMachine
+                Try
+                    Dim Vorher = D.Ask("out")
+                    Klick(W.Controls("CNC_BTN_O_0"))
+                    Assert.True(M.OUT_ON(0))
+                    Assert.NotEqual(Vorher, D.Ask("out"))
+                Finally
+                    Schliessen(W)
+                End Try
+            End Using
+        End Sub
+
+        <Fact>
         Public Sub A_Setting_Saved_And_Reopened_Comes_Back_Into_Dialog_And_Machine()
             If Globale_Variablen.EH Is Nothing Then Globale_Variablen.EH = New c_Units
             ' The port as read from a settings file without one.

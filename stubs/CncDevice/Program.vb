@@ -4,8 +4,10 @@
 ''' pseudo-terminal pair made by socat, so the program's own c_USB talks to it as to the board:
 '''     socat pty,raw,echo=0,link=/tmp/cnc_host pty,raw,echo=0,link=/tmp/cnc_dev &amp;
 '''     mono stubs/CncDevice/bin/Debug/net48/CncDevice.exe /tmp/cnc_dev
-''' Served: identify (1), config (2, 46 bytes), clear errors (3), lock (4), remaining steps (5),
+''' Served: identify (1), config (2, 46 bytes), clear errors (3), cleanup (4), remaining steps (5),
 ''' step batches (6, executed in simulated time and tracked per axis), start (7), pause/escape (8),
+''' An escape or an error stops the batches where they are; the batch under way has left the queue
+''' (the status' free count) and reports its remaining ticks (5); cleanup or clearing the errors drops them.
 ''' jog (9), feed timer (10), status frame (11, 41 bytes), input masks (12), register read/write
 ''' (13/14), handwheel (15/16/25), spindle (17), watchdog (18), I2C reset (21), spray (24),
 ''' EEPROM (26, 512 bytes with checksum), serial number (30), bootloader (31).
@@ -22,13 +24,15 @@
 '''     inp N 0|1      input N (0-15) active (0, active low) or idle (1); a masked-in active input
 '''                    latches error bit 2 and stops motion
 '''     err N          sets error bit N (0 reset, 1 timeout)
-'''     plate Z N      input N goes active while Z stands at or below Z steps (a touch plate)
+'''     plate P N [A]  input N goes active while axis A (0-2, default Z) stands at or below P steps
+'''                    (a touch plate, or a home switch)
+'''     id TEXT        the board answers identify with TEXT from then on
 '''     spindle        -> "spindle ON PWM"
 '''     out            -> "out" and the written port registers
 '''     flash A N      -> "flash" and N flash bytes from A in hex
 ''' </summary>
 Module Program
-    Const ID As String = "Calleza V12.000 AVR64DB" & vbLf
+    Dim ID As String = "Calleza V12.000 AVR64DB" & vbLf
     Const CLK As Double = 24000000.0     ' FirmwareInfo.CLK of DB64 targets
     Const CMD_CNT As Integer = 1000      ' FirmwareInfo.CMD_CNT of DB64 targets
     Const STEP_REV As Single = 3200, DIST_REV As Single = 5, ACC_DIST As Single = 2, FMIN As Single = 1
@@ -64,7 +68,7 @@ Module Program
         Public Mask As UInteger = &HFFFFFFFFUI
         Public Regs As New SortedDictionary(Of Integer, Integer)
         Public Spindle_On, Spindle_PWM As Integer
-        Public Plate As Long = Long.MinValue, Plate_Inp As Integer
+        Public Plate As Long = Long.MinValue, Plate_Inp As Integer, Plate_Axis As Integer = 2
         Public Last As Date = Now
 
         Shared Function Timer_Hz(T As Integer) As Double
@@ -79,7 +83,7 @@ Module Program
 
         Sub Tick()
             Dim Dt = (Now - Last).TotalSeconds : Last = Now
-            If Err <> 0 Then Cur = Nothing : Queue.Clear() : Running = False : Jog = Nothing : Return
+            If Err <> 0 Then Running = False : Started = False : Jog = Nothing : Return
             If Running AndAlso Started AndAlso Feed_Hz > 0 Then
                 Dim Budget = Dt * Feed_Hz
                 While Budget > 0
@@ -109,11 +113,17 @@ Module Program
             End If
         End Sub
 
-        ''' <summary>The plate input follows Z against the plate height.</summary>
+        ''' <summary>The position with the finished ticks of the batch under way.</summary>
+        Function Done(A As Integer) As Long
+            If Cur Is Nothing Then Return Pos(A)
+            Return Pos(A) + (Cur.Adds(A) * (Cur.N + 1 - CInt(Math.Floor(Left))) \ 256) * Sign(Cur.D, A)
+        End Function
+
+        ''' <summary>The plate input follows its axis against the plate position.</summary>
         Sub Touch()
             If Plate = Long.MinValue Then Return
             Dim Bit = 1 << Plate_Inp
-            Dim Now_ = If(Pos(2) <= Plate, Inputs And Not Bit, Inputs Or Bit)
+            Dim Now_ = If(Pos(Plate_Axis) <= Plate, Inputs And Not Bit, Inputs Or Bit)
             If Now_ <> Inputs Then Inputs = Now_ : Input_Event()
         End Sub
 
@@ -125,7 +135,7 @@ Module Program
         Function Status() As Byte()
             Dim S(40) As Byte
             S(0) = CByte(If(Jog IsNot Nothing AndAlso Jog_Hz > 0, 1, 0) Or If(Running, 2, 0))
-            Put16(S, 1, CMD_CNT - Queue.Count - If(Cur IsNot Nothing, 1, 0))
+            Put16(S, 1, CMD_CNT - Queue.Count)
             S(3) = CByte(Err)
             Put16(S, 4, Latch) : Put16(S, 6, Inputs) : Put16(S, 8, &HFFFF)
             For I = 0 To 4 : Put16(S, 10 + 2 * I, 32768) : Next
@@ -217,13 +227,14 @@ Module Program
             SyncLock Sync
                 B.Tick()
                 Select Case P(0)
-                    Case "pos" : Console.WriteLine("pos {0} {1} {2}", B.Pos(0), B.Pos(1), B.Pos(2))
+                    Case "pos" : Console.WriteLine("pos {0} {1} {2}", B.Done(0), B.Done(1), B.Done(2))
                     Case "inp"
                         Dim Bit = 1 << CInt(P(1))
                         B.Inputs = If(P(2) = "1", B.Inputs Or Bit, B.Inputs And Not Bit)
                         B.Input_Event()
                     Case "err" : B.Err = B.Err Or 1 << CInt(P(1))
-                    Case "plate" : B.Plate = CLng(P(1)) : B.Plate_Inp = CInt(P(2)) : B.Touch()
+                    Case "plate" : B.Plate = CLng(P(1)) : B.Plate_Inp = CInt(P(2)) : B.Plate_Axis = If(P.Length > 3, CInt(P(3)), 2) : B.Touch()
+                    Case "id" : ID = Line.Substring(3) & vbLf
                     Case "spindle" : Console.WriteLine("spindle {0} {1}", B.Spindle_On, B.Spindle_PWM)
                     Case "flash" : Console.WriteLine("flash " & BitConverter.ToString(Flash, CInt(P(1)), CInt(P(2))).Replace("-", ""))
                     Case "out" : Console.WriteLine("out " & String.Join(" ", B.Regs.Select(Function(X) Hex(X.Key) & "=" & Hex(X.Value))))
@@ -237,7 +248,9 @@ Module Program
             Case 0 : B = New Board
             Case 1 : Reply(Text.Encoding.ASCII.GetBytes(ID))
             Case 2 : Reply(Flash.Skip(CFG_ADDR).Take(46).ToArray)
-            Case 3
+            Case 3, 4
+                B.Pos = {B.Done(0), B.Done(1), B.Done(2)} : B.Queue.Clear() : B.Cur = Nothing
+                If F(0) = 4 Then Return
                 B.Err = 0 : B.Latch = &HFFFF
                 B.Input_Event()
             Case 5 : Reply({CByte(If(B.Cur IsNot Nothing, Math.Min(255, Math.Floor(B.Left)), 0))})
@@ -248,7 +261,7 @@ Module Program
                 Next
                 If B.Queue.Count > 0 AndAlso B.Started Then B.Running = True
             Case 7 : B.Started = True : B.Running = B.Queue.Count > 0
-            Case 8 : B.Queue.Clear() : B.Running = False : B.Started = False : B.Jog = Nothing
+            Case 8 : B.Running = False : B.Started = False : B.Jog = Nothing
             Case 9
                 Reply(BitConverter.GetBytes(CUShort(Math.Min(65535, B.Jog_Ticks))))
                 B.Jog_Ticks = 0
