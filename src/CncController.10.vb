@@ -262,6 +262,7 @@ Partial Public Class CncController
 #Region " LADEN "
 
     Public Sub Open(D As String)
+        If Not Active Then Ramp_Create(True)
         Set_Cursor(True)
         Updating = True : Dim Done = True
         Globale_Variablen.Program_Loader.Prepare()

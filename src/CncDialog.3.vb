@@ -7,6 +7,14 @@ Partial Public Class CncDialog
         InitializeComponent()
         ReDim AdcChannels(7), LED(15), OperationButtons(15), MachineButtons(9), MacroSwitchButtons(4)
         Init_Controls()
+        ' The tool changer's lists, each header as wide as its rows: the tool list edits name and
+        ' length, the socket list a socket's tool number.
+        Dim T3 = {LabelContentType.TXT, LabelContentType.TXT, LabelContentType.TXT}
+        HeaderColumns = New c_Spalten_Def(T3, {50, 200, 100}, {"", "", ""}, {False, False, False})
+        ToolColumns = New c_Spalten_Def(T3, {50, 200, 100}, {"", "N", "L"}, {False, True, True})
+        SocketHeaderColumns = New c_Spalten_Def(T3, {100, 50, 200}, {"", "", ""}, {False, False, False})
+        SocketColumns = New c_Spalten_Def(T3, {100, 50, 200}, {"", "I", ""}, {False, True, False})
+        MissingColumns = New c_Spalten_Def(T3, {50, 100, 200}, {"", "", ""}, {False, False, False})
 
         components = New System.ComponentModel.Container
         Timer25Ms = New Timer(components) With {.Interval = 25}

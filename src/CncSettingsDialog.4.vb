@@ -114,12 +114,13 @@ Partial Public Class CncSettingsDialog
         CNC_Setup_DLG_Open = Visible
 
         ' Showing fills the controls from the configuration; hiding reads them back before the
-        ' main layout is rebuilt.
+        ' main layout is rebuilt and an unconnected machine connects to the port chosen.
         RW_Config(Not Me.Visible)
         If Me.Visible Then
             Sonstige.Reset(t_Update, 25)
         Else
             dlg_CNC.Hauptlayout()
+            If Not CncMachine.Active Then CncMachine.Init()
         End If
 
     End Sub

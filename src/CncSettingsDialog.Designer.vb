@@ -8,6 +8,7 @@ Partial Class CncSettingsDialog
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub InitializeComponent()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(CncSettingsDialog))
+        Me.t_Update = New System.Windows.Forms.Timer()
         Me.CS_LBL_I_Status = New InfoLabel()
         Me.CS_LBL_I_Invertieren = New InfoLabel()
         Me.CS_LBL_I_Funktion = New InfoLabel()

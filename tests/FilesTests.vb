@@ -96,7 +96,7 @@ Namespace Tests
         End Sub
 
         ''' <summary>Answers the next file dialog with F, as a user choosing F and pressing OK.</summary>
-        Private Shared Sub Answer_File_Dialog(F As String)
+        Friend Shared Sub Answer_File_Dialog(F As String)
             Dim T As New Timer With {.Interval = 50}
             AddHandler T.Tick, Sub()
                                    For Each Form As Form In Application.OpenForms

@@ -45,6 +45,59 @@ Namespace Tests
         End Sub
 
         <Fact>
+        Public Sub Setup_Opens_And_Closing_It_Connects_To_The_Port_Chosen_There()
+            Using D As New Device
+                Dim W = Fenster(D)
+                Dim M = Globale_Variablen.CncMachine, S = Globale_Variablen.dlg_CS
+                Try
+                    Disconnect(M) : M.Port = ""
+                    Klick(W.CNC_BTN_Setup)
+                    Assert.True(S.Visible)
+                    Assert.True(S.t_Update.Enabled)
+                    ControlFields.S(S.CS_LST_Ports, D.Host, False)
+                    S.Hide()
+                    Assert.Equal(D.Host, M.Port)
+                    Assert.True(M.Active)
+                Finally
+                    ' Disposed here, so that no finalizer lays out its owner after the test run.
+                    S.Hide() : S.Dispose() : Schliessen(W)
+                End Try
+            End Using
+        End Sub
+
+        <Fact>
+        Public Sub The_Tool_Button_Opens_The_Tool_Lists()
+            Using D As New Device
+                Dim W = Fenster(D)
+                Try
+                    Klick(W.CNC_BTN_TLM)
+                    Assert.True(W.CNC_PNL_TLM.Visible)
+                    ' A header and a row for each tool.
+                    Assert.Equal(Globale_Variablen.CncMachine.ToolChanger.Tools.CNT + 1, W.ToolList.Count)
+                Finally
+                    W.Starte_Aufgabe(ProbeMode.CNC, True) : Schliessen(W)
+                End Try
+            End Using
+        End Sub
+
+        <Fact>
+        Public Sub Open_Without_A_Board_Reads_The_Program_In_The_Settings_Steps()
+            GeometryTests.Mill_6() ' the file filter names the post-processor's extension
+            Globale_Variablen.CncMachine = New CncController With {.Port = ""}
+            Dim M = Globale_Variablen.CncMachine
+            Dim F = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid.ToString("N") & ".nc")
+            IO.File.WriteAllLines(F, {"G90 G21", "G0 X0 Y0 Z2", "G1 X4 Y-2 F3000"})
+            Try
+                FilesTests.Answer_File_Dialog(F)
+                Klick(Globale_Variablen.dlg_CNC.CNC_BTN_Open)
+                ' 4 mm at 3200 steps per 5 mm.
+                Assert.Equal(2560.0, M.NcLines.Sum(Function(L) L.Delta.X))
+            Finally
+                IO.File.Delete(F)
+            End Try
+        End Sub
+
+        <Fact>
         Public Sub Play_Runs_The_Open_Program_To_Its_End_Position()
             Using D As New Device
                 Dim W = Fenster(D)
