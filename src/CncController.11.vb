@@ -64,7 +64,7 @@ Partial Public Class CncController
 
     Public Sub New()
         Controller_ID = "Calleza V12.000"
-        USB = New c_USB
+        USB = New c_USB : TST_USB = New c_USB
         State = New c_State
         T_State = New System.Windows.Forms.Timer With {.Interval = 25}
         ML = New Object

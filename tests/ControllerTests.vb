@@ -342,6 +342,31 @@ Namespace Tests
         End Sub
 
         <Fact>
+        Public Sub The_Board_Test_Reports_From_The_Target_And_The_Test_Board()
+            Using D As New Device, T As New Device
+                T.Ask("id Calleza AVR64DB64 Testboard 0001", False)
+                Dim M = Connect(D), H = My.Forms.DLG_HW_Prog
+                GetType(CncController).GetField("_shown1600StepsNote", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(M, True)
+                Try
+                    ' The hardware dialog's fields, then its Test button.
+                    ControlFields.E(H.HW_LST_Target, HardwareTool.TA, False)
+                    H.HW_EDT_Target_COM.Text = D.Host : H.HW_EDT_Test_COM.Text = T.Host
+                    H.HandleGlobalChange(New eInfo(H.HW_BTN_Test, 0, 0, ""))
+                    Dim R = H.HW_CT_Info._Doc.Replace(vbCrLf, "")
+                    Assert.Contains("Test board responding", R)
+                    Assert.Contains("Target hardware responding", R)
+                    ' The test board reads no currents: a pin whose expected currents are 0 passes,
+                    ' an output that should draw 5 mA fails, and so does the board.
+                    Assert.Contains("Dir X: Sink=0mA / Source=0mA[]:[bg]OK", R)
+                    Assert.Contains("Output 1: 0.0mA:[br]failed", R)
+                    Assert.Contains("Board failed", R)
+                Finally
+                    Disconnect(M)
+                End Try
+            End Using
+        End Sub
+
+        <Fact>
         Public Sub The_EEPROM_Checksum_Covers_Every_Byte_Before_It()
             Dim M As New CncController With {.Firmware = New FirmwareInfo(FirmwareTarget.AVR64DB)}
             M.Firmware.INP_CNT = 6 : M.Firmware.OUT_PRT(0) = "E2"

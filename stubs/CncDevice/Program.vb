@@ -19,6 +19,9 @@
 ''' 64h/74h write/read a page; frames end with 20h, answers are framed by 14h and 10h) is started
 ''' on a board by a DTR pulse, which a pseudo terminal does not carry, so its frames are answered
 ''' whenever they come.
+''' With an ID that names a test board ("id Calleza AVR64DB64 Testboard 0001") it serves the test
+''' board's protocol instead: 2 with a 4-byte relay word (no answer) and 3, the readings: a status
+''' byte and ten samples each of the 5 V and 24 V currents (41 bytes, all 0: no loads are modelled).
 ''' Lines on stdin drive the inputs and errors; answers go to stdout:
 '''     pos            -> "pos X Y Z" (steps)
 '''     inp N 0|1      input N (0-15) active (0, active low) or idle (1); a masked-in active input
@@ -40,6 +43,7 @@ Module Program
     Const BL_ID As String = "Estl_Boot AVR64DB", PAGE As Integer = 512, CFG_ADDR As Integer = &H100
     Dim Flash As Byte() = Enumerable.Repeat(CByte(255), 128 * PAGE).ToArray, Stk_Addr As Integer
     Dim Boot As Boolean, Page_Index As Integer = -1   ' in the bootloader; the page awaiting its data
+    Dim Testboard As Boolean
     ''' <summary>Total frame length by command byte (6 is variable).</summary>
     ReadOnly Fixed As New Dictionary(Of Integer, Integer) From {{0, 1}, {1, 1}, {2, 1}, {3, 1}, {4, 1}, {5, 1}, {7, 1}, {8, 1}, {9, 9}, {10, 3}, {11, 1}, {12, 25}, {13, 3},
         {14, 4}, {15, 1}, {16, 1}, {17, 5}, {18, 1}, {21, 2}, {24, 5}, {25, 1}, {26, 1}, {30, 1}, {31, 1},
@@ -200,6 +204,9 @@ Module Program
                 ElseIf C = 6 Then
                     If Buf.Count < 2 OrElse Buf.Count < 2 + 5 * Buf(1) Then Exit While
                     L = 2 + 5 * Buf(1)
+                ElseIf Testboard AndAlso C = 2 Then
+                    If Buf.Count < 5 Then Exit While
+                    L = 5
                 ElseIf Fixed.TryGetValue(C, L) Then
                     If Buf.Count < L Then Exit While
                 Else
@@ -234,7 +241,7 @@ Module Program
                         B.Input_Event()
                     Case "err" : B.Err = B.Err Or 1 << CInt(P(1))
                     Case "plate" : B.Plate = CLng(P(1)) : B.Plate_Inp = CInt(P(2)) : B.Plate_Axis = If(P.Length > 3, CInt(P(3)), 2) : B.Touch()
-                    Case "id" : ID = Line.Substring(3) & vbLf
+                    Case "id" : ID = Line.Substring(3) & vbLf : Testboard = ID.Contains("Testboard")
                     Case "spindle" : Console.WriteLine("spindle {0} {1}", B.Spindle_On, B.Spindle_PWM)
                     Case "flash" : Console.WriteLine("flash " & BitConverter.ToString(Flash, CInt(P(1)), CInt(P(2))).Replace("-", ""))
                     Case "out" : Console.WriteLine("out " & String.Join(" ", B.Regs.Select(Function(X) Hex(X.Key) & "=" & Hex(X.Value))))
@@ -244,6 +251,10 @@ Module Program
     End Sub
 
     Sub Handle(F As Byte())
+        If Testboard AndAlso (F(0) = 2 OrElse F(0) = 3) Then
+            If F(0) = 3 Then Reply(New Byte(40) {})
+            Return
+        End If
         Select Case F(0)
             Case 0 : B = New Board
             Case 1 : Reply(Text.Encoding.ASCII.GetBytes(ID))
