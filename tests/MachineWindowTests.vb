@@ -39,6 +39,16 @@ Namespace Tests
             Return B()
         End Function
 
+        ''' <summary>
+        ''' Pumps until the controller has read the board's status once more. The board answers it
+        ''' after every frame sent before, so what the program sent has reached the board then.
+        ''' </summary>
+        Private Shared Sub Warte_Status(M As CncController)
+            Dim F = GetType(CncController).GetField("State_T", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            Dim T = Now
+            Warte(Function() CDate(F.GetValue(M)) > T, 2)
+        End Sub
+
         ''' <summary>A left click on a button, as the mouse gives it.</summary>
         Private Shared Sub Klick(C As Control)
             GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(C, {New MouseEventArgs(MouseButtons.Left, 1, 2, 2, 0)})
@@ -111,6 +121,7 @@ Namespace Tests
                     Assert.True(M.Req_Prog_Start)
                     Assert.True(Warte(Function() Not M.Req_Prog_Start AndAlso Not M.Modus(ControlMessage.Programm), 20))
                     ' X4 Y-2 Z3 at 3200 steps per 5 mm.
+                    Warte_Status(M)
                     Assert.Equal("pos 2560 -1280 1920", D.Ask("pos"))
                     Assert.Equal(0, M.Aktuelle_Zeile)
                 Finally
@@ -165,6 +176,7 @@ Namespace Tests
                     Dim Vorher = D.Ask("out")
                     Klick(W.Controls("CNC_BTN_O_0"))
                     Assert.True(M.OUT_ON(0))
+                    Warte_Status(M)
                     Assert.NotEqual(Vorher, D.Ask("out"))
                 Finally
                     Schliessen(W)
