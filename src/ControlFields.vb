@@ -228,6 +228,7 @@ Public NotInheritable Class ControlFields
             If Zeile.Trim <> "" Then Hide.Add(CInt(Num(Zeile)))
         Next
         Dim Fixed As Integer = CInt(Num(ParamValue(Options, "FIXED")))
+        For Each C As Control In P.Controls.Cast(Of Control).ToList : Copies(C) : Next
 
         Dim Items As New List(Of KeyValuePair(Of Control, _Props))
         For Each C As Control In P.Controls
@@ -485,11 +486,35 @@ Public NotInheritable Class ControlFields
         Next
     End Sub
 
-    ''' <summary>Enum array from Start on to the DropDowns of a panel, in control order.</summary>
+    ''' <summary>
+    ''' C, the designer's _00, and its copies _01, _02 ... where its key holds Multi=N: made on first
+    ''' use, one column further each, so the control stands N times side by side.
+    ''' </summary>
+    Private Shared Function Copies(C As Control) As List(Of Control)
+        Dim L As New List(Of Control) From {C}, PR As _Props = Props_Of(C)
+        For I As Integer = 1 To PR.Multi - 1
+            Dim Name As String = C.Name.Substring(0, C.Name.Length - 2) & I.ToString("00")
+            Dim K As Control = Find(C.Parent, Name)
+            If K Is Nothing Then
+                K = CType(Activator.CreateInstance(C.GetType), Control)
+                K.Name = Name : K.Font = C.Font : K.Size = C.Size : K.BackColor = C.BackColor : K.ForeColor = C.ForeColor
+                For Each Eigenschaft In {"Kind", "Items", "ConfigText", "SourceText"}
+                    If Has(K, Eigenschaft) Then CallByName(K, Eigenschaft, CallType.Set, CallByName(C, Eigenschaft, CallType.Get))
+                Next
+                CObj(K).LayoutKey = CObj(C).LayoutKey & ";Multi=1;X=" & (PR.X + I)
+                CObj(K).Props = Get_Props(CObj(K).LayoutKey)
+                C.Parent.Controls.Add(K)
+            End If
+            L.Add(K)
+        Next
+        Return L
+    End Function
+
+    ''' <summary>Enum array from Start on to C and its copies.</summary>
     Public Shared Sub EA(C As Control, ByRef V As Object, R As Boolean, Optional Start As Integer = 0)
         If C Is Nothing Then Exit Sub
         Dim N As Integer = Start
-        For Each DD In C.Controls.OfType(Of DropDown)()
+        For Each DD In Copies(C)
             If N > UBound(V) Then Exit For
             Dim EV As Object = V(N)
             E(DD, EV, R)
@@ -501,7 +526,7 @@ Public NotInheritable Class ControlFields
     Public Shared Sub SA(C As Control, ByRef V() As String, R As Boolean)
         If C Is Nothing Then Exit Sub
         Dim N As Integer = 0
-        For Each EF In C.Controls.OfType(Of EditField)()
+        For Each EF In Copies(C)
             If N > UBound(V) Then Exit For
             S(EF, V(N), R)
             N += 1

@@ -30,7 +30,7 @@ Public Class FirmwareInfo
     Public ADC_CNT As Byte
     Public ADC_TYP(8) As RegisterIndex
     Public ADC_CAL(8) As Double
-    Public ADC_CHN(8) As Byte
+    Public ADC_CHN(8) As HardwareChannel
     Public RPM_Cal As UInt16
     Public RPM_SCA As Boolean
     Public PWM_Out, MOT_Out, RPM_Out, RUN_Out, MMS_Out As Boolean

@@ -367,6 +367,21 @@ Namespace Tests
         End Sub
 
         <Fact>
+        Public Sub The_Hardware_Dialog_Shows_A_List_For_Each_Input_And_Reads_Each_Into_The_Firmware()
+            If Globale_Variablen.EH Is Nothing Then Globale_Variablen.EH = New c_Units
+            Dim Alt = Globale_Variablen.Startup, H = My.Forms.DLG_HW_Prog
+            Globale_Variablen.Startup = True ' no message that avrdude is missing
+            Try
+                H.Show()
+                ControlFields.E(ControlFields.Find(H, "HW_LST_INP_04"), PinPolarity.PNP, False)
+                H.ApplySettings(False)
+                Assert.Equal(PinPolarity.PNP, Globale_Variablen.CncMachine.Firmware.INP_TYP(4))
+            Finally
+                H.Dispose() : Globale_Variablen.Startup = Alt
+            End Try
+        End Sub
+
+        <Fact>
         Public Sub The_EEPROM_Checksum_Covers_Every_Byte_Before_It()
             Dim M As New CncController With {.Firmware = New FirmwareInfo(FirmwareTarget.AVR64DB)}
             M.Firmware.INP_CNT = 6 : M.Firmware.OUT_PRT(0) = "E2"
