@@ -344,7 +344,8 @@ Namespace Tests
         <Fact>
         Public Sub The_Board_Test_Reports_From_The_Target_And_The_Test_Board()
             Using D As New Device, T As New Device
-                T.Ask("id Calleza AVR64DB64 Testboard 0001", False)
+                ' The position is answered once the stand-in has taken the line before it.
+                T.Ask("id Calleza AVR64DB64 Testboard 0001", False) : T.Ask("pos")
                 Dim M = Connect(D), H = My.Forms.DLG_HW_Prog
                 GetType(CncController).GetField("_shown1600StepsNote", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(M, True)
                 Try
