@@ -219,8 +219,10 @@ Public NotInheritable Class ControlFields
     ''' <summary>
     ''' Lays out the controls on P by their layout keys: columns X, rows Y, L columns wide, H rows high. Each
     ''' column is as wide as its widest single-column control, each row as high as its highest
-    ''' control. Options: "RS" resizes P to fit, "Hide=3,4," hides those rows, "FIXED=n" keeps the
-    ''' width of the controls in the first n columns. Controls without X/Y and those in Skip stay.
+    ''' control; a control without a width suggestion counts with its nominal width. Options: "RS"
+    ''' resizes P to fit, "Hide=3,4," hides those rows, "FIXED=n" makes each of the first n columns
+    ''' as wide as the widest control that starts there, spanning ones too. Controls without X/Y and
+    ''' those in Skip stay.
     ''' </summary>
     Public Shared Sub Grid_Layout(P As Control, Optional Options As String = "", Optional Skip As List(Of Control) = Nothing)
         Dim Hide As New List(Of Integer)
@@ -249,8 +251,9 @@ Public NotInheritable Class ControlFields
             Dim C = It.Key, PR = It.Value
             Dim W As Integer = If(Has(C, "Suggest_Width"), CInt(CObj(C).Suggest_Width()), C.Width)
             Dim H As Integer = If(Has(C, "Suggest_Height"), CInt(CObj(C).Suggest_Height()), C.Height)
+            If W = 0 AndAlso Has(C, "NominalSize") Then W = CInt(CObj(C).NominalSize.Width * modul_paint.Scale)
             W = Math.Min(Math.Max(W, CInt(PR.W_Min * modul_paint.Scale)), PR.W_Max)
-            If PR.L <= 1 Then Col(PR.X) = Math.Max(Wert(Col, PR.X), W)
+            If PR.L <= 1 OrElse PR.X <= Fixed Then Col(PR.X) = Math.Max(Wert(Col, PR.X), W)
             If PR.H <= 1 Then Row(PR.Y) = Math.Max(Wert(Row, PR.Y), H)
             Max_X = Math.Max(Max_X, PR.X + Math.Max(PR.L, 1) - 1)
             Max_Y = Math.Max(Max_Y, PR.Y + Math.Max(PR.H, 1) - 1)
@@ -270,7 +273,7 @@ Public NotInheritable Class ControlFields
             Dim L As Integer = Math.Max(PR.L, 1)
             Dim Span As Integer = Left(PR.X + L) - Left(PR.X) - Rand()
             Dim W As Integer = Span
-            If PR.Fixed_W OrElse PR.X <= Fixed OrElse PR.Align = Alignment.C Then
+            If PR.Fixed_W OrElse PR.Align = Alignment.C Then
                 W = C.Width
             ElseIf Has(C, "Adjust_Width") Then
                 CObj(C).Adjust_Width(W)

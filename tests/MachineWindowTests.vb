@@ -76,6 +76,26 @@ Namespace Tests
         End Sub
 
         <Fact>
+        Public Sub The_Keys_Page_Shows_Each_Key_Field_Beside_Its_Label_On_One_Line()
+            If Globale_Variablen.EH Is Nothing Then Globale_Variablen.EH = New c_Units
+            Globale_Variablen.CncMachine = New CncController With {.Port = ""}
+            Dim S = Globale_Variablen.dlg_CS
+            Try
+                S.Show()
+                ' As a click on the page's tab does.
+                S.CS_TAB.SEL_TAB = "CS_TAB_Keys"
+                Global_Events.Send_Change(New eInfo(S.CS_TAB) With {.TXT = S.CS_TAB.SEL_TAB})
+                Dim F = S.CS_EDT_Key_D_E, L = S.CS_LBL_Key_D_E
+                Assert.True(F.Visible)
+                Assert.True(F.Width >= F.NominalSize.Width * modul_paint.Scale)
+                Assert.True(F.Left >= L.Right)
+                Assert.True(L.Width >= L.Suggest_Width() AndAlso S.CS_LBL_Key_CNC_Start.Width >= S.CS_LBL_Key_CNC_Start.Suggest_Width())
+            Finally
+                S.Hide() : S.Dispose()
+            End Try
+        End Sub
+
+        <Fact>
         Public Sub The_Tool_Button_Opens_The_Tool_Lists()
             Using D As New Device
                 Dim W = Fenster(D)
