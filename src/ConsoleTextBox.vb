@@ -1,8 +1,8 @@
 Namespace Calleza
 ''' <summary>
 ''' Read-only text panel: _Doc holds markup drawn by Renderer.Render, lines separated by vbCrLf.
-''' With Scrollbars the text scrolls by SB and follows the end. Text set from another thread is
-''' shown on the next Refresh or T_Refresh tick.
+''' The text scrolls by SB; with Scrollbars the bar shows and the text follows the end. Text set
+''' from another thread is shown on the next Refresh or T_Refresh tick.
 ''' </summary>
 Public Class ConsoleTextBox
     Inherits cB_USER
@@ -49,19 +49,21 @@ Public Class ConsoleTextBox
         _Doc &= S
     End Sub
 
+    ''' <summary>Ends the current line with S, so that text added next starts a new one.</summary>
     Public Sub Add_Line(S As String)
         SyncLock Doc_Lock
-            _Text = If(_Text = "", S, _Text & vbCrLf & S)
+            _Text &= S & vbCrLf
             Neu = True
         End SyncLock
         Zeigen()
     End Sub
 
-    ''' <summary>Removes the last N lines.</summary>
+    ''' <summary>Removes the last N lines; a line ends with vbCrLf.</summary>
     Public Sub Remove_Lines(N As Integer)
         SyncLock Doc_Lock
             Dim L As List(Of String) = _Text.Split({vbCrLf}, StringSplitOptions.None).ToList
-            L.RemoveRange(Math.Max(0, L.Count - N), Math.Min(N, L.Count))
+            Dim E As Integer = If(_Text.EndsWith(vbCrLf), L.Count - 1, L.Count)
+            L.RemoveRange(Math.Max(0, E - N), Math.Min(N, E))
             _Text = String.Join(vbCrLf, L)
             Neu = True
         End SyncLock
@@ -100,8 +102,8 @@ Public Class ConsoleTextBox
         e.Graphics.Clear(BackColor)
         Dim W As Integer = Width - If(SB.Visible, SB.Width, 0) - 2 * ControlFields.Rand
         Dim H As Double = Renderer.Render(e.Graphics, Nothing, W, Integer.MaxValue, _Doc, True, 0, 0, Nothing, Get_Props.Scale).Size.Y
-        SB.Max = If(Scrollbars, Math.Max(0, CInt(H - Height + 2 * ControlFields.Rand)), 0)
-        SB.Visible = SB.Max > 0
+        SB.Max = Math.Max(0, CInt(H - Height + 2 * ControlFields.Rand))
+        SB.Visible = Scrollbars AndAlso SB.Max > 0
         SB.Bounds = New Rectangle(Width - ControlFields.W_Box, 0, ControlFields.W_Box, Height)
         Renderer.Render(e.Graphics, Nothing, W, Height, _Doc, False, ControlFields.Rand, ControlFields.Rand - SB.Value, Nothing, Get_Props.Scale)
     End Sub

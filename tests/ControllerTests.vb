@@ -346,23 +346,28 @@ Namespace Tests
             Using D As New Device, T As New Device
                 ' The position is answered once the stand-in has taken the line before it.
                 T.Ask("id Calleza AVR64DB64 Testboard 0001", False) : T.Ask("pos")
-                Dim M = Connect(D), H = My.Forms.DLG_HW_Prog
+                Dim M = Connect(D), H = My.Forms.DLG_HW_Prog, Alt = Globale_Variablen.Startup
                 GetType(CncController).GetField("_shown1600StepsNote", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(M, True)
+                Globale_Variablen.Startup = True ' no message that avrdude is missing
                 Try
                     ' The hardware dialog's fields, then its Test button.
-                    ControlFields.E(H.HW_LST_Target, HardwareTool.TA, False)
+                    H.Show()
+                    ControlFields.E(H.HW_LST_Target, HardwareTool.TA, False) : H.HW_UD_OUT_CNT.Value = 1
                     H.HW_EDT_Target_COM.Text = D.Host : H.HW_EDT_Test_COM.Text = T.Host
                     H.HandleGlobalChange(New eInfo(H.HW_BTN_Test, 0, 0, ""))
-                    Dim R = H.HW_CT_Info._Doc.Replace(vbCrLf, "")
+                    Dim R = H.HW_CT_Info._Doc
                     Assert.Contains("Test board responding", R)
                     Assert.Contains("Target hardware responding", R)
                     ' The test board reads no currents: a pin whose expected currents are 0 passes,
-                    ' an output that should draw 5 mA fails, and so does the board.
+                    ' an output that should draw 5 mA fails, and so does the board. Each result
+                    ' stands on the line of its item.
                     Assert.Contains("Dir X: Sink=0mA / Source=0mA[]:[bg]OK", R)
                     Assert.Contains("Output 1: 0.0mA:[br]failed", R)
                     Assert.Contains("Board failed", R)
+                    ' The report's box has followed it to its last line.
+                    Assert.True(H.HW_CT_Info.SB.Value > 0 AndAlso H.HW_CT_Info.SB.Value = H.HW_CT_Info.SB.Max)
                 Finally
-                    Disconnect(M)
+                    H.Dispose() : Globale_Variablen.Startup = Alt : Disconnect(M)
                 End Try
             End Using
         End Sub
