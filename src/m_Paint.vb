@@ -89,10 +89,15 @@ Public Module m_Paint
 
 #Region "Text"
 
+    ''' <summary>
+    ''' Width of S with the room of a space after it, as the renderer sets words side by side by
+    ''' their widths.
+    ''' </summary>
     Public Function Str_W(S As String, F As Font) As Single
+        If String.IsNullOrEmpty(S) Then Return 0
         Using B As New Bitmap(1, 1)
             Using G = Graphics.FromImage(B)
-                Return G.MeasureString(S, F).Width
+                Return G.MeasureString(S, F).Width + G.MeasureString(" ", F).Width
             End Using
         End Using
     End Function

@@ -25,6 +25,14 @@ Namespace Tests
         End Sub
 
         <Fact>
+        Public Sub The_Renderer_Sets_Words_Apart()
+            Using B As New Bitmap(1, 1), G = Graphics.FromImage(B)
+                Dim W = Function(S As String) Renderer.Render(G, Nothing, 1000, 1000, S, True, 0, 0, Nothing, 1).Size.X
+                Assert.True(W("[b]Board failed![]") > W("[b]Boardfailed![]"))
+            End Using
+        End Sub
+
+        <Fact>
         Public Sub Get_Props_Reads_Flags_Case_And_Decimal_Comma()
             Dim P = ControlFields.Get_Props("SCALE=2,5;TB_Color=176,196,222;bold;Align=L;grp=LO")
             Assert.Equal(2.5, P.Scale)
