@@ -7,11 +7,12 @@ Namespace Calleza
 ''' calls under Mono; such a path is then used as a plain device file, read by a background
 ''' thread. DTR does nothing there. Closing the file would not wake its reader blocked in Read,
 ''' which would then take the next answer; so the file stays open with its one reader until the
-''' device goes, and the next wrapper of the path takes both over.
+''' device goes, and the next wrapper of the path takes the reader over. Each wrapper writes
+''' through a stream of its own, as a FileStream can't be read and written from two threads.
 ''' </summary>
 Public Class SerialWrapper
     Private ReadOnly SP As SerialPort
-    Private FS As IO.FileStream
+    Private FS, Quelle As IO.FileStream
     Private Puffer As New Queue(Of Byte)
     Private Shared ReadOnly Geräte As New Dictionary(Of String, KeyValuePair(Of IO.FileStream, Queue(Of Byte)))
     Private Leser As Threading.Thread
@@ -27,8 +28,8 @@ Public Class SerialWrapper
             SyncLock Geräte
                 Dim G As KeyValuePair(Of IO.FileStream, Queue(Of Byte))
                 Dim Neu = Not Geräte.TryGetValue(SP.PortName, G)
-                If Neu Then G = New KeyValuePair(Of IO.FileStream, Queue(Of Byte))(New IO.FileStream(SP.PortName, IO.FileMode.Open, IO.FileAccess.ReadWrite, IO.FileShare.ReadWrite, 1), Puffer) : Geräte(SP.PortName) = G
-                FS = G.Key : Puffer = G.Value
+                If Neu Then G = New KeyValuePair(Of IO.FileStream, Queue(Of Byte))(New IO.FileStream(SP.PortName, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.ReadWrite, 1), Puffer) : Geräte(SP.PortName) = G
+                FS = New IO.FileStream(SP.PortName, IO.FileMode.Open, IO.FileAccess.Write, IO.FileShare.ReadWrite, 1) : Quelle = G.Key : Puffer = G.Value
                 If Neu Then Leser = New Threading.Thread(AddressOf Lesen) With {.IsBackground = True} : Leser.Start(G)
             End SyncLock
         End Try
@@ -53,13 +54,13 @@ Public Class SerialWrapper
 
     Public ReadOnly Property IsOpen As Boolean
         Get
-            Return If(FS IsNot Nothing, FS.CanWrite, SP.IsOpen)
+            Return If(FS IsNot Nothing, Quelle.CanRead, SP.IsOpen)
         End Get
     End Property
 
     Public Sub Close()
         If FS IsNot Nothing Then
-            FS = Nothing
+            FS.Dispose() : FS = Nothing
         ElseIf SP.IsOpen Then
             SP.Close()
         End If
