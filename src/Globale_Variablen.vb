@@ -37,7 +37,7 @@ Namespace Calleza
 
         ' --- drawings ---
         Public DXF As New DxfDrawing(Nothing)
-        Public STL As StlImporter
+        Public STL As New StlImporter
         Public TXT As c_Text
         Public Previous_TXT As c_Text
         Public Texte As New List(Of c_Text)

@@ -56,6 +56,31 @@ Namespace Tests
         End Sub
 
         <Fact>
+        Public Sub Project_With_A_Drawing_And_Items_But_No_STL_Is_Saved_And_Opened_Again()
+            Dim DXF_Datei = Tmp(".dxf"), D = Tmp(".e12")
+            IO.File.WriteAllText(DXF_Datei, String.Join(vbCrLf, {"0", "SECTION", "2", "ENTITIES", "0", "LINE", "8", "0", "10", "0", "20", "0", "11", "40", "21", "0", "0", "ENDSEC", "0", "EOF"}) & vbCrLf)
+            GeometryTests.Mill_6()
+            Einstellungen.Length_DXF = Unit2.mm
+            modul_paint.Screen.Suppress = True
+            DXF = New DxfDrawing(Nothing)
+            DXF.Import(DXF_Datei)
+            OBJ.Fertig(New Contour2({New _Punkt.Point4D(0, 0), New _Punkt.Point4D(40, 0), New _Punkt.Point4D(40, 20), New _Punkt.Point4D(0, 20), New _Punkt.Point4D(0, 0)}), SelectionKind.Part, True)
+            OBJ.Items.Add(New MachiningItem(SelectionKind.Drill, New Contour2(New _Punkt.Point4D(5, 5))) With {.Tiefe_Soll = 7})
+            Try
+                Open_Save.Projekt_Speichern(D)
+                OBJ.Items.Clear()
+                DXF = New DxfDrawing(Nothing)
+                Open_Save.Projekt_Öffnen(D)
+                Assert.Equal(2, OBJ.Items.Count)
+                Assert.Equal(7, OBJ.Items(1).Tiefe_Soll)
+                Assert.Equal(40.0, DXF.Bereich.MaxPoint.X, 6)
+            Finally
+                OBJ.Items.Clear()
+                IO.File.Delete(DXF_Datei) : IO.File.Delete(D)
+            End Try
+        End Sub
+
+        <Fact>
         Public Sub BinaryFile_Unknown_Enum_Value_Reads_As_Default()
             Dim D = Tmp(".bin")
             Dim W As New BinaryFile(D, False, False, False, True)
