@@ -34,9 +34,9 @@ Module Array_Extensions
     ''' returns 0.
     ''' </summary>
     <Runtime.CompilerServices.Extension> Function Summe(ByRef A() As Int32, Optional ST As Int32 = 0, Optional C As Int32 = -1) As Int32
-        For I As Int32 = ST To ST + IntHelper.ValueOrFallback(C, UBound(A)) - 1 : Summe += A(I) : Next : End Function
+        For I As Int32 = ST To ST + IntHelper.ValueOrFallback(C, UBound(A) + 1 - ST) - 1 : Summe += A(I) : Next : End Function
     <Runtime.CompilerServices.Extension> Function Summe(ByRef A() As Double, Optional ST As Int32 = 0, Optional C As Int32 = -1) As Double
-        For I As Int32 = ST To ST + IntHelper.ValueOrFallback(C, UBound(A)) - 1 : Summe += A(I) : Next : End Function
+        For I As Int32 = ST To ST + IntHelper.ValueOrFallback(C, UBound(A) + 1 - ST) - 1 : Summe += A(I) : Next : End Function
 
     <Runtime.CompilerServices.Extension> Sub Init(ByRef A() As Double, Optional V As Double = 0)
         For I As Int32 = 0 To UBound(A) : A(I) = V : Next : End Sub
@@ -181,7 +181,7 @@ Module Array_Extensions
     ''' the first byte matches are checked further.
     ''' </summary>
     <Runtime.CompilerServices.Extension> Function IndexOf(A() As Byte, B() As Byte) As Int32
-        If CNT(A) < CNT(B) OrElse CNT(B) = 0 Then Return -1
+        If CNT(A) < CNT(B) OrElse CNT(B) < 0 Then Return -1
         Dim C As Byte = B(0)
         For I As Int32 = 0 To CNT(A) - CNT(B)
             If A(I) = C Then
