@@ -21,17 +21,24 @@ Public Class BitmapBuffer
             Me.Image = BMP
         Else
             Me.Image = New Bitmap(BMP.Width, BMP.Height, PixelFormat.Format24bppRgb)
-            Graphics.FromImage(Me.Image).DrawImage(BMP, 0, 0)
+            Using G As Graphics = Graphics.FromImage(Me.Image)
+                G.DrawImage(BMP, 0, 0)
+            End Using
         End If
         PixelWidth = Me.Image.Width : PixelHeight = Me.Image.Height
-        Init(ImageLockMode.[ReadOnly])
+        Init(If(Unlock, ImageLockMode.[ReadOnly], ImageLockMode.ReadWrite))
         Marshal.Copy(Data.Scan0, Array, 0, Size)
         ' With Unlock false, the bits stay locked and Data remains usable for Save.
         If Unlock Then Me.Image.UnlockBits(Data)
     End Sub
 
     Sub New(D As String)
-        Me.New(DirectCast(System.Drawing.Image.FromFile(D), Bitmap))
+        Me.New(DirectCast(System.Drawing.Image.FromFile(D), Bitmap), True, True)
+    End Sub
+
+    Private Sub New(BMP As Bitmap, Unlock As Boolean, Owned As Boolean)
+        Me.New(BMP, Unlock)
+        If Owned AndAlso Me.Image IsNot BMP Then BMP.Dispose()
     End Sub
 
     ''' <summary>
