@@ -14,7 +14,11 @@ Module Bitmapfunktionen
 
         ' Other pixel formats are copied to 24bpp with nearest neighbour, so pixel values stay the
         ' same.
-        If BMP_Load.PixelFormat <> Drawing.Imaging.PixelFormat.Format24bppRgb Then BMP_Load = BMP_Copy(BMP_Load, , , Drawing2D.InterpolationMode.NearestNeighbor)
+        If BMP_Load.PixelFormat <> Drawing.Imaging.PixelFormat.Format24bppRgb Then
+            Dim Src As Bitmap = BMP_Load
+            BMP_Load = BMP_Copy(Src, , , Drawing2D.InterpolationMode.NearestNeighbor)
+            Src.Dispose()
+        End If
 
     End Function
     Public Function BMP_Load_Flip(D As String) As Bitmap
@@ -35,7 +39,7 @@ Module Bitmapfunktionen
         BMP_Copy = New Bitmap(W, H, Drawing.Imaging.PixelFormat.Format24bppRgb)
         Dim G = BMP_Graphics(BMP_Copy, Interpolation)
         G.DrawImage(B, New Rectangle(0, 0, W, H), New Rectangle(0, 0, B.Width, B.Height), GraphicsUnit.Pixel)
-        If White_Rect Then G.DrawRectangle(System.Drawing.Pens.White, 0, 0, W, H)
+        If White_Rect Then G.DrawRectangle(System.Drawing.Pens.White, 0, 0, W - 1, H - 1)
         G.Dispose()
 
     End Function
