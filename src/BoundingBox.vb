@@ -95,6 +95,7 @@ Namespace Calleza
         Public Sub Add_Rand(R As Double)
             MinPoint -= New Point4D(R)
             MaxPoint += New Point4D(R)
+            Box_Created = False
         End Sub
 
         Public Sub Check(P As Point4D)
@@ -109,6 +110,7 @@ Namespace Calleza
             ' R is forced to 0 so the corners never carry the radius of the last point checked.
             MaxPoint.R = 0
             MinPoint.R = 0
+            Box_Created = False
         End Sub
 
         ''' <summary>
@@ -119,6 +121,7 @@ Namespace Calleza
             mathematik.AssignIfHigher(P.Y, MaxPoint.Y)
             mathematik.AssignIfLower(P.X, MinPoint.X)
             mathematik.AssignIfLower(P.Y, MinPoint.Y)
+            Box_Created = False
         End Sub
 
         Public Sub Check(P As Point4D())
@@ -139,6 +142,7 @@ Namespace Calleza
             mathematik.AssignIfLower(P.X - R, MinPoint.X)
             mathematik.AssignIfLower(P.Y - R, MinPoint.Y)
             mathematik.AssignIfLower(P.Z, MinPoint.Z)
+            Box_Created = False
         End Sub
 
         Public Sub Check(L As Segment2)
