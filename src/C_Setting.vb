@@ -155,8 +155,11 @@ Public Class c_Setting
         For D As Int32 = 0 To S.Count - 1
 
             ' Every line except the last is hashed, untrimmed and including comments and blanks,
-            ' because the last line is expected to hold "EOL=<hash>".
-            If D < S.Count - 1 Then H.H(S(D))
+            ' because the last line is expected to hold "EOL=<hash>". A block is hashed with its
+            ' key line as one string, as Save writes it.
+            Dim Raw As String = S(D)
+            Dim Block As Boolean = D < S.Count - 1 AndAlso S(D + 1) = CS AndAlso Raw.Trim() <> "" AndAlso Raw(0) <> ";"c AndAlso Strings.Ab_First(Raw, "="c, True) = ""
+            If D < S.Count - 1 AndAlso Not Block Then H.H(Raw)
             If S(D).Length = 0 Then Continue For
             If S(D)(0) = ";" Then Continue For
             ' Any line that does not start with a space or tab ends the current section.
@@ -179,10 +182,13 @@ Public Class c_Setting
                     If S(D2 + 1) <> CE Then
                         V &= vbNewLine
                     Else
+                        H.H(Raw & vbNewLine & String.Join(vbNewLine, S.GetRange(D + 1, D2 + 1 - D)))
+                        Block = False
                         D = D2 + 1
                         Exit For
                     End If
                 Next
+                If Block Then H.H(Raw)
             End If
             ' "A;B=7" inside section X stores 7 under both X>A and X>B.
             For Each K As String In Strings.Split_Str(KEY, ";", False, False, False)
