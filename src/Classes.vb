@@ -2,7 +2,7 @@ Namespace Calleza
 Public Class c_Averager
     Public FREQ As Boolean = False, Value As Double = 0, IsReady As Boolean = False
     Public SUM As UInt32 = 0, Minimum, Maximum, SampleCount As Int32
-    Private PER As Int32 = Int32.MinValue
+    Private PER As Int32 = -1
     Private T_SUM As Int32 = 0, CNT As Int32 = 0
     Public Function Valid_Result() As Boolean
         ' In frequency mode a period is closed only after enough counts or enough time have
@@ -54,18 +54,19 @@ Public Class MovingAverage
         If Samples.Count < 3 Then
             Return R
         Else
-            ' Samples is rewritten in place, ending up as sorted deviations from the mean.
-            For I As Integer = 0 To Samples.Count - 1 Step 1
-                Samples(I) -= R
+            ' A copy of Samples is rewritten, ending up as sorted deviations from the mean.
+            Dim S As New List(Of Double)(Samples)
+            For I As Integer = 0 To S.Count - 1 Step 1
+                S(I) -= R
             Next
-            Samples.Sort()
+            S.Sort()
             ' At least the N highest deviations are dropped. Example: samples 1, 2, 3, 10 with 0.1
             ' gives N = 1, so 10 is dropped and the result is 2.
             Dim N As Integer = CInt(Samples.Count * TrimFraction)
             If N = 0 Then N = 1
             Dim R2 As Double = 0
             For I As Integer = 0 To Samples.Count - 1 - N Step 1
-                R2 += Samples(I) + R
+                R2 += S(I) + R
             Next
             Return R2 / (Samples.Count - N)
         End If
