@@ -341,7 +341,7 @@ Partial Public Class CncController
                                              , ReadCodeValue(.CMD, "Z", 0, Old_Einheiten), 0)
                         End If
 
-                        X = ReadCodeValue(.CMD, "I", X, Old_Einheiten) : Y = ReadCodeValue(.CMD, "J", Y, Old_Einheiten)
+                        X = ReadCodeValue(.CMD, "I", 0, Old_Einheiten) : Y = ReadCodeValue(.CMD, "J", 0, Old_Einheiten)
 
                         If Ablage3d.X > Double.MinValue AndAlso Ablage3d.Y > Double.MinValue AndAlso Ablage3d.Z > Double.MinValue Then
                             ' Rel is the previous position minus the new one, so a negative Z
