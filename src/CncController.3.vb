@@ -482,7 +482,7 @@ Partial Public Class CncController
     If Not BL_Init() Then GoTo err
     ' The EEProm image becomes page 0 of the bootloader transfer.
     FW_Buffer = EEProm
-    If Not Calleza_Write_Page(0) Then GoTo err
+    If Not Calleza_Write_Page(0) Then BL_Close() : GoTo err
 
     BL_Close()
 
@@ -562,7 +562,7 @@ nl:
 
           Exit While
         End If
-        S += NCC.Steps
+        S += NCCP.Steps
         N += 1
       End While
     Next
@@ -585,7 +585,7 @@ nl:
     For C = 1 To NcLines.Count - 1
       ' G00 lines get 101. Others get the mean Z of this and the previous line as a percent of the
       ' range height, so halfway up gives 50.
-      NcLines(C).Stift = SelectInt(NcLines(C).G00, 101, CInt(((NcLines(C - 1).Position.Z + NcLines(C).Position.Z) / 2 - Bereich.MinPoint.Z) / Bereich.Diagonal().Z * 100))
+      NcLines(C).Stift = SelectInt(NcLines(C).G00, 101, If(Bereich.Diagonal().Z = 0, 0, CInt(((NcLines(C - 1).Position.Z + NcLines(C).Position.Z) / 2 - Bereich.MinPoint.Z) / Bereich.Diagonal().Z * 100)))
     Next
 
     Globale_Variablen.CNC_WND.Set_Caption("")
