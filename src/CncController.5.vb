@@ -83,7 +83,7 @@ Partial Class CncController
         ' Frame header: &H1B, a running sequence byte, the size as high then low byte, &HE, then
         ' CMD. Size counts CMD plus the body, e.g. Enter_Progmode sends 11 body bytes, so 12,
         ' split as 0 and 12.
-        Send_M2560_Data({&H1B, Post_Inc(Sequence, 1, Integer.MaxValue), Int(Size / &H100), Size Mod &H100, &HE, CMD})
+        Send_M2560_Data({&H1B, Post_Inc(Sequence, 1, Integer.MaxValue) And &HFF, Int(Size / &H100), Size Mod &H100, &HE, CMD})
         If B IsNot Nothing Then Send_M2560_Data(B)
     End Function
     Private Function M2560_Enter_Progmode() As Boolean
@@ -310,6 +310,7 @@ Partial Class CncController
             If Not Reset_Device(BootloaderSettings.Baud, BootloaderSettings.Reset, BootloaderSettings.Wait) Then CNC_MSG("Item_Fail", Nothing, ResetState.Manual, False, 0) : DoEvents_Sleep(500) : Return False
 
 
+            Bootloader_ID = ""
             Select Case HardwareInfo.BL
                 Case Bootloader.M328 : M328_Wait_Data(5, {&H75}) : Bootloader_ID = USB.Hex(1, 3)
                 Case Bootloader.M2560
@@ -358,7 +359,8 @@ Partial Class CncController
 
         Stoppen(True)
 
-        If Not BL_Init() OrElse Not Read_Flash() Then Return False
+        If Not BL_Init() Then Return False
+        If Not Read_Flash() Then BL_Close() : Return False
         BL_Close()
         ' Backup layout: the buffer length as an integer, then the raw bytes.
         Dim B As New BinaryFile(Controller_Backupfile, False, False, False, True, False)
@@ -376,7 +378,8 @@ Partial Class CncController
         If Not Lock(ControlMessage.Bootloader) Then Return False
         ' A backup is made only when no backup file exists yet, before the first upload.
         If Not File_Exists(Controller_Backupfile) AndAlso Not Controller_Backup() Then Unlock() : Return False
-        If Not BL_Check_Settings() OrElse Not BL_Init() OrElse Not Send_Hex_File() Then Unlock() : Return False
+        If Not BL_Check_Settings() OrElse Not BL_Init() Then Unlock() : Return False
+        If Not Send_Hex_File() Then BL_Close() : Unlock() : Return False
         BL_Close()
         Unlock()
 
