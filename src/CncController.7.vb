@@ -351,18 +351,19 @@ EX:
 
     ''' <summary>
     ''' Returns -1 without a suffix, 0 for AUS or OFF, and 1 for AN or ON. S is ByRef and loses the
-    ''' suffix. For example, "O2 OFF" returns 0 and leaves "O2".
+    ''' suffix. For example, "O2 OFF" returns 0 and leaves "O2". An output or spray program name
+    ''' that ends in such letters is no suffix.
     ''' </summary>
     Function CMD_Extract_An_Aus_Toggle(ByRef S As String) As Integer
         'Gibt -1 wenn kein AN aus Suffix bzw 1 wenn An 0 wenn aus
         CMD_Extract_An_Aus_Toggle = -1
 
-        If S.Ends_With({"AUS", "OFF"}) Then
+        If S.Ends_With({"AUS", "OFF"}) AndAlso Not S.ContainsAny(OutputSettings.Name) AndAlso Not S.ContainsAny(Mms.Name) Then
             CMD_Extract_An_Aus_Toggle = 0
             S = S.Remove(S.Length - 3).Trim
         End If
 
-        If S.Ends_With({"AN", "ON"}) Then
+        If S.Ends_With({"AN", "ON"}) AndAlso Not S.ContainsAny(OutputSettings.Name) AndAlso Not S.ContainsAny(Mms.Name) Then
             CMD_Extract_An_Aus_Toggle = 1
             S = S.Remove(S.Length - 2).Trim
         End If
@@ -521,7 +522,7 @@ EX:
     ''' the text becomes 0-based, so text without a number gives -1.
     ''' </summary>
     Private Function CMD_Input_Number(ByVal S As String) As Integer
-        For i = 0 To 15
+        For i = 15 To 0 Step -1
             If (Inputs.Name(i) <> "" AndAlso S.Enthält(Inputs.Name(i))) OrElse S.Enthält({"E" & i + 1, "I" & i + 1}) Then Return i
         Next
         Return Stringfunktionen.S2I(S, 0) - 1
