@@ -247,8 +247,8 @@ Partial Public Class CncDialog
                         EscapePressed = True
                     Else
 
-                        If .ProbePoints.Count = 0 Then
-                            ' Without probe points the fourth component carries the radius: a
+                        If .ProbePoints.Count < 3 Then
+                            ' With fewer than three probe points the fourth component carries the radius: a
                             ' diameter of 40 gives 20. Otherwise the circle through the first
                             ' three probe points is used, which needs at least three points.
                             .Level(.Pos.MillimeterValue + New _Punkt.Point4D(0, 0, 0, LevelDiameterUpDown.Value / 2), Nothing, True)
