@@ -779,7 +779,7 @@ Partial Class CncSettingsDialog
         Me.CS_UD_ATC_Socket_Spacing.TabIndex = 100
         Me.CS_UD_ATC_Socket_Spacing.TabStop = False
         Me.CS_UD_ATC_Socket_Spacing.Tag = ""
-        Me.CS_UD_ATC_Socket_Spacing.Unit = Unit2.Int
+        Me.CS_UD_ATC_Socket_Spacing.Unit = Unit2.Length
         Me.CS_UD_ATC_Socket_Spacing.Visible = False
         '
         'CS_LBL_ATC_Socket_Spacing
