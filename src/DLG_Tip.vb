@@ -35,7 +35,10 @@ Public Class DLG_Tip
 		Dim B = System.Windows.Forms.Screen.GetBounds(Maus)
 		' Measured at most 800 wide, plus 20 padding, both scaled: at Scale 1.5 that is 1200 and
 		' 30.
-		Dim S As Point4D = Render(Me.CreateGraphics, Nothing, CInt(800 * modul_paint.Scale), CInt(100 * modul_paint.Scale), Str, True, 0, 0, Pic, 1).Size + New Point4D(20 * modul_paint.Scale, 20 * modul_paint.Scale, 0, 0)
+		Dim S As Point4D
+		Using G = Me.CreateGraphics
+			S = Render(G, Nothing, CInt(800 * modul_paint.Scale), CInt(100 * modul_paint.Scale), Str, True, 0, 0, Pic, 1).Size + New Point4D(20 * modul_paint.Scale, 20 * modul_paint.Scale, 0, 0)
+		End Using
 
 		If Tip_Center IsNot Nothing Then
 
@@ -43,7 +46,7 @@ Public Class DLG_Tip
 
 			If F1TipId = "MW_Anzeige_Sim" Then
 				' This ID sits at the top right of Tip_Center; all others are centered over it.
-				Maus = Tip_Center.PointToScreen(New Point(CInt(Tip_Center.Right - S.X), 0))
+				Maus = Tip_Center.PointToScreen(New Point(CInt(Tip_Center.Width - S.X), 0))
 			Else
 				Maus = Tip_Center.PointToScreen(New Point(CInt(Tip_Center.Width / 2 - S.X / 2), CInt(Tip_Center.Height / 2 - S.Y / 2)))
 			End If
@@ -63,8 +66,8 @@ Public Class DLG_Tip
 				Maus.Y += 20
 			End If
 
-			If Maus.X < 0 Then Maus.X = 0
-			If Maus.Y < 0 Then Maus.Y = 0
+			If Maus.X < B.X Then Maus.X = B.X
+			If Maus.Y < B.Y Then Maus.Y = B.Y
 
 		End If
 
