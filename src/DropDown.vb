@@ -130,7 +130,9 @@ Public Class DropDown
             .Make_HQ()
             ' The text area ends Height + 2 px before the right edge. The square button, Height
             ' wide, is drawn at Width - Height - 1.
-            .FillRectangle(New SolidBrush(Me.Get_Props.TB_Color), 0, 0, Me.Width - 2 - Me.Height, Me.Height - 1)
+            Using TB_Brush As New SolidBrush(Me.Get_Props.TB_Color)
+                .FillRectangle(TB_Brush, 0, 0, Me.Width - 2 - Me.Height, Me.Height - 1)
+            End Using
             .DrawRectangle(Pens.Black, 0, 0, Me.Width - 2 - Me.Height, Me.Height - 1)
 
             If Me.Get_Props.Align = Alignment.L Then .DrawString(Me.DesignMode.SelectText(SourceText, Text), Me.Font, Brushes.Black, 0, 0)
@@ -327,10 +329,11 @@ Public Class DropDown
                 Next
 
                 Add(M_Sprache.Ü("Regular_Fonts", Nothing),, "", -1, "Segoe UI", Color_Blau, 0, False)
-                Dim F As New System.Drawing.Text.InstalledFontCollection()
-                For Each a In F.Families
-                    Add(a.Name, , a.Name, , a.Name)
-                Next
+                Using F As New System.Drawing.Text.InstalledFontCollection()
+                    For Each a In F.Families
+                        Add(a.Name, , a.Name, , a.Name)
+                    Next
+                End Using
 
             Case ResourceKind.Ports
                 For Each a In System.IO.Ports.SerialPort.GetPortNames
@@ -400,6 +403,7 @@ Public Class DropDown
                 ' key ST & "_" & item.
                 Dim Sub_Items As List(Of String) = Split_Str(Items, ";", False, False, False)
                 For Each a1 In Sub_Items
+                    Dim Idx As Integer = Sub_Items.IndexOf(a1)
                     Dim Line As String
                     If a1.Enthält("""") Then
                         a1 = Strings.Remove(a1, """")
@@ -410,7 +414,7 @@ Public Class DropDown
                         Line = M_Sprache.Ü(SourceText & "_" & a1, Nothing)
                     End If
 
-                    Add(Line,, a1, Sub_Items.IndexOf(a1))
+                    Add(Line,, a1, Idx)
                 Next
 
             Case ResourceKind.Paramset
