@@ -104,6 +104,7 @@ Module Durchprobierer
 					End If
 
 					Debugkonturen.Clear()
+					Debugkonturen2.Clear()
 					Debugkonturen2.Add(Muster)
 					Debugkonturen.Add(Kurz)
 
