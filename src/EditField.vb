@@ -178,6 +178,7 @@ Public Class EditField : Inherits TextBox
         Text = Get_Value(Hotkeys, T).To_Hotkey
         Return True
       Catch ex As Exception
+        Return True
       End Try
     End If
     If K = Keys.Escape Then
