@@ -95,6 +95,7 @@ Public Class _Gehrung
             For i As Integer = SelectInt(SideB, 1, 0) To Zinken - 1 Step 2
                 Draw_Block(G, New Point4D(Rand_Ist + SelectInt(SideB, Zinken - i - 1, i) * Teilung, BottomOffset, 0, 0), Dicke - Top - BottomOffset, Stift, F_Timer, TXT)
             Next
+            F_Timer.Dispose()
         End If
 
         For Each Linie As _Linie.Segment2 In {New _Linie.Segment2(Rand_Ist, 0, Rand_Ist, Dicke), New _Linie.Segment2(Länge - Rand_Ist, 0, Länge - Rand_Ist, Dicke)}
@@ -105,11 +106,16 @@ Public Class _Gehrung
         For Each Linie As _Linie.Segment2 In {New _Linie.Segment2(0, Cutoff, Länge, Cutoff), New _Linie.Segment2(Tab, 0, Tab, Cutoff), New _Linie.Segment2(Länge - Tab, 0, Länge - Tab, Cutoff)}
             Draw_L(G, Trans(Linie, False), Stift, False)
         Next
+        Stift.Dispose()
     End Sub
 
     Private Sub Draw_Block(ByVal G As Graphics, ByVal Pos As Point4D, ByVal DY As Double, ByVal Stift As Pen, ByVal F As Font, ByVal TXT As Boolean)
         Trans(New Contour2(0, 0, 0, DY, Teilung, DY, Teilung, 0, 0, 0).Shift(Pos), False).Paint(G, Stift, False)
-        If TXT Then G.DrawString(SelectText(SideB, "A", "B"), F, New SolidBrush(Stift.Color), To_PointF(Trans(Pos + New Point4D(Teilung / 2, DY / 2, 0, 0), True)), Zentriert_Mittig)
+        If TXT Then
+            Using B As New SolidBrush(Stift.Color)
+                G.DrawString(SelectText(SideB, "A", "B"), F, B, To_PointF(Trans(Pos + New Point4D(Teilung / 2, DY / 2, 0, 0), True)), Zentriert_Mittig)
+            End Using
+        End If
     End Sub
 
     Public Function Abstand(ByVal P As Point4D, ByVal Vorfilter As Double) As Double
@@ -185,9 +191,8 @@ Public Class _Gehrung
 
                 If Not SideB Then
                     For Each Rand As Boolean In {False, True}
-                        ' Relief cuts are made only on side A, at the inner ends of both margins,
-                        ' with X rounded to whole units.
-                        Freischnitt(SelectInt(Rand, CInt(XRE(True) + R), CInt(XRS(False) - R)))
+                        ' Relief cuts are made only on side A, at the inner ends of both margins.
+                        Freischnitt(SelectDouble(Rand, XRE(True) + R, XRS(False) - R))
                     Next
                 End If
             End If
