@@ -14,9 +14,8 @@ Module Geometrietabellen
                     SAC_Cache(R)(A) = R * Winkelfunktionen.Sin(Winkelfunktionen.Acos(A / R))
                 Next
             End If
+            Return SAC_Cache(R)
         End SyncLock
-
-        Return SAC_Cache(R)
     End Function
 
 End Module
