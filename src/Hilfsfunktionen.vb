@@ -80,10 +80,15 @@ Module Hilfsfunktionen
         Try
             ' A missing key throws here and ends in the Catch, returning False.
             Dim K As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey(Str_Gen.Decode({75, 80, 260, 287, 428, 546, 717, 983, 115, 272, 378, 578, 871, 30, 109, 178, 857, 30, 443, 872, 886, 983, 102, 343, 456, 785, 880, 916, 970}))
+            Using Root As Microsoft.Win32.RegistryKey = K
             If Not K.GetSubKeyNames.Contains(Str_Gen.Decode({37, 429, 446, 811, 815, 118, 443})) Then Return False
             K = K.OpenSubKey(Str_Gen.Decode({37, 429, 446, 811, 815, 118, 443}))
+            End Using
+            Using K
             For Each U As String In K.GetSubKeyNames
                 Dim V As Microsoft.Win32.RegistryKey = K.OpenSubKey(U & Str_Gen.Decode({306, 673, 793, 832, 378, 379, 456, 851, 860, 993, 260, 692, 923, 405, 640, 860, 1013, 97, 386, 717, 1019, 173, 287}))
+                Using V
+                If V Is Nothing OrElse V.GetValue(Str_Gen.Decode({279, 511, 864, 250, 596, 763, 855, 970})) Is Nothing Then Continue For
                 If ContainsAny(V.GetValue(Str_Gen.Decode({279, 511, 864, 250, 596, 763, 855, 970})).ToString, {Globale_Variablen.CncMachine.Port, Globale_Variablen.CncMachine.HW_Prog_COM, Globale_Variablen.CncMachine.HW_Test_COM}) Then
                     ' The latency is only lowered. Equal or lower values are left alone.
                     If S2I(V.GetValue(Str_Gen.Decode({233, 444, 526, 599, 871, 166, 672, 194, 444, 804, 970, 173})).ToString, 0) > Latency Then
@@ -95,13 +100,18 @@ Module Hilfsfunktionen
                         I.Arguments = Str_Gen.Decode({100, 198, 209, 538, 578, 692, 792, 851, 864, 378, 513}) & """" & V.ToString & """" & Str_Gen.Decode({297, 343, 406, 486, 628, 788, 118, 214, 229, 350, 672, 194, 444, 804, 970, 173, 320, 343, 862, 882, 115, 578, 692, 975, 1006, 118, 386, 433, 797, 809, 997, 1016, 319, 677, 771, 803}) & CStr(Latency) & Str_Gen.Decode({297, 343, 455})
                         ' The machine is stopped first and waited for here, so the value read back
                         ' afterwards reflects the change.
-                        Process.Start(I).WaitForExit()
-                        If Restart Then Globale_Variablen.CncMachine.Init()
+                        Try
+                            Process.Start(I).WaitForExit()
+                        Finally
+                            If Restart Then Globale_Variablen.CncMachine.Init()
+                        End Try
                         ' ERG is never reset, so one successful adapter is enough for True.
                         If S2I(V.GetValue(Str_Gen.Decode({233, 444, 526, 599, 871, 166, 672, 194, 444, 804, 970, 173})).ToString, 0) = Latency Then ERG = True
                     End If
                 End If
+                End Using
             Next
+            End Using
         Catch ex As Exception
         End Try
         Return ERG
