@@ -17,14 +17,19 @@ Module Hintergrundarbeiten
         SyncLock CC_Lock
             XK = Pop_CC() : CAM_MSG("Carve_Progress", New String() {CStr(CC_Stack.Count)}, Double.MinValue, False)
         End SyncLock
-        CC_Item = New MachiningItem(SelectionKind.Carve, XK, True, 0, False, False, "", Double.MinValue, "")
-        ' Removed only after carving, so the progress count includes the contour in work.
-        SyncLock CC_Lock : CC_Stack.Remove(XK) : End SyncLock
+        CC_Item = Nothing
+        Try
+            CC_Item = New MachiningItem(SelectionKind.Carve, XK, True, 0, False, False, "", Double.MinValue, "")
+        Finally
+            ' Removed only after carving, so the progress count includes the contour in work.
+            SyncLock CC_Lock : CC_Stack.Remove(XK) : End SyncLock
+        End Try
     End Sub
 
     Private Sub CC_Complete() Handles CarveWorker.RunWorkerCompleted
         Try
-            OBJ.Items.Add(CC_Item) : mw.Update_MW(RenderQuality.Overlay) : Suggest_Repaint(False)
+            If CC_Item IsNot Nothing Then OBJ.Items.Add(CC_Item)
+            mw.Update_MW(RenderQuality.Overlay) : Suggest_Repaint(False)
             SyncLock CC_Lock
                 ' Restarts the worker while contours remain, chaining runs until the stack is
                 ' empty.
