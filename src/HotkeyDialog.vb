@@ -17,6 +17,9 @@ Public Class HotkeyDialog
         Update_Layout()
     End Sub
     Public Sub Update_Layout()
+        For I As Integer = HotkeyPanel.Controls.Count - 1 To 0 Step -1
+            HotkeyPanel.Controls(I).Dispose()
+        Next
         HotkeyPanel.Controls.Clear()
         ' Row 1 holds the headers, so entries start at row 2.
         HotkeyPanel.Controls.Add(New InfoLabel("HK_LBL_Aktion", "X=1;Y=1", Nothing))
