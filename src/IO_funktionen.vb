@@ -114,8 +114,18 @@ Public Module IO_funktionen
     End Sub
 
     Public Sub File_Rename(A As String, B As String)
-        File_Copy(A, B)
-        File_Delete(A)
+        If Not Dir_Exists(File_Dir(B)) Then
+            Dir_Create(File_Dir(B))
+        End If
+
+        If File_Exists(A) Then
+            Try
+                IO.File.Copy(A, B, True)
+                File_Delete(A)
+            Catch ex As Exception
+                Debugging.Write("File_Rename(): Exception copying [] to []", {A, B})
+            End Try
+        End If
     End Sub
 
     ''' <summary>
@@ -208,7 +218,7 @@ Public Module IO_funktionen
     ''' </summary>
     Public Sub Clear_Temp_Files(Dir As String, Max_Files As Integer)
         Dim Max_Größe As ULong
-        Dim Size_Sum As Integer = 0
+        Dim Size_Sum As Long = 0
         Dim L As List(Of String)
 
         Try
