@@ -160,6 +160,7 @@ Public Class ImageButton
   End Sub
 
   Dim Last_ID As String = ""
+  Dim Last_Copy As Drawing.Bitmap = Nothing
   Public Sub Render_Pic(Aktiv As Boolean, Inaktiv As Boolean, Highlight As Boolean)
     Dim T = Text()
     If Text = "" AndAlso Not Get_Props.No_Text Then T = Ü(SourceText, Nothing).Trim
@@ -186,7 +187,10 @@ Public Class ImageButton
       Pic_Cache.Add(ID, BMP)
     End If
     ' The caption is drawn on a copy, so the cached face stays free of text.
+    Dim Old_Copy = Last_Copy
     BMP = New Drawing.Bitmap(BMP)
+    Last_Copy = BMP
+    If Old_Copy IsNot Nothing Then Old_Copy.Dispose()
     Dim tG = BMP_HQ_Graphics(BMP)
     Dim TS = tG.MeasureString(T, Font, Width)
     ' The height of "A" is used as the line height, so the vertical position does not depend on
@@ -209,7 +213,9 @@ Public Class ImageButton
     Dim G = BMP_HQ_Graphics(_BMP)
     ' The corner radius is 15% of the height.
     Dim GP = Create_Rounded_Box(0.0!, 0.0!, W - 1, H - 1, H * 0.15)
-    G.FillPath(New Drawing.Drawing2D.LinearGradientBrush(New Drawing.Point(0, 0), New Drawing.Point(0, H), C1, C2), GP)
+    Using LGB As New Drawing.Drawing2D.LinearGradientBrush(New Drawing.Point(0, 0), New Drawing.Point(0, H), C1, C2)
+      G.FillPath(LGB, GP)
+    End Using
     G.DrawPath(Pen_Fixed_Border, GP)
     Renderer.Render(G, H - 1, 1, Aktiv, FieldDouble(PicSpec, 1, ";"c, 0), 1000, 1000)
     G.Dispose()
