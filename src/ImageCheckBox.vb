@@ -155,6 +155,10 @@ Public Class ImageCheckBox
     Resize_Me()
   End Sub
 
+  Private Sub _Disposed(o As Object, e As EventArgs) Handles MyBase.Disposed
+    RemoveHandler Global_Events.Translate, AddressOf _Translate
+  End Sub
+
   Delegate Sub ChangedEventHandler(e As eInfo)
   Public Shadows Event Changed As ChangedEventHandler
 
