@@ -17,6 +17,7 @@ Public Class InfoLabel : Inherits Label
   End Sub
 
   Public Sub New(ST As String, LO As String, Optional Parent As Control = Nothing)
+    Me.New()
     Me.Name = ST
     Me.SourceText = ST
     LayoutKey = LO
@@ -25,6 +26,7 @@ Public Class InfoLabel : Inherits Label
   End Sub
 
   Public Sub New(X As Integer, Y As Integer, W As Integer, ST As String, Optional Align As Drawing.ContentAlignment = ContentAlignment.TopRight)
+    Me.New()
     AutoSize = False
     Me.SourceText = ST
     Me.Name = ST
@@ -153,5 +155,8 @@ Public Class InfoLabel : Inherits Label
 
 #End Region 'Translatorservice
 
+  Private Sub _Disposed(o As Object, e As EventArgs) Handles MyBase.Disposed
+    RemoveHandler Global_Events.Translate, AddressOf Translate
+  End Sub
 End Class
 End Namespace
