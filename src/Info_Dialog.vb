@@ -24,6 +24,7 @@ Public Class Info_Dialog
                    ID As String,
                    Optional Args() As String = Nothing,
                    Optional Modal As Boolean = True)
+        Result = False
         If Startup Then Return
         SyncLock īìì.îīĭ
             If īìì.ĩîî.IT Then Return
