@@ -125,6 +125,7 @@ Public Class Online
                                   Str_Gen.îïĭ(&H38, &HD7, &H11F, &H182, &H1E0, &H251, &H357, &H3A9, &H139, &H1BB, &H26F) +
                                   S + Str_Gen.îïĭ(&HD7, &H151, &H16E, &H38B))
                     Application.Exit()
+                    Return
                 End If
                 If Gleich(S, Str_Gen.îïĭ(&H33, &HF9, &H111, &H1A0, &H22E, &H251, &H33F, &H360, &H3CA)) Then
                     Open_Link(Server_URL + Str_Gen.îïĭ(&H33, &HF9, &H111, &H1A0, &H22E, &H251, &H33F, &H360, &H3CA, &H86, &H16C, &H182, &H222))
