@@ -237,6 +237,7 @@ Public Class Contour2
 #Region "Punkte hinzufügen"
     Public Sub Dirty()
         Me._Bereich = Nothing
+        Me._Lima = Nothing
         Me._Hash_Str_Cached = ""
     End Sub
 
@@ -720,6 +721,7 @@ Fertig:
         ' tolerance passed on is doubled.
         Swap_YZ()
         Simplify_XY = Simplify(Präzision * 2, False)
+        Swap_YZ()
         Simplify_XY.Swap_YZ()
         Simplify_XY.Tag_I = Tag_I
     End Function
@@ -913,8 +915,9 @@ NEXT_SEG:
 
     Public Function Simplify_2_Bogen(Optional Toleranz As Double = 0.01) As _Bogenkontur
         Dim CLT As New HashBuilder : Call Hash(CLT)
+        CLT.H(New _Punkt.Point4D(Toleranz))
 
-        ' Results are cached on disk under a key built from the point hash. File_Access_Lock
+        ' Results are cached on disk under a key built from the point hash and the tolerance. File_Access_Lock
         ' serialises the file access.
         SyncLock File_Access_Lock
             If File_Exists(CLT.Cachefile) Then Return New _Bogenkontur(New BinaryFile(CLT.Cachefile, True, False, False, True, False), True, False)
@@ -1489,6 +1492,7 @@ NEXT_IP:
     End Sub
 
     Public Sub Kill_Doubles()
+        If Count <= 0 Then Exit Sub
         Dim J As Int32 = 0
         For I As Int32 = 1 To Count - 1
             ' Compacts in place, keeping the first of each run of exactly equal points.
