@@ -92,7 +92,8 @@ Public Module Line_XY
         Return Math.Sqrt(SquaredDistanceToPoint(L, P))
     End Function
     Public Function Distance(L As LineSegment, M As LineSegment) As Double
-        ' Minimum over the four endpoint-to-segment distances.
+        ' Zero if the segments cross, else the minimum over the four endpoint-to-segment distances.
+        If Not Point_XY.NDEF(Linienschnitt(L, M)) Then Return 0
         Return Min(Math.Sqrt(SquaredDistanceToPoint(L, M.Start2)), Math.Sqrt(SquaredDistanceToPoint(L, M.End2)), Math.Sqrt(SquaredDistanceToPoint(M, L.Start2)), Math.Sqrt(SquaredDistanceToPoint(M, L.End2)))
     End Function
 
