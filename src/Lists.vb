@@ -331,9 +331,8 @@ Module Lists
             If C = 0 Then
                 Return New List(Of Double)
             Else
-                ' Shrinks A itself to the C used slots, so only stored values are returned.
-                ReDim Preserve A(0 To C - 1)
-                Return A.ToList
+                ' Takes only the C used slots, so only stored values are returned.
+                Return A.Take(C).ToList
             End If
         End Function
 
