@@ -171,7 +171,7 @@ Public Class MachiningItem
                 L.Tag_I = I
                 ' A jump in path index (a path with no point at this level) ends the chain, which
                 ' is milled before a new one starts.
-                If L.Tag_I - Last_L.Tag_I <> 1 AndAlso K.Count > 0 Then
+                If K.Count > 0 AndAlso L.Tag_I - Last_L.Tag_I <> 1 Then
                   HP_Prog_R(K, Tiefe, ToolRough, Fly_Low_A) : K = New Contour2
                 End If
                 If K.Count > 0 Then
@@ -293,6 +293,7 @@ Weiter:
     ' colour at both ends.
     H.SetBlendTriangularShape(0.5!)
     Fill_Polygon(G, H, HP_Screen.Points)
+    H.Dispose()
     HalfpipeAxis.Paint(G, Pen_Thick_Dashed_Blau, False)
     L = HalfpipeAxis.Line_Old(0)
     ' Each hex feature is drawn as two lines at plus and minus its distance from the axis, between
@@ -997,7 +998,7 @@ Weiter:
     For Z = R To ED Step DPP
       L.Add(New _Tiefe(Z, Last_Z, DPP)) : Last_Z = Z
     Next
-    If L.Count = 0 OrElse L.Last.ZPosition < ED - 0.01 Then L.Add(New _Tiefe(ED, Last_Z, DPP))
+    If L.Count = 0 OrElse Math.Abs(L.Last.ZPosition - ED) > 0.01 Then L.Add(New _Tiefe(ED, Last_Z, DPP))
     L.Last.Last = True : L.Last.ZPosition = ED
     ' More than 25 levels triggers a warning, reported once while the DPP_Excessive flag stays
     ' set.
@@ -1112,6 +1113,11 @@ Weiter:
     ' Durchmesser is not in the geometry list and is scaled here.
     Durchmesser *= F
     For Each T In GTK() : T.T_Scale(F, Transform.P_Ref) : Next
+    For I = 0 To HP_Hex_ST.Count - 1
+      HP_Hex_ST(I) *= F
+      HP_Hex_ED(I) *= F
+      HP_Hex_R(I) *= F
+    Next
   End Sub
   Sub T_Mirror(DX As Double, DY As Double)
     _Bereich = Nothing
@@ -2043,7 +2049,7 @@ Do_Repaint:
   End Function
 
   Sub Toleranzanpassung(A1 As Double, A2 As Double, Slots As Boolean, Tenons As Boolean)
-    If Freifräspunkte.CNT = 0 OrElse A1 = A2 Then Exit Sub
+    If Freifräspunkte.Count = 0 OrElse A1 = A2 Then Exit Sub
     ' Widths change from A1 to A2, with each side moved by half the difference. Example: 10 to
     ' 10.2 gives 0.1.
     Dim SA = A2 - A1, HSA = SA / 2
@@ -2097,7 +2103,7 @@ Do_Repaint:
   End Sub
 
   Sub Clear_Freifräsungen()
-    Dim Repaint = Freifräspunkte.CNT > 0 OrElse K1_Copy.CNT > 0 : Freifräspunkte.Clear() : If K1_Copy.Count > 0 Then MainContour = K1_Copy.Copy(False, False)
+    Dim Repaint = Freifräspunkte.Count > 0 OrElse K1_Copy.Count > 0 : Freifräspunkte.Clear() : If K1_Copy.Count > 0 Then MainContour = K1_Copy.Copy(False, False)
     If Repaint Then Neuberechnen(True, True, True, False)
   End Sub
 
