@@ -283,8 +283,9 @@ Partial Public Class MainWindow
                         UNDO_CLR()
                         ' An empty ContentType opens the last entry. For example, with 5 entries
                         ' that is index 4. Otherwise ContentType is parsed as the index.
-                        Open_File(File_List.Item(SelectInt(e.ContentType = "", File_List.Count - 1, S2I(e.ContentType, 0))), False, False, False, False)
-                        Update_Recent_File_List(File_List.Item(S2I(e.ContentType, 0)))
+                        Dim recentFile As String = File_List.Item(SelectInt(e.ContentType = "", File_List.Count - 1, S2I(e.ContentType, 0)))
+                        Open_File(recentFile, False, False, False, False)
+                        Update_Recent_File_List(recentFile)
 
                     End If
 
