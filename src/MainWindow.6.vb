@@ -330,9 +330,9 @@ Partial Class MainWindow
 
                             WL = New SelectionState
                             For Each I As MachiningItem In L
-                                ' In this branch every item counts, and Set_UD gets False as its
-                                ' last argument.
-                                WL.Add(I.Fase, True)
+                                ' In this branch only items with Anfasbar count, and Set_UD gets
+                                ' False as its last argument.
+                                WL.Add(I.Fase, I.Anfasbar)
                             Next
                             Set_UD(WL, MW_UD_Fasenbreite, False)
 
