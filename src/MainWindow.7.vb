@@ -38,7 +38,7 @@ Partial Public Class MainWindow
                                     modul_paint.Screen.Suppress = False
                                     dlg_QR.Anzeigen(Me, False, True)
                                 Case "Carve"
-                                    dlg_Carve.Anzeigen(D_Open.FileName)
+                                    dlg_Carve.Anzeigen(D)
                                 Case "Halftoner"
                                     Halftoner = New c_Halftoner(D)
                                     PM_Start(ProcessingMode.PicturesMode)
