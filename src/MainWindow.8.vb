@@ -286,8 +286,8 @@ Partial Public Class MainWindow
     End Sub
     Private Sub Select_New_All(ByVal S As String)
         Dim B As Boolean = False
-        ' MinValue, None and "" stand for a criterion that was not requested. The loop below still
-        ' compares every item against all five values.
+        ' MinValue, None and "" stand for a criterion that was not requested. The loop below
+        ' compares every item only against the requested values.
         Dim D1 As Double = Double.MinValue
         Dim D2 As Double = Double.MinValue
         Dim KT As SelectionKind = SelectionKind.None
@@ -324,19 +324,19 @@ Partial Public Class MainWindow
         If B Then
             For Each o2 As MachiningItem In OBJ.Items
                 With o2
-                    If .Tiefe_Soll = D1 Then
+                    If Strings.Enthält(S, "DEPTH") AndAlso .Tiefe_Soll = D1 Then
                         .Selected = True
                     End If
-                    If .Tiefe_Start = D2 Then
+                    If Strings.Enthält(S, "START") AndAlso .Tiefe_Start = D2 Then
                         .Selected = True
                     End If
-                    If .Kind = KT Then
+                    If Strings.Enthält(S, "TYPE") AndAlso .Kind = KT Then
                         .Selected = True
                     End If
-                    If .ToolRough = T Then
+                    If Strings.Enthält(S, "TOOL") AndAlso .ToolRough = T Then
                         .Selected = True
                     End If
-                    If .Schlichtzugabe_Soll = D3 Then
+                    If Strings.Enthält(S, "ALLOW") AndAlso .Schlichtzugabe_Soll = D3 Then
                         .Selected = True
                     End If
                 End With
