@@ -338,7 +338,7 @@ Module mathematik
         If Diff = 0 OrElse STP = 0 Then Verteilen.Add(Von) : Exit Function
         ' The added 0.001 keeps an exact divisor such as STP 2 on length 10 at 5 parts when
         ' floating-point noise pushes the quotient just above 5.
-        STP = Diff / Math.Abs(Math.Ceiling(Diff / (STP + 0.001)))
+        STP = Diff / Math.Ceiling(Math.Abs(Diff / (STP + 0.001)))
         If Inc_Von Then Verteilen.Add(Von)
         ' Stopping at 0.9 steps before Bis keeps drift from adding a point next to Bis, which
         ' Inc_Bis adds itself. A negative distance gives a negative STP and counts downward.
