@@ -40,6 +40,7 @@ Module Einstellungen
         ' Keeps the newest 10 entries by trimming from the front. For example, 12 entries lose
         ' indexes 0 and 1.
         If File_List.Count > 10 Then File_List.RemoveRange(0, File_List.Count - 10)
+        For Each It In mw.MW_MNU_Last_Files.DropDownItems.OfType(Of ToolStripItem).ToList : It.Dispose() : Next
         mw.MW_MNU_Last_Files.DropDownItems.Clear()
         ' The menu is filled in reverse so the newest file comes first. Each item still carries
         ' its index into File_List.

@@ -6,6 +6,11 @@ Public Class MenuItemControl
         AddHandler Global_Events.Translate, AddressOf Translate
     End Sub
 
+    Protected Overrides Sub Dispose(disposing As Boolean)
+        If disposing Then RemoveHandler Global_Events.Translate, AddressOf Translate
+        MyBase.Dispose(disposing)
+    End Sub
+
     Public Sub New(Name$, Optional CT$ = "", Optional ST$ = "", Optional Checked As Boolean = False)
         Me.New
         Me.Name = Name
