@@ -172,7 +172,7 @@ Public Class DxfDrawing
                 mw.T_DXF_Edit.Reset(200)
 
             Catch ex As Exception
-
+                MsgBox(Einstellungen.DXF_Editor & vbCrLf & ex.Message, MsgBoxStyle.Exclamation)
             End Try
         End If
     End Sub

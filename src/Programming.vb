@@ -86,7 +86,7 @@ Module Programming
 							Try
 								Process.Start(PP.ExternalPostprocessor, Chr(34) & D_Save.FileName & Chr(34))
 							Catch ex As Exception
-
+								MsgBox(PP.ExternalPostprocessor & vbCrLf & ex.Message, MsgBoxStyle.Exclamation)
 							End Try
 						End If
 
