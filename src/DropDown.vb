@@ -524,5 +524,10 @@ Public Class DropDown
         End Set
     End Property
 
+    Private Sub _Disposed(o As Object, e As EventArgs) Handles MyBase.Disposed
+        RemoveHandler Global_Events.Translate, AddressOf Translate
+        RemoveHandler Global_Events.Drop_Up, AddressOf Drop_Up_Event
+        RemoveHandler Global_Events.Tool_Change, AddressOf Tool_Change_Event
+    End Sub
 End Class
 End Namespace

@@ -326,5 +326,8 @@ Public Class EditField : Inherits TextBox
 
 #End Region 'Translatorservice
 
+  Private Sub _Disposed(o As Object, e As EventArgs) Handles MyBase.Disposed
+    RemoveHandler Global_Events.Translate, AddressOf Translate
+  End Sub
 End Class
 End Namespace

@@ -286,5 +286,8 @@ Public Class ImageButton
     Global_Events.Send_Change(E)
   End Sub
 
+  Private Sub _Disposed(o As Object, e As EventArgs) Handles MyBase.Disposed
+    RemoveHandler Global_Events.Translate, AddressOf _Translate
+  End Sub
 End Class
 End Namespace

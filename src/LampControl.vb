@@ -104,5 +104,9 @@ Public Class LampControl
     Private Sub _ML(o As Object, e As EventArgs) Handles MyBase.MouseLeave
         Tip_Hide(False)
     End Sub
+
+    Private Sub _Disposed(o As Object, e As EventArgs) Handles MyBase.Disposed
+        RemoveHandler Global_Events.Translate, AddressOf Translate
+    End Sub
 End Class
 End Namespace

@@ -8,6 +8,11 @@ Public Class RichTextControl
         AddHandler Global_Events.Translate, AddressOf Translate
     End Sub
 
+    Protected Overrides Sub Dispose(disposing As Boolean)
+        If disposing Then RemoveHandler Global_Events.Translate, AddressOf Translate
+        MyBase.Dispose(disposing)
+    End Sub
+
     Private Sub Translate()
         ControlFields.Update_Font(Me, Get_Props.Scale, Get_Props.Bold, Get_Props.Mono)
     End Sub

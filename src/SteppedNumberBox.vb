@@ -478,5 +478,10 @@ Partial Public Class SteppedNumberBox
         End If
     End Sub
 #End Region
+
+    Private Sub _Disposed(o As Object, e As EventArgs) Handles MyBase.Disposed
+        RemoveHandler Global_Events.Translate, AddressOf Translate
+        RemoveHandler Global_Events.Unit_Change, AddressOf Unit_Change
+    End Sub
 End Class
 End Namespace

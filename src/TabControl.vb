@@ -112,4 +112,8 @@ Public Class TabControl
         ControlFields.U(Me, -1, -1, W, H, TriState.True)
         SendToBack()
     End Sub
+
+    Private Sub _Disposed(o As Object, e As EventArgs) Handles MyBase.Disposed
+        RemoveHandler Global_Events.Translate, AddressOf Invalidate
+    End Sub
 End Class

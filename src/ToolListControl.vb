@@ -140,5 +140,11 @@ Public Class ToolListControl
         Erste_Zeile = Math.Max(0, Math.Min(TLS.Items.Count - 1, Erste_Zeile - Math.Sign(e.Delta)))
         Invalidate()
     End Sub
+
+    Private Sub _Disposed(o As Object, e As EventArgs) Handles MyBase.Disposed
+        RemoveHandler Global_Events.Tool_Change, AddressOf Measure
+        RemoveHandler Global_Events.Unit_Change, AddressOf Measure
+        RemoveHandler Global_Events.Translate, AddressOf Measure
+    End Sub
 End Class
 End Namespace

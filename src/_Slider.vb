@@ -123,5 +123,9 @@ Public Class _Slider
             Global_Events.Send_Change(New eInfo(Me, Value, 0, ""))
         End If
     End Sub
+
+    Private Sub _Disposed(o As Object, e As EventArgs) Handles MyBase.Disposed
+        RemoveHandler Global_Events.Translate, AddressOf Translate
+    End Sub
 End Class
 End Namespace
