@@ -90,7 +90,7 @@ Public Class Sim_3d
                 Dim H As Int16 = BMP(X)(LY - 1 - Y)
                 Dim O As Integer = Y * BX.Stride + X * 3
                 ' Scales against the deepest cell M, e.g. M = -500, H = -250 gives 128.
-                Dim B As Byte = H / M * 255
+                Dim B As Byte = If(M = 0, 0, H / M * 255)
                 A(O) = B
                 A(O + 1) = B
                 A(O + 2) = B
