@@ -29,6 +29,7 @@ Public Class ScrollBarControl ' vertikaler Scrollbalken
     Private Function Slider_Pos%()
         ' E.g. H = 10, Range = 160, Max = 80, Value = 40 gives 10 + 2*40 = 90. Paint returns early
         ' when Max = 0.
+        If Max = 0 Then Return H()
         Return H() + Range() / Max * _Value
     End Function
 
