@@ -90,9 +90,9 @@ Public Class SensorSettings
             ElseIf .First < .Last AndAlso V0 >= .Last Then
                 K = .Count - 2
             ElseIf .First > .Last AndAlso V0 <= .Last Then
-                K = 0
-            ElseIf .First > .Last AndAlso V0 >= .First Then
                 K = .Count - 2
+            ElseIf .First > .Last AndAlso V0 >= .First Then
+                K = 0
             Else
                 ' Reached for readings inside the range, or when the first and last points are
                 ' equal. If no segment matches, K stays 0 and the first segment is used.
