@@ -23,7 +23,7 @@ Module Sound
         If Not CncMachine.MISC.Sound Then Exit Sub
         If Synth Is Nothing Then Synth = New SpeechSynthesizer
         Dim URS As String = "<speak version=""1.0"" xmlns=""http://www.w3.org/2001/10/synthesis"" xml:lang=""de-DE""> " &
-            "<break time=""0,5s""></break>" & Ü("Voice_" & S, Nothing) & " " & Ü("Voice_" & S2, Nothing) & " </speak>"
+            "<break time=""500ms""></break>" & Ü("Voice_" & S, Nothing) & " " & Ü("Voice_" & S2, Nothing) & " </speak>"
         Try
             ' Returns at once; speech errors are ignored.
             Synth.SpeakSsmlAsync(URS)
