@@ -64,6 +64,7 @@ Namespace Calleza
             Dim L As New List(Of IndexCell)
             If Matrix Is Nothing Then Return L
             Dim C As IndexCell = Matrix.Get_Cell(P)
+            If C Is Nothing Then Return L
             L.Add(C)
             If Overlap > 0 AndAlso C.Cell_Abstand_Min(P) <= Overlap Then
                 For Each C1 As IndexCell In Matrix.Get_Neighbour_Cells(C)
