@@ -23,7 +23,7 @@ Module Spielereien
 			For X = 0 To Groeße
 				Dim H2 As Double = 0
 				Dim P0 As New _Punkt._P(X, Y, 0, 0)
-				For K = 0 To A.CNT
+				For K = 0 To Anzahl - 1
 					H2 += Cos(A(K).A2D(P0) * W(K)) * H(K)
 				Next
 				Debugpunkte.Add(New _Punkt._P(X, Y, H2, 0))
@@ -64,6 +64,7 @@ Restart:
 
 		Dim KN As New _K
 		Dim SW As New Textfile_Writer("d:\temp\Kontur.csv", _ENC.ASCII)
+		Dim Geschrieben As Integer = 0
 
 		Debugkonturen.Add(KN)
 		For D As Double = 0 To Integer.MaxValue
@@ -84,9 +85,12 @@ L201:
 			Neuzeichnen(_PO.Normal, "")
 			KN.Resize()
 
+			Dim Idx As Integer = 0
 			For Each Pkt In KN.P
-				SW.WL(To_Str(Pkt, "XY_CSV"))
+				If Idx >= Geschrieben Then SW.WL(To_Str(Pkt, "XY_CSV"))
+				Idx += 1
 			Next
+			Geschrieben = Idx
 
 			Do
 				If KEY_P(Keys.Space, True, False) Then GoTo L201
