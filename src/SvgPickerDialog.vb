@@ -14,7 +14,13 @@ Public Class SvgPickerDialog
             If (X = 3 AndAlso Y = 1) OrElse (X > 5) Then X = 1 : Y += 1
         Next
         Btn_Add_SVG_Pic.LayoutKey = "X=1;Y=" & Y + 1 & ";L=5"
+        RemoveHandler Global_Events.Change, AddressOf _C
         AddHandler Global_Events.Change, AddressOf _C
+    End Sub
+    Private Sub _V() Handles Me.VisibleChanged
+        ' Only a visible dialog listens for picks; hiding it detaches the global handler.
+        RemoveHandler Global_Events.Change, AddressOf _C
+        If Visible Then AddHandler Global_Events.Change, AddressOf _C
     End Sub
     Private Sub _SN() Handles Me.Shown
         ControlFields.Grid_Layout(Me, "RS", Nothing)
