@@ -268,9 +268,8 @@ Namespace Calleza
             If All_PS Then
                 For I = 1 To Items.Count - 1
 
-                    ' Variants are recreated by name on the new base; their own values are not
-                    ' carried over.
-                    X.Items.Add(New ToolPreset(X.Items(0), Items(I).Name))
+                    ' Variants are copied with their own values and rebased on the new base below.
+                    X.Items.Add(Items(I).Copy)
 
                 Next
             End If
