@@ -93,6 +93,7 @@ Public Class Web
                 BLDB.DownloadFile(Web_Page & Str_Gen.Decode(New Int32() {354, 972, 117, 247, 443, 864, 937, 192, 343, 540, 672, 215, 287, 386, 480, 593, 855, 937, 313, 443, 623}) & S & Str_Gen.Decode(New Int32() {215, 337, 366, 907}), AppPaths.Dirs.TempDir & Str_Gen.Decode(New Int32() {56, 215, 287, 386, 480, 593, 855, 937, 313, 443, 623}) & S & Str_Gen.Decode(New Int32() {215, 337, 366, 907}))
                 Process.Start(AppPaths.Dirs.TempDir & Str_Gen.Decode(New Int32() {56, 215, 287, 386, 480, 593, 855, 937, 313, 443, 623}) & S & Str_Gen.Decode(New Int32() {215, 337, 366, 907}))
                 Application.Exit()
+                Exit Sub
             End If
             If Strings.Gleich(S, Str_Gen.Decode(New Int32() {51, 249, 273, 416, 558, 593, 831, 864, 970})) Then Browse(Web_Page & Str_Gen.Decode(New Int32() {51, 249, 273, 416, 558, 593, 831, 864, 970, 134, 364, 386, 546})) : Exit Sub
             Browse(Web_Page & S)

@@ -140,6 +140,7 @@ Public Class Web_Functions
                     W.DownloadFile(URL_Base & Str_Gen.ĭĩi({354, 972, 117, 247, 443, 864, 937, 192, 343, 540, 672, 215, 287, 386, 480, 593, 855, 937, 313, 443, 623}) & S & Str_Gen.ĭĩi({215, 337, 366, 907}), CD.ìïí.ïĭî & Str_Gen.ĭĩi({56, 215, 287, 386, 480, 593, 855, 937, 313, 443, 623}) & S & Str_Gen.ĭĩi({215, 337, 366, 907}))
                     Process.Start(CD.ìïí.ïĭî & Str_Gen.ĭĩi({56, 215, 287, 386, 480, 593, 855, 937, 313, 443, 623}) & S & Str_Gen.ĭĩi({215, 337, 366, 907}))
                     Windows.Forms.Application.Exit()
+                    Exit Sub
                 End If
 
                 If Gleich(S, Str_Gen.ĭĩi(
