@@ -81,7 +81,7 @@ Module Zeit
 			' Stops the watch, so a later read of this index returns the same elapsed value until
 			' Time_Start.
 			.Stop()
-			Return .ElapsedTicks
+			Return CInt(Math.Min(.ElapsedTicks, CLng(Integer.MaxValue)))
 		End With
 	End Function
 
