@@ -47,6 +47,7 @@ Public Class _Lima
 			Next
 		Next
 		Call F.IoDouble(Delta)
+		If F.IsReading Then Raster = Delta / Resolution
 	End Sub
 	Public Sub Init(Raster As Double, Optional Size As Int32 = -1)
 		Bounds = New BoundingBox(Lines)
