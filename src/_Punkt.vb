@@ -121,9 +121,9 @@ Public Module _Punkt
                 Return New Point4D(CncMachine.MM2S(X, Axis.AxisX), CncMachine.MM2S(Y, Axis.AxisY), CncMachine.MM2S(Z, Axis.AxisZ))
             End Get
             Set(Value As Point4D)
-                X = CncMachine.MM2S(Value.X, Axis.AxisX)
-                Y = CncMachine.MM2S(Value.Y, Axis.AxisY)
-                Z = CncMachine.MM2S(Value.Z, Axis.AxisZ)
+                X = CncMachine.S2MM(CInt(Value.X), Axis.AxisX)
+                Y = CncMachine.S2MM(CInt(Value.Y), Axis.AxisY)
+                Z = CncMachine.S2MM(CInt(Value.Z), Axis.AxisZ)
             End Set
         End Property
     End Structure
