@@ -55,7 +55,7 @@ Namespace Calleza
             If A > 0 AndAlso B > 0 AndAlso C > 0 Then Return Math.Sqrt((A + B + C) * (A + B - C) * (B + C - A) * (C + A - B)) / 4 Else Return 0
         End Function
         Public Sub Calc_N()
-            Me.Normal = -CrossProduct(VertexA - VertexB, VertexA - VertexC)
+            Me.Normal = CrossProduct(VertexA - VertexB, VertexA - VertexC)
         End Sub
         Public Function Copy() As _Vertex
             Return New _Vertex(Normal, VertexA, VertexB, VertexC)
