@@ -170,7 +170,7 @@ Public Class c_Carve
         ' to 1.5 times the narrowest concave width, so CPR 2 with Breite 10 gives R 3.
         If CPR > R0 AndAlso Breite = Double.MaxValue Then
             R = Tool_Wrapper.T_R(TLS.Tool)
-        ElseIf CPR * 1.5 < Breite Then
+        ElseIf CPR * 1.5 < R Then
             R = CPR * 1.5
         End If
 
@@ -389,7 +389,12 @@ Public Class c_Carve
             CP = RM.InverseRotate(New _Punkt.Point4D(0, RG, 0, RG), False)
             CP_P = CP
             CP_R = RG * 4 + 10
-            CP_L = DXF.Matrix.Get_Umfeld(CP_P, CP_R)
+            CP_L = New List(Of _Linie.Segment2)
+            Dim BB As BoundingBox = New Contour2(CP_P).Bereich()
+            BB.Add_Rand(CP_R)
+            For Each L In PL
+                If BB.Inside_or_Touching(L) Then CP_L.Add(L)
+            Next
 
         End If
 
