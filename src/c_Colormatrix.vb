@@ -22,7 +22,7 @@ Public Class c_Colormatrix
             For X As Int32 = 0 To BMP.Width - 1
                 Dim P As Int32 = C.PixelOffset(X, Y)
 
-                Colors(C.Array(P) / F)(C.Array(P + 1) / F)(C.Array(P + 2) / F) += 1
+                Colors(C.Array(P) \ F)(C.Array(P + 1) \ F)(C.Array(P + 2) \ F) += 1
             Next
         Next
 
@@ -71,9 +71,9 @@ Public Class c_Colormatrix
             For X As Int32 = 0 To W - 1
                 Dim ARP As Int32 = C.PixelOffset(X, Y)
 
-                Dim ACT_R As Int32 = C.Array(ARP) / F
-                Dim ACT_G As Int32 = C.Array(ARP + 1) / F
-                Dim ACT_B As Int32 = C.Array(ARP + 2) / F
+                Dim ACT_R As Int32 = C.Array(ARP) \ F
+                Dim ACT_G As Int32 = C.Array(ARP + 1) \ F
+                Dim ACT_B As Int32 = C.Array(ARP + 2) \ F
 
                 If ACT_R < Max - 5 AndAlso ACT_G < Max - 5 AndAlso ACT_B < Max - 5 Then
                     If Math.Abs(ACT_R - R) <= Bereich AndAlso Math.Abs(ACT_G - G) <= Bereich AndAlso Math.Abs(ACT_B - B) <= Bereich Then
