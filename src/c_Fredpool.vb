@@ -50,7 +50,7 @@ ex:
 
     Public Function Object_Running(O As Object) As Boolean
         For K As Int32 = 0 To Max - 1
-            If Pool(K) IsNot Nothing AndAlso Pool(K).ThreadState = ThreadState.Running AndAlso Objects(K) Is O Then Return True
+            If Pool(K) IsNot Nothing AndAlso Pool(K).IsAlive AndAlso Objects(K) Is O Then Return True
         Next
     End Function
 
