@@ -1,6 +1,6 @@
 Namespace Calleza
 ''' <summary>
-''' Builds a turned part from one or two closed DXF contours: the part and the cutter profile F.
+''' Builds a turned part from two closed DXF contours: the part and the cutter profile F.
 ''' Valid stays False on every early exit of the constructor.
 ''' </summary>
 Public Class c_Rotationskörper
@@ -62,9 +62,10 @@ Public Class c_Rotationskörper
                 End If
             Next
         End With
-        ' More than two contours abort; with two, the one whose bounding box reaches lower becomes
+        ' Any count but two aborts; with two, the one whose bounding box reaches lower becomes
         ' the part and the other becomes F.
         If LK.Count > 2 Then Debugging.Write("Zu viele Konturen", "", "", "", "", "", "", "", "", "", "", "") : Exit Sub
+        If LK.Count < 2 Then Exit Sub
         Objekt_Original = LK.First
         If LK.Count = 2 Then F = LK.Last
         If LK.Count = 2 AndAlso New BoundingBox(LK.First, True).MinPoint.Y > New BoundingBox(LK.Last, True).MinPoint.Y Then Objekt_Original = LK.Last : F = LK.First
@@ -180,7 +181,7 @@ Public Class c_Rotationskörper
 
         ' Cutter points and segments plus their mirror about X=0, so both flanks are tested.
         Dim FPL(F.Count * 2 - 1) As _Punkt.Point4D
-        Dim FLL(F.Count * 2 - 2) As _Linie.Segment2
+        Dim FLL(F.Count * 2 - 3) As _Linie.Segment2
         For i As Integer = 0 To F.Count - 1
             FPL(i * 2) = F.Points(i)
             FPL(i * 2 + 1) = _Punkt.Scale_Mirror(F.Points(i), -1, 1, Nothing)
@@ -266,8 +267,11 @@ Public Class c_Rotationskörper
 
     Public Sub SerializeState(ByVal F As BinaryFile)
         ' Call order is the file layout; reordering breaks existing files. F is closed afterwards.
-        F.IoDouble(RoughRadius) : F.IoDouble(FinishRadius) : F.IoDouble(Tiefe) : F.IoContourItem(Offset_R) : F.IoContourItem(Offset_F)
-        F.Close()
+        Try
+            F.IoDouble(RoughRadius) : F.IoDouble(FinishRadius) : F.IoDouble(Tiefe) : F.IoContourItem(Offset_R) : F.IoContourItem(Offset_F)
+        Finally
+            F.Close()
+        End Try
     End Sub
 
     Public Sub Calc_Räumlinien(ByVal K As Contour2)

@@ -47,6 +47,7 @@ Public Class dlg_RO
     End Sub
 
     Private Sub Aktualisieren()
+        If Not Rota.Valid Then Exit Sub
         Rota.Aktualisieren(RO_UD_AR.Value, RO_UD_AF.Value, RO_UD_DPP_R.Value, RO_UD_DPP_F.Value, RO_UD_R_Min.Value, RO_UD_R_Max.Value, RO_UD_Z_Lim.Value, RO_UD_Z_Add.Value)
     End Sub
 
