@@ -54,6 +54,7 @@ Public Class c_Text
                     ' The stored entry is "start;placeholder". For example, "ab<A1>" closes at
                     ' index 5 with "<A1>", which has length 4, so the start is 2.
                     If Ergebnis.Enthält("<") Then Serienbrief_Get_Klammern.Add((I - Ergebnis.Length + 1) & ";" & Ergebnis)
+                    Ergebnis = ""
                 End If
             End With
         Next
@@ -225,9 +226,11 @@ Public Class c_Text
                 Align = .Align
                 Tiefe = .Tiefe
                 Line_Space = .Line_Space
+                Char_Width = .Char_Width
                 Char_Space = .Char_Space
                 Word_Space = .Word_Space
                 Base_Space = .Base_Space
+                Start_Space = .Start_Space
             End With
         End If
 
