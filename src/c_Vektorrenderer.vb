@@ -142,7 +142,8 @@ Public Class c_Vektorrenderer
                     P.DashPattern = {10, 10}
                 End If
 
-                Dim B As Brush = New SolidBrush(Get_Farbe(Aktiv, .C_Fill))
+                Dim SB As New SolidBrush(Get_Farbe(Aktiv, .C_Fill))
+                Dim B As Brush = SB
                 ' A highlighted item uses the highlight brush for its fill and also for drill
                 ' text.
                 If IntHelper.I_Range(Items.IndexOf(Teil), Highlight_From, Highlight_To) Then
@@ -163,7 +164,10 @@ Public Class c_Vektorrenderer
                     Dim FONT As Font = ControlFields.Create_Font(16 * modul_paint.Scale, "Segoe UI", FontStyle.Bold, Nothing)
                     Dim [DIM] As SizeF = G.MeasureString(.Text, FONT, 1000)
                     G.DrawString(.Text, FONT, B, CSng(K.First.X - [DIM].Width / 2), CSng(K.First.Y - [DIM].Height / 2))
+                    FONT.Dispose()
                 End If
+                P.Dispose()
+                SB.Dispose()
             End With
         Next
     End Sub
