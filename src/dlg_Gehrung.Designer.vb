@@ -118,7 +118,7 @@ Partial Class dlg_Gehrung
         Me.MI_LBL_Tab.NominalSize = New System.Drawing.Size(100, 20)
         Me.MI_LBL_Tab.TabIndex = 3809
         Me.MI_LBL_Tab.Tag = ""
-        Me.MI_LBL_Tab.Text = "Abschneiden:"
+        Me.MI_LBL_Tab.Text = "Lasche:"
         Me.MI_LBL_Tab.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
         'MI_UD_Cutoff
