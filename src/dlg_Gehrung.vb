@@ -80,8 +80,8 @@ Public Class dlg_Gehrung
 
         For Each i In OBJ.Filter(SelectionKind.Gehrung)
             ' Each joint is rebuilt from the fields but keeps its own side; an item without a
-            ' joint here would throw.
-            i.Gehrung = CreateMiter(i, i.Gehrung.SideB)
+            ' joint takes the preview's side.
+            i.Gehrung = CreateMiter(i, If(i.Gehrung Is Nothing, True, i.Gehrung.SideB))
             i.Selected = True
         Next
 
