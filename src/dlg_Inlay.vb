@@ -117,7 +117,7 @@ Public Class dlg_Inlay
     End Sub
 
     Public Sub Create_Negative()
-        Dim Rand As Double = T_Z2R(T1, IL_UD_Depth_Neg.Value) * 2
+        Dim Rand As Double = T_Z2R(IL_LST_T1.Selected_Tag_S, IL_UD_Depth_Neg.Value) * 2
         Debugging.Write(CStr(Rand), "", "", "", "", "", "", "", "", "", "", "")
 
         ' The area is taken from the positive drawing before it is replaced, since the next line
