@@ -77,6 +77,9 @@ Public Class dlg_Overcut
     Public Sub OK()
         ' The undo entry is added before the final run so undo returns to the state before the
         ' dialog applied its cuts.
+        For Each I As MachiningItem In OBJ.SEL_Items.Where(Function(x) x.Automatisch_Freifräsbar)
+            I.Clear_Freifräsungen()
+        Next
         M_UNDO.UNDO_ADD(M_UNDO.UndoType.ALL, "DLG Overcut")
         Autofreifräsen(False)
         Schliessen()
