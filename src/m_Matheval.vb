@@ -21,7 +21,7 @@ Module M_Matheval
             If S = "" Then Return ErgD
             ' The search starts at index 1, so a leading sign such as "-5" is read as a plain
             ' number, not as a formula.
-            If S.IndexOfAny({"*"c, "/"c, "+"c, "-"c}, 1) = -1 Then Return S2D(S, U, ErgD)
+            If S.IndexOfAny({"*"c, "/"c, "+"c, "-"c, " "c}, 1) = -1 Then Return S2D(S, U, ErgD)
 
             ' "3 4" becomes "3p4", which adds the numbers. This must happen before cleaning,
             ' because cleaning drops spaces.
