@@ -594,9 +594,11 @@ Module modul_paint
     Dim K As Contour2 = I.OffsetContour.Cached_Carve_Anzeigeninterpolation(20 / Screen.ZoomLevel)
     If Dick Then
       If I.Carve_Paint.Count > 0 Then
-        For Each SK In I.Carve_Paint
-          G.FillPolygon(New SolidBrush(Create_Color(I, True)), SK.To_Scr_Polygon)
-        Next
+        Using B As New SolidBrush(Create_Color(I, True))
+          For Each SK In I.Carve_Paint
+            G.FillPolygon(B, SK.To_Scr_Polygon)
+          Next
+        End Using
       Else
         Fill_Carvekontur(G, New SolidBrush(Create_Color(I, True)), K, (I.ToolFinish <> "").SelectDouble(0, I.Schlichtzugabe_Ist), TR)
       End If
