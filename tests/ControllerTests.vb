@@ -210,6 +210,10 @@ Namespace Tests
                     Assert.Equal(0S, M.NcLines(3).R_End)
                     Assert.Equal(0S, M.NcLines(4).R_End)
                     Assert.True(M.Estimate > 0)
+                    ' A program at one Z height opens, and an arc without J has J 0, not the previous arc's.
+                    IO.File.WriteAllLines(F, {"G21", "G90", "G0 X0 Y0 Z0", "G2 X10 Y10 I0 J10 F300", "G2 X20 Y0 I10"})
+                    M.Open(F)
+                    Assert.False(M.NC_Lines(4).Invalid)
                 Finally
                     Disconnect(M)
                     IO.File.Delete(F)
@@ -384,6 +388,23 @@ Namespace Tests
                 Assert.Equal(PinPolarity.PNP, Globale_Variablen.CncMachine.Firmware.INP_TYP(4))
             Finally
                 H.Dispose() : Globale_Variablen.Startup = Alt
+            End Try
+        End Sub
+
+        <Fact>
+        Public Sub A_Falling_Sensor_Table_Extrapolates_Along_Its_Nearest_Segment()
+            Dim Alt = Globale_Variablen.CncMachine
+            Globale_Variablen.CncMachine = New CncController
+            Try
+                Globale_Variablen.CncMachine.Firmware.ADC_CAL(1) = 1
+                Dim S As New SensorSettings
+                S.TypeOverride(1) = RegisterIndex.Voltage
+                S.CONV_INP(1) = New List(Of Double) From {10, 5, 0}
+                S.CONV_OUT(1) = New List(Of Double) From {0, 10, 30}
+                S.Averagers(1).Value = -1 : Assert.Equal(34, S.ReadVoltage(1), 9)
+                S.Averagers(1).Value = 12 : Assert.Equal(-4, S.ReadVoltage(1), 9)
+            Finally
+                Globale_Variablen.CncMachine = Alt
             End Try
         End Sub
 

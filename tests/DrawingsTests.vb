@@ -157,6 +157,13 @@ Namespace Tests
         End Sub
 
         <Fact>
+        Public Sub A_Placeholder_Is_Found_Once_Before_A_Later_Bracket()
+            Dim T As New c_Text
+            For Each C In "<A1> > b" : T.Text.Add(New _Char(C, New _Font("DejaVu Sans", False, False, False), 10)) : Next
+            Assert.Equal({"0;<A1>"}, T.Serienbrief_Get_Klammern())
+        End Sub
+
+        <Fact>
         Public Sub Single_Stroke_Font_File_Is_Read_And_Laid_Out()
             ' An L in font units (height 1000), written as a font file and read back.
             Dim S As New _Schrift(False)

@@ -182,12 +182,14 @@ Namespace Tests
             Dim W As New c_Setting(D, False, "", "", False, "")
             W.WriteBool(True, "Coolant")
             W.WriteString("Mill", "Name")
+            W.WriteString("G0 X0" & vbNewLine & "G1 X1", "Macro")
             W.Save()
 
             Debugging.DB_TXT = ""
             Dim R As New c_Setting(D, True, "", "", True, "")
             Assert.True(R.ReadBool("Coolant"))
             Assert.Equal("Mill", R.ReadString("Name"))
+            Assert.Equal("G0 X0" & vbNewLine & "G1 X1", R.ReadString("Macro"))
             Assert.DoesNotContain("Setting Checksum mismatch", Debugging.DB_TXT)
 
             IO.File.WriteAllText(D, IO.File.ReadAllText(D).Replace("Mill", "Drill"))

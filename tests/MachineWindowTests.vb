@@ -205,6 +205,24 @@ Namespace Tests
         End Sub
 
         <Fact>
+        Public Sub Circle_Levelling_With_Fewer_Than_Three_Probe_Points_Takes_The_Diameter()
+            Using D As New Device
+                Dim W = Fenster(D)
+                Dim M = Globale_Variablen.CncMachine
+                Try
+                    M.ProbePoints.Add(New PointPair(M.Pos.MillimeterValue, New _Punkt.Point4D(1, 0, 0, 0)))
+                    W.LevelDiameterUpDown.Value = 2 : W.CNC_UD_LVL_XY.Value = 1 : W.CNC_UD_LVL_Z.Value = 0.1 : W.CNC_UD_LVL_DPP.Value = 0.1
+                    Klick(W.CNC_BTN_LVL_C)
+                    Assert.True(M.LevelCrosswise)
+                    Assert.Equal(1.0, M.LevelStartPoint.R, 3)
+                Finally
+                    M.ProbePoints.Clear()
+                    Schliessen(W)
+                End Try
+            End Using
+        End Sub
+
+        <Fact>
         Public Sub A_Setting_Saved_And_Reopened_Comes_Back_Into_Dialog_And_Machine()
             If Globale_Variablen.EH Is Nothing Then Globale_Variablen.EH = New c_Units
             ' The port as read from a settings file without one.

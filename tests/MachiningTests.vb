@@ -193,6 +193,26 @@ Namespace Tests
         End Sub
 
         <Fact>
+        Public Sub A_Carve_Of_A_Set_Width_Cuts_No_Wider()
+            Start()
+            DXF = New DxfDrawing(Nothing) : DXF.Tidy_Up(False, True)
+            ' A square of 20 carved 16 wide: no point of the path reaches beyond a radius of 8.
+            Dim PR As Contour2 = Nothing
+            Assert.True(New c_Carve().Carve(Rect(0, 0, 20, 20), 16, 0.5, Nothing, False, PR).P_Max.R <= 8.001)
+        End Sub
+
+        <Fact>
+        Public Sub Halfpipe_Pocket_Is_Roughed_In_Levels()
+            Start()
+            TLS.Get_TI("Mill 6").Base_PS.Items(ToolProperty.Dpp).Number = 2
+            Zeichnung(Rect(0, 0, 40, 20))
+            OBJ.Items.Add(New MachiningItem(SelectionKind.Hole, Rect(0, 0, 40, 20), Tiefe:=5) With {.Räumen = True, .Räumstrategie = PocketStrategy.Halfpipe})
+            Assert.Contains(2.0, Ebenen(Schnitte()))
+            ' Levels that run downwards, as on a bottom chamfer, end at the end too.
+            Assert.Equal({-2.0, -4.0, -5.0}, New MachiningItem().Z_Levels(-5, -2).Select(Function(t) t.ZPosition).ToArray)
+        End Sub
+
+        <Fact>
         Public Sub Drilling_Pecks_Back_And_Retracts_Every_Second_Level()
             Start()
             Dim B = Werkzeug("Drill 6", "Bohrer", 6, 2)
@@ -256,6 +276,13 @@ Namespace Tests
             Next
             Assert.Contains(L, Function(s) s.End.X > 25 AndAlso s.End.X < 35 AndAlso s.End.Z > 14)
             Assert.DoesNotContain(L, Function(s) s.End.X > 45 AndAlso s.End.X < 55 AndAlso s.End.Z > 14 AndAlso s.End.Z < 15.01)
+            ' On 101 the margins are 20.5: the relief cuts stand there, not rounded to 20 and 80.
+            OBJ.Items.Clear()
+            O = New MachiningItem(SelectionKind.Gehrung, New Contour2(New _Linie.Segment2(P(0, 0), P(101, 0))), False, Tool:="Mill 6")
+            O.Gehrung = New _Gehrung(O, False, 18, 20, 10, 0, 3, 1, 0.1, 0.5, 0)
+            OBJ.Items.Add(O)
+            L = Schnitte()
+            For Each X In {20.5, 80.5} : Assert.Contains(L, Function(s) Math.Abs(s.Start.X - X) < 0.001 AndAlso Math.Abs(s.End.X - X) < 0.001) : Next
         End Sub
 
         <Fact>
@@ -383,6 +410,10 @@ Namespace Tests
             Assert.Equal({2.0, 4.0, 6.0, 8.0}, Pt.Select(Function(q) Math.Round(-q.Z, 2)).Where(Function(z) Math.Abs(z - Math.Round(z)) < 0.001 AndAlso CInt(z) Mod 2 = 0).Distinct.OrderBy(Function(z) z).ToArray)
             ' A drawing with an open contour gives no part.
             Zeichnung(New Contour2({P(0, 0), P(5, 0), P(5, 10)}))
+            Assert.False(New c_Rotationskörper().Valid)
+            ' Neither does a drawing whose lines are all switched off.
+            Zeichnung(Rect(0, 0, 5, 10), Rect(0, 20, 3, 40))
+            For I = 0 To DXF.C_Lines - 1 : DXF.Lines(I).Aktiv = False : Next
             Assert.False(New c_Rotationskörper().Valid)
         End Sub
 
