@@ -51,24 +51,24 @@ Module Bitmapfunktionen
     Public Function BMP_Graphics(B As Bitmap,
                                  Optional Interpolation As Drawing2D.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBicubic,
                                  Optional Smoothing As Drawing2D.SmoothingMode = Drawing2D.SmoothingMode.None,
-                                 Optional Composting As Drawing2D.CompositingQuality = Drawing2D.CompositingQuality.Invalid,
+                                 Optional Compositing As Drawing2D.CompositingQuality = Drawing2D.CompositingQuality.Invalid,
                                  Optional Textrendering As Drawing.Text.TextRenderingHint = Drawing.Text.TextRenderingHint.ClearTypeGridFit) As Graphics
 
         BMP_Graphics = Graphics.FromImage(B)
 
-        Graphics_Update_Quality(BMP_Graphics, Interpolation, Smoothing, Composting, Textrendering)
+        Graphics_Update_Quality(BMP_Graphics, Interpolation, Smoothing, Compositing, Textrendering)
 
     End Function
 
     Public Sub Graphics_Update_Quality(ByRef G As Graphics,
                                        Optional Interpolation As Drawing2D.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBicubic,
                                        Optional Smoothing As Drawing2D.SmoothingMode = Drawing2D.SmoothingMode.None,
-                                       Optional Composting As Drawing2D.CompositingQuality = Drawing2D.CompositingQuality.Invalid,
+                                       Optional Compositing As Drawing2D.CompositingQuality = Drawing2D.CompositingQuality.Invalid,
                                        Optional Textrendering As Drawing.Text.TextRenderingHint = Drawing.Text.TextRenderingHint.ClearTypeGridFit)
         With G
             .InterpolationMode = Interpolation
             .SmoothingMode = Smoothing
-            .CompositingQuality = Composting
+            .CompositingQuality = Compositing
             .TextRenderingHint = Textrendering
         End With
     End Sub

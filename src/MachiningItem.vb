@@ -1077,7 +1077,7 @@ Weiter:
         .AddRange(Parallelräumer.RK)
         .AddRange(Parallelräumer.BRK)
         .AddRange(Parallelräumer.Boundaries)
-        .AddRange(Parallelräumer.Boundaysegments)
+        .AddRange(Parallelräumer.Boundarysegments)
         .Add(Parallelräumer.Eintauchpunkt)
       End If
       If Gehrung IsNot Nothing Then .Add(Gehrung.Line)

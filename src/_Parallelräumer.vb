@@ -14,7 +14,7 @@ Public Class _Parallelräumer
     ''' <summary>Pocket and island contours at the tool offset.</summary>
     Public Boundaries As New List(Of Contour2)
     ''' <summary>The boundaries clipped against each other: the final wall pass.</summary>
-    Public Boundaysegments As New List(Of Contour2)
+    Public Boundarysegments As New List(Of Contour2)
     ''' <summary>Plunge point: the lead-in point, else the start of the innermost ring.</summary>
     Public Eintauchpunkt As New Contour2
 
@@ -29,7 +29,7 @@ Public Class _Parallelräumer
         Dim Too_Tight = Item.Too_Tight
         Dim R = Item.Offsetradius(T)
         Boundaries = Item.List_Offsetkonturen(0, T)
-        Boundaysegments = Clip(Boundaries)
+        Boundarysegments = Clip(Boundaries)
         ' Ring NI lies NI stepovers further in; List_Offsetkonturen takes the distance as a share of
         ' the offset radius. The rings end when the pocket's own ring collapses.
         For NI = 1 To 10000
@@ -104,23 +104,23 @@ Public Class _Parallelräumer
     Public Sub Prog_Konturfolgend()
         Dim L = Enumerable.Reverse(RK).ToList
         L.AddRange(Enumerable.Reverse(BRK))
-        L.AddRange(Boundaysegments)
+        L.AddRange(Boundarysegments)
         Prog_Stücke(L)
     End Sub
 
     Public Sub Prog_Pocket_Loadlimiting()
         Dim L As New List(Of Contour2)
         If Item.Räumstrategie = PocketStrategy.Peel_I Then
-            L.AddRange(Boundaysegments) : L.AddRange(RK) : L.AddRange(BRK)
+            L.AddRange(Boundarysegments) : L.AddRange(RK) : L.AddRange(BRK)
         Else
-            L.AddRange(Enumerable.Reverse(RK)) : L.AddRange(Enumerable.Reverse(BRK)) : L.AddRange(Boundaysegments)
+            L.AddRange(Enumerable.Reverse(RK)) : L.AddRange(Enumerable.Reverse(BRK)) : L.AddRange(Boundarysegments)
         End If
         Prog_Stücke(L)
     End Sub
 
     Public Sub Paint(G As Graphics)
         Using P As New Pen(Color.SteelBlue)
-            For Each K In RK.Concat(BRK).Concat(Boundaysegments) : K.Paint(G, P, False) : Next
+            For Each K In RK.Concat(BRK).Concat(Boundarysegments) : K.Paint(G, P, False) : Next
         End Using
     End Sub
 

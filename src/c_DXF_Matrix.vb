@@ -150,7 +150,7 @@ Public Class c_DXF_Matrix
         Next
         Return PP
     End Function
-    Public Function Nearest_Index(P As _Punkt.Point4D, Ingore_Used As Boolean) As Int32
+    Public Function Nearest_Index(P As _Punkt.Point4D, Ignore_Used As Boolean) As Int32
         Dim I As Int32 = -1
         Dim R As Double = Double.MaxValue
         ' Rings 0, 2, 4 … 10; the search stops at the first ring with any match and returns -1 if
@@ -159,7 +159,7 @@ Public Class c_DXF_Matrix
 
             For Each II In Get_I(P, RN)
                 With DXF.Lines(II)
-                    I.SITL(Ingore_Used OrElse Not .Used, .SA2D(P), R, II)
+                    I.SITL(Ignore_Used OrElse Not .Used, .SA2D(P), R, II)
                 End With
             Next
             If R <> Double.MaxValue OrElse RN >= 10 Then Exit For

@@ -138,7 +138,7 @@ Public Class c_Tools
     Public Function Open(ByVal F As BinaryFile, Optional ByVal Keep_Items As Boolean = False) As Boolean
         If F.Invalid Then Return False
 
-        Reset_Lefover()
+        Reset_Leftover()
 
         Updating = True
 
@@ -189,7 +189,7 @@ Public Class c_Tools
     End Sub
     Public Sub Save(ByVal F As BinaryFile, Optional ByVal All As Boolean = True, Optional ByVal Used_Only As Boolean = False)
         If F.Invalid Then Exit Sub
-        Reset_Lefover()
+        Reset_Leftover()
         Dim L As New List(Of ToolRecord)
         For Each TI In Items
             If All Then L.Add(TI)
@@ -204,7 +204,7 @@ Public Class c_Tools
             TI.Serialize(F)
         Next
     End Sub
-    Public Sub Reset_Lefover()
+    Public Sub Reset_Leftover()
         For Each TI In Items
             TI.Is_Leftover = False
         Next
