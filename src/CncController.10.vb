@@ -475,18 +475,18 @@ Partial Public Class CncController
     Private Sub ArcMove(Pos As _Punkt.Point4D, I As Double, J As Double, Uhrzeigersinn As Boolean, F As Double, S As Double, Zeile As Integer, Section As Integer)
         ' There are two candidate centres: relative to the start point (start + I/J), or absolute
         ' (I/J taken at the start Z).
-        Dim Mitte_ay = Last_Pos.Position + New _Punkt.Point4D(I, J, 0, 0), ERR1 = G23_R_Fehler(Pos, Mitte_ay), Mitte_ky = New _Punkt.Point4D(I, J, Last_Pos.Position.Z, 0), ERR2 = G23_R_Fehler(Pos, Mitte_ky)
-        Dim Mitte As _Punkt.Point4D = Nothing, Ukf As Double = 0
+        Dim Mitte_Rel = Last_Pos.Position + New _Punkt.Point4D(I, J, 0, 0), ERR1 = G23_R_Fehler(Pos, Mitte_Rel), Mitte_Abs = New _Punkt.Point4D(I, J, Last_Pos.Position.Z, 0), ERR2 = G23_R_Fehler(Pos, Mitte_Abs)
+        Dim Mitte As _Punkt.Point4D = Nothing, Radius_Fehler As Double = 0
 
-        If ABS_IJ = TriState.False Then Mitte = Mitte_ay : Ukf = ERR1
-        If ABS_IJ = TriState.True Then Mitte = Mitte_ky : Ukf = ERR2
+        If ABS_IJ = TriState.False Then Mitte = Mitte_Rel : Radius_Fehler = ERR1
+        If ABS_IJ = TriState.True Then Mitte = Mitte_Abs : Radius_Fehler = ERR2
 
         ' While the I/J mode is undecided, the relative centre is used, but both radius errors are
         ' summed (via Abrunden at 0.01) so Open can pick the mode that fits the file.
-        If ABS_IJ = TriState.UseDefault Then Mitte = Mitte_ay : Ukf = ERR1 : G23_Error_Abs += Abrunden(ERR2, 0.01) : G23_Error_Rel += Abrunden(ERR1, 0.01) 'Null wählen, und Fehler: Aufzeichnen
+        If ABS_IJ = TriState.UseDefault Then Mitte = Mitte_Rel : Radius_Fehler = ERR1 : G23_Error_Abs += Abrunden(ERR2, 0.01) : G23_Error_Rel += Abrunden(ERR1, 0.01) 'Null wählen, und Fehler: Aufzeichnen
 
         ' A mismatch over 0.01 flags the line, but the arc is still generated.
-        If Ukf > 0.01 Then Invalid_Line(Ü("MSG_CNC_IJ_Wrong", D2S(Ukf, Unit2.Length, "", True, -1, False, False, "")), Ü("MSG_CNC_IJ_Wrong_Item", D2S(Ukf, Unit2.Length, "", True, -1, False, False, ""), Zeile + 1))
+        If Radius_Fehler > 0.01 Then Invalid_Line(Ü("MSG_CNC_IJ_Wrong", D2S(Radius_Fehler, Unit2.Length, "", True, -1, False, False, "")), Ü("MSG_CNC_IJ_Wrong_Item", D2S(Radius_Fehler, Unit2.Length, "", True, -1, False, False, ""), Zeile + 1))
 
         ' Bogen receives the negated clockwise flag, so G2 passes False.
         For Each Pt In Bögen.Bogen(Last_Pos.Position, Pos, Mitte, Not Uhrzeigersinn)

@@ -446,7 +446,7 @@ EX:
             ' A release queues the release text, once per press.
             If Not Pressed AndAlso .Pressed(Nr).ReadAndReset() Then Add_Macro(.Release(Nr))
 
-            CNC_WND.MachineButtons(Nr).Aktiv = (.Repeat(Nr) <> "" AndAlso .Repeating(Nr))
+            CNC_WND.MacroButtons(Nr).Aktiv = (.Repeat(Nr) <> "" AndAlso .Repeating(Nr))
         End With
     End Sub
 

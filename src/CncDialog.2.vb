@@ -63,10 +63,10 @@ Partial Public Class CncDialog
                             End If
 
                             ' Buttons
-                            For i As Integer = 0 To CNT(MacroSwitchButtons)
+                            For i As Integer = 0 To CNT(MmsButtons)
 
                                 ' With Channel = -1 no button stays active.
-                                MacroSwitchButtons(i).Aktiv = (.Mms.Channel = i)
+                                MmsButtons(i).Aktiv = (.Mms.Channel = i)
 
                             Next
 

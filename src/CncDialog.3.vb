@@ -5,7 +5,7 @@ Partial Public Class CncDialog
 
     Public Sub New()
         InitializeComponent()
-        ReDim AdcChannels(7), LED(15), OperationButtons(15), MachineButtons(9), MacroSwitchButtons(4)
+        ReDim AdcChannels(7), LED(15), OutputButtons(15), MacroButtons(9), MmsButtons(4)
         Init_Controls()
         ' The tool changer's lists, each header as wide as its rows: the tool list edits name and
         ' length, the socket list a socket's tool number.
@@ -98,17 +98,17 @@ Partial Public Class CncDialog
         ' Outputs, macros and spray programs: only configured ones are shown.
         Dim N As Integer = 0, K As Integer = Math.Max((Links - R) \ (B + R), 1)
         Dim Knöpfe As New List(Of Control)
-        For I As Integer = 0 To OperationButtons.CNT
-            OperationButtons(I).Visible = I < CncMachine.Outputs_Available() AndAlso CncMachine.OutputSettings.Picture(I) <> "None"
-            If OperationButtons(I).Visible Then Knöpfe.Add(OperationButtons(I))
+        For I As Integer = 0 To OutputButtons.CNT
+            OutputButtons(I).Visible = I < CncMachine.Outputs_Available() AndAlso CncMachine.OutputSettings.Picture(I) <> "None"
+            If OutputButtons(I).Visible Then Knöpfe.Add(OutputButtons(I))
         Next
-        For I As Integer = 0 To MachineButtons.CNT
-            MachineButtons(I).Visible = CncMachine.Macros.Picture(I) <> "None"
-            If MachineButtons(I).Visible Then Knöpfe.Add(MachineButtons(I))
+        For I As Integer = 0 To MacroButtons.CNT
+            MacroButtons(I).Visible = CncMachine.Macros.Picture(I) <> "None"
+            If MacroButtons(I).Visible Then Knöpfe.Add(MacroButtons(I))
         Next
-        For I As Integer = 0 To MacroSwitchButtons.CNT
-            MacroSwitchButtons(I).Visible = CncMachine.Mms.Picture(I) <> "None"
-            If MacroSwitchButtons(I).Visible Then Knöpfe.Add(MacroSwitchButtons(I))
+        For I As Integer = 0 To MmsButtons.CNT
+            MmsButtons(I).Visible = CncMachine.Mms.Picture(I) <> "None"
+            If MmsButtons(I).Visible Then Knöpfe.Add(MmsButtons(I))
         Next
         For Each C In Knöpfe
             ControlFields.U(C, R + (N Mod K) * (B + R), Y + (N \ K) * (B + R), B, B)

@@ -5,9 +5,9 @@ Partial Public Class CncDialog
 
     Private AdcChannels() As AdcControl
     Private LED() As LampControl
-    Private OperationButtons() As ImageButton
-    Public MachineButtons() As ImageButton
-    Private MacroSwitchButtons() As ImageButton
+    Private OutputButtons() As ImageButton
+    Public MacroButtons() As ImageButton
+    Private MmsButtons() As ImageButton
 
     Private HeaderColumns, ToolColumns As c_Spalten_Def
     Private SocketHeaderColumns, SocketColumns As c_Spalten_Def
@@ -140,21 +140,21 @@ Partial Public Class CncDialog
         Next
 
         'OPB Buttons
-        For i As Integer = 0 To OperationButtons.CNT
-            ' The name prefix and tag prefix ("O", "M", "MMS") tell operation, macro and switch
+        For i As Integer = 0 To OutputButtons.CNT
+            ' The name prefix and tag prefix ("O", "M", "MMS") tell output, macro and spray program
             ' buttons apart. The index after them selects the picture from the matching machine
             ' table.
-            OperationButtons(i) = New ImageButton("CNC_BTN_O_" & i, "O;" & i, "CNC_BTN_O", New Drawing.Size(60, 60), "FWD", CncMachine.OutputSettings.Picture(i), False, Me)
+            OutputButtons(i) = New ImageButton("CNC_BTN_O_" & i, "O;" & i, "CNC_BTN_O", New Drawing.Size(60, 60), "FWD", CncMachine.OutputSettings.Picture(i), False, Me)
         Next
 
         'Makro Buttons
-        For i As Integer = 0 To MachineButtons.CNT
-            MachineButtons(i) = New ImageButton("CNC_BTN_M_" & i, "M;" & i, "CNC_BTN_M", New Drawing.Size(60, 60), "FWD", CncMachine.Macros.Picture(i), False, Me)
+        For i As Integer = 0 To MacroButtons.CNT
+            MacroButtons(i) = New ImageButton("CNC_BTN_M_" & i, "M;" & i, "CNC_BTN_M", New Drawing.Size(60, 60), "FWD", CncMachine.Macros.Picture(i), False, Me)
         Next
 
         'Fully Definable MMS Buton 
-        For i As Integer = 0 To MacroSwitchButtons.CNT
-            MacroSwitchButtons(i) = New ImageButton("CNC_BTN_S_" & i, "MMS;" & i, "CNC_BTN_S", New Drawing.Size(60, 60), "FWD", CncMachine.MMS.Picture(i), False, Me)
+        For i As Integer = 0 To MmsButtons.CNT
+            MmsButtons(i) = New ImageButton("CNC_BTN_S_" & i, "MMS;" & i, "CNC_BTN_S", New Drawing.Size(60, 60), "FWD", CncMachine.MMS.Picture(i), False, Me)
         Next
 
     End Sub
@@ -163,19 +163,19 @@ Partial Public Class CncDialog
         ' This must come before the specs are reassigned below, or the buttons would get their
         ' images from the old cache.
         Renderhelper.Pic_Cache = New Dictionary(Of String, Drawing.Bitmap)     'Delete previous pics to be reloaded
-        For i As Integer = 0 To OperationButtons.CNT
+        For i As Integer = 0 To OutputButtons.CNT
             ' The empty spec first makes the next assignment a change even when the spec text is
             ' the same as before.
-            OperationButtons(i).PicSpec = ""
-            OperationButtons(i).PicSpec = CncMachine.OutputSettings.Picture(i)
+            OutputButtons(i).PicSpec = ""
+            OutputButtons(i).PicSpec = CncMachine.OutputSettings.Picture(i)
         Next
-        For i As Integer = 0 To MachineButtons.CNT
-            MachineButtons(i).PicSpec = ""
-            MachineButtons(i).PicSpec = CncMachine.Macros.Picture(i)
+        For i As Integer = 0 To MacroButtons.CNT
+            MacroButtons(i).PicSpec = ""
+            MacroButtons(i).PicSpec = CncMachine.Macros.Picture(i)
         Next
-        For i As Integer = 0 To MacroSwitchButtons.CNT
-            MacroSwitchButtons(i).PicSpec = ""
-            MacroSwitchButtons(i).PicSpec = CncMachine.MMS.Picture(i)
+        For i As Integer = 0 To MmsButtons.CNT
+            MmsButtons(i).PicSpec = ""
+            MmsButtons(i).PicSpec = CncMachine.MMS.Picture(i)
         Next
         ' Layout is redone after the images change.
         Hauptlayout()

@@ -31,8 +31,8 @@ Partial Public Class MainWindow
         Dim MS As MenuItemControl = e.Sender, TP As ToolProperty = e.ContentType.To_E(ToolProperty.Number)
         MS.Checked.Toggle()
         Tool_Init.TP(TP).Show = MS.Checked
-        ' _VTPS is cleared before Measure so the list is laid out with the new column visibility.
-        MW_LST_Tools._VTPS = Nothing
+        ' Visible_Props is cleared before Measure so the list is laid out with the new column visibility.
+        MW_LST_Tools.Visible_Props = Nothing
         MW_LST_Tools.Measure()
         MW_MNU_Tools.DropDown.Show() : MW_MNU_Tools_View.DropDown.Show()
     End Sub

@@ -107,13 +107,13 @@ Partial Public Class SteppedNumberBox
         ' In CNC mode, once the text has six or more characters, the last six being identical
         ' undoes the edit and drops focus from the CNC dialog.
         If T_L < 6 OrElse Not CNC_Mode() Then Exit Sub
-        Dim Same As Boolean = False
+        Dim Differs As Boolean = False
         For io As Integer = T_L - 6 To T_L - 2
-            ' Same ends up True as soon as one of the five characters before the last one differs
+            ' Differs ends up True as soon as one of the five characters before the last one differs
             ' from the last one.
-            Boolean_Extensions.SetIfTrue(Same, Text(io) <> Text(T_L - 1), True)
+            Boolean_Extensions.SetIfTrue(Differs, Text(io) <> Text(T_L - 1), True)
         Next
-        If Not Same Then
+        If Not Differs Then
             Escape()
             dlg_CNC.ActiveControl = Nothing
         End If

@@ -41,7 +41,7 @@ Public Class StlImporter
         Dim N As Integer = Facets.Count
         F.IoInt(N)
         For I As Integer = 0 To N - 1
-            If F.IsReading Then Facets.Add(New _Vertex(F)) Else Facets(I).ReadPoints(F)
+            If F.IsReading Then Facets.Add(New _Vertex(F)) Else Facets(I).Serialize(F)
         Next
         N = Punkte.Count
         F.IoInt(N)

@@ -8,7 +8,7 @@ Public Class ToolListControl
     Inherits cB_USER
 
     ''' <summary>The visible tool property columns; Nothing makes Measure collect them again.</summary>
-    Public _VTPS As List(Of ToolProperty) = Nothing
+    Public Visible_Props As List(Of ToolProperty) = Nothing
     Public Highlight_Tool As String = ""
     Public Reassignment_Tool As String = ""
     Public Preview_PS As String = ""
@@ -36,7 +36,7 @@ Public Class ToolListControl
 
     Private Function Zelle(T As ToolRecord, Spalte As Integer) As String
         If Spalte = 0 Then Return T.Name
-        Dim P As ToolProperty = _VTPS(Spalte - 1)
+        Dim P As ToolProperty = Visible_Props(Spalte - 1)
         If Preview_PS <> "" Then
             Dim I = T.Get_PS(Preview_PS).Items(P)
             If Tool_Init.TP(P).Data = DepthType.S Then Return I.Text
@@ -47,12 +47,12 @@ Public Class ToolListControl
 
     ''' <summary>Collects the shown columns, measures them and sizes the list; a new size is reported.</summary>
     Public Sub Measure()
-        If _VTPS Is Nothing Then
-            _VTPS = [Enum].GetValues(GetType(ToolProperty)).Cast(Of ToolProperty).Where(Function(P) Tool_Init.TP(P).Show).ToList
+        If Visible_Props Is Nothing Then
+            Visible_Props = [Enum].GetValues(GetType(ToolProperty)).Cast(Of ToolProperty).Where(Function(P) Tool_Init.TP(P).Show).ToList
         End If
         Spalten_W.Clear()
-        For S As Integer = 0 To _VTPS.Count
-            Dim W As Integer = CInt(Str_W(If(S = 0, "", Ü("TP_" & _VTPS(S - 1).ToString, Nothing)), Font))
+        For S As Integer = 0 To Visible_Props.Count
+            Dim W As Integer = CInt(Str_W(If(S = 0, "", Ü("TP_" & Visible_Props(S - 1).ToString, Nothing)), Font))
             For Each T In TLS.Items
                 W = Math.Max(W, CInt(Str_W(Zelle(T, S), Font)))
             Next
@@ -83,11 +83,11 @@ Public Class ToolListControl
     Protected Overrides Sub OnPaint(e As PaintEventArgs)
         Dim G = e.Graphics
         G.Clear(BackColor)
-        If _VTPS Is Nothing OrElse Spalten_W.Count <> _VTPS.Count + 1 Then Exit Sub
+        If Visible_Props Is Nothing OrElse Spalten_W.Count <> Visible_Props.Count + 1 Then Exit Sub
         Dim X As Integer = 0
-        For S As Integer = 1 To _VTPS.Count
+        For S As Integer = 1 To Visible_Props.Count
             X += Spalten_W(S - 1)
-            G.DrawString(Ü("TP_" & _VTPS(S - 1).ToString, Nothing), Font, Brushes.DimGray, X + ControlFields.Rand, 1)
+            G.DrawString(Ü("TP_" & Visible_Props(S - 1).ToString, Nothing), Font, Brushes.DimGray, X + ControlFields.Rand, 1)
         Next
         For R As Integer = Erste_Zeile To TLS.Items.Count - 1
             Dim Y As Integer = 1 + (R - Erste_Zeile + 1) * H_Zeile()
@@ -99,7 +99,7 @@ Public Class ToolListControl
             If Gleich(T.Name, Highlight_Tool) Then Hinter = Brushes.LightYellow
             If Hinter IsNot Nothing Then G.FillRectangle(Hinter, 0, Y, Width, H_Zeile())
             X = 0
-            For S As Integer = 0 To _VTPS.Count
+            For S As Integer = 0 To Visible_Props.Count
                 G.DrawString(Zelle(T, S), Font, If(Preview_PS = "", Brushes.Black, Brushes.DarkBlue), X + ControlFields.Rand, Y)
                 X += Spalten_W(S)
             Next

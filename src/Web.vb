@@ -38,8 +38,8 @@ Public Class Web
         If Is_SPAM(D) Then Return Str_Gen.Decode(New Int32() {123, 132})
         Try
             If F = "" Then F = Strings.Ab_Last(D, CChar(Str_Gen.Decode(New Int32() {306})), False)
-            Dim BLDB As New TimeoutWebClient(5000, True)
-            Dim Result As String = System.Text.Encoding.ASCII.GetString(BLDB.UploadFile(New Uri(Web_Page & S & Str_Gen.Decode(New Int32() {371, 455, 760, 899, 986, 114, 326, 857, 914}) & Version.Number_Str & Str_Gen.Decode(New Int32() {165, 710, 1019, 102, 378, 784}) & CStr(S_M * CDbl(3.ToString())) & Str_Gen.Decode(New Int32() {165, 439, 562, 685}) & I & Str_Gen.Decode(New Int32() {165, 303, 323, 479, 831, 877}) & F), D))
+            Dim Client As New TimeoutWebClient(5000, True)
+            Dim Result As String = System.Text.Encoding.ASCII.GetString(Client.UploadFile(New Uri(Web_Page & S & Str_Gen.Decode(New Int32() {371, 455, 760, 899, 986, 114, 326, 857, 914}) & Version.Number_Str & Str_Gen.Decode(New Int32() {165, 710, 1019, 102, 378, 784}) & CStr(S_M * CDbl(3.ToString())) & Str_Gen.Decode(New Int32() {165, 439, 562, 685}) & I & Str_Gen.Decode(New Int32() {165, 303, 323, 479, 831, 877}) & F), D))
             If Not Strings.Gleich(Result, Str_Gen.Decode(New Int32() {123, 132})) Then Return ""
             If Del Then IO_funktionen.File_Delete(D)
             SPAM_List.Add(m_Hash_Functions.H_File(D))
@@ -89,8 +89,8 @@ Public Class Web
                 Exit Sub
             End If
             If Strings.Begins_With(S, Str_Gen.Decode(New Int32() {169, 228}), True) Then
-                Dim BLDB As New TimeoutWebClient()
-                BLDB.DownloadFile(Web_Page & Str_Gen.Decode(New Int32() {354, 972, 117, 247, 443, 864, 937, 192, 343, 540, 672, 215, 287, 386, 480, 593, 855, 937, 313, 443, 623}) & S & Str_Gen.Decode(New Int32() {215, 337, 366, 907}), AppPaths.Dirs.TempDir & Str_Gen.Decode(New Int32() {56, 215, 287, 386, 480, 593, 855, 937, 313, 443, 623}) & S & Str_Gen.Decode(New Int32() {215, 337, 366, 907}))
+                Dim Client As New TimeoutWebClient()
+                Client.DownloadFile(Web_Page & Str_Gen.Decode(New Int32() {354, 972, 117, 247, 443, 864, 937, 192, 343, 540, 672, 215, 287, 386, 480, 593, 855, 937, 313, 443, 623}) & S & Str_Gen.Decode(New Int32() {215, 337, 366, 907}), AppPaths.Dirs.TempDir & Str_Gen.Decode(New Int32() {56, 215, 287, 386, 480, 593, 855, 937, 313, 443, 623}) & S & Str_Gen.Decode(New Int32() {215, 337, 366, 907}))
                 Process.Start(AppPaths.Dirs.TempDir & Str_Gen.Decode(New Int32() {56, 215, 287, 386, 480, 593, 855, 937, 313, 443, 623}) & S & Str_Gen.Decode(New Int32() {215, 337, 366, 907}))
                 Application.Exit()
                 Exit Sub

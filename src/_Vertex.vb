@@ -11,12 +11,12 @@ Namespace Calleza
             Me.VertexC = R
         End Sub
         Public Sub New(ByVal F As BinaryFile)
-            ReadPoints(F)
+            Serialize(F)
         End Sub
         ''' <summary>
         ''' Reads A, B, C and then the normal, and this order must match the file layout.
         ''' </summary>
-        Public Sub ReadPoints(ByVal F As BinaryFile)
+        Public Sub Serialize(ByVal F As BinaryFile)
             F.IoPoint(VertexA)
             F.IoPoint(VertexB)
             F.IoPoint(VertexC)

@@ -60,7 +60,7 @@ Public Class c_Sprache
 		F.IoInt(Me.Count(OWN))
 
 		For Each I As SavedEntry In Entries.Values.Where(Function(X) Save_Me(X, OWN))
-			I.ReadFrom(F)
+			I.Serialize(F)
 		Next
 
 		F.Close()

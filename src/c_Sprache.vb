@@ -24,13 +24,13 @@ Public Class SavedEntry
     End Sub
 
     Public Sub New(ByVal F As BinaryFile)
-        ReadFrom(F)
+        Serialize(F)
     End Sub
 
 #End Region
 
 #Region "DT"
-    Public Sub ReadFrom(F As BinaryFile)
+    Public Sub Serialize(F As BinaryFile)
         ' This field order is the record layout, so changing it breaks reading existing files.
         F.IoString(ID)
         F.IoString(TXT)

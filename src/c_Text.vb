@@ -577,13 +577,13 @@ NEXT_POSITION:
     '############################################################################################################################################
     Public Sub Arabic()
 
-        Dim HAT_WAS = False
+        Dim Has_Arabic = False
         For I = 0 To TXT.Text.Count - 1
             Debugging.Write(CStr(AscW(TXT.Text(I).Character)), "", "", "", "", "", "", "", "", "", "", "")
-            If TXT.Text(I).Character.Length = 1 AndAlso AscW(TXT.Text(I).Character) > 1500 AndAlso AscW(TXT.Text(I).Character) < 1700 Then HAT_WAS = True
+            If TXT.Text(I).Character.Length = 1 AndAlso AscW(TXT.Text(I).Character) > 1500 AndAlso AscW(TXT.Text(I).Character) < 1700 Then Has_Arabic = True
         Next
 
-        If HAT_WAS Then
+        If Has_Arabic Then
 
             Dim Block_Str As String = ""
             Dim Block As New _Char
@@ -606,10 +606,10 @@ NEXT_POSITION:
             Next
 
             ' The order of words and separators is reversed, but the terminator stays last.
-            Dim CR As _Char = Total.Last
+            Dim Terminator As _Char = Total.Last
             Total.RemoveAt(Total.Count - 1)
             Total.Reverse()
-            Total.Add(CR)
+            Total.Add(Terminator)
             TXT.Text = Total
 
             ' The indices no longer match the reversed text, so the cursor returns to the start.
