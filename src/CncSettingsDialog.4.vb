@@ -49,7 +49,7 @@ Partial Public Class CncSettingsDialog
         CAM_Setup_Changed = True
 
         'Steuerung
-        For HW As Hardware = Hardware.Caption_Hardware To CType(13, Hardware)
+        For HW As Hardware = Hardware.Caption_Hardware To Hardware.Ramps
             Dim Info As New c_HW_Info(HW)
             ' Caption entries carry a Hardware.None info, blue text and no indent; real
             ' controllers are indented by 20.

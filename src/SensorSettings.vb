@@ -50,9 +50,9 @@ Public Class SensorSettings
     End Function
     Public Function V_Ref(ByVal I As Integer) As Byte
         Select Case ResolveType(I)
-            Case RegisterIndex.Current2 : Return 129
-            Case RegisterIndex.Voltage : Return 130
-            Case Else : Return 133
+            Case RegisterIndex.Current2 : Return VREF.V2048
+            Case RegisterIndex.Voltage : Return VREF.V4096
+            Case Else : Return VREF.VCC
         End Select
     End Function
     ''' <summary>
@@ -61,7 +61,7 @@ Public Class SensorSettings
     ''' </summary>
     Public Function ReadRawVoltage(ByVal I As Integer) As Double
         Dim T As Double
-        Select Case CInt(ResolveType(I))
+        Select Case ResolveType(I)
             ' Ratio form with 65535 as full scale. With ADC_CAL 1000 and a reading of 32767.5, the
             ' result is 1000 / 0.5 − 1000 = 1000. The denominator reaches zero at a reading of
             ' 65535.

@@ -53,9 +53,8 @@ Public Class Transform
         Reset()
 
         If Any_Selected() Then
-            ' 0 and 1 convert to False and True for the Boolean parameter.
-            Bereich = Get_Sel_Area(0)
-            Scale_Bereich = Get_Sel_Area(1)
+            Bereich = Get_Sel_Area(False)
+            Scale_Bereich = Get_Sel_Area(True)
 
             Dim Selected = OBJ.SEL_Item
             If Not Selected Is Nothing AndAlso _Punkt.IsDefined(Selected.P_Ref) Then

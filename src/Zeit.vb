@@ -2,9 +2,9 @@ Namespace Calleza
 Module Zeit
 	'TimeDebugging
 	Private Const Max_Watch_Count As Integer = 10
-	Private Watches(10) As Stopwatch
-	Private Watch_Tick_Sums(10) As Double
-	Private Watch_Tick_Count(10) As Integer
+	Private Watches(Max_Watch_Count) As Stopwatch
+	Private Watch_Tick_Sums(Max_Watch_Count) As Double
+	Private Watch_Tick_Count(Max_Watch_Count) As Integer
 	Private Discard_Time_Measurements As Integer = 0
 	''' <summary>
 	''' Returns the print interval for a measurement count. Counts up to 10 print every time. A

@@ -282,7 +282,7 @@ Public Class c_Tools
                     ' row.
                     Master_Columns.Add(To_E(Cell, ToolProperty.None))
                     ' Paramset and Image are valid headers even though they are not properties.
-                    If Master_Columns.Last = 0 AndAlso ContainsNone(Cell, "Paramset", "Image") Then Error_Message &= "[-]Ungültige Eigenschaft: " & Cell & "...[]" & vbCrLf
+                    If Master_Columns.Last = ToolProperty.None AndAlso ContainsNone(Cell, "Paramset", "Image") Then Error_Message &= "[-]Ungültige Eigenschaft: " & Cell & "...[]" & vbCrLf
                 Next
                 If Master_Columns.Count < 1 Then
                     Error_Message &= "[-]1. Zeile enthält keine Eigenschaftsdefinition...[]" & vbCrLf
@@ -330,7 +330,7 @@ Public Class c_Tools
                             End If
                         End If
                     Else
-                        If Col < Master_Columns.Count AndAlso Master_Columns(Col) <> 0 Then
+                        If Col < Master_Columns.Count AndAlso Master_Columns(Col) <> ToolProperty.None Then
                             If Cell <> "" Then
                                 ' Base properties may only be set in the default set. Such cells
                                 ' are reported and skipped.
@@ -559,7 +559,7 @@ Error_:
     End Sub
     Private Sub Check_Neuberechnung(ByVal E As ToolProperty)
         Select Case E
-            Case ToolProperty.Diameter, 10, 11, ToolProperty.T_Stepover, ToolProperty.T_Width
+            Case ToolProperty.Diameter, ToolProperty.Tip_Dia, ToolProperty.Offset, ToolProperty.T_Stepover, ToolProperty.T_Width
                 OBJ.Neuberechnen(True, True, True, False, False, Tool)
             Case ToolProperty.Stepover
                 OBJ.Neuberechnen(False, False, True, False, False, Tool)

@@ -176,7 +176,7 @@ Module m_Tastatur
             While KEY_P(Keys.NumLock) : DoEvents_Sleep(10) : End While
             ' Key down, then key up; if this throws, the check is switched off for the rest of the
             ' run.
-            Try : NativeMethods.keybd_event(144, 20, 1, 0) : NativeMethods.keybd_event(144, 20, 3, 0)
+            Try : NativeMethods.keybd_event(Keys.NumLock, 20, 1, 0) : NativeMethods.keybd_event(Keys.NumLock, 20, 3, 0)
             Catch ex As Exception : _Numlock_Check = False : End Try
             ' Reading the key consumes the press left by the simulated event.
             DoEvents_Sleep(10) : Dim R As Boolean = KEY_P(Keys.NumLock)

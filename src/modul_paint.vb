@@ -321,7 +321,7 @@ Module modul_paint
 
   Public Sub Paint_Tempkontur(G As Graphics)
     ' Draws TK.Count - 1 segments. Nothing is drawn without an operation mode.
-    If TK.Count = 0 OrElse OM = Nothing Then Exit Sub
+    If TK.Count = 0 OrElse OM = OperationMode.None Then Exit Sub
     For I As Integer = 0 To TK.Count - 2
       Draw_L(G, TK.Line_Old(I), Pen_Thick_Red, True)
     Next
@@ -330,7 +330,7 @@ Module modul_paint
       Fill_K(G, TK.Last, 8, Brushes.CornflowerBlue)
     End If
     ' In manual mode a dotted rubber band runs from the last point to the current point.
-    If OM = OperationMode.Manual AndAlso Not PS.Zwischenschritt AndAlso PS.Modus <> Nothing Then
+    If OM = OperationMode.Manual AndAlso Not PS.Zwischenschritt AndAlso PS.Modus <> SnapMode.None Then
       Draw_L(G, TK.Last, PS.SnapPoint, Pen_Thick_Dotted_Blau, False)
     End If
   End Sub
@@ -347,9 +347,8 @@ Module modul_paint
   Private BMP_Marker As Bitmap = Nothing
 
   Public Sub Paint_Wegmessung(G As Graphics)
-    ' The dimension box is drawn only while PM holds its default value. Both dimension lines sit
-    ' 50 px off the box.
-    If Measure_Area IsNot Nothing AndAlso PM = Nothing Then 'Line up Rectangle
+    ' The dimension box is drawn only in DXF mode. Both dimension lines sit 50 px off the box.
+    If Measure_Area IsNot Nothing AndAlso PM = ProcessingMode.DXF Then 'Line up Rectangle
       With Measure_Area
         Dim C As Integer = 50
         Dim P As New Pen(Color_Blau, 3)
