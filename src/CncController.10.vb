@@ -350,7 +350,7 @@ Partial Public Class CncController
 
                             Select Case G
                                 Case 0, 1
-                                    Add_NC_Line(New NcCommand(Ablage3d, CDbl(If(G = 0, Double.MaxValue, Old_F)), Last_Speed, J_Index, Interpreterbedarf, Last_Empty, User_Interrupt, Additional_Delay, G = 0))
+                                    Add_NC_Line(New NcCommand(Ablage3d, If(G = 0, Double.MaxValue, Old_F), Last_Speed, J_Index, Interpreterbedarf, Last_Empty, User_Interrupt, Additional_Delay, G = 0))
 
                                 Case 2, 3
                                     ArcMove(Ablage3d, X, Y, G = 2, Old_F, Last_Speed, J_Index, Last_Empty)

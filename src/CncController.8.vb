@@ -315,7 +315,7 @@ Prog_End:
                 Dim ItemCount As Integer = ItemIndexEnd - ItemIndex
                 If ItemCount > 1 Then
                     For I As Integer = ItemIndex To ItemIndexEnd - 1
-                        Buffer(I).Restzeit -= CDbl(I - ItemIndex) / CDbl(ItemCount) * Zeit
+                        Buffer(I).Restzeit -= (I - ItemIndex) / ItemCount * Zeit
                     Next
                 End If
 

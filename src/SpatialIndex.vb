@@ -139,7 +139,7 @@ Namespace Calleza
             Dim A As Double
             ' Cell IDs run from 0 to Cell_CNT - 1, and one segment can sit in several cells, so
             ' both bit sets stop repeated work.
-            Dim Cell_Done As New System.Collections.BitArray(CInt(Me.Cell_CNT))
+            Dim Cell_Done As New System.Collections.BitArray(Me.Cell_CNT)
             Dim Item_Done As New System.Collections.BitArray(Me.CNT)
             Dim L As List(Of IndexCell) = Get_Cells(B)
             For Each C As IndexCell In L

@@ -112,9 +112,9 @@ Public Class c_DXF_Matrix
         Return R
     End Function
     Public Function Nearest_Line(P As _Punkt.Point4D, Ignore_Used As Boolean) As _Linie.Segment2
-        Dim I As Object = Nearest_Index(P, Ignore_Used)
+        Dim I As Integer = Nearest_Index(P, Ignore_Used)
         If I = -1 Then Return Nothing
-        Return DXF.Lines(CInt(I))
+        Return DXF.Lines(I)
     End Function
     Public Function Punkt_auf_Line(P As _Punkt.Point4D) As Boolean
         Return Nearest_Line(P, Nothing).P_auf_L(P, 0.000001)
@@ -356,8 +356,7 @@ Public Class c_DXF_Matrix
         If K.L_Line.P_auf_L(Ziel, 0.000001) Then
             ' Snaps the last point of K onto Ziel; K itself is changed, and the copy is returned.
             K.Points(K.Count - 1) = Ziel
-            Dim T = K.Copy(False, False)
-            Return T
+            Return K.Copy(False, False)
         End If
         Return Nothing
     End Function

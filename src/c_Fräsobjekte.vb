@@ -636,8 +636,7 @@ Public Class c_Fräsobjekte
     Public Sub Snapshot(F As BinaryFile)
         F.IoInt(Items.Count)
         For Each I In Items
-            Dim K = I.Snapshot()
-            F.IoString(K)
+            F.IoString(I.Snapshot())
         Next
     End Sub
 
@@ -646,8 +645,7 @@ Public Class c_Fräsobjekte
         Dim Count = F.ReadInt
         Dim L As New List(Of MachiningItem)
         For I = 0 To Count - 1
-            Dim K = F.ReadString
-            Dim C As New BinaryFile(AppPaths.Dirs.Snapshot_Dir & K, True, False, False, True, False)
+            Dim C As New BinaryFile(AppPaths.Dirs.Snapshot_Dir & F.ReadString, True, False, False, True, False)
             L.Add(New MachiningItem(C, False, True))
             C.Close()
         Next

@@ -36,11 +36,7 @@ Public Class c_Spline
             Kontrollpunkte(I) *= Gewichte(I)
             Kontrollpunkte(I).Z = Gewichte(I)
         Next
-        Dim K As Contour2
-        Select Case True
-            Case Else
-                K = BuildCurveSegments()
-        End Select
+        Dim K As Contour2 = BuildCurveSegments()
         For I As Integer = 0 To K.Count - 2
             DXF.Add_Line(K.Line_Old(I), l_B, True, -1)
         Next

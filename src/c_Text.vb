@@ -342,7 +342,7 @@ Public Class c_Text
         ' The last entry is always the Chr(0) terminator; it is removed and rebuilt so it takes
         ' the size of the character now before it, where a cursor at the end reads its format.
         If Text.Count > 0 Then Text.RemoveAt(Text.Count - 1)
-        Dim S_Size As Object = Size
+        Dim S_Size As Double = Size
         If Text.Count > 0 Then S_Size = Text.Last.Size
         Text.Add(New _Char("" & Chr(0), New _Font(FontName, IsBold, IsItalic, False), S_Size))
 

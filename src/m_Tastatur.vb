@@ -153,7 +153,7 @@ Module m_Tastatur
         ' Keys from the previous call keep their order and new keys are appended, so the combo
         ' follows press order.
         For Each Z As String In Split_Str(_Get_Hotkey_E, "+", False, False, False)
-            AddIfTrue(H1, CBool(("+" & H0).Enthält("+" & Z & "+")), Z, "+")
+            AddIfTrue(H1, ("+" & H0).Enthält("+" & Z & "+"), Z, "+")
         Next Z
         For Each Z As String In Split_Str(H0, "+", False, False, False)
             AddIfTrue(H1, Not ("+" & H1 & "+").Contains("+" & Z & "+"), Z, "+")
