@@ -121,7 +121,7 @@ Partial Public Class CncController
 
     'VERBINDUNG UND ID
     Public Sub Controller_Reset()
-        USB.Send(0)
+        USB.Send(CByte(CMD.Reset))
         DoEvents_Sleep(5)
     End Sub
     ''' <summary>
@@ -178,7 +178,7 @@ Partial Public Class CncController
                             ' failing.
                             If Not Clear_Errors(False, True, False) Then Command = ControlMessage.Frei : Return False
                         End If
-                        USB.Send(4)
+                        USB.Send(CByte(CMD.Cleanup))
                         If IsNotInArray(M, ControlMessage.Statustimer, ControlMessage.Handrad) Then CNC_MSG_CLR("", ResetState.Lock)
                         m_Tastatur.KEY_P(Keys.Escape, True, False)
                         m_Tastatur.EscapePressed = False

@@ -257,14 +257,14 @@ Partial Public Class CncController
                     ' byte; the last byte is 1 for on and 0 for off, and every value is 0 when
                     ' off.
                     If FW_Version >= 12000 Then
-                        USB.Send(New Byte() {17, CByte(SelectInt(An, DAC.B08, 0)), CByte(SelectInt(An, DAC.B16, 0)), CByte(SelectInt(An, PWM.B16, 0)), CByte(SelectInt(An, 1, 0))})
+                        USB.Send(New Byte() {CMD.Spindleconfig, CByte(SelectInt(An, DAC.B08, 0)), CByte(SelectInt(An, DAC.B16, 0)), CByte(SelectInt(An, PWM.B16, 0)), CByte(SelectInt(An, 1, 0))})
                     Else
-                        USB.Send(New Byte() {17, CByte(SelectInt(An, PWM.B08, 0)), CByte(SelectInt(An, PWM.B16, 0)), CByte(SelectInt(An, 1, 0))})
+                        USB.Send(New Byte() {CMD.Spindleconfig, CByte(SelectInt(An, PWM.B08, 0)), CByte(SelectInt(An, PWM.B16, 0)), CByte(SelectInt(An, 1, 0))})
                     End If
                 End If
 
                 ' Boards other than DB64 receive only the PWM high byte.
-                If Firmware.DB64 = False Then USB.Send(New Byte() {17, CByte(SelectInt(An, PWM.B16, 0)), CByte(SelectInt(An, 1, 0))})
+                If Firmware.DB64 = False Then USB.Send(New Byte() {CMD.Spindleconfig, CByte(SelectInt(An, PWM.B16, 0)), CByte(SelectInt(An, 1, 0))})
 
                 'Debounce
                 If ALT AndAlso An = False Then SPINDLE_OFF_TIME = Now 'Lockzeit setzen
@@ -300,12 +300,12 @@ Partial Public Class CncController
 
         If Firmware.DB64 Then
             If FW_Version >= 12000 Then
-                USB.Send(New Byte() {17, DAC.B08, DAC.B16, PWM.B16, 1})
+                USB.Send(New Byte() {CMD.Spindleconfig, DAC.B08, DAC.B16, PWM.B16, 1})
             Else
-                USB.Send(New Byte() {17, PWM.B08, PWM.B16, 1})
+                USB.Send(New Byte() {CMD.Spindleconfig, PWM.B08, PWM.B16, 1})
             End If
         End If
-        If Firmware.DB64 = False Then USB.Send(New Byte() {17, PWM.B16, 1})
+        If Firmware.DB64 = False Then USB.Send(New Byte() {CMD.Spindleconfig, PWM.B16, 1})
 
         ' A following Spindle_SET sees the spindle as running, so it skips the output lock waits
         ' and, without a speed change, the spin-up delay.

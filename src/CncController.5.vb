@@ -281,7 +281,7 @@ Partial Class CncController
             ' Escalation: read the ID, then send byte 31 and read again after 100 ms, then reset
             ' the device. Each step runs only while "Estl_Boot" is still missing.
             If Not Bootloader_ID.Contains("Estl_Boot") Then
-                USB.Send(CByte(31))
+                USB.Send(CByte(CMD.Start_Bootloader))
                 Sleep(100)
                 Bootloader_ID = USB.ID
             End If
@@ -407,9 +407,9 @@ Partial Class CncController
 
     Private Sub OnWatchdogTick(sender As Object)
         If State_T.Sekunden > 0.5 Then Debugging.Write("Watchdog!", "", "", "", "", "", "", "", "", "", "", "")
-        ' After more than 0.5 s without state, byte &H12 is sent, but only if the Watchdog lock is
-        ' obtained.
-        If State_T.Sekunden > 0.5 AndAlso Lock(ControlMessage.Statustimer, ControlMessage.Watchdog) Then USB.Send(CByte(&H12)) : Unlock(ControlMessage.Watchdog)
+        ' After more than 0.5 s without state, the watchdog command is sent, but only if the Watchdog
+        ' lock is obtained.
+        If State_T.Sekunden > 0.5 AndAlso Lock(ControlMessage.Statustimer, ControlMessage.Watchdog) Then USB.Send(CByte(CMD.Watchdog)) : Unlock(ControlMessage.Watchdog)
     End Sub
     Private Sub T_State_T(sender As Object, e As EventArgs) Handles T_State.Tick
         If _Shutdown Then Exit Sub

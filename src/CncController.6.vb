@@ -79,7 +79,7 @@ Partial Public Class CncController
 
             Dim Cancelled As Boolean = Modus(ControlMessage.Simulieren_Jetzt)
             'HR - Buttons (CNC-Start, Spindel, ESC)
-            If Input_Triggered(InputType.CNC_Start) OrElse .HR_INP.IsBitClear(8) Then
+            If Input_Triggered(InputType.CNC_Start) OrElse .HR_INP.IsBitClear(HandwheelButton.Prog_Start) Then
                 If BTN_CNC_T = -1 Then BTN_CNC_T = Now.ToOADate()
                 ' BTN_CNC_T has three states: -1 means released, a date while the button is held,
                 ' and 0 after it fired. The nonzero test blocks another trigger until the button
@@ -89,7 +89,7 @@ Partial Public Class CncController
             Else : BTN_CNC_T = -1
             End If
 
-            If Input_Triggered(InputType.Spindle_Start) OrElse .HR_INP.IsBitClear(9) Then
+            If Input_Triggered(InputType.Spindle_Start) OrElse .HR_INP.IsBitClear(HandwheelButton.Spindle_Start) Then
                 If BTN_Spindle_T = -1 Then BTN_Spindle_T = Now.ToOADate()
                 ' Same three-state timer as the CNC button. The hold time depends on SPINDLE_ON,
                 ' so switching on and switching off can need different holds.
@@ -97,11 +97,11 @@ Partial Public Class CncController
             Else : BTN_Spindle_T = -1
             End If
 
-            ' Bit 10 (c_Ramp_Zusatzeinträge) is the pendant ESC bit. Messages are skipped in
+            ' Bit 10 (HandwheelButton.Stopp) is the pendant ESC bit. Messages are skipped in
             ' Statustimer, but escape and spindle stop always happen.
-            If .HR_INP.IsBitClear(c_Ramp_Zusatzeinträge) OrElse Input_Triggered(InputType.Pause_Stop) Then
+            If .HR_INP.IsBitClear(HandwheelButton.Stopp) OrElse Input_Triggered(InputType.Pause_Stop) Then
                 If Command <> ControlMessage.Statustimer Then
-                    If .HR_INP.IsBitClear(c_Ramp_Zusatzeinträge) Then CNC_MSG("ESC_by_HR_BTN", Nothing, ResetState.Lock, False, 0)
+                    If .HR_INP.IsBitClear(HandwheelButton.Stopp) Then CNC_MSG("ESC_by_HR_BTN", Nothing, ResetState.Lock, False, 0)
                     If Input_Triggered_Nr(InputType.Pause_Stop) <> -1 Then CNC_MSG("ESC_by_Input", New String() {Inputs.Name(Input_Triggered_Nr(InputType.Pause_Stop))}, ResetState.Lock, False, 0)
                 End If
                 EscapePressed = True : If Not Cancelled Then Spindle_SET(False, -1, False, False, False)
@@ -208,37 +208,37 @@ Partial Public Class CncController
                 ' On these boards the pendant start and spindle buttons come in on inputs 8 and 9.
                 ' They are copied into HR_INP so the shared button logic handles them.
                 If Firmware.FW.IsInArray(New [Enum]() {FirmwareTarget.E_328B_PB, FirmwareTarget.C_328_PB}) Then
-                    If .INP.IsBitClear(8) Then .HR_INP.ClearBit(8, True) 'CNC-Start
-                    If .INP.IsBitClear(9) Then .HR_INP.ClearBit(9, True) 'Spindel
+                    If .INP.IsBitClear(8) Then .HR_INP.ClearBit(HandwheelButton.Prog_Start, True) 'CNC-Start
+                    If .INP.IsBitClear(9) Then .HR_INP.ClearBit(HandwheelButton.Spindle_Start, True) 'Spindel
                 End If
             End If
 
             ' On E_2560, inputs 27 to 31 are mapped onto pendant bits: 8 start, 9 spindle, 10
             ' escape, 11 OK.
             If Firmware.FW = FirmwareTarget.E_2560 Then
-                If .INP.IsBitClear(29) Then .HR_INP.ClearBit(9, True) 'Spindel
-                If .INP.IsBitClear(27) Then .HR_INP.ClearBit(8, True) 'Fred
-                If .INP.IsBitClear(30) OrElse .INP.IsBitClear(28) Then .HR_INP.ClearBit(c_Ramp_Zusatzeinträge, True) 'ESC-Pause
-                If .INP.IsBitClear(31) Then .HR_INP.ClearBit(11, True) 'OK
+                If .INP.IsBitClear(29) Then .HR_INP.ClearBit(HandwheelButton.Spindle_Start, True) 'Spindel
+                If .INP.IsBitClear(27) Then .HR_INP.ClearBit(HandwheelButton.Prog_Start, True) 'Fred
+                If .INP.IsBitClear(30) OrElse .INP.IsBitClear(28) Then .HR_INP.ClearBit(HandwheelButton.Stopp, True) 'ESC-Pause
+                If .INP.IsBitClear(31) Then .HR_INP.ClearBit(HandwheelButton.OK, True) 'OK
             End If
 
             'HR - Buttons(CNC - Start, Spindel, ESC)
             Dim Cancelled As Boolean = Modus(ControlMessage.Simulieren_Jetzt)
-            If Input_Triggered(InputType.CNC_Start) OrElse .HR_INP.IsBitClear(8) Then
+            If Input_Triggered(InputType.CNC_Start) OrElse .HR_INP.IsBitClear(HandwheelButton.Prog_Start) Then
                 If BTN_CNC_T = -1 Then BTN_CNC_T = Now.ToOADate()
                 If BTN_CNC_T AndAlso Sekunden(DateTime.FromOADate(BTN_CNC_T)) >= SelectDouble(Cancelled, 0, 0.5) Then BTN_CNC_T = 0 : If Cancelled OrElse Dummy_Read Then EscapePressed = True Else Req_Prog_Start = True
             Else : BTN_CNC_T = -1
             End If
 
-            If Input_Triggered(InputType.Spindle_Start) OrElse .HR_INP.IsBitClear(9) Then
+            If Input_Triggered(InputType.Spindle_Start) OrElse .HR_INP.IsBitClear(HandwheelButton.Spindle_Start) Then
                 If BTN_Spindle_T = -1 Then BTN_Spindle_T = Now.ToOADate()
                 If BTN_Spindle_T AndAlso Sekunden(DateTime.FromOADate(BTN_Spindle_T)) >= SelectDouble(SPINDLE_ON, 0, 0.5) Then BTN_Spindle_T = 0 : If Cancelled OrElse Dummy_Read Then EscapePressed = True Else If Modus(ControlMessage.Statustimer, ControlMessage.Handrad) Then Spindle_SET(Not SPINDLE_ON, -1, False, False, False)
             Else : BTN_Spindle_T = -1
             End If
 
-            If .HR_INP.IsBitClear(c_Ramp_Zusatzeinträge) OrElse Input_Triggered(InputType.Pause_Stop) Then
+            If .HR_INP.IsBitClear(HandwheelButton.Stopp) OrElse Input_Triggered(InputType.Pause_Stop) Then
                 If Command <> ControlMessage.Statustimer Then
-                    If .HR_INP.IsBitClear(c_Ramp_Zusatzeinträge) Then CNC_MSG("ESC_by_HR_BTN", Nothing, ResetState.Lock, False, 0)
+                    If .HR_INP.IsBitClear(HandwheelButton.Stopp) Then CNC_MSG("ESC_by_HR_BTN", Nothing, ResetState.Lock, False, 0)
                     If Input_Triggered_Nr(InputType.Pause_Stop) <> -1 Then CNC_MSG("ESC_by_Input", New String() {Inputs.Name(Input_Triggered_Nr(InputType.Pause_Stop))}, ResetState.Lock, False, 0)
                 End If
                 EscapePressed = True : If Not Cancelled Then Spindle_SET(False, -1, False, False, False)
@@ -309,7 +309,7 @@ Partial Public Class CncController
 #Disable Warning IDE1006 ' Benennungsstile
     Private Function OK_BTN(Wait As Double) As Boolean
 #Enable Warning IDE1006 ' Benennungsstile
-        If State.HR_INP.IsBitClear(11) OrElse Input_Triggered(InputType.OK) OrElse HOTK_P("OK") OrElse GP_OK_BTN Then
+        If State.HR_INP.IsBitClear(HandwheelButton.OK) OrElse Input_Triggered(InputType.OK) OrElse HOTK_P("OK") OrElse GP_OK_BTN Then
             ' Press timer: -1 means released, a date while held, 0 after it fired until release.
             ' The default return is False, so a held button fires once per press.
             If OK_BTN_Press_Start = -1 Then

@@ -564,7 +564,7 @@ Partial Public Class CncController
                 If FeedOverride <> 100 Then Zeitmesslauf = False
 
                 If F_Measurement_OVR <> -1 Then
-                    If KEY_P(Keys.Return, True, False) OrElse UInt32Extensions.IsBitClear(State.HR_INP, 11) OrElse Input_Triggered(InputType.OK) Then
+                    If KEY_P(Keys.Return, True, False) OrElse UInt32Extensions.IsBitClear(State.HR_INP, HandwheelButton.OK) OrElse Input_Triggered(InputType.OK) Then
                         F_Current = Min(F_Current + 1, 100)
                     Else
                         F_Current = Max(F_Current - 3, F_Measurement_OVR)
@@ -577,8 +577,8 @@ Partial Public Class CncController
 
                 Dim Timer_Value As HexCodec.ByteSplitter = Hz2Timer(FeedToHz(Feed * Oversampling * (F_Current / 100), Axis.AxisA))
                 ' DB64 firmware takes the high byte first; the others take the low byte first.
-                If Firmware.DB64() Then USB.Send(New Byte() {10, Timer_Value.B16, Timer_Value.B08}, -1)
-                If Not Firmware.DB64() Then USB.Send(New Byte() {10, Timer_Value.B08, Timer_Value.B16}, -1)
+                If Firmware.DB64() Then USB.Send(New Byte() {CMD.Set_Feed_Override, Timer_Value.B16, Timer_Value.B08}, -1)
+                If Not Firmware.DB64() Then USB.Send(New Byte() {CMD.Set_Feed_Override, Timer_Value.B08, Timer_Value.B16}, -1)
             End If
 
             If OUT_REQ_CHANGE <> -1 Then
@@ -592,12 +592,12 @@ Partial Public Class CncController
             Displayupdate(Finished, Sent - (Firmware.CMD_CNT - State.Free) - 2)
 
             ' Escape is resent on every pass, but the loop only ends here once the override is 0.
-            If EscapePressed Then USB.Send(CByte(8))
+            If EscapePressed Then USB.Send(CByte(CMD.Prog_pause))
             If EscapePressed AndAlso FeedOverride = 0 Then Exit Do
 
             If State.Free > 0 AndAlso Sent < Buffer.Count Then
                 Dim Index As Int32 = 2
-                Data(0) = 6
+                Data(0) = CMD.Prog_data
                 ' The batch is limited by free firmware slots, by the items left and by the
                 ' one-byte count.
                 Data(1) = Min(State.Free, Buffer.Count - Sent, 255, Integer.MaxValue)
@@ -617,7 +617,7 @@ Partial Public Class CncController
                 Next
                 USB.Send(Data, Index)
                 ' The start command is sent only once, after the first batch is queued.
-                If ReadAndReset(First_Run) Then USB.Send(CByte(7))
+                If ReadAndReset(First_Run) Then USB.Send(CByte(CMD.Prog_start))
             Else
                 Sleep(5)
             End If

@@ -213,9 +213,9 @@ Sort:                   For A As Integer = 0 To CncMachine.Sensors.CONV_INP(Sele
                 ' An input lamp lights when its bit is clear, not set.
                 LEDs(I).Checked = UInt32Extensions.IsBitClear(.INP, CByte(I))
             Next
-            CS_LED_F.Checked = UInt32Extensions.IsBitClear(.HR_INP, 8)
-            CS_LED_S.Checked = UInt32Extensions.IsBitClear(.HR_INP, 9)
-            CS_LED_OK.Checked = UInt32Extensions.IsBitClear(.HR_INP, 11)
+            CS_LED_F.Checked = UInt32Extensions.IsBitClear(.HR_INP, HandwheelButton.Prog_Start)
+            CS_LED_S.Checked = UInt32Extensions.IsBitClear(.HR_INP, HandwheelButton.Spindle_Start)
+            CS_LED_OK.Checked = UInt32Extensions.IsBitClear(.HR_INP, HandwheelButton.OK)
 
             If CncMachine.Firmware.DB64() Then
                 CS_LED_EA.Checked = TestBit(CncMachine.ENCODER_AB, 0)
