@@ -96,7 +96,7 @@ Partial Public Class CncController
         Mms = New SprayProgramSettings
         REF = New c_REF_S
         KeyboardMap = New KeyboardMouseSettings
-        GpioConfig = New GamepadSettings
+        GamepadConfig = New GamepadSettings
         MISC = New c_MISC_S
         BootloaderSettings = New BootloaderSettings
         Inputs = New InputSettings

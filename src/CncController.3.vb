@@ -11,7 +11,7 @@ Partial Public Class CncController
   Public Mms As SprayProgramSettings
   Public REF As c_REF_S
   Public KeyboardMap As KeyboardMouseSettings
-  Public GpioConfig As GamepadSettings
+  Public GamepadConfig As GamepadSettings
   Public HW_R_REF, HW_U_REF, HW_I_REF As Double
   Public HW_USB_Check As Boolean
   Public Abs As _Punkt.Point4D

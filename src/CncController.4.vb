@@ -86,7 +86,7 @@ Namespace Calleza
 
                         Config(Pin_Mask_CNC(), True)
 
-                        If GpioConfig.Enabled Then Game_Pad = New c_Gamepad(False)
+                        If GamepadConfig.Enabled Then Game_Pad = New c_Gamepad(False)
 
 #Region "OS Priority"
                         ' Raising the priority is attempted once, and a failure is ignored.
@@ -143,8 +143,8 @@ Namespace Calleza
             Sonstige.Reset(T_State, 25)
         End Sub
         Private Sub Stop_Timers()
-            ' Game_Pad is only created when GpioConfig.Enabled.
-            If GpioConfig.Enabled Then Game_Pad.Stopp()
+            ' Game_Pad is only created when GamepadConfig.Enabled.
+            If GamepadConfig.Enabled Then Game_Pad.Stopp()
             T_State.Stop() : If T_Still_Alive IsNot Nothing Then T_Still_Alive.Dispose()
             Application.DoEvents()
         End Sub

@@ -694,7 +694,7 @@ EX:
 
                     TP.Serialize(S)
                     KeyboardMap.SyncSettings(S)
-                    GpioConfig.SyncSettings(S)
+                    GamepadConfig.SyncSettings(S)
                     Handwheel.SyncSettings(S)
                     WC.Serialize(S)
                     Macros.SyncSettings(S)

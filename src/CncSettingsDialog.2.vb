@@ -77,7 +77,7 @@ Partial Public Class CncSettingsDialog
 
     Public Sub RW_GP(ByVal R As Boolean)
 
-        With Globale_Variablen.CncMachine.GpioConfig
+        With Globale_Variablen.CncMachine.GamepadConfig
             ControlFields.B(CS_CHK_GP_ENA, .Enabled, R)
             ControlFields.D(CS_UD_GP_F1, .Feed1, R)
             ControlFields.D(CS_UD_GP_F2, .Feed2, R)

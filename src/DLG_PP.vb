@@ -26,7 +26,7 @@ Partial Public Class DLG_PP
     End Sub
 
     Private Overloads Sub OnVisibleChanged(o As Object, e As EventArgs) Handles Me.VisibleChanged
-        ' Every way of hiding the dialog, OK included, goes through this RW_PP(True) call.
+        ' Every way of hiding the dialog, OK included, goes through this PP.SyncControls(True) call.
         If Visible = False Then PP.SyncControls(True)
     End Sub
 
@@ -60,13 +60,13 @@ Partial Public Class DLG_PP
                     End If
                 Case "Save"
                     If DLG_Save(FileFormat.PP, "", "", "", Nothing) Then
-                        ' The same RW_PP(True) call as on hiding, made before PP.Save writes the
+                        ' The same PP.SyncControls(True) call as on hiding, made before PP.Save writes the
                         ' file.
                         PP.SyncControls(True)
                         PP.Save(D_Save.FileName)
                     End If
                 Case "OK"
-                    ' OK only hides the dialog; the RW_PP(True) call happens in OnVisibleChanged.
+                    ' OK only hides the dialog; the PP.SyncControls(True) call happens in OnVisibleChanged.
                     Visible = False
             End Select
         End If

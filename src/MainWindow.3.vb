@@ -187,18 +187,18 @@ Partial Public Class MainWindow
                         UNDO_ADD(UndoType.OBJ, Str_Gen.Decode(New Integer() {158, 199, 546, 570, 760, 846, 983, 1017, 102, 248, 498, 33, 43, 578, 804, 972, 1019}))
 
                         ' The text holds two values on either side of a separator. The part before
-                        ' it feeds Phase, and the part after it feeds PhaseZ.
-                        Dim Phase As Double = S2D(Bis_First(e.TXT, Str_Gen.Decode(New Integer() {68}), False), Length_Calleza, 0)
-                        Dim PhaseZ As Double = S2D(Ab_First(e.TXT, Str_Gen.Decode(New Integer() {68}), True), Length_Calleza, Double.MinValue)
-                        ' With no text, Phase comes from the numeric field e.Value instead.
+                        ' it feeds Chamfer, and the part after it feeds ChamferZ.
+                        Dim Chamfer As Double = S2D(Bis_First(e.TXT, Str_Gen.Decode(New Integer() {68}), False), Length_Calleza, 0)
+                        Dim ChamferZ As Double = S2D(Ab_First(e.TXT, Str_Gen.Decode(New Integer() {68}), True), Length_Calleza, Double.MinValue)
+                        ' With no text, Chamfer comes from the numeric field e.Value instead.
                         If e.TXT = "" Then
-                            Phase = e.Value
+                            Chamfer = e.Value
                         End If
 
-                        ' Only items whose phase values differ from Phase and PhaseZ are touched.
-                        For Each alt In OBJ.SEL_Items.Where(Function(item) IsPhaseDifferent(item, Phase, PhaseZ))
-                            alt.Fase = Phase
-                            alt.Fase_Z = PhaseZ
+                        ' Only items whose chamfer values differ from Chamfer and ChamferZ are touched.
+                        For Each alt In OBJ.SEL_Items.Where(Function(item) IsChamferDifferent(item, Chamfer, ChamferZ))
+                            alt.Fase = Chamfer
+                            alt.Fase_Z = ChamferZ
 
                             ' For this tool type the target depth follows from the tool geometry.
                             ' T_Fasenabstand plus the new Fase is converted to a Z depth by T_R2Z.

@@ -59,8 +59,8 @@ Public Module Startfunktionen
         Return True
     End Function
 
-    Public Function IsPhaseDifferent(Item As MachiningItem, Phase As Double, PhaseZ As Double) As Boolean
-        Return Item.Fase <> Phase OrElse Item.Fase_Z <> PhaseZ
+    Public Function IsChamferDifferent(Item As MachiningItem, Chamfer As Double, ChamferZ As Double) As Boolean
+        Return Item.Fase <> Chamfer OrElse Item.Fase_Z <> ChamferZ
     End Function
 
 End Module

@@ -21,7 +21,7 @@ Public Class c_Gamepad
 
     Private Function Lesen() As Boolean
         J = New JoyinfoEX With {.Size = Runtime.InteropServices.Marshal.SizeOf(GetType(JoyinfoEX)), .Flags = &HFF}
-        If Joy_Get_Pos_EX(CncMachine.GpioConfig.Number, J) <> 0 Then J.Buttons = 0 : Return False
+        If Joy_Get_Pos_EX(CncMachine.GamepadConfig.Number, J) <> 0 Then J.Buttons = 0 : Return False
         CncMachine.GP_OK_BTN = (J.Buttons And 1UI) <> 0
         Return True
     End Function
@@ -41,7 +41,7 @@ Public Class c_Gamepad
 
     ''' <summary>Stick deflection as a direction; Backlash percent around the centre is ignored.</summary>
     Private Function Richtung() As _Punkt.Point4D
-        Dim G As GamepadSettings = CncMachine.GpioConfig
+        Dim G As GamepadSettings = CncMachine.GamepadConfig
         Dim R As New _Punkt.Point4D
         Dim W As Integer() = {J.XPos, 65535 - J.YPos, 65535 - J.RPos}
         For A As Integer = 0 To 2
@@ -64,7 +64,7 @@ Public Class c_Gamepad
         T.Stop()
         With CncMachine
             If .Lock(ControlMessage.Gamepad) Then
-                Dim G As GamepadSettings = .GpioConfig
+                Dim G As GamepadSettings = .GamepadConfig
                 .Man_Motion_Start(Beep, Richtung())
                 Do While Lesen() AndAlso Not _Punkt.Null(Richtung()) AndAlso Not m_Tastatur.EscapePressed AndAlso Not .State.E
                     Dim D As _Punkt.Point4D = Richtung()
