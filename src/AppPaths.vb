@@ -12,7 +12,7 @@ Module AppPaths
         Public Shared SubDir1 As String = "", SubDir2 As String = "", SubDir3 As String = "", ImageDir As String = ""
         Public Shared SubDir4 As String = "", SubDir5 As String = "", SubDir6 As String = "", SubDir7 As String = ""
         Public Shared TempDir As String = "", SubDir8 As String = ""
-        Public Shared Templates As String = "", Data As String = "", Fonts As String = "", Kundenbilder As String = ""
+        Public Shared Templates As String = "", Backups As String = "", Fonts As String = "", Kundenbilder As String = ""
         Public Shared Snapshot_Dir As String = "", Tools_Snapshots As String = "", Temp_Images As String = "", Languages As String = "", Hardware As String = ""
         ''' <summary>
         ''' The last folders used in the project and CNC file dialogs (the dialogs set them).
@@ -59,7 +59,7 @@ Module AppPaths
             TempDir = Dir_Create(AppDataDir & Str_Gen.Decode({303, 558, 864})) & Str_Gen.Decode({306})
             SubDir8 = Dir_Create(AppDataDir & Str_Gen.Decode({364, 511, 692, 795, 817, 232})) & Str_Gen.Decode({306})
             Templates = Dir_Create(AppDataDir & "Templates") & Str_Gen.Decode({306})
-            Data = Dir_Create(AppDataDir & "Backups") & Str_Gen.Decode({306})
+            Backups = Dir_Create(AppDataDir & "Backups") & Str_Gen.Decode({306})
             Fonts = Dir_Create(AppDataDir & "Fonts") & Str_Gen.Decode({306})
             Kundenbilder = Dir_Create(AppDataDir & "Pictures") & Str_Gen.Decode({306})
             Languages = Dir_Create(AppDataDir & "Languages") & Str_Gen.Decode({306})

@@ -184,7 +184,7 @@ Partial Public Class MainWindow
         If Backup Then
             ' A backup always goes to a new GUID-named file, and its path is returned. In every
             ' other case the result is "".
-            Save = AppPaths.Dirs.Data & Make_GUID() & ".e12"
+            Save = AppPaths.Dirs.Backups & Make_GUID() & ".e12"
             Projekt_Speichern(Save, False, True)
         ElseIf Projekt_Saved AndAlso File_Exists(Projekt_Aktueller_Dateiname) Then
             Projekt_Speichern(Projekt_Aktueller_Dateiname, False, False)
@@ -201,7 +201,7 @@ Partial Public Class MainWindow
     End Sub
     Public Sub Restore_Backup(Optional D As String = "")
         If D = "" Then
-            Dim Backups As List(Of String) = List_Files(AppPaths.Dirs.Data, "*.*", True, True, IO.SearchOption.TopDirectoryOnly, False, True, False, "")
+            Dim Backups As List(Of String) = List_Files(AppPaths.Dirs.Backups, "*.*", True, True, IO.SearchOption.TopDirectoryOnly, False, True, False, "")
             If Backups.Count < Restore_Backup_Pointer + 1 Then Exit Sub
             Backups.Sort()
             ' Each call without a path goes one entry further back. With the pointer at 0 it takes
