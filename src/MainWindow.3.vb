@@ -249,8 +249,8 @@ Partial Public Class MainWindow
                     ' dialog is cancelled, nothing below runs.
                     If .Gleich(Str_Gen.Decode(New Integer() {158, 199, 546, 588, 658, 831, 199, 446, 851, 166, 229})) AndAlso DLG_Open(FileFormat.Calleza, AppPaths.Dirs.Workingdir, "", Nothing, False) Then
 
-                        ' Opening a project clears the undo history. Importing a drawing at 227
-                        ' records an undo step instead.
+                        ' Opening a project clears the undo history. Importing a drawing records an
+                        ' undo step instead.
                         UNDO_CLR()
                         Open_File(D_Open.FileName, False, False, False, False)
 
@@ -776,7 +776,7 @@ Partial Public Class MainWindow
 
                     If .Enthält(Str_Gen.Decode(New Integer() {158, 199, 546, 625, 102, 260, 295, 446, 593, 102})) Then
 
-                        ' AM_Reset runs before PS.Modus changes here and at 722.
+                        ' AM_Reset runs before PS.Modus changes here.
                         PS.AM_Reset()
 
                         OM = CType(To_E(e.ContentType, OperationMode.Auto), OperationMode)
@@ -894,8 +894,7 @@ Partial Public Class MainWindow
 
                             Case Str_Gen.Decode(New Integer() {123, 132})
 
-                                ' Return skips TXT.Update, the redraw and the focus change at 815
-                                ' and 817.
+                                ' Return skips TXT.Update, the redraw and the focus change below.
                                 Text_Beenden(True, False)
                                 Return
 

@@ -80,7 +80,6 @@ Module Open_Save
 				' rewritten, so IDs from the appended file cannot clash with them.
 				For Each T As c_Text In Texte
 					Dim alt_ID As String = T.ID
-					' RW-792
 					' alle ID's des Objektes die alt ID enthalten, ersetzen durch ID vom Text
 					T.ID = Make_GUID()
 					For O As Integer = 0 To OLD_Anz_Obj - 1
@@ -102,7 +101,7 @@ Module Open_Save
 
 		' Adding or template loading still reads the point to keep the stream aligned, but keeps
 		' the current zero point.
-		If Add OrElse Template Then ' RW-481
+		If Add OrElse Template Then
 			F.IoPoint(Dummy_P)
 		Else
 			F.IoPoint(Nullpunkt)
@@ -120,7 +119,7 @@ Module Open_Save
 
 		' These fields exist only from the given file version on, so the checks must stay exactly
 		' here in the sequence.
-		If F.Version >= 12007 Then ' add DRW reload check path RW-196
+		If F.Version >= 12007 Then
 			F.IoString(Drawing_Reload_File)
 		End If
 
@@ -195,7 +194,7 @@ Module Open_Save
 	Public Sub Copy()
 		If Check_Markiert() Then
 			' A failure while clearing the clipboard is ignored so copying still proceeds.
-			Try 'RW-1293 try catch
+			Try
 				If Clipboard.GetText <> "" Then 'to avoid crashes in case the ole clipboard is in a wrong condition
 					Clipboard.Clear()
 				End If
