@@ -440,10 +440,10 @@ NXT:
                     IntHelper.SetIfHigher(Obj_Nr, .OBJ)
                     .Start += Shift
                     .End += Shift
-                    Dim Scheisswerte As Integer = .Kreis
-                    If Scheisswerte <> -1 Then .Kreis = Kreise.FindIndex(Function(x) x.Altindex = Scheisswerte)
-                    Dim Scheisswerte2 As Integer = .Layer
-                    .Layer = Layers.FindIndex(Function(x) x.Altindex = Scheisswerte2)
+                    Dim Old_Kreis As Integer = .Kreis
+                    If Old_Kreis <> -1 Then .Kreis = Kreise.FindIndex(Function(x) x.Altindex = Old_Kreis)
+                    Dim Old_Layer As Integer = .Layer
+                    .Layer = Layers.FindIndex(Function(x) x.Altindex = Old_Layer)
                     Add_Line(Neu.Lines(I))
                 End With
             Next

@@ -91,11 +91,11 @@ Public Class _Gehrung
 
         ' Teeth and labels are drawn only once a tooth is wider than 12 screen units.
         If Teilung * modul_paint.Screen.ZoomLevel > 12 Then
-            Dim F_Timer As Font = Create_Font(Teilung * modul_paint.Screen.ZoomLevel, "Segoe UI", FontStyle.Regular, Nothing)
+            Dim Label_Font As Font = Create_Font(Teilung * modul_paint.Screen.ZoomLevel, "Segoe UI", FontStyle.Regular, Nothing)
             For i As Integer = SelectInt(SideB, 1, 0) To Zinken - 1 Step 2
-                Draw_Block(G, New Point4D(Rand_Ist + SelectInt(SideB, Zinken - i - 1, i) * Teilung, BottomOffset, 0, 0), Dicke - Top - BottomOffset, Stift, F_Timer, TXT)
+                Draw_Block(G, New Point4D(Rand_Ist + SelectInt(SideB, Zinken - i - 1, i) * Teilung, BottomOffset, 0, 0), Dicke - Top - BottomOffset, Stift, Label_Font, TXT)
             Next
-            F_Timer.Dispose()
+            Label_Font.Dispose()
         End If
 
         For Each Linie As _Linie.Segment2 In {New _Linie.Segment2(Rand_Ist, 0, Rand_Ist, Dicke), New _Linie.Segment2(Länge - Rand_Ist, 0, Länge - Rand_Ist, Dicke)}

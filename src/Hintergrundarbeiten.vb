@@ -12,10 +12,10 @@ Module Hintergrundarbeiten
         EscapePressed = False
 
         Dim XK As Contour2
-        ' Pop_CC locks CC_Lock again; Monitor is reentrant, so nesting on one thread does not
+        ' Shortest_CC locks CC_Lock again; Monitor is reentrant, so nesting on one thread does not
         ' block.
         SyncLock CC_Lock
-            XK = Pop_CC() : CAM_MSG("Carve_Progress", New String() {CStr(CC_Stack.Count)}, Double.MinValue, False)
+            XK = Shortest_CC() : CAM_MSG("Carve_Progress", New String() {CStr(CC_Stack.Count)}, Double.MinValue, False)
         End SyncLock
         CC_Item = Nothing
         Try
@@ -41,14 +41,14 @@ Module Hintergrundarbeiten
         End Try
     End Sub
 
-    Private Function Pop_CC() As Contour2
+    Private Function Shortest_CC() As Contour2
         '"ACHTUNG!!!"
         ' Nur aus dem Hintergrund aufrufen
-        Pop_CC = Nothing
-        Dim zmin = Double.MaxValue
+        Shortest_CC = Nothing
+        Dim Min_Length = Double.MaxValue
         SyncLock CC_Lock
             For Each XK In CC_Stack
-                Konturen.SIL(Pop_CC, XK.Länge(), zmin, XK)
+                Konturen.SIL(Shortest_CC, XK.Länge(), Min_Length, XK)
             Next
         End SyncLock
     End Function

@@ -34,16 +34,16 @@ Module Lists
         ' are never compared with each other.
         Dim IDX_Stop As Integer = L.Count - 1
         For Each Line As _Linie.Segment2 In K.Lines(Close)
-            Dim Used As Boolean = True
+            Dim Is_New As Boolean = True
             For IDX As Integer = 0 To IDX_Stop
                 Dim CL As _Linie.Segment2 = L(IDX)
                 If (Line.Start.X = CL.Start.X AndAlso Line.Start.Y = CL.Start.Y AndAlso Line.End.X = CL.End.X AndAlso Line.End.Y = CL.End.Y) OrElse
                    (Line.Start.X = CL.End.X AndAlso Line.Start.Y = CL.End.Y AndAlso Line.End.X = CL.Start.X AndAlso Line.End.Y = CL.Start.Y) Then
-                    Used = False
+                    Is_New = False
                     Exit For
                 End If
             Next
-            If Used Then L.Add(Line)
+            If Is_New Then L.Add(Line)
         Next
     End Sub
 

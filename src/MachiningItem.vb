@@ -1491,14 +1491,14 @@ Weiter:
   ''' removes it from L and orients it to start at that end. Returns Nothing when L is empty.
   ''' </summary>
   Private Function Next_Carve(L As List(Of Contour2)) As Contour2
-    Dim XX = Double.MaxValue : Dim YY As Contour2 = Nothing
+    Dim Min_Dist = Double.MaxValue : Dim Nearest As Contour2 = Nothing
     For Each K In L
-      AssignMinIf(Distance2D(Gcode.Pos_DEF, K.First), XX, YY, K)
-      AssignMinIf(Distance2D(Gcode.Pos_DEF, K.Last), XX, YY, K)
+      AssignMinIf(Distance2D(Gcode.Pos_DEF, K.First), Min_Dist, Nearest, K)
+      AssignMinIf(Distance2D(Gcode.Pos_DEF, K.Last), Min_Dist, Nearest, K)
     Next
-    If YY Is Nothing Then Return Nothing
-    L.Remove(YY)
-    Return YY.Anfahrdrehung(Gcode.Pos_DEF)
+    If Nearest Is Nothing Then Return Nothing
+    L.Remove(Nearest)
+    Return Nearest.Anfahrdrehung(Gcode.Pos_DEF)
   End Function
 
   ''' <summary>

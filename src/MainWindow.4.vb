@@ -182,12 +182,12 @@ Partial Public Class MainWindow
 
                 Neuzeichnen(RenderQuality.Overlay, "")
             Else
-                Dim III = Get_Nearest_Cursorline(Maus.End)
-                If III <> -1 Then
+                Dim Cursor_Line = Get_Nearest_Cursorline(Maus.End)
+                If Cursor_Line <> -1 Then
                     ' The selection grows towards the pointer. Both lines can fire in one move
-                    ' when III lies between Sel_ST and Sel_EN.
-                    If III > TXT.SelectionStart AndAlso SetIfDifferent(TXT.SelectionEnd, III) Then Neuzeichnen(RenderQuality.Normal, "")
-                    If III < TXT.SelectionEnd AndAlso SetIfDifferent(TXT.SelectionStart, III) Then Neuzeichnen(RenderQuality.Normal, "")
+                    ' when Cursor_Line lies between SelectionStart and SelectionEnd.
+                    If Cursor_Line > TXT.SelectionStart AndAlso SetIfDifferent(TXT.SelectionEnd, Cursor_Line) Then Neuzeichnen(RenderQuality.Normal, "")
+                    If Cursor_Line < TXT.SelectionEnd AndAlso SetIfDifferent(TXT.SelectionStart, Cursor_Line) Then Neuzeichnen(RenderQuality.Normal, "")
                 End If
 
             End If

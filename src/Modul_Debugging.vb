@@ -111,7 +111,7 @@ Module Modul_Paint_Debug
     ''' </summary>
     Public Sub Debugstep(Optional ByVal Force_Stop As Boolean = False)
 
-        Dim xx As Int32
+        Dim Limit_Before As Int32
 
         If IntHelper.Pre_Inc(Debug_Step_Counter, 1) < Debug_Step_Limit AndAlso Not Force_Stop Then Exit Sub
 
@@ -122,7 +122,7 @@ Module Modul_Paint_Debug
 
         ' The redraw comes before the wait loop, so the screen shows the state at this step while
         ' paused.
-        xx = Debug_Step_Limit
+        Limit_Before = Debug_Step_Limit
 
         Do
             DoEvents_Sleep(10)
@@ -134,7 +134,7 @@ Module Modul_Paint_Debug
 
                 ' Raising the limit by one makes the following call pause again.
                 Debug_Step_Limit += 1
-                If xx <> Debug_Step_Limit Then Exit Do
+                If Limit_Before <> Debug_Step_Limit Then Exit Do
 
             End If
         Loop
