@@ -299,7 +299,7 @@ Public Class DropDown
         ' The selected row is remembered by index, not by content, because the list may be rebuilt
         ' below. If a rebuild changes the order or count, the same index then selects a different
         ' entry.
-        Dim Current As Object = Entries.I_Zeile
+        Dim Current As Integer = Entries.I_Zeile
         ' Only generated kinds are cleared and rebuilt. Normal lists keep the entries added
         ' through Add.
         If Kind <> ResourceKind.Normal Then Clear()
@@ -444,7 +444,7 @@ Public Class DropDown
                 Next
         End Select
         ' Restores the remembered row index once the rebuild is done.
-        Entries.Set_Zeile(CInt(Current), False)
+        Entries.Set_Zeile(Current, False)
     End Sub
 
     Private Sub List_Units(L() As [Enum])

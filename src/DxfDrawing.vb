@@ -1100,8 +1100,8 @@ RAUS:
 
         For X As Integer = 0 To Insert.Table.X - 1
             For Y As Integer = 0 To Insert.Table.Y - 1
-                Dim Count_L As Object = C_Lines
-                Dim Count_K As Object = Kreise.Count
+                Dim Count_L As Integer = C_Lines
+                Dim Count_K As Integer = Kreise.Count
 
                 ' Nested inserts are expanded first, so their copies lie after Count_L and also
                 ' receive this insert's transform below.
@@ -1141,12 +1141,12 @@ RAUS:
                 ' Order is scale or mirror about the block base point, then rotation about it,
                 ' then the shift.
                 Dim RM As New Rotation2D(Insert.Rotate, B.P)
-                For I As Integer = CInt(Count_L) To C_Lines - 1
+                For I As Integer = Count_L To C_Lines - 1
                     _Linie.Scale_Mirror_Me(Lines(I), Insert.Scale.X, Insert.Scale.Y, B.P)
                     RM.RotateInPlace(Lines(I))
                     _Linie.Shift_Me(Lines(I), P)
                 Next
-                For I As Integer = CInt(Count_K) To Kreise.Count - 1
+                For I As Integer = Count_K To Kreise.Count - 1
                     ' Exactly one negative scale flips orientation, so circles are mirrored. Two
                     ' negative scales amount to a 180 degree turn and are scaled instead.
                     If Insert.Scale.X < 0 Xor Insert.Scale.Y < 0 Then

@@ -39,7 +39,7 @@ Public Module Errorhandling
         Error_Str += "Kommentar: " + Comment + Separatorline
         Error_Str += "OS: " + Win_Version() + vbNewLine
         ' Available physical memory in MB, as bytes / 1024 / 1024.
-        Error_Str += "Mem: " + Microsoft.VisualBasic.Format(My.Computer.Info.AvailablePhysicalMemory / 1024 / 1024, "0") + vbNewLine
+        Error_Str += "Mem: " + Microsoft.VisualBasic.Format(My.Computer.Info.AvailablePhysicalMemory / MB, "0") + vbNewLine
         Error_Str += "Time: " + Microsoft.VisualBasic.Format(Process.GetCurrentProcess.StartTime.Sekunden, "0.00") + Separatorline
 
         'CNC

@@ -56,8 +56,7 @@ Module Hilfsfunktionen
     End Sub
 
     Public Function CNC_Process_Count() As Int32
-        Dim ProcessingArray As Process() = Process.GetProcesses()
-        Return ProcessingArray.Count(Function(x As Process) x.ProcessName = Str_Gen.Decode({56, 215, 287, 386, 480, 593, 855, 121, 250, 379, 384, 972, 166}))
+        Return Process.GetProcesses().Count(Function(x As Process) x.ProcessName = Str_Gen.Decode({56, 215, 287, 386, 480, 593, 855, 121, 250, 379, 384, 972, 166}))
     End Function
 
     Public Sub CNC_Process_Start(D As String)

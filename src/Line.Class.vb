@@ -397,7 +397,6 @@ Public Class Contour2
         Dim Pos As Double = 0
         Dim NST As Double = ST
         Dim Länge As Double = Me.Länge
-        Dim SWABS As Double = SW
         Dim SWASIGN As Boolean = SW >= 0
 
         Dim NEW_K As Contour2 = New Contour2
@@ -419,7 +418,7 @@ Public Class Contour2
                 End If
             Else
                 NEW_K.Add(_Linie.Interp_P3D(Line_Old(I), NST - Pos))
-                NST += SWABS
+                NST += SW
             End If
         End While
 

@@ -241,7 +241,7 @@ Partial Public Class MainWindow
 
     Private Sub T_Tile_Mouse_L_Move()
 
-        Dim V = OBJ.Get_Bereich(True, CType(-1, SelectionKind), False).MinPoint
+        Dim V = OBJ.Get_Bereich(True, SelectionKind.All, False).MinPoint
 
         ' The axis whose mouse distance to the minimum corner is smaller has its tile count
         ' changed.
@@ -334,8 +334,7 @@ Partial Public Class MainWindow
     Private Sub Set_Tool(ByRef L As SelectionState)
         If L.C > 0 Then
             ' Only a single selection sets a tool name. Several selected give an empty name.
-            Dim T As String = SelectText([L].C = 1, [L].S, "")
-            TLS.Tool = T
+            TLS.Tool = SelectText([L].C = 1, [L].S, "")
             MW_LST_Tools.Scroll_To_Tool("", False)
         End If
     End Sub

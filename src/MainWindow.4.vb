@@ -287,7 +287,7 @@ Partial Public Class MainWindow
             Measure_Area = OBJ.Get_Dimensions(OBJ.Any_Selected)
             ' When Get_Dimensions returns an empty area, the outer area from Get_Bereich is
             ' measured instead.
-            If Measure_Area.IS_Empty Then Measure_Area = OBJ.Get_Bereich(OBJ.Any_Selected, CType(-1, SelectionKind), False)
+            If Measure_Area.IS_Empty Then Measure_Area = OBJ.Get_Bereich(OBJ.Any_Selected, SelectionKind.All, False)
             Neuzeichnen(RenderQuality.Normal, "")
         End If
     End Sub

@@ -92,9 +92,9 @@ Partial Public Class MainWindow
         MW_MNU_Tools_Save.DropDownItems.Add(New MenuItemControl("MW_MNU_Tools_Save_Complete", "", "", False))
         MW_MNU_Tools_Save.DropDownItems.Add(New MenuItemControl("MW_MNU_Tools_Save_Tool", "", "", False))
 
-        ' The range includes both ends, None through 55. Only properties with Can_Hide get a View
+        ' The range includes both ends, None through Last. Only properties with Can_Hide get a View
         ' entry.
-        For T As ToolProperty = ToolProperty.None To CType(55, ToolProperty)
+        For T As ToolProperty = ToolProperty.None To ToolProperty.Last
             With TP(T)
                 If .Can_Hide Then MW_MNU_Tools_View.DropDownItems.Add(New MenuItemControl("MW_MNU_Tools_View_" & T.ToString, T.ToString, "TP_" & T.ToString, .Show))
             End With

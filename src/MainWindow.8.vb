@@ -41,7 +41,7 @@ Partial Public Class MainWindow
             Return True
         End If
         ' Hotkeys fire only on the initial press (bit 30 clear), never on auto-repeat.
-        If PM = 0 AndAlso Sonstige.IsBitClear(M.LParam, 30) Then
+        If PM = ProcessingMode.DXF AndAlso Sonstige.IsBitClear(M.LParam, 30) Then
             ' Branches that return True consume the key. The GM_ and ACT_Tab…ACT_Island branches
             ' do not return, so later entries are still checked and the key also reaches
             ' MyBase.ProcessCmdKey.
