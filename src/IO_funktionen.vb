@@ -97,9 +97,9 @@ Public Module IO_funktionen
 
     ''' <summary>
     ''' Creates the target folder and overwrites B. Nothing happens if A is missing, and copy errors
-    ''' are only logged.
+    ''' are only logged. True when B was written.
     ''' </summary>
-    Public Sub File_Copy(A As String, B As String)
+    Public Function File_Copy(A As String, B As String) As Boolean
         If Not Dir_Exists(File_Dir(B)) Then
             Dir_Create(File_Dir(B))
         End If
@@ -107,25 +107,17 @@ Public Module IO_funktionen
         If File_Exists(A) Then
             Try
                 IO.File.Copy(A, B, True)
+                Return True
             Catch ex As Exception
                 Debugging.Write("File_Copy(): Exception copying [] to []", {A, B})
             End Try
         End If
-    End Sub
+        Return False
+    End Function
 
     Public Sub File_Rename(A As String, B As String)
-        If Not Dir_Exists(File_Dir(B)) Then
-            Dir_Create(File_Dir(B))
-        End If
-
-        If File_Exists(A) Then
-            Try
-                IO.File.Copy(A, B, True)
-                File_Delete(A)
-            Catch ex As Exception
-                Debugging.Write("File_Rename(): Exception copying [] to []", {A, B})
-            End Try
-        End If
+        ' A is deleted only once the copy has succeeded, so a failed copy loses no data.
+        If File_Copy(A, B) Then File_Delete(A)
     End Sub
 
     ''' <summary>
