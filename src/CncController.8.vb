@@ -138,7 +138,7 @@ Partial Public Class CncController
     Function Get_Startindex() As Integer
         If NcLines.Count = 0 Then Return -1
         Dim I As Integer = 1
-        While NcLines(I).Zeile < Aktuelle_Zeile AndAlso I < NcLines.Count - 1
+        While I < NcLines.Count - 1 AndAlso NcLines(I).Zeile < Aktuelle_Zeile
             I += 1
         End While
         Return I
@@ -414,11 +414,11 @@ Prog_End:
         ' The override key masks everything except fault inputs.
         If Lim_OVR_Pressed() Then
             For I As Byte = 0 To 31
-                Ret.SetBit(I, Inputs.InputTypes(I) <> InputType.Fault)
+                If Inputs.InputTypes(I) <> InputType.Fault Then Ret.SetBit(I, True)
             Next
         End If
         For I As Byte = 0 To 31
-            Ret.SetBit(I, Inputs.InputTypes(I) = InputType.Probe_TLS AndAlso ToolSetter.Active = ToolAutoMode.Measurement)
+            If Inputs.InputTypes(I) = InputType.Probe_TLS AndAlso ToolSetter.Active = ToolAutoMode.Measurement Then Ret.SetBit(I, True)
         Next
         Return Ret
     End Function

@@ -50,6 +50,8 @@ Partial Public Class CncController
         If Not ENA OrElse Not StepYLeftRightEnabled Then 'Disable, wenn zuvor keine Enable
             StepYLeftRightEnabled = ENA
             If Firmware.FW = FirmwareTarget.Lpt64Db Then
+                ' A step pin left at -1 (a single Y motor) has no port to switch.
+                YL = YL AndAlso Lpt.Pin_OK(Lpt.LPT_STP(1, 0)) : YR = YR AndAlso Lpt.Pin_OK(Lpt.LPT_STP(1, 1))
                 If ENA AndAlso YL Then IO_W(Lpt.Port_Register(Lpt.LPT_STP(1, 0), PortRegister.DST), Lpt.Pin_Mask(Lpt.LPT_STP(1, 0)))
                 If ENA AndAlso YR Then IO_W(Lpt.Port_Register(Lpt.LPT_STP(1, 1), PortRegister.DST), Lpt.Pin_Mask(Lpt.LPT_STP(1, 1)))
                 If Not ENA AndAlso YL Then IO_W(Lpt.Port_Register(Lpt.LPT_STP(1, 0), PortRegister.DCL), Lpt.Pin_Mask(Lpt.LPT_STP(1, 0)))

@@ -108,7 +108,7 @@ Partial Public Class DLG_HW_Prog
             If .HW_Prog = HardwareProfile.HEX Then
 
                 File_Copy(File_Dir(AppPaths.Files.AVRDude) + HexF, FBD.SelectedPath + "\Flash.hex")
-                File_Copy(AppPaths.Files.EEProm, FBD.SelectedPath + "\EEProm.eep")
+                If EEProm <> "" Then File_Copy(AppPaths.Files.EEProm, FBD.SelectedPath + "\EEProm.eep")
                 Textfiles.Write_Textdatei(FBD.SelectedPath + "\Fuses.txt", Fuses, TextEncoding.UTF8)
 
                 .TB_ADD("[b]Flash, EEProm and Fuse programming files written to:", True)

@@ -418,5 +418,23 @@ Namespace Tests
             M.EEProm(509) = CByte(M.EEProm(509) Xor 1)
             Assert.False(M.EEProm_Checksum(510))
         End Sub
+
+        <Fact>
+        Public Sub The_Manual_Mask_Keeps_What_The_Base_Mask_Ignores()
+            Dim M As New CncController With {.Firmware = New FirmwareInfo(FirmwareTarget.AVR64DB)}
+            M.Inputs.InputTypes(2) = InputType.Limit : M.Inputs.InputTypes(5) = InputType.Probe_TLS
+            Dim Man = Function() CUInt(GetType(CncController).GetMethod("Pin_Mask_Man", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(M, Nothing))
+            ' A set bit is ignored: unused inputs and those beyond the firmware's count stay so.
+            Assert.Equal({True, True, False, False}, {Man().IsBitSet(0), Man().IsBitSet(31), Man().IsBitSet(2), Man().IsBitSet(5)})
+            M.ToolSetter.Active = ToolAutoMode.Measurement
+            Assert.True(Man().IsBitSet(5))
+        End Sub
+
+        <Fact>
+        Public Sub A_Program_Of_One_Entry_Starts_Past_It()
+            Dim M As New CncController
+            M.NcLines.Add(New NcCommand)
+            Assert.Equal(1, M.Get_Startindex())
+        End Sub
     End Class
 End Namespace
