@@ -184,6 +184,8 @@ Public Function StepRange(ByRef Steps As Double, ByVal V As Double, ByVal B As D
     Dim _R As New List(Of Double)
 
     Steps = Math.Abs(Steps)
+    ' A zero step goes straight to B.
+    If Steps = 0 Then Steps = Math.Abs(B - V)
 
     Dim _Tol As Double = Steps * 0.1
 

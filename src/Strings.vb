@@ -652,7 +652,9 @@ Module Strings
         ' S has an even length here, so the division is exact.
         Dim FH(S.Length / 2 - 1) As Byte
         For i = 0 To Array_Extensions.CNT(FH)
-            FH(i) = CByte(Hex2I(Sub_Str(S, i * 2, 2), Integer.MinValue, Integer.MaxValue))
+            Dim V As Integer = Hex2I(Sub_Str(S, i * 2, 2), Integer.MinValue, Integer.MaxValue)
+            If V = Integer.MinValue Then Debugging.Write("HEX_2_BA ERROR", "", "", "", "", "", "", "", "", "", "", "") : Return Nothing
+            FH(i) = CByte(V)
         Next
         Return FH
     End Function
@@ -663,8 +665,9 @@ Module Strings
 
     Public Function ParseUInt64(ByRef S As String) As UInt64
         S = Remove(S.ToUpperInvariant.Trim, " ")
-        ' The markers are tested in the order H, D, B. Any hex text that contains the digit D or B
-        ' must carry an H, or it is read as decimal or binary. Text with no marker is read as hex.
+        ' The markers are tested in the order H, D, B. Any hex text that contains the digit D, B or C
+        ' must carry an H, or it is read as decimal, binary or bit commands. Text with no marker is
+        ' read as hex.
         If Enthält(S, {"HEX", "H"}) Then Return Convert.ToUInt64(Remove(S, {"HEX", "H"}), 16)
         If Enthält(S, {"DEC", "D"}) Then Return Convert.ToUInt64(Remove(S, {"DEC", "D"}), 10)
         If Enthält(S, {"BIN", "B"}) Then Return Convert.ToUInt64(Remove(S, {"BIN", "B"}), 2)
@@ -690,6 +693,7 @@ Module Strings
 
     Public Function SVG_Color(ByVal S As String) As Drawing.Color
         S = Remove(S, "#")
+        If S.Length = 3 Then S = S(0) & S(0) & S(1) & S(1) & S(2) & S(2)
         Dim R As Integer = Hex2I(Sub_Str(S, 0, 2), Integer.MinValue, Integer.MaxValue)
         Dim G As Integer = Hex2I(Sub_Str(S, 2, 2), Integer.MinValue, Integer.MaxValue)
         Dim B As Integer = Hex2I(Sub_Str(S, 4, 2), Integer.MinValue, Integer.MaxValue)
@@ -763,7 +767,7 @@ Module Strings
         For Each K In S
             If Char_Extensions.Is_Math(K) Then BG = False : CC &= K
             If Not Char_Extensions.Is_Math(K) Then
-                If Not BG AndAlso KK.Trim <> "" Then
+                If Not BG AndAlso CC <> "" AndAlso KK.Trim <> "" Then
                     D.Add(New CommandValue(KK, CC))
                     KK = K
                     CC = ""

@@ -54,5 +54,28 @@ Namespace Tests
             Assert.NotEqual("1/4", Stringfunktionen.D2S(6.35, Unit2.Inch, "", False, -1, True))
         End Sub
 
+        <Fact>
+        Public Sub A_Range_With_A_Zero_Step_Goes_Straight_To_Its_End()
+            Assert.Equal({0.0, 1.0}, Double_Extensions.StepRange(0, 0, 1).ToArray)
+        End Sub
+
+        <Fact>
+        Public Sub Hex_Text_With_A_Pair_That_Is_Not_Hex_Gives_No_Bytes()
+            Assert.Equal({CByte(10), CByte(255)}, Strings.HEX2BA("0AFF"))
+            Assert.Null(Strings.HEX2BA("0AZZ"))
+        End Sub
+
+        <Fact>
+        Public Sub A_Command_Name_Of_Several_Letters_Stays_One_Name()
+            Dim Old = Globale_Variablen.CncMachine
+            Globale_Variablen.CncMachine = New CncController
+            Globale_Variablen.CncMachine.Ramp_Create(True) ' its steps per mm
+            Try
+                Assert.Equal({"X=10", "YY=20"}, Strings.Split_CMD("X10YY20").Select(Function(C) C.CMD & "=" & C.VAL).ToArray)
+            Finally
+                Globale_Variablen.CncMachine = Old
+            End Try
+        End Sub
+
     End Class
 End Namespace
