@@ -54,10 +54,10 @@ Public Class DxfDrawing
             If Z.Begins_With("G03", False) Then Richtung = "CCW"
 
             ' Format and unit lines must precede the coordinates, since scaling uses the values
-            ' set so far.
-            If Z.Begins_With("X", False) Then
-                Dim Zielpunkt As New _Punkt.Point4D(ParseNumberAfter(Z, "X", Double.MinValue) / Faktor * Einheit, ParseNumberAfter(Z, "Y", Double.MinValue) / Faktor * Einheit, 0, 0)
-                Dim Mitte As New _Punkt.Point4D(ParseNumberAfter(Z, "I", Double.MinValue) / Faktor * Einheit, ParseNumberAfter(Z, "J", Double.MinValue) / Faktor * Einheit, 0, 0)
+            ' set so far. A coordinate left out keeps its last value, and a left-out I or J is 0.
+            If Z.Begins_With("X", False) OrElse Z.Begins_With("Y", False) Then
+                Dim Zielpunkt As New _Punkt.Point4D(If(Z.Contains("X"), ParseNumberAfter(Z, "X", 0) / Faktor * Einheit, Letzter.X), If(Z.Contains("Y"), ParseNumberAfter(Z, "Y", 0) / Faktor * Einheit, Letzter.Y), 0, 0)
+                Dim Mitte As New _Punkt.Point4D(ParseNumberAfter(Z, "I", 0) / Faktor * Einheit, ParseNumberAfter(Z, "J", 0) / Faktor * Einheit, 0, 0)
                 If ParseNumberAfter(Z, "D", Double.MinValue) = 1 Then
                     If Richtung = "LIN" Then Add_Line(Letzter, Zielpunkt)
                     If Richtung = "CLW" Then
@@ -87,20 +87,23 @@ Public Class DxfDrawing
         Dim Einheit As Double = 1
         Dim Werkzeugdaten As New Dictionary(Of Integer, Double)
         Dim Bohrdurchmesser As Double = 1
+        Dim Letzter As _Punkt.Point4D
 
         For Each Z As String In Textfiles.Read_Textdatei_Lines(D, TextEncoding.ASCII, True, True, False, False, False, ChrW(0))
             If Z.Contains("INCH") Then Einheit = 25.4
 
             If Z.Begins_With("T", False) Then
                 ' A T line with a C value defines the tool, and the first definition wins. A T
-                ' line without C selects a tool that must already be defined, otherwise the
-                ' dictionary lookup throws.
+                ' line without C selects a defined tool; an undefined one, such as the unload T0,
+                ' keeps the current diameter.
                 If ParseNumberAfter(Z, "C", Double.MinValue) <> Double.MinValue AndAlso Not Werkzeugdaten.ContainsKey(CInt(ParseNumberAfter(Z, "T", Double.MinValue))) Then Werkzeugdaten.Add(CInt(ParseNumberAfter(Z, "T", Double.MinValue)), ParseNumberAfter(Z, "C", Double.MinValue) * Einheit)
-                Bohrdurchmesser = Werkzeugdaten(CInt(ParseNumberAfter(Z, "T", Double.MinValue)))
+                If Werkzeugdaten.ContainsKey(CInt(ParseNumberAfter(Z, "T", 0))) Then Bohrdurchmesser = Werkzeugdaten(CInt(ParseNumberAfter(Z, "T", 0)))
             End If
-            If Z.Begins_With("X", False) Then
-                ' Each hole is a full circle of the current diameter and its own object.
-                Create_Kreissegment(ParseNumberAfter(Z, "X", Double.MinValue) * Einheit, ParseNumberAfter(Z, "Y", Double.MinValue) * Einheit, Bohrdurchmesser / 2, 0, 360, Layer)
+            If Z.Begins_With("X", False) OrElse Z.Begins_With("Y", False) Then
+                ' Each hole is a full circle of the current diameter and its own object. A
+                ' coordinate left out keeps its last value.
+                Letzter = New _Punkt.Point4D(If(Z.Contains("X"), ParseNumberAfter(Z, "X", 0) * Einheit, Letzter.X), If(Z.Contains("Y"), ParseNumberAfter(Z, "Y", 0) * Einheit, Letzter.Y), 0, 0)
+                Create_Kreissegment(Letzter.X, Letzter.Y, Bohrdurchmesser / 2, 0, 360, Layer)
                 Obj_Nr += 1
             End If
 

@@ -83,6 +83,11 @@ Namespace Tests
             Assert.True(Hat_Linie(D, New _Punkt.Point4D(30, 0), New _Punkt.Point4D(30, 20)))
             Assert.True(Hat_Linie(D, New _Punkt.Point4D(30, 20), New _Punkt.Point4D(10, 0)))
             Assert.True(Hat_Linie(D, New _Punkt.Point4D(0, 0), New _Punkt.Point4D(1, 0)))
+            ' A rendered shape takes its short hex colours.
+            D = Neu()
+            D.Extract("<svg><path d=""M0 0 L10 0 L10 10 Z"" style=""fill:#f00;stroke:#00f;""/></svg>", True)
+            Assert.Equal(Color.Red.ToArgb, D.Render_Items.Single.Info.C_Fill.ToArgb)
+            Assert.Equal(Color.Blue.ToArgb, D.Render_Items(0).Info.C_Line.ToArgb)
         End Sub
 
         <Fact>
@@ -98,6 +103,12 @@ Namespace Tests
             Assert.Equal(1, D.Kreise.Count)
             Assert.Equal(10, D.Kreise(0).P.R, 3)
             Assert.Equal(10, D.Bereich.MaxPoint.Y, 2)
+            ' A coordinate left out keeps its value, and a left-out J is 0.
+            D = Neu()
+            D.Gerber_Import(Datei(".gbr", "%FSLAX24Y24*%", "%MOMM*%", "G01*", "X0Y0D02*", "X100000D01*", "G03*", "X0Y100000I-100000D01*", "G01*", "Y0D01*", "M02*"))
+            Assert.True(Hat_Linie(D, New _Punkt.Point4D(0, 0), New _Punkt.Point4D(10, 0)))
+            Assert.Equal(10, D.Kreise.Single.P.R, 3)
+            Assert.True(Hat_Linie(D, New _Punkt.Point4D(0, 10), New _Punkt.Point4D(0, 0)))
         End Sub
 
         <Fact>
@@ -107,6 +118,12 @@ Namespace Tests
             Assert.Equal(2, D.Kreise.Count)
             Assert.Equal(0.508, D.Kreise(0).P.R, 3)
             Assert.Equal(25.4, _Punkt.Distance2D(D.Kreise(0).P, D.Kreise(1).P), 3)
+            ' A header switch, a left-out coordinate and the unload T0 are read, not fatal.
+            D = Neu()
+            D.Bohrdaten_Import(Datei(".drl", "M48", "METRIC", "TCST,OFF", "T1C1.0", "%", "T1", "X0Y0", "X10.0", "Y5.0", "T0", "M30"))
+            Assert.Equal(3, D.Kreise.Count)
+            Assert.Equal(0.5, D.Kreise(2).P.R, 3)
+            Assert.Equal(10, D.Kreise(2).P.X, 3) : Assert.Equal(5, D.Kreise(2).P.Y, 3)
         End Sub
 
         <Fact>
