@@ -80,8 +80,7 @@ Public Class DLG_GE
     End Sub
     Private Sub _F(e As eInfo)
         If Gleich(e.Name, "GE_EDT_DXF_App") AndAlso e.EVNT = UiEvent.M_Dn Then
-            DLG_Open(FileFormat.EXE, Environment.GetFolderPath(Environment.SpecialFolder.ProgramFiles), "", Nothing, False)
-            GE_EDT_DXF_App.Text = D_Open.FileName
+            If DLG_Open(FileFormat.EXE, Environment.GetFolderPath(Environment.SpecialFolder.ProgramFiles), "", Nothing, False) Then GE_EDT_DXF_App.Text = D_Open.FileName
         End If
     End Sub
 

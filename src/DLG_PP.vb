@@ -85,10 +85,9 @@ Partial Public Class DLG_PP
 
     Private Sub OnGlobalForward(e As eInfo)
         ' Mouse-down on the external postprocessor field opens a program file dialog, then copies
-        ' D_Open.FileName into the field.
+        ' the chosen D_Open.FileName into the field.
         If Gleich(e.Name, "PP_EDT_Ext_PP") AndAlso e.EVNT = UiEvent.M_Dn Then
-            Call DLG_Open(FileFormat.EXE, "", "", Nothing, False)
-            PP_EDT_Ext_PP.Text = D_Open.FileName
+            If DLG_Open(FileFormat.EXE, "", "", Nothing, False) Then PP_EDT_Ext_PP.Text = D_Open.FileName
         End If
     End Sub
 

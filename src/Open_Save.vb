@@ -9,11 +9,12 @@ Module Open_Save
 	''' <summary>
 	''' One routine both reads and writes a project, so every field must stay in the same order for
 	''' both directions. With Add set, the file is merged into the open project. With Template set,
-	''' the zero point and active setting from the file are not applied.
+	''' the zero point and active setting from the file are not applied. False means the file was
+	''' invalid or of a version that is not read.
 	''' </summary>
-	Public Sub SerializeProjectFile(ByVal F As BinaryFile, ByVal Add As Boolean, Optional ByVal Add_DRW As Boolean = True, Optional ByVal Template As Boolean = False)
+	Public Function SerializeProjectFile(ByVal F As BinaryFile, ByVal Add As Boolean, Optional ByVal Add_DRW As Boolean = True, Optional ByVal Template As Boolean = False) As Boolean
 		If F.Invalid Then
-			Exit Sub
+			Return False
 		End If
 		Debugging.Write("Version", "" & F.Version, "", "", "", "", "", "", "", "", "", "") ' DEBUG
 		Dim EV As Integer = Version.File_Version 'Max. Einstellungsversion sicherstellen
@@ -23,11 +24,11 @@ Module Open_Save
 		If F.Version < 12000 Then
 			' The version is shown divided by 1000, so 12007 displays as "12.007".
 			Dialogs.Show_Message("MSG_File_Version_Old", {Microsoft.VisualBasic.Strings.Format(F.Version / 1000, "0.000")}, True)
-			Exit Sub
+			Return False
 		Else
 			If Version.File_Version < EV Then ' Aktuelle Dateiversion höher als im Programm implementierte
 				Dialogs.Show_Message("MSG_File_Version_New", {Microsoft.VisualBasic.Strings.Format(F.Version / 1000, "0.000"), Version.Number_Str}, True)
-				Exit Sub
+				Return False
 			End If
 		End If
 
@@ -166,8 +167,8 @@ Module Open_Save
 		End If
 
 		F.Close()
-
-	End Sub
+		Return True
+	End Function
 
 	Public Sub OS_Font_Cache(ByVal F As BinaryFile)
 
@@ -214,14 +215,13 @@ Module Open_Save
 	Public Sub Paste(ByVal D As String)
 		If IO.File.Exists(D) = False Then : Exit Sub
 		End If
-		modul_paint.Screen.Suppress = True
-		AM_Start(MachiningOperation.None)
-
 		Dim F As New BinaryFile(D, True, False, False, True, False)
 		' Only files of exactly the current file version are pasted.
 		If F.Version <> Version.File_Version Then
 			F.Close() : Exit Sub
 		End If
+		modul_paint.Screen.Suppress = True
+		AM_Start(MachiningOperation.None)
 
 		TLS.Open(F, True)
 
@@ -239,11 +239,12 @@ Module Open_Save
 	End Sub
 
 	Public Sub Projekt_Öffnen(D As String, Optional ByVal Add As Boolean = False, Optional ByVal Backup_Restore As Boolean = False)
-		' Adding or restoring a backup keeps the current file name.
-		If Add = False AndAlso Backup_Restore = False Then Projekt_Aktueller_Dateiname = D
-		Projekt_Saved = True
 		Dim F As New BinaryFile(D, True, False, False, True, False)
-		SerializeProjectFile(F, Add, True, False)
+		If SerializeProjectFile(F, Add, True, False) Then
+			' Adding or restoring a backup keeps the current file name.
+			If Add = False AndAlso Backup_Restore = False Then Projekt_Aktueller_Dateiname = D
+			Projekt_Saved = True
+		End If
 		If PM = ProcessingMode.None Then mw.PM_Start(ProcessingMode.DXF)
 		If PM = ProcessingMode.DXF Then AM_Start(MachiningOperation.Selektieren)
 	End Sub

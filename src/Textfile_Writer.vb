@@ -83,7 +83,7 @@ Public Class Textfile_Writer
     End Sub
 
     Public Sub HTML_INC(S As String)
-        SW.WriteLine("<?php include " & Quote(S) & ";?>")
+        WriteLine("<?php include " & Quote(S) & ";?>")
     End Sub
 
     Public Sub HTML_TAG(ByVal T As String,

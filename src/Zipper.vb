@@ -9,6 +9,7 @@ Public Module Zipper
         Dim FI As FileFormat = FileFormat.ZIP
         Dim D As String = ""
         If DLG_Save(FI, D, "Einstellungen Calleza V13", "zip", Nothing) Then
+            File_Delete(D_Save.FileName)
             Dim Archive As ZipArchive = ZipFile.Open(D_Save.FileName, ZipArchiveMode.Create)
             For Each S As String In Config_Files
                 If File_Exists(S) Then

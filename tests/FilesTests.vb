@@ -49,8 +49,28 @@ Namespace Tests
             Try
                 Open_Save.SerializeProjectFile(New BinaryFile(D, True, False, False, True), False)
                 Assert.Same(Old_DXF, Globale_Variablen.DXF)
+                ' Nor does it become the current file that a save would overwrite.
+                Open_Save.Projekt_Aktueller_Dateiname = "" : Open_Save.Projekt_Saved = False
+                Open_Save.Projekt_Öffnen(D)
+                Assert.Equal("", Open_Save.Projekt_Aktueller_Dateiname)
+                Assert.False(Open_Save.Projekt_Saved)
             Finally
                 Globale_Variablen.Startup = Old_Startup
+                IO.File.Delete(D)
+            End Try
+        End Sub
+
+        <Fact>
+        Public Sub A_Clipboard_File_Of_Another_Version_Leaves_Screen_And_Mode_Alone()
+            Dim D = Tmp(".e12")
+            IO.File.WriteAllBytes(D, BitConverter.GetBytes(Calleza.Version.File_Version - 1))
+            modul_paint.Screen.Suppress = False
+            Arbeitsmodusmodul.CurrentMode = MachiningOperation.Selektieren
+            Try
+                Open_Save.Paste(D)
+                Assert.False(modul_paint.Screen.Suppress)
+                Assert.Equal(MachiningOperation.Selektieren, Arbeitsmodusmodul.CurrentMode)
+            Finally
                 IO.File.Delete(D)
             End Try
         End Sub
@@ -148,8 +168,16 @@ Namespace Tests
             GeometryTests.Mill_6() ' the file filter names the post-processor's extension
             Zipper.Config_Files = {Quelle, Ordner & "\Missing.txt"}
             Globale_Variablen.Startup = True ' no message dialog
+            ' An older backup the user agrees to overwrite.
+            IO.File.WriteAllText(Z, "an older backup")
+            Dim Ja As New Timer With {.Interval = 200}
+            AddHandler Ja.Tick, Sub()
+                                    For Each Form As Form In Application.OpenForms
+                                        If Form.GetType.Name = "MessageBoxForm" Then Ja.Stop() : CType(Form.AcceptButton, Button).PerformClick() : Exit For
+                                    Next
+                                End Sub
             Try
-                Answer_File_Dialog(Z)
+                Answer_File_Dialog(Z) : Ja.Start()
                 Zipper.Zip_Settings()
                 Answer_File_Dialog(Z)
                 Zipper.UNZip_Settings()
@@ -164,6 +192,13 @@ Namespace Tests
                 IO.Directory.Delete(Ordner, True)
                 IO.File.Delete(Quelle)
             End Try
+        End Sub
+
+        <Fact>
+        Public Sub A_Writer_Without_A_File_Ignores_An_Include()
+            Dim W As New Textfile_Writer("")
+            W.HTML_INC("head.php")
+            W.Close()
         End Sub
 
         <Fact>

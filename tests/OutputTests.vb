@@ -114,6 +114,8 @@ Namespace Tests
             T.Base_PS.Items(ToolProperty.Type).Text = "Radius"
             T.Base_PS.Items(ToolProperty.R_Edge).Number = 4
             Assert.Equal(3, TLS.GetValueByName(ToolProperty.R_Edge, "Mill 6"))
+            ' Depth to radius is the inverse of radius to depth.
+            Assert.Equal(2, T_Z2R("Mill 6", T_R2Z("Mill 6", 2)), 6)
             T.Base_PS.Items(ToolProperty.Plunge_Angle).Number = 10
             T.Base_PS.Items(ToolProperty.Type).Text = "Bohrer"
             Assert.Equal(90, TLS.GetValueByName(ToolProperty.Plunge_Angle, "Mill 6"))
@@ -166,6 +168,18 @@ Namespace Tests
             Dim X = ControlFields.Find(D, "PP_EDT_Format_X")
             Assert.Equal("0.000", X.Text)
             X.Text = "0.0"
+            ' Cancelling the program choice keeps the external postprocessor.
+            Dim E = ControlFields.Find(D, "PP_EDT_Ext_PP")
+            E.Text = "C:\pp.exe"
+            Dim T As New Windows.Forms.Timer With {.Interval = 50}
+            AddHandler T.Tick, Sub()
+                                   For Each Form As Windows.Forms.Form In Windows.Forms.Application.OpenForms
+                                       If Form.Modal Then T.Stop() : CType(Form.CancelButton, Windows.Forms.Button).PerformClick() : Exit For
+                                   Next
+                               End Sub
+            T.Start()
+            Global_Events.Send_Forward(New eInfo(Nothing, "PP_EDT_Ext_PP") With {.EVNT = UiEvent.M_Dn})
+            Assert.Equal("C:\pp.exe", E.Text)
             D.Visible = False
             Assert.Equal("0.0", PP.CoordX.Format)
             Dim Datei = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid.ToString("N") & ".txt")
