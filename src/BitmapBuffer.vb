@@ -15,9 +15,9 @@ Public Class BitmapBuffer
     Public Format As PixelFormat
     Public Data As BitmapData = Nothing
     Sub New(BMP As Bitmap, Optional Unlock As Boolean = True)
-        ' Other formats are drawn into a new 24-bit bitmap, so every pixel is 3 bytes in B, G, R
-        ' order.
-        If BMP.PixelFormat = PixelFormat.Format24bppRgb Then
+        ' Formats other than 24-bit and 32-bit ARGB are drawn into a new 24-bit bitmap, so every
+        ' pixel starts with its B, G, R bytes.
+        If BMP.PixelFormat = PixelFormat.Format24bppRgb OrElse BMP.PixelFormat = PixelFormat.Format32bppArgb Then
             Me.Image = BMP
         Else
             Me.Image = New Bitmap(BMP.Width, BMP.Height, PixelFormat.Format24bppRgb)
@@ -89,12 +89,12 @@ Public Class BitmapBuffer
     End Function
 
     ''' <summary>
-    ''' Example: pixel (2,1) with stride 32 is at 32 + 6 = 38. Coordinates outside the image map to
-    ''' 0, so they read and write pixel (0,0).
+    ''' Example: 24-bit pixel (2,1) with stride 32 is at 32 + 6 = 38. Coordinates outside the image
+    ''' map to 0, so they read and write pixel (0,0).
     ''' </summary>
     Function PixelOffset(IX As Integer, IY As Integer) As Integer
         If IX < 0 OrElse IY < 0 OrElse IX >= PixelWidth OrElse IY >= PixelHeight Then Return 0
-        Return IY * Stride + IX * 3
+        Return IY * Stride + IX * (System.Drawing.Image.GetPixelFormatSize(Format) \ 8)
     End Function
 
     Function RedAt(IX As Integer, IY As Integer) As Byte

@@ -192,10 +192,11 @@ Module Renderer
                             End If
 
                             If Not Measureonly AndAlso ContainsAny(Typ, "PNG", "JPG") AndAlso File_Exists(AppPaths.Dirs.ImageDir & RF & "." & Typ) Then
-                                Dim I As New Bitmap(AppPaths.Dirs.ImageDir & RF & "." & Typ)
-                                If Y < 0 Then Y = X * (I.Height / I.Width)
-                                If X < 0 Then X = Y * (I.Width / I.Height)
-                                G.DrawImage(I, DrawX + X_Shift, LY_Offset + Y_Shift, X, Y)
+                                Using I As New Bitmap(AppPaths.Dirs.ImageDir & RF & "." & Typ)
+                                    If Y < 0 Then Y = X * (I.Height / I.Width)
+                                    If X < 0 Then X = Y * (I.Width / I.Height)
+                                    G.DrawImage(I, DrawX + X_Shift, LY_Offset + Y_Shift, X, Y)
+                                End Using
                             End If
 
                             ' Also runs when only measuring. Following text flows 10 px right of

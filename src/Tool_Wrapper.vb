@@ -300,7 +300,7 @@ Module Tool_Wrapper
             Case ToolType.Kugel
                 Return Kugel_Z2R(Z, T_R(T))
             Case ToolType.Radius
-                Return Kugel_Z2R(Z, T_R_Edge(T)) + T_R(T) - T_Tip_Dia(T)
+                Return Kugel_Z2R(Z, T_R_Edge(T)) + T_R(T) - T_R_Edge(T)
             Case ToolType.Kegel
                 Dim P As _Punkt.Point4D = Kegel_Übergangspunkt(T)
 

@@ -379,8 +379,8 @@ Public Class c_Rotationskörper
             .Anfahren(New _Punkt.Point4D(Offset_F.First.X, 0, 0, 0), False, False)
             .RapidMoveZ(Shift_Down - c_Bremshöhe) : .LinearMoveZ(Shift_Down, True)
 
-            ' Points every half stepover; Y becomes depth as Tiefe - Y.
-            For Each XP In Offset_F.Interpolationskontur(Stepover_F / 2, 0, True, False).Points : I.Bogenüberleitung(Nothing, XP.X, Tiefe - XP.Y) : Next
+            ' Points every half stepover; Y becomes depth as -Y, as in roughing.
+            For Each XP In Offset_F.Interpolationskontur(Stepover_F / 2, 0, True, False).Points : I.Bogenüberleitung(Nothing, XP.X, -XP.Y) : Next
             .G00_Sicher(False)
         End With
     End Sub

@@ -33,6 +33,17 @@ Namespace Tests
         End Sub
 
         <Fact>
+        Public Sub A_Disabled_Image_Keeps_Its_Transparency()
+            Using B As New Bitmap(2, 1, Imaging.PixelFormat.Format32bppArgb)
+                B.SetPixel(1, 0, Color.FromArgb(255, 100, 100, 100))
+                Using D = Desaturate_and_Lighten(B, True)
+                    Assert.Equal(0, D.GetPixel(0, 0).A)
+                    Assert.Equal(Color.FromArgb(255, 178, 178, 178), D.GetPixel(1, 0))
+                End Using
+            End Using
+        End Sub
+
+        <Fact>
         Public Sub Get_Props_Reads_Flags_Case_And_Decimal_Comma()
             Dim P = ControlFields.Get_Props("SCALE=2,5;TB_Color=176,196,222;bold;Align=L;grp=LO")
             Assert.Equal(2.5, P.Scale)

@@ -408,6 +408,13 @@ Namespace Tests
             Assert.All(Pt, Sub(q) Assert.InRange(_Punkt.Distance2D(q, P(0, 0)), 8.49, 12.01))
             ' Levels 2 apart, from 2 to 8.
             Assert.Equal({2.0, 4.0, 6.0, 8.0}, Pt.Select(Function(q) Math.Round(-q.Z, 2)).Where(Function(z) Math.Abs(z - Math.Round(z)) < 0.001 AndAlso CInt(z) Mod 2 = 0).Distinct.OrderBy(Function(z) z).ToArray)
+            ' Finishing follows the profile down to the part's height, outside the part.
+            R.FinishToolName = "Mill 6" : R.Stepover_F = 1
+            Gcode = New c_Gcode(True)
+            R.Prog_Schlichten()
+            Dim Fi = Gcode.Sim.Where(Function(x) Not x.IsRapid).Select(Function(x) x.Location).ToList
+            Assert.InRange(Fi.Max(Function(q) -q.Z), 9.99, 10.01)
+            Assert.DoesNotContain(Fi, Function(q) _Punkt.Distance2D(q, P(0, 0)) < 5.49 AndAlso -q.Z > 0.01)
             ' A drawing with an open contour gives no part.
             Zeichnung(New Contour2({P(0, 0), P(5, 0), P(5, 10)}))
             Assert.False(New c_Rotationskörper().Valid)
