@@ -142,8 +142,8 @@ Public Class DxfDrawing
         Do Until LI >= C_Lines
 
             ' Relies on each object's lines being consecutive. A straight object becomes one
-            ' polyline. An object starting with a circle segment becomes one ARC or CIRCLE from
-            ' its Kreise entry, and its remaining segments are skipped.
+            ' polyline. Where a circle segment comes first, that circle's segments become one ARC or
+            ' CIRCLE from its Kreise entry, and the rest of the object follows.
             If Lines(LI).Kreis = -1 Then 'Linie
                 ' The object's lines run end to start, so each adds its end point.
                 Dim K As New Contour2(Lines(LI).Start)
@@ -158,7 +158,7 @@ Public Class DxfDrawing
                 End With
                 Do
                     LI += 1
-                Loop Until LI = C_Lines OrElse Lines(LI - 1).OBJ <> Lines(LI).OBJ
+                Loop Until LI = C_Lines OrElse Lines(LI - 1).OBJ <> Lines(LI).OBJ OrElse Lines(LI - 1).Kreis <> Lines(LI).Kreis
             End If
         Loop
 

@@ -72,6 +72,15 @@ Namespace Tests
             Assert.True(Hat_Linie(D2, New _Punkt.Point4D(30, 0), New _Punkt.Point4D(30, 5)))
             Assert.Equal(D.Bereich.MaxPoint.X, D2.Bereich.MaxPoint.X, 3)
             Assert.Equal(D.Bereich.MaxPoint.Y, D2.Bereich.MaxPoint.Y, 3)
+            ' A Gerber stroke that starts with an arc keeps the lines after it.
+            D = Neu()
+            D.Gerber_Import(Datei(".gbr", "%FSLAX24Y24*%", "%MOMM*%", "X100000Y0D02*", "G03*", "X0Y100000I-100000J0D01*", "G01*", "X0Y0D01*", "X100000Y0D01*", "M02*"))
+            D.Export(Ziel, False)
+            D2 = Neu()
+            D2.Import(Ziel)
+            Assert.Equal(1, D2.Kreise.Count)
+            Assert.True(Hat_Linie(D2, New _Punkt.Point4D(0, 10), New _Punkt.Point4D(0, 0)))
+            Assert.True(Hat_Linie(D2, New _Punkt.Point4D(0, 0), New _Punkt.Point4D(10, 0)))
         End Sub
 
         <Fact>
